@@ -1,0 +1,8 @@
+Public Class Class_RstUtilitarios
+
+    Public Sub AlteraImpressora()
+
+
+    End Sub
+
+End Class

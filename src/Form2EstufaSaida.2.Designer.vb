@@ -1,0 +1,65 @@
+Partial Class Form2EstufaSaida
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonExit As System.Windows.Forms.Button
+    Friend WithEvents ButtonCarroOk2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCarroNC As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Button29 As System.Windows.Forms.Button
+    Friend WithEvents Button28 As System.Windows.Forms.Button
+    Friend WithEvents Button27 As System.Windows.Forms.Button
+    Friend WithEvents Button26 As System.Windows.Forms.Button
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+    Friend WithEvents Button24 As System.Windows.Forms.Button
+    Friend WithEvents Button23 As System.Windows.Forms.Button
+    Friend WithEvents Button22 As System.Windows.Forms.Button
+    Friend WithEvents Button21 As System.Windows.Forms.Button
+    Friend WithEvents Button20 As System.Windows.Forms.Button
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents Button18 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxQtd As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents LabelTamanho As System.Windows.Forms.Label
+    Friend WithEvents LabelCodArtigo As System.Windows.Forms.Label
+    Friend WithEvents LabelLote As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LabelDescArtigo As System.Windows.Forms.Label
+    Friend WithEvents TextBoxSSCC As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonCarroOk1 As System.Windows.Forms.Button
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents LabelPeca As System.Windows.Forms.Label
+    Friend WithEvents LabelPeca2 As System.Windows.Forms.Label
+    Friend WithEvents LabelCodArtigo2 As System.Windows.Forms.Label
+    Friend WithEvents LabelDescArtigo2 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents LabelCarro1QtdPecas As Label
+    Friend WithEvents LabelCarro1QtdLotes As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents LabelCarroNCQtdPecasNC As Label
+    Friend WithEvents LabelCarroNCQtdPecasOk As Label
+    Friend WithEvents LabelCarroNCQtdLotes As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents LabelCarro2QtdPecas As Label
+    Friend WithEvents LabelCarro2QtdLotes As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents TextBoxUser2 As TextBox
+    Friend WithEvents Label7 As Label
+End Class

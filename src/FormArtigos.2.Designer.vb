@@ -1,0 +1,54 @@
+Partial Class FormArtigos
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents RibbonPage1 As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents RibbonStatusBar1 As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents btnNovo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnGuardar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnEliminar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnFechar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgFechar As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btnPrimeiro As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgNavegacao As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btnUltimo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAnterior As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeguinte As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RepositoryItemProgressBar1 As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+    Friend WithEvents DockManager1 As DevExpress.XtraBars.Docking.DockManager
+    Friend WithEvents dpnlLista As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblDescricao As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtDescricao As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblEquipamento As DevExpress.XtraEditors.HyperlinkLabelControl
+    Friend WithEvents glueEquipamento As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents gluevEquipamento As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LblEquipa As DevExpress.XtraEditors.HyperlinkLabelControl
+    Friend WithEvents glueEquipa As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents gluevEquipa As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents txtEquipamento As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtEquipa As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TabPane1 As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tnpJogadores As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents tnpEncomendas As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents gcTamanhos As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_gvTamanhos As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents gcLinhas As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_gvLinhas As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblQtdStandart As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtQtdStandart As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnAdicionar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gbAdicionarEquipamento As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents glueCodJogador As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents gluevCodJogador As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblDescCor As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDescModelo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblQtd As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTamanho As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblCor As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblModelo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkGr As DevExpress.XtraEditors.CheckEdit
+End Class

@@ -1,0 +1,53 @@
+Partial Class FormEncomendas
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents RibbonPage1 As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgEdicao As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar1 As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents btnNovo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnGuardar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnEliminar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnFechar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgFechar As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btnPrimeiro As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgNavegacao As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btnUltimo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAnterior As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeguinte As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RepositoryItemProgressBar1 As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+    Friend WithEvents DockManager1 As DevExpress.XtraBars.Docking.DockManager
+    Friend WithEvents dpnlLista As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents dpnlGrelha As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents ControlContainer1 As DevExpress.XtraBars.Docking.ControlContainer
+    Friend WithEvents gcLista As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_gvLista As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents chkAnulado As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents hideContainerRight As DevExpress.XtraBars.Docking.AutoHideContainer
+    Friend WithEvents tpnlLinhas As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tnpLinhas As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents gbCabecalho As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtCliente As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblCliente As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents glueCliente As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents gluevCliente As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents txtTipoDoc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTipoDoc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents glueTipoDoc As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents gluevTipoDoc As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcLinhas As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_gvLinhas As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents tpnlCabecalho As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tnpGeral As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents tnpObservacoes As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents txtCabObs As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents tnpEstado As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents lblNumExterno As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNumExterno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dtpData As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblData As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblNumero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNumero As DevExpress.XtraEditors.TextEdit
+End Class

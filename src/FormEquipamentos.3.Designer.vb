@@ -1,0 +1,4 @@
+Partial Class FormEquipamentos
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+End Class

@@ -1,0 +1,7 @@
+#Region " Class RstEquipamento "
+
+Partial Public Class FormEquipamentos
+
+End Class
+
+#End Region

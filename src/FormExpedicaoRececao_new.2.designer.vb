@@ -1,0 +1,56 @@
+Partial Class FormExpedicaoRececao_new
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents tlpButoes As TableLayoutPanel
+    Friend WithEvents btnGuardarDocumento As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSair As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tlpArmazens As TableLayoutPanel
+    Friend WithEvents gcArtigos As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_gvArtigos As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnEtiquetas As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnNovo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TableLayoutPanel10 As TableLayoutPanel
+    Friend WithEvents gbExpedicao As GroupBox
+    Friend WithEvents TableLayoutPanel11 As TableLayoutPanel
+    Friend WithEvents dtpDataRececao As DateTimePicker
+    Friend WithEvents txtIdDocumento As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMatricula As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtIdDoc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblDataRececao As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMatricula As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTipoDoc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblIdDoc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents glueTipoDoc As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents gluevTipoDoc As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblIdDocumento As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnAnterior As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSeguinte As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tnpSelecao As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tnpClientes As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents tnpOFs As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView6 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcClientes As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_tvClientes As DevExpress.XtraGrid.Views.Tile.TileView
+    Friend WithEvents TableLayoutPanel5 As TableLayoutPanel
+    Friend WithEvents gcOF As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_tvOF As DevExpress.XtraGrid.Views.Tile.TileView
+    Friend WithEvents btnAdicionarLinha As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TableLayoutPanel8 As TableLayoutPanel
+    Friend WithEvents btnArmazem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TableLayoutPanel4 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel9 As TableLayoutPanel
+    Friend WithEvents lblArmazem As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblEstante As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblPosicaoNivel As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents gcTamanhos As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_tvTamanhos As DevExpress.XtraGrid.Views.Tile.TileView
+    Friend WithEvents gcFamilias As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_tvFamilias As DevExpress.XtraGrid.Views.Tile.TileView
+    Friend WithEvents GridView7 As DevExpress.XtraGrid.Views.Grid.GridView
+End Class

@@ -1,0 +1,57 @@
+Partial Class FormFolhaProducao
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblNumEnc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblNumProd As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents gcArtigosEncomenda As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_gvArtigosEncomenda As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcArtigosProducao As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_gvArtigosProducao As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnRemoverLinhas As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAdicionar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pnlFolhaProducao As TableLayoutPanel
+    Friend WithEvents lblCliente As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblObservacoes As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtData As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblData As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCliente As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtObservacoes As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents TableLayoutPanel3 As TableLayoutPanel
+    Friend WithEvents gcSeccoes As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gc_tvSeccoes As DevExpress.XtraGrid.Views.Tile.TileView
+    Friend WithEvents lblInfoEncomenda As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtInfoEncomenda As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblEstado As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtEstado As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNomeCliente As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNomeCliente As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtHash As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents btnNovo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnGravar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnEliminar As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSair As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnPrimeiro As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnUltimo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAnterior As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeguinte As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnRefreshCombos As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPage1 As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgNavegacao As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgEdicao As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgFechar As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btnImprimir As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TableLayoutPanel4 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel5 As TableLayoutPanel
+    Friend WithEvents lblTipoDoc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnInserirVerDesenho As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents lblSeccao As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tabPane As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tnpOfEnc As DevExpress.XtraBars.Navigation.TabNavigationPage
+End Class

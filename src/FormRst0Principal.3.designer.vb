@@ -1,0 +1,60 @@
+Partial Class FormRst0Principal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Administracao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelRstUtilizador As System.Windows.Forms.Label
+    Friend WithEvents LabelRstData As System.Windows.Forms.Label
+    Friend WithEvents LabelRstNomeApp As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents TimerRstDataHora As System.Windows.Forms.Timer
+    Friend WithEvents Adm_LogOff As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Adm_Exit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Adm_AlterarPassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tabelas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Utilitarios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Util_Calculadora As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerRstLembretes As System.Windows.Forms.Timer
+    Friend WithEvents LabelRstPrincipalServer As System.Windows.Forms.Label
+    Friend WithEvents LabelRstPrincipalbd As System.Windows.Forms.Label
+    Friend WithEvents LabelRstPrincipalEmpresa As System.Windows.Forms.Label
+    Friend WithEvents Util_X64 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Util_SelectImpressora As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBoxSAPLinkON As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxSAPLinkOFF As System.Windows.Forms.PictureBox
+    Friend WithEvents Adm_Gestao_de_Utilizadores As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Movimentos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Consultas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Cons_ConsultaStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mov_Recepcao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mov_Armazem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mov_Produção As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mov_Expedição As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents Mov_Rec_Entradas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mov_Rec_DevFornecedor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mov_Arm_TransfArmazem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mov_Exp_Expedicao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Cons_Cons_ConsultasStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Cons_ReimpressaoEtiquetas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerInatividade As System.Windows.Forms.Timer
+    Friend WithEvents Mov_Exp_DevClientes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents Botao_Exit As ToolStripButton
+    Friend WithEvents Botao_Logoff As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents Botao_Entradas_For As ToolStripButton
+    Friend WithEvents Botao_Picking_Expedicao As ToolStripButton
+    Friend WithEvents Botao_Tranf_Armazem As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents Botao_Toutch_On As ToolStripButton
+    Friend WithEvents Botao_Touch_Off As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ToolStripProgressBar1 As ToolStripProgressBar
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents Botao_Balanca_Off As ToolStripButton
+    Friend WithEvents Tbl_Artigos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tbl_Equipamentos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tbl_Turnos As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,4 @@
+Partial Class FormRst3Pecas
+    Inherits System.Windows.Forms.Form
+
+End Class
