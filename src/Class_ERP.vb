@@ -572,9 +572,9 @@ Public Class Class_ERP
 
             ' Find is expected to return an object flagged IsNew when the code does not exist. A
             ' fresh one from GetNew then replaces it.
-            Dim objRefEti As Eticadata.ERP.Referencia = Obj_RstRegistry.myEtiApp.Tabelas.Referencias.Find(Me.Codigo)
+            Dim objRefEti As Eticadata.ERP.Referencia = Class_RstGlobais.myEtiApp.Tabelas.Referencias.Find(Me.Codigo)
             If objRefEti.IsNew Then
-                objRefEti = Obj_RstRegistry.myEtiApp.Tabelas.Referencias.GetNew
+                objRefEti = Class_RstGlobais.myEtiApp.Tabelas.Referencias.GetNew
             End If
 
             With objRefEti
@@ -613,7 +613,7 @@ Public Class Class_ERP
 
             Try
                 If objRefEti.Validate Then
-                    Obj_RstRegistry.myEtiApp.Tabelas.Referencias.Update(objRefEti)
+                    Class_RstGlobais.myEtiApp.Tabelas.Referencias.Update(objRefEti)
                     ' Update reports failure through EtiErrorCode rather than an exception, so the
                     ' code must be checked after the call.
                     If Not String.IsNullOrEmpty(objRefEti.EtiErrorCode) Then
@@ -766,7 +766,7 @@ Public Class Class_ERP
         ''' </summary>
         Public ReadOnly Property PrecoVenda As Decimal
             Get
-                Dim obj As Eticadata.ERP.Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(_Codigo)
+                Dim obj As Eticadata.ERP.Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(_Codigo)
                 Try
                     _PrecoVenda = obj.Preco(1)
                 Catch ex As Exception
@@ -789,7 +789,7 @@ Public Class Class_ERP
 
             ' Categoria may hold a value from column 1 of the ERP category list. It is swapped for
             ' the code in column 0 of the same row. If nothing matches, Categoria is used as is.
-            Dim dvCategorias As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias()
+            Dim dvCategorias As DataView = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias()
             Dim auxGrupo As String = Me.Categoria
             For i As Integer = 0 To dvCategorias.Count - 1
                 If dvCategorias.Table.Rows(i)(1).ToString() = Me.Categoria Then
@@ -800,19 +800,19 @@ Public Class Class_ERP
 
             ' When the code does not exist, a new item is created and given _Codigo before the
             ' fields are filled.
-            Dim objEti As Eticadata.ERP.Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.find(_Codigo)
+            Dim objEti As Eticadata.ERP.Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.find(_Codigo)
             If objEti.IsNew Then
-                objEti = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.getNew()
+                objEti = Class_RstGlobais.myEtiApp.Tabelas.Artigos.getNew()
                 objEti.Codigo = _Codigo
             End If
 
             With objEti
                 'atribuicao do codigo interno auto
-                .CodigoInterno = DirectCast(Obj_RstRegistry.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).DaCodigoInterno()
+                .CodigoInterno = DirectCast(Class_RstGlobais.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).DaCodigoInterno()
 
                 ' The description is changed only while the item has no movements. Once it has
                 ' movements, the stored description is kept.
-                If Not DirectCast(Obj_RstRegistry.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).ArtigoComMovimento(.Codigo) Then
+                If Not DirectCast(Class_RstGlobais.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).ArtigoComMovimento(.Codigo) Then
                     .Descricao = _Descricao
                 End If
 
@@ -838,7 +838,7 @@ Public Class Class_ERP
 
             Try
                 If objEti.Validate() Then
-                    Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Update(objEti)
+                    Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(objEti)
                     If String.IsNullOrEmpty(objEti.EtiErrorCode) Then
                         gravar = True
                     Else
@@ -926,7 +926,7 @@ Public Class Class_ERP
                 Try
 
                     'inserir o artigo nos armazens
-                    Dim tbArm = Obj_RstRegistry.myEtiApp.Tabelas.Armazens.lstArmazens()
+                    Dim tbArm = Class_RstGlobais.myEtiApp.Tabelas.Armazens.lstArmazens()
                     For i As Integer = 0 To tbArm.Rows.Count - 1
                         If InserirArtigoArmazem(artigo, tbArm.Rows(i)(0), erro) = False Then Throw New Exception(erro)
                     Next

@@ -272,8 +272,8 @@ Public Class Class_RstEncomenda
     Public Sub New()
         ' This constructor never loads from the table and leaves Hash empty, so gravar will insert
         ' it with a freshly computed number.
-        _Seccao = Obj_RstRegistry.myEtiApp.ActiveSeccao.Codigo
-        _Exercicio = Obj_RstRegistry.myEtiApp.ActiveExercicio.Codigo
+        _Seccao = Class_RstGlobais.myEtiApp.ActiveSeccao.Codigo
+        _Exercicio = Class_RstGlobais.myEtiApp.ActiveExercicio.Codigo
     End Sub
 
     ''' <summary>
@@ -281,8 +281,8 @@ Public Class Class_RstEncomenda
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub New(ByVal tipoDoc As String)
-        _Seccao = Obj_RstRegistry.myEtiApp.ActiveSeccao.Codigo
-        _Exercicio = Obj_RstRegistry.myEtiApp.ActiveExercicio.Codigo
+        _Seccao = Class_RstGlobais.myEtiApp.ActiveSeccao.Codigo
+        _Exercicio = Class_RstGlobais.myEtiApp.ActiveExercicio.Codigo
         _TipoDoc = tipoDoc
         ' The free number is computed before loading. Since no row has it, getdata turns the
         ' object into a new order with a new Hash.
@@ -737,16 +737,16 @@ Public Class Class_RstEncomenda
         ' switch is not undone when this method returns. A later parameterless constructor will
         ' read these as the active section and exercise.
         If Newdoc Then
-            Obj_RstRegistry.myEtiApp.OpenExercicio(_Exercicio)
-            Obj_RstRegistry.myEtiApp.OpenSeccao(_Seccao)
+            Class_RstGlobais.myEtiApp.OpenExercicio(_Exercicio)
+            Class_RstGlobais.myEtiApp.OpenSeccao(_Seccao)
         Else
-            Obj_RstRegistry.myEtiApp.OpenExercicio(_ERP_Exercicio)
-            Obj_RstRegistry.myEtiApp.OpenSeccao(_ERP_Seccao)
+            Class_RstGlobais.myEtiApp.OpenExercicio(_ERP_Exercicio)
+            Class_RstGlobais.myEtiApp.OpenSeccao(_ERP_Seccao)
         End If
 
         ' Cliente_Codigo must hold an integer. A blank or non-numeric code makes this conversion
         ' throw, and the exception is not caught in this method, so it leaves gravar.
-        Dim cli As Eticadata.ERP.Cliente = Obj_RstRegistry.myEtiApp.Tabelas.Clientes.Find(CType(_Cliente_Codigo, Integer))
+        Dim cli As Eticadata.ERP.Cliente = Class_RstGlobais.myEtiApp.Tabelas.Clientes.Find(CType(_Cliente_Codigo, Integer))
         Dim iva As Integer = 1
         Dim codmoti As String = String.Empty
         Dim motnome As String = String.Empty
@@ -764,9 +764,9 @@ Public Class Class_RstEncomenda
 
         Dim MovEncomenda As Eticadata.ERP.MovEncomenda = Nothing
         If Newdoc Then
-            MovEncomenda = Obj_RstRegistry.myEtiApp.Movimentos.MovEncomendasCli.GetNew(_TipoDoc)
+            MovEncomenda = Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasCli.GetNew(_TipoDoc)
         Else
-            MovEncomenda = Obj_RstRegistry.myEtiApp.Movimentos.MovEncomendasCli.Find(_ERP_Tipo_Doc, _ERP_Exercicio, _ERP_Numero, _ERP_Seccao)
+            MovEncomenda = Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasCli.Find(_ERP_Tipo_Doc, _ERP_Exercicio, _ERP_Numero, _ERP_Seccao)
         End If
 
         ' The customer is set through AlteraEntidade only on a newly created ERP document. An
@@ -819,7 +819,7 @@ Public Class Class_RstEncomenda
         If MovEncomenda.CountLin > 0 Then
             Try
                 If MovEncomenda.Validate(True) Then
-                    Obj_RstRegistry.myEtiApp.Movimentos.MovEncomendasCli.Update(MovEncomenda)
+                    Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasCli.Update(MovEncomenda)
 
                     ' Update reports its outcome through EtiErrorCode rather than an exception. An
                     ' empty code means the document was stored. Its section, exercise, type and

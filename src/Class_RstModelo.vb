@@ -843,7 +843,7 @@ Public Class Class_RstModelo
 
         ' Runs one query per cell. For example, 3 colours and 4 sizes give 4 rows, 5 columns and
         ' 12 existence queries, each on a new connection.
-        For Each tamanho In grelha_tam_familia
+        For Each tamanho As KeyValuePair(Of String, String) In grelha_tam_familia
             Dim row As DataRow = dt.NewRow
             row(0) = tamanho.Key
             row(1) = tamanho.Value

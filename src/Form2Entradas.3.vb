@@ -24,7 +24,7 @@ Partial Public Class Form2Entradas
         Dim Artigo As String = Me.TextBoxCodArtigo.Text
         Dim Encomenda As String = Me.ComboBoxNumEnc.Text
 
-        Dim ConSSCCCab As New SqlClient.SqlConnection(Class_SolretorGlobais.conexao)
+        Dim ConSSCCCab As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
         ConSSCCCab.Open()
         Try
             ' DISTINCT gives one button per client lot of the order, even when many headers share
@@ -89,7 +89,7 @@ Partial Public Class Form2Entradas
 
         Dim Descricao200 As String = String.Empty
 
-        Dim ConSSCCCab As New SqlClient.SqlConnection(Class_SolretorGlobais.conexao)
+        Dim ConSSCCCab As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
         ConSSCCCab.Open()
 
         Try
@@ -181,7 +181,7 @@ Partial Public Class Form2Entradas
         ' The picture is cleared first so a failed image lookup leaves no picture of the previous
         ' article.
         PictureBox1.ImageLocation = ""
-        Dim con As New SqlClient.SqlConnection(Class_SolretorGlobais.conexao)
+        Dim con As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
 
         con.Open()
 
@@ -208,7 +208,7 @@ Partial Public Class Form2Entradas
 
 
             Try
-                Me.PictureBox1.ImageLocation = Class_SolretorGlobais.getImageLocation(TextBoxCodArtigo.Text)
+                Me.PictureBox1.ImageLocation = Class_RstGlobais.getImageLocation(TextBoxCodArtigo.Text)
                 Me.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
             Catch ex As Exception
 
@@ -233,7 +233,7 @@ Partial Public Class Form2Entradas
         ' retorna 1 se bitNecessitaPesagem = True
         ' retorna 0 se False ou sem registo, -1 em caso de erro
         Dim resultado As Integer = -1
-        Dim cn As New SqlConnection(Class_SolretorGlobais.conexao)
+        Dim cn As New SqlConnection(Class_RstGlobais.conexao)
         Try
             cn.Open()
             Dim cmd As New SqlCommand
@@ -277,7 +277,7 @@ Partial Public Class Form2Entradas
     Private Sub CarregaDesenhosTamanho(peca As String)
         FlowLayoutPanelDesenhos.Controls.Clear()
 
-        Dim cn As New SqlConnection(Class_SolretorGlobais.conexao)
+        Dim cn As New SqlConnection(Class_RstGlobais.conexao)
         Dim cmd As New SqlCommand
         Dim rsDes As SqlDataReader
         Try
@@ -308,7 +308,7 @@ Partial Public Class Form2Entradas
                         pic.Tag = strCodDesenho
                         pic.Width = 75
                         pic.Height = 75
-                        pic.ImageLocation = Class_SolretorGlobais.getImageLocation(strCodDesenho)
+                        pic.ImageLocation = Class_RstGlobais.getImageLocation(strCodDesenho)
                         pic.SizeMode = PictureBoxSizeMode.Zoom
                         lbldesc.Height = 15
                         lbldesc.Width = 75
@@ -348,7 +348,7 @@ Partial Public Class Form2Entradas
     Private Sub CarregaClienteNome()
 
         Try
-            Dim con As New SqlClient.SqlConnection(Class_SolretorGlobais.conexao)
+            Dim con As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             Dim var As String = Me.ComboBoxCodCliente.Text
             Dim varCliente As String = String.Empty
             con.Open()
@@ -385,7 +385,7 @@ Partial Public Class Form2Entradas
         Dim btn As Button = DirectCast(sender, Button)
         Dim tag As TagPeca = DirectCast(btn.Tag, TagPeca)
         Me.TextBoxCodPeca.Text = tag.CodPeca
-        Dim con As New SqlClient.SqlConnection(Class_SolretorGlobais.conexao)
+        Dim con As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
 
         Dim DescArtCli As String = String.Empty
 
@@ -520,7 +520,7 @@ Partial Public Class Form2Entradas
         TabControl1.SelectedIndex = 0
     End Sub
 
-    Private Sub Form2Entradas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2Entradas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.WindowState = FormWindowState.Maximized
         CarregaExercicios()
         LimpaCliente()
@@ -698,8 +698,8 @@ Saida:
     Private Sub TextBox2_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxCarro.MouseClick
         ' The on-screen keyboard opens only when the global Teclado flag is set. ShowDialog is
         ' modal, so the form waits until it closes.
-        If Class_SolretorGlobais.Teclado Then
-            Dim tecladodigital = New FormSolretor2Keyboard
+        If Class_RstGlobais.Teclado Then
+            Dim tecladodigital = New FormRst2Keyboard
             tecladodigital.ShowDialog()
         End If
 
@@ -707,15 +707,15 @@ Saida:
     End Sub
 
     Private Sub TextBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxLote.MouseClick
-        If Class_SolretorGlobais.Teclado Then
-            Dim tecladodigital = New FormSolretor2Keyboard
+        If Class_RstGlobais.Teclado Then
+            Dim tecladodigital = New FormRst2Keyboard
             tecladodigital.ShowDialog()
         End If
     End Sub
 
     Private Sub TextBox5_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxDocEntrada.MouseClick
-        If Class_SolretorGlobais.Teclado Then
-            Dim tecladodigital = New FormSolretor2Keyboard
+        If Class_RstGlobais.Teclado Then
+            Dim tecladodigital = New FormRst2Keyboard
             tecladodigital.ShowDialog()
         End If
     End Sub

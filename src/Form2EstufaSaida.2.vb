@@ -248,7 +248,7 @@ Partial Public Class Form2EstufaSaida
 
     End Sub
 
-    Private Sub Form2EstufaSaida_Load(sender As Object, e As EventArgs)
+    Private Sub Form2EstufaSaida_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         ActualizaVariaveisForm()
         Me.WindowState = FormWindowState.Maximized
@@ -540,7 +540,7 @@ Partial Public Class Form2EstufaSaida
     ''' <summary>
     ''' Mirrors the right-hand user entry, but clears the left-hand data instead.
     ''' </summary>
-    Private Sub TextBoxUser1_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBoxUser1_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxUser1.MouseClick
         Dim Pass As New FormRst3TecladoUser
         Pass.LabelPergunta.Text = "Introduza o código de utilizador"
         Pass.ShowDialog()
@@ -559,7 +559,7 @@ Partial Public Class Form2EstufaSaida
     ''' <summary>
     ''' Mirrors the right-hand machine choice for the left-hand side.
     ''' </summary>
-    Private Sub TextBoxMaq1_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBoxMaq1_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxMaq1.MouseClick
         Dim maq As New FormRst3MaquinasEstampagem
         maq.ShowDialog()
         TextBoxMaq1.Text = maq.DescMaquina
@@ -596,7 +596,7 @@ Partial Public Class Form2EstufaSaida
     ''' <summary>
     ''' Choosing a machine also clears the current pallet and the right-hand data.
     ''' </summary>
-    Private Sub TextBoxMaq2_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBoxMaq2_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxMaq2.MouseClick
         Dim maq As New FormRst3MaquinasEstampagem
         maq.ShowDialog()
         TextBoxMaq2.Text = maq.DescMaquina

@@ -207,7 +207,7 @@ Partial Public Class Form2EstufaSaida
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If TextBoxSSCC.Text = "" Then
             TextBoxSSCC.Focus()
         Else
@@ -258,17 +258,17 @@ Partial Public Class Form2EstufaSaida
 
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         LabelEstampado.Text = "Estampado"
         TableLayoutPanel5.Visible = True
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         LabelEstampado.Text = "Estampado Florescente"
         TableLayoutPanel5.Visible = True
     End Sub
 
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Dim msgErro As String = ""
         Dim IdTeste As Integer = 0
         ' The Tag set by Button11_Click or Button12_Click says which station opened the panel, and
@@ -380,7 +380,7 @@ Partial Public Class Form2EstufaSaida
 
     End Sub
 
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         ' Cancel resets the same state as a successful save, without writing anything.
         LabelRstCodArtigo.Tag = 0
         Panel10.Visible = False
@@ -394,7 +394,7 @@ Partial Public Class Form2EstufaSaida
         NumericUpDownSaliva.Value = 0
     End Sub
 
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
 
         If TextBoxUser1.Text = "" Then
             MsgBox("Selecione o Utilizador!")
@@ -447,7 +447,7 @@ Partial Public Class Form2EstufaSaida
         Panel10.BringToFront()
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         If TextBoxUser2.Text = "" Then
             MsgBox("Selecione o Utilizador!")
             TextBoxUser2.Focus()

@@ -228,7 +228,7 @@ Partial Public Class Form2EstufaSaida
     ''' panels as they were. With "- 3" and "Estampado Florescente", all six panels show. With "+ 3"
     ''' and "Estampado Florescente", Panel14 and Panel18 stay hidden.
     ''' </summary>
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         LabelModo.Text = "Humido"
 
 
@@ -277,7 +277,7 @@ Partial Public Class Form2EstufaSaida
     ''' <summary>
     ''' Sets dry mode with the same panel rules as Button13_Click.
     ''' </summary>
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         LabelModo.Text = "Seco"
 
         TableLayoutPanel3.Visible = True
@@ -322,7 +322,7 @@ Partial Public Class Form2EstufaSaida
         TableLayoutPanel3.Visible = True
     End Sub
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs)
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Dim f = New FormRst3QuantidadeRecuperada
         f.ShowDialog()
     End Sub
@@ -330,7 +330,7 @@ Partial Public Class Form2EstufaSaida
     ''' <summary>
     ''' An invalid machine code is wiped, so the operator must enter it again before continuing.
     ''' </summary>
-    Private Sub TextBoxMaq1_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxMaq1_Leave(sender As Object, e As EventArgs) Handles TextBoxMaq1.Leave
         Dim obj As New Obj_RstMovProducao
 
         If obj.ValidaMaq(TextBoxMaq1.Text) = False Then
@@ -339,7 +339,7 @@ Partial Public Class Form2EstufaSaida
 
     End Sub
 
-    Private Sub TextBoxMaq2_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxMaq2_Leave(sender As Object, e As EventArgs) Handles TextBoxMaq2.Leave
         Dim obj As New Obj_RstMovProducao
 
         If obj.ValidaMaq(TextBoxMaq2.Text) = False Then
@@ -351,7 +351,7 @@ Partial Public Class Form2EstufaSaida
     ''' <summary>
     ''' An invalid operator code is wiped in the same way as the machine codes.
     ''' </summary>
-    Private Sub TextBoxUser1_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxUser1_Leave(sender As Object, e As EventArgs) Handles TextBoxUser1.Leave
 
         Dim obj As New Obj_RstMovProducao
 
@@ -475,7 +475,7 @@ Partial Public Class Form2EstufaSaida
     ''' hides the panel, so a message stays up between one and two timer intervals. A new TrataInfo
     ''' call before the second tick sets the flag again and extends the display.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         If PanelnfoVisible Then
             PanelnfoVisible = False

@@ -30,7 +30,7 @@ Partial Public Class Form2Expedicao
     ''' <summary>
     ''' This is Nothing until a list is assigned, so code must assign it before reading from it.
     ''' </summary>
-    Dim TpDocs As List(Of TipoDocumentos)
+    Dim TpDocs As List(Of Class_ERP.TipoDocumento)
 
     ''' <summary>
     ''' Starts as Nothing until a code is assigned.

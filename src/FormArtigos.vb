@@ -108,7 +108,7 @@ Partial Public Class FormArtigos
         FormRst0Principal.RenomearSeparador(Me.GetHashCode, Me.Text)
     End Sub
 
-    Dim LstArtigos As New List(Of FormEncomendas.encomenda.modelo)
+    Public LstArtigos As New List(Of FormEncomendas.encomenda.modelo)
 
     ''' <summary>
     ''' On the OK path no prompt is shown. Otherwise a closing MDI parent cannot close this window,

@@ -335,7 +335,7 @@ Partial Public Class FormEncomendas
 
     Private Sub btnGuardar_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnGuardar.ItemClick
         ' Orders are saved only for the fiscal year that is active in the ERP session.
-        If glueExercicio.EditValue = Obj_RstRegistry.myEtiApp.ActiveExercicio.Codigo Then
+        If glueExercicio.EditValue = Class_RstGlobais.myEtiApp.ActiveExercicio.Codigo Then
             gravar()
         Else
             MsgBox("Não pode criar uma encomenda fora do exercicio em que se encontra.")

@@ -378,15 +378,15 @@ Partial Public Class FormEncomendas
                 criarDocumento = True
                 ' The year and section are opened before GetNew or Find, so the document is
                 ' created or looked up in that context.
-                Obj_RstRegistry.MyEtiApp.OpenExercicio(Me._Exercicio)
-                Obj_RstRegistry.MyEtiApp.OpenSeccao(Me._Seccao)
+                Class_RstGlobais.myEtiApp.OpenExercicio(Me._Exercicio)
+                Class_RstGlobais.myEtiApp.OpenSeccao(Me._Seccao)
             Else
                 criarDocumento = False
-                Obj_RstRegistry.MyEtiApp.OpenExercicio(Me._ERP_Exercicio)
-                Obj_RstRegistry.MyEtiApp.OpenSeccao(Me._ERP_Seccao)
+                Class_RstGlobais.myEtiApp.OpenExercicio(Me._ERP_Exercicio)
+                Class_RstGlobais.myEtiApp.OpenSeccao(Me._ERP_Seccao)
             End If
             'verifica se o cliente é isento do iva
-            Dim ent As Eticadata.ERP.Cliente = Obj_RstRegistry.MyEtiApp.Tabelas.Clientes.Find(_Cliente_Codigo)
+            Dim ent As Eticadata.ERP.Cliente = Class_RstGlobais.myEtiApp.Tabelas.Clientes.Find(_Cliente_Codigo)
             Dim codTaxaIsento As Integer = 1
             Dim codMotivoIsencaoIVA As String = String.Empty
             Dim motivoIsencaoIVA As String = String.Empty
@@ -401,9 +401,9 @@ Partial Public Class FormEncomendas
             End If
             Dim mov As Eticadata.ERP.MovEncomenda
             If criarDocumento Then
-                mov = Obj_RstRegistry.MyEtiApp.Movimentos.MovEncomendasCli.GetNew(Me._TipoDoc)
+                mov = Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasCli.GetNew(Me._TipoDoc)
             Else
-                mov = Obj_RstRegistry.MyEtiApp.Movimentos.MovEncomendasCli.Find(Me._ERP_Tipo_Doc, Me._ERP_Exercicio, Me._ERP_Numero, Me._ERP_Seccao)
+                mov = Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasCli.Find(Me._ERP_Tipo_Doc, Me._ERP_Exercicio, Me._ERP_Numero, Me._ERP_Seccao)
             End If
             ' The customer is changed through AlteraEntidade only on a new document. An existing
             ' ERP document only gets CodEntidade set below.
@@ -450,7 +450,7 @@ Partial Public Class FormEncomendas
             If mov.CountLin > 0 Then
                 Try
                     If mov.Validate(True) Then
-                        Obj_RstRegistry.MyEtiApp.Movimentos.MovEncomendasCli.Update(mov)
+                        Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasCli.Update(mov)
                         ' After Update, an empty EtiErrorCode is the success signal. The reference
                         ' is read back from the header because the ERP assigns the final number.
                         If String.IsNullOrEmpty(mov.EtiErrorCode) Then

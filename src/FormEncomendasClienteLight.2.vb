@@ -9,8 +9,12 @@ Imports DevExpress.XtraLayout
 Partial Public Class FormEncomendasClienteLight
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Public Property PdfPath As String
-    Public Property bitMap As String
+    ''' <summary>
+    ''' These start as String.Empty rather than Nothing, so string tests and concatenation need no
+    ''' null check.
+    ''' </summary>
+    Public Property PdfPath As String = String.Empty
+    Public Property bitMap As String = String.Empty
 
     ''' <summary>
     ''' Builds the columns of the section lookup view. Clearing first matters because Novo reloads

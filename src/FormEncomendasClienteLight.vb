@@ -32,12 +32,6 @@ Partial Public Class FormEncomendasClienteLight
     Friend WithEvents lblConcluida As Label
     Friend WithEvents lblInicioProd As Label
 
-    ''' <summary>
-    ''' These start as String.Empty rather than Nothing, so string tests and concatenation need no
-    ''' null check.
-    ''' </summary>
-    Private _PdfPath As String = String.Empty
-    Private _bitMap As String = String.Empty
 
     ''' <summary>
     ''' InitializeComponent must run first. Every control field is Nothing until it assigns them,

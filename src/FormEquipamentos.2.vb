@@ -387,7 +387,7 @@ Partial Public Class FormEquipamentos
 
     Private Sub CarregarGlueEquipa()
 
-        Dim dst_equipa As DataSet
+        Dim dst_equipa As DataTable
 
         dst_equipa = Class_RstEquipa.getLista(False)
 
@@ -429,7 +429,7 @@ Partial Public Class FormEquipamentos
     End Sub
 
     Private Sub CarregarGlueFamilia()
-        Dim dst_familia As DataSet
+        Dim dst_familia As DataTable
 
         dst_familia = Class_RstFamilia.getView()
 
@@ -457,7 +457,7 @@ Partial Public Class FormEquipamentos
     End Sub
 
     Private Sub CarregarGlueModelo()
-        Dim dst_modelo As DataSet
+        Dim dst_modelo As DataTable
 
         ' Only models of the currently selected family are offered, so this must run after the
         ' family is chosen.

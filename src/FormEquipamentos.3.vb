@@ -23,7 +23,7 @@ Partial Public Class FormEquipamentos
         Try
             ' Column 0 holds the grid code passed to Find; column 1 receives the description
             ' filled in the loop.
-            dt = Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.GetLista.ToTable
+            dt = Class_RstGlobais.myEtiApp.Tabelas.Grelhas.GetLista.ToTable
             dt.Columns.Add()
             dt.Columns(0).ColumnName = "Codigo" : dt.Columns(1).ColumnName = "Descricao"
 
@@ -31,7 +31,7 @@ Partial Public Class FormEquipamentos
                 ' A grid whose lookup fails keeps its row with an empty description instead of
                 ' aborting the whole list.
                 Try
-                    Dim tmp As Grelha = Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.Find(dt.Rows(i)(0))
+                    Dim tmp As Grelha = Class_RstGlobais.myEtiApp.Tabelas.Grelhas.Find(dt.Rows(i)(0))
                     dt.Rows(i)(1) = tmp.Descricao
                 Catch ex As Exception
 
@@ -85,7 +85,7 @@ Partial Public Class FormEquipamentos
         Try
             ' If no grid is chosen or the lookup fails, the table keeps its two columns and no
             ' rows, giving an empty colour list.
-            Dim rstGrelha As Grelha = Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.Find(glueLinGrelha.EditValue)
+            Dim rstGrelha As Grelha = Class_RstGlobais.myEtiApp.Tabelas.Grelhas.Find(glueLinGrelha.EditValue)
 
             Dim cont As Int32 = rstGrelha.CountLin
 

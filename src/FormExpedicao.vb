@@ -211,7 +211,7 @@ Public Class FormExpedicao
             blnNumExpVazio = True
         End If
         'Tentar buscar numero de expedicao do EAN inserido
-        Dim strEAN128 As String = Right(txtSSCC.EditValue, 18)
+        Dim strEAN128 As String = Strings.Right(txtSSCC.EditValue, 18)
 
         ' The field is written back so getNumExp, getOFbySSCC and the col_sscc comparisons in
         ' associarSSCC all see the same 18-character value.
@@ -219,7 +219,7 @@ Public Class FormExpedicao
 
         ' The first 8 characters must equal "3" followed by CodPaisEAN and CodRegCodipor. Any
         ' other prefix is rejected before any database lookup.
-        Dim strIndicador As String = Left(txtSSCC.EditValue, 8)
+        Dim strIndicador As String = Strings.Left(txtSSCC.EditValue, 8)
         Dim strIndicadorNumerico As String = "3" & Class_RstGlobais.CodPaisEAN & Class_RstGlobais.CodRegCodipor
         If Not strIndicador = strIndicadorNumerico Then
             MsgBox("Está a tentar utilizar um SSCC estrangeiro ao Be Trace." & vbCrLf & "Por favor tente introduzir um SSCC válido.", MsgBoxStyle.OkOnly, "BE TRACE")
@@ -1008,7 +1008,7 @@ Public Class FormExpedicao
         myNumExpedicao = txtNumExp.EditValue
 
 
-        _MovCompra = Obj_RstRegistry.myEtiApp.Movimentos.MovCompras.GetNew(myTipoDocERP, Class_RstGlobais.secçao)
+        _MovCompra = Class_RstGlobais.myEtiApp.Movimentos.MovCompras.GetNew(myTipoDocERP, Class_RstGlobais.secçao)
         ' The document number is read right after GetNew, before Update. This is the value stored
         ' in Mov_Expedicao_Cab and shown in txtNumeroDoc.
         Dim NumDocERP As String = _MovCompra.Cabecalho.NumeroStr
@@ -1048,7 +1048,7 @@ Public Class FormExpedicao
 
         End With
 
-        NumDocAb = Obj_RstRegistry.myEtiApp.Tabelas.Fornecedores.Find(glueConfecao.EditValue)
+        NumDocAb = Class_RstGlobais.myEtiApp.Tabelas.Fornecedores.Find(glueConfecao.EditValue)
 
         Dim myNumImposto As Integer = 1
 
@@ -1151,7 +1151,7 @@ Public Class FormExpedicao
                     '//===============================================================================================================================================================================================
                     '//Actualiza o documento
                     '//===============================================================================================================================================================================================
-                    Obj_RstRegistry.myEtiApp.Movimentos.MovCompras.Update(_MovCompra, False, False, 0, String.Empty)
+                    Class_RstGlobais.myEtiApp.Movimentos.MovCompras.Update(_MovCompra, False, False, 0, String.Empty)
 
                     If String.IsNullOrEmpty(_MovCompra.EtiErrorCode) Then
 

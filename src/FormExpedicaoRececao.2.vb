@@ -145,7 +145,7 @@ Partial Public Class FormExpedicaoRececao
 
         End If
     End Sub
-    Private Sub txtSSCC_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub txtSSCC_MouseUp(sender As Object, e As MouseEventArgs) Handles txtSSCC.MouseUp
         Class_RstGlobais.callTeclado(sender, False)
     End Sub
     Private Sub txtIdDoc_MouseUp(sender As Object, e As MouseEventArgs) Handles txtIdDoc.MouseUp

@@ -220,7 +220,7 @@ Partial Public Class FormExpedicaoRececao_OLD
         FormRst0Principal.ToolStripProgressBar1.Value = 10
 
         '//Cabeçalho do objeto
-        Dim MovStock As MovStock = Obj_RstRegistry.myEtiApp.Movimentos.MovStocks.GetNew(strTipoDocERP, Class_RstGlobais.secçao)
+        Dim MovStock As MovStock = Class_RstGlobais.myEtiApp.Movimentos.MovStocks.GetNew(strTipoDocERP, Class_RstGlobais.secçao)
 
         '//Número do documento
         intNumDocERP = MovStock.Cabecalho.Numero
@@ -297,7 +297,7 @@ Partial Public Class FormExpedicaoRececao_OLD
         If MovStock.CountLin > 0 Then
             Try
                 If MovStock.Validate(True) = True Then
-                    Obj_RstRegistry.myEtiApp.Movimentos.MovStocks.Update(MovStock, False, True)
+                    Class_RstGlobais.myEtiApp.Movimentos.MovStocks.Update(MovStock, False, True)
                     If String.IsNullOrEmpty(MovStock.EtiErrorCode) Then
                     End If
                     '//Alterar Progressbar

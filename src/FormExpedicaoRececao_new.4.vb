@@ -130,7 +130,7 @@ Partial Public Class FormExpedicaoRececao_new
         Dim MovStock As Eticadata.ERP.MovStock
         ' The movement is created for document type R_CON in the current section. Its number is
         ' only known after GetNew.
-        MovStock = Obj_RstRegistry.myEtiApp.Movimentos.MovStocks.GetNew(CodDoc, Class_RstGlobais.secçao)
+        MovStock = Class_RstGlobais.myEtiApp.Movimentos.MovStocks.GetNew(CodDoc, Class_RstGlobais.secçao)
 
         ' Ler o Número para atribuir após a criação do Objecto
         NumMov = MovStock.Cabecalho.Numero
@@ -242,7 +242,7 @@ Partial Public Class FormExpedicaoRececao_new
                 If MovStock.Validate(True) Then
 
                     ' Gravar
-                    Call Obj_RstRegistry.myEtiApp.Movimentos.MovStocks.Update(MovStock, False, True)
+                    Call Class_RstGlobais.myEtiApp.Movimentos.MovStocks.Update(MovStock, False, True)
 
                     If String.IsNullOrEmpty(MovStock.EtiErrorCode) Then
 

@@ -606,7 +606,7 @@ Partial Public Class FormFolhaProducao
         Dim codGrelha As String = Class_RstModelo.getGrelhaCor(codModelo)
         ' If the colour grid cannot be read, the table keeps its size columns but has no rows.
         Try
-            With Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.Find(codGrelha)
+            With Class_RstGlobais.myEtiApp.Tabelas.Grelhas.Find(codGrelha)
                 Dim numCores As Integer = .CountLin
                 ' The count is tested as a Boolean: any non-zero value adds rows, and zero adds
                 ' none.

@@ -53,7 +53,7 @@ Partial Public Class FormFolhaProducao
             Return Nothing
         End If
 
-        Dim lstcategorias As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias
+        Dim lstcategorias As DataView = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias
         Dim desccat As String = String.Empty
         For i As Integer = 0 To lstcategorias.Count - 1
             If lstcategorias.Table.Rows(i)(0) = artigo.Categoria Then
@@ -292,8 +292,8 @@ Partial Public Class FormFolhaProducao
 
                 'Para os dados por default
 
-                glueSeccao.EditValue = Obj_RstRegistry.myEtiApp.ActiveSeccao.Codigo
-                glueExercicio.EditValue = Obj_RstRegistry.myEtiApp.ActiveExercicio.Codigo
+                glueSeccao.EditValue = Class_RstGlobais.myEtiApp.ActiveSeccao.Codigo
+                glueExercicio.EditValue = Class_RstGlobais.myEtiApp.ActiveExercicio.Codigo
 
             Case 1
                 glueExercicio.EditValue = String.Empty

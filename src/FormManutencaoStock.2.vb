@@ -243,7 +243,7 @@ Partial Public Class FormManutencaoStock
         Dim etq As New Class_RstSSCC
         Dim idSSCC As Integer = Nothing
         Dim ssccOut As String = String.Empty
-        Dim codigoArtigo As String = txtArtigo.Text
+        Dim codigoArtigo As String = glueArtigos.EditValue
         Dim nomeArtigo As String = Class_RstArtigo.GetNomeArtigo(codigoArtigo, conn, trans)
         Dim lote As String = txtLote.Text
         Dim armazem As String = txtArmazem.Text

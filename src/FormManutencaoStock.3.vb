@@ -12,9 +12,6 @@ Imports BETRACEDLL.CL_Reporting
 Partial Public Class FormManutencaoStock
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim criar = False
-    Dim alterar = False
-    Dim eliminar = False
     Dim SsccInicial As String = String.Empty
 
     Dim msg_art_n_matPrima As String = "Artigo não é Matéria Prima"

@@ -8,7 +8,7 @@ Imports BETRACEDLL
 Partial Public Class FormMapas
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub btnGravar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGravar_Click(sender As System.Object, e As System.EventArgs) Handles btnGravar.Click
 
         If tlMapas.FocusedNode.Level = 0 Then
             MsgBox("Selecione um mapa")
@@ -92,7 +92,7 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub tlMapas_AfterFocusNode(sender As Object, e As DevExpress.XtraTreeList.NodeEventArgs)
+    Private Sub tlMapas_AfterFocusNode(sender As Object, e As DevExpress.XtraTreeList.NodeEventArgs) Handles tlMapas.AfterFocusNode
         Dim Level As Integer = e.Node.Level
 
         Dim Familia As String = String.Empty
@@ -134,7 +134,7 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub tlMapas_PopupMenuShowing(sender As Object, e As DevExpress.XtraTreeList.PopupMenuShowingEventArgs)
+    Private Sub tlMapas_PopupMenuShowing(sender As Object, e As DevExpress.XtraTreeList.PopupMenuShowingEventArgs) Handles tlMapas.PopupMenuShowing
 
         If TypeOf e.Menu Is DevExpress.XtraTreeList.Menu.TreeListNodeMenu Then
 
@@ -200,11 +200,11 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub chkMostrarTodos_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkMostrarTodos_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkMostrarTodos.CheckedChanged
         carregarMapas()
     End Sub
 
-    Private Sub tlMapas_NodeCellStyle(sender As Object, e As DevExpress.XtraTreeList.GetCustomNodeCellStyleEventArgs)
+    Private Sub tlMapas_NodeCellStyle(sender As Object, e As DevExpress.XtraTreeList.GetCustomNodeCellStyleEventArgs) Handles tlMapas.NodeCellStyle
 
         Dim node As TreeListNode = e.Node
         Dim level As Integer = node.Level
@@ -221,7 +221,7 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub btnAplicarFiltros_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnAplicarFiltros_Click(sender As System.Object, e As System.EventArgs) Handles btnAplicarFiltros.Click
 
         Dim Select_ As String = String.Empty
 
@@ -258,7 +258,7 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub glueColunaData_ButtonClick(sender As System.Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub glueColunaData_ButtonClick(sender As System.Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles glueColunaData.ButtonClick
 
         If e.Button.Index = 0 Then
             ' Button 0 clears the date column.
@@ -268,7 +268,7 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub gc_gvColunasIdentificadoras_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
+    Private Sub gc_gvColunasIdentificadoras_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles gc_gvColunasIdentificadoras.PopupMenuShowing
         If e.MenuType = DevExpress.XtraGrid.Views.Grid.GridMenuType.Row Then
 
             Dim Coluna As String = String.Empty
@@ -291,7 +291,7 @@ Partial Public Class FormMapas
         End If
     End Sub
 
-    Private Sub gc_gvMapa_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
+    Private Sub gc_gvMapa_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles gc_gvMapa.PopupMenuShowing
         If e.MenuType = DevExpress.XtraGrid.Views.Grid.GridMenuType.Row Then
 
             Dim Formulario = String.Empty
@@ -355,7 +355,7 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub gc_gvColunasIdentificadoras_CustomRowCellEditForEditing(sender As Object, e As CustomRowCellEditEventArgs)
+    Private Sub gc_gvColunasIdentificadoras_CustomRowCellEditForEditing(sender As Object, e As CustomRowCellEditEventArgs) Handles gc_gvColunasIdentificadoras.CustomRowCellEditForEditing
 
         If e.Column Is gc_gvColunasIdentificadoras.Columns("Coluna") Then
 
@@ -521,7 +521,7 @@ Partial Public Class FormMapas
                 ' The values go into the columns by position, so this array must follow the column
                 ' order of TreeMapas. A view node takes the col_id of its map, and views whose map
                 ' is not found in the tree are not shown.
-                Node.Nodes.Add({v.Familia, v.NomeVista, "", "", v.StreamSettings, v.User, "", "", v.FiltroAplicado, Node("col_id")})
+                Node.Nodes.Add({v.NomeMapa, v.NomeVista, "", "", v.StreamSettings, v.User, "", "", v.FiltroAplicado, Node("col_id")})
             End If
         Next
         Me.tlMapas.ExpandAll()

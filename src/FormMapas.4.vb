@@ -425,7 +425,7 @@ Partial Public Class FormMapas
     ''' <summary>
     ''' Carrega a grelha de filtros de uma View
     ''' </summary>
-    Private Sub glueViews_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub glueViews_EditValueChanged(sender As Object, e As EventArgs) Handles glueViews.EditValueChanged
 
         CarregarGrelhaFiltros()
 
@@ -435,7 +435,7 @@ Partial Public Class FormMapas
     ''' Sempre que o utilizador muda um registo de uma das GridLookupEdit 
     ''' que formam a primary key, deve carregar todos os objetos do mapa
     ''' </summary>
-    Private Sub PK_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub PK_EditValueChanged(sender As Object, e As EventArgs) Handles glueFamilia.EditValueChanged, txtNomeMapa.EditValueChanged
 
         ' The family and the map name together identify the map, so a change to either reloads the
         ' map objects before the filter grid.
@@ -451,7 +451,7 @@ Partial Public Class FormMapas
 
 #Region "Tabela Colunas Identificadoras"
 
-    Private Sub gc_gvColunasIdentificadoras_ValidatingEditor(sender As Object, e As BaseContainerValidateEditorEventArgs)
+    Private Sub gc_gvColunasIdentificadoras_ValidatingEditor(sender As Object, e As BaseContainerValidateEditorEventArgs) Handles gc_gvColunasIdentificadoras.ValidatingEditor
         Dim View As ColumnView = CType(sender, ColumnView)
         Dim column As GridColumn = If(TypeOf e Is EditFormValidateEditorEventArgs, CType(e, EditFormValidateEditorEventArgs).Column, View.FocusedColumn)
         e.Valid = True
@@ -471,7 +471,7 @@ Partial Public Class FormMapas
 
     End Sub
 
-    Private Sub gc_gvColunasIdentificadoras_ValidateRow(sender As Object, e As ValidateRowEventArgs)
+    Private Sub gc_gvColunasIdentificadoras_ValidateRow(sender As Object, e As ValidateRowEventArgs) Handles gc_gvColunasIdentificadoras.ValidateRow
 
         ' DBNull cells become "", so both missing and blank values fail the check below.
         Dim colunaReferencia As String = If(IsDBNull(e.Row("Coluna")), "", e.Row("Coluna"))
@@ -493,7 +493,7 @@ Partial Public Class FormMapas
 
 #Region "Validações"
 
-    Private Sub gc_gvFiltros_ValidatingEditor(sender As Object, e As BaseContainerValidateEditorEventArgs)
+    Private Sub gc_gvFiltros_ValidatingEditor(sender As Object, e As BaseContainerValidateEditorEventArgs) Handles gc_gvFiltros.ValidatingEditor
         Dim View As ColumnView = CType(sender, ColumnView)
         Dim column As GridColumn = If(TypeOf e Is EditFormValidateEditorEventArgs, CType(e, EditFormValidateEditorEventArgs).Column, View.FocusedColumn)
         e.Valid = True

@@ -364,7 +364,7 @@ Partial Public Class FormRst3QuadroCamada
         Try
             ' If the ERP item is not found, the error is swallowed, and the description, notes and
             ' picture keep their previous values.
-            Dim art As Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(ComboBoxRstCodDesenho.Text)
+            Dim art As Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(ComboBoxRstCodDesenho.Text)
             TextBoxRstDescDesenho.Text = art.Descricao
             TextBoxRstObs.Text = art.Observacoes
             PictureBox1.ImageLocation = getImageLocation(ComboBoxRstCodDesenho.Text)

@@ -236,17 +236,17 @@ Sair:
         End Try
 
         'Verifica se o Artigo já existe
-        etiArt = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(TxCodDes)
+        etiArt = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(TxCodDes)
 
         'Se o artigo não existir é preciso criar um artigo
-        etiArt = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.GetNew
+        etiArt = Class_RstGlobais.myEtiApp.Tabelas.Artigos.GetNew
         ' The progress bar on FormRst0Principal tracks the save: 15, 40, 60, then 100 on success,
         ' or 0 on failure.
         FormRst0Principal.ToolStripProgressBar1.Value = 15
 
         If etiArt.IsNew = True Then
 
-            etiArt.CodigoInterno = CType(Obj_RstRegistry.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).DaCodigoInterno
+            etiArt.CodigoInterno = CType(Class_RstGlobais.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).DaCodigoInterno
             etiArt.Codigo = TxCodDes
             ' Only the description is put in upper case. Example: "Floral" with client ref "AB12"
             ' gives "FLORAL REF. CLI.: AB12".
@@ -269,7 +269,7 @@ Sair:
             End Try
 
 
-            Dim Categorias As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias
+            Dim Categorias As DataView = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias
             Dim Codigo As String = ""
             ' The code is taken from the category whose second column is "Serviço". If several
             ' rows match, the last one wins. If none match, the article gets an empty category
@@ -300,7 +300,7 @@ Sair:
                 ' are shown and nothing is written.
                 If etiArt.Validate Then
 
-                    Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Update(etiArt)
+                    Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(etiArt)
 
                     ' An empty EtiErrorCode after Update means the article was stored. Only then
                     ' is the design record created.
@@ -383,11 +383,11 @@ Sair:
 
                             ' This looks the article up by the same code that was just used to
                             ' create it.
-                            NvArtigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(TxCodDes)
+                            NvArtigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(TxCodDes)
 
                             If NvArtigo.IsNew = True Then
 
-                                Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Delete(NvArtigo)
+                                Class_RstGlobais.myEtiApp.Tabelas.Artigos.Delete(NvArtigo)
 
                                 If etiArt.EtiErrorCode <> "" Then
                                     MsgBox("Erro ao eliminar artigo!" & vbNewLine & "Por favor, elimine diretamente no Eticadata!" & vbNewLine & "Código de Artigo: " & TxCodDes)

@@ -505,10 +505,10 @@ Partial Public Class FormRst2EntradaForn
 
         Dim myImpressao As New Obj_RstImpressao
         ' When etiquetapequena is 6, the label is recorded but not printed here and
-        ' FormRst9Etiqueta1 is not shown.
+        ' FormEtiqueta1 is not shown.
         If etiquetapequena <> 6 Then '< GRANDE
             myImpressao.ImprimeEtiquetaEnt(strSSCC, LabelRstIdCab.Text, GlobalUtilizador)
-            FormRst9Etiqueta1.Show()
+            FormEtiqueta1.Show()
         End If
 
         FormRst0Principal.ToolStripProgressBar1.Value = 100

@@ -105,13 +105,13 @@ Partial Public Class FormRst2EntradaForn
                 MovEncom = Nothing
             End If
             If Not String.IsNullOrEmpty(TextBoxRstNumEnc.Text) Then
-                MovEncom = Obj_RstRegistry.myEtiApp.Movimentos.MovEncomendasFor.FindFormat("ENCFO", TextBoxRstNumEnc.Text, BETRACEDLL.Class_RstGlobais.secçao)
+                MovEncom = Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasFor.FindFormat("ENCFO", TextBoxRstNumEnc.Text, BETRACEDLL.Class_RstGlobais.secçao)
                 If MovEncom.IsNew = False Then
                     FormRst0Principal.ToolStripProgressBar1.Value = 30
                     Dim EntidadeFornecedor As Integer
                     EntidadeFornecedor = MovEncom.Cabecalho.CodEntidade
                     TextBoxRstNumEnc.Text = MovEncom.Cabecalho.NumeroStr
-                    Dim Fornecedor As Fornecedor = Obj_RstRegistry.myEtiApp.Tabelas.Fornecedores.Find(EntidadeFornecedor)
+                    Dim Fornecedor As Fornecedor = Class_RstGlobais.myEtiApp.Tabelas.Fornecedores.Find(EntidadeFornecedor)
                     If Fornecedor.IsNew Then
                         MsgBox("Erro ao ler dados do fornecedor!")
                         Exit Sub
@@ -215,7 +215,7 @@ Partial Public Class FormRst2EntradaForn
         LabelRstNumLinha.Text = ClickedItem.Tag
         ' The order is read again from the ERP rather than taken from MovEncom, so the quantities
         ' shown are the current ones.
-        Dim EncAlt = Obj_RstRegistry.myEtiApp.Movimentos.MovEncomendasFor.FindFormat("ENCFO", TextBoxRstNumEnc.Text, BETRACEDLL.Class_RstGlobais.secçao)
+        Dim EncAlt = Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasFor.FindFormat("ENCFO", TextBoxRstNumEnc.Text, BETRACEDLL.Class_RstGlobais.secçao)
         If EncAlt.IsNew Then
             MsgBox("Não existe encomenda!")
             FormRst0Principal.ToolStripProgressBar1.Value = 0
@@ -290,7 +290,7 @@ Partial Public Class FormRst2EntradaForn
         FlowLayoutPanelEncomendas.Controls.Clear()
 
         If LabelRstNumFornecedor.Text <> "" Then
-            Dim NEntidade As EtiConnNetBD = Obj_RstRegistry.myEtiApp.ActiveEmpresa.GetConnectionBD
+            Dim NEntidade As EtiConnNetBD = Class_RstGlobais.myEtiApp.ActiveEmpresa.GetConnectionBD
             Dim Selected_Encomenda_Num As String = ""
             Dim Selected_Encomenda_ID As String = ""
             Dim Selected_Encomenda_DataEnt As String = ""

@@ -576,7 +576,7 @@ Partial Public Class FormRst3CozinhaCores
         Dim strDescricao As String = ""
         ' Familia must not be null here, because its Length is read before anything else.
         Dim Tamanho As Integer = Familia.Length
-        Dim lista As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.GetLstArtigos()
+        Dim lista As DataView = Class_RstGlobais.myEtiApp.Tabelas.Artigos.GetLstArtigos()
 
         Dim Registo As String
 
@@ -589,7 +589,7 @@ Partial Public Class FormRst3CozinhaCores
                 Dim myLinha As Eticadata.ERP.Artigo
 
                 ' Each matching code is looked up again with Find to get its code and description.
-                myLinha = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(Registo)
+                myLinha = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(Registo)
 
                 strCodigo = myLinha.Codigo
                 strDescricao = myLinha.Descricao

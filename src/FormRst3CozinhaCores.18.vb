@@ -216,7 +216,7 @@ Partial Public Class FormRst3CozinhaCores
             Dim myStockMov As Eticadata.ERP.MovStock
             ' The document number is read before Update and is the one reported in the success
             ' message.
-            myStockMov = Obj_RstRegistry.myEtiApp.Movimentos.MovStocks.GetNew("TRFST", Class_RstGlobais.secçao)
+            myStockMov = Class_RstGlobais.myEtiApp.Movimentos.MovStocks.GetNew("TRFST", Class_RstGlobais.secçao)
 
             myStockMov.Cabecalho.ArmazemOrigem = LabelRstArmazem.Text
             myNumero = myStockMov.Cabecalho.Numero
@@ -247,7 +247,7 @@ Partial Public Class FormRst3CozinhaCores
                         ' The ERP document is posted first. The SSCC header in the RST database is
                         ' only rewritten when EtiErrorCode is empty. If that SQL update then
                         ' fails, the ERP transfer stays posted and only the error is shown.
-                        Obj_RstRegistry.myEtiApp.Movimentos.MovStocks.Update(myStockMov, False, True)
+                        Class_RstGlobais.myEtiApp.Movimentos.MovStocks.Update(myStockMov, False, True)
 
                         If String.IsNullOrEmpty(myStockMov.EtiErrorCode) Then
 

@@ -78,7 +78,7 @@ Partial Public Class FormRst3CozinhaCores
         ' When there is no SSCC header or the query fails, the description falls back to the ERP
         ' article record. An article that is not found returns "".
         If Descricao = "" Then
-            Dim artigo1 As Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(Artigo)
+            Dim artigo1 As Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(Artigo)
             If Not artigo1.IsNew Then
                 Descricao = artigo1.Descricao
             End If

@@ -16,7 +16,7 @@ Partial Public Class FormRst3CozinhaCores
         Dim NumProducao As String
         Dim mov As Eticadata.ERP.MovProducao
         NumProducao = ""
-        mov = Obj_RstRegistry.myEtiApp.Movimentos.MovProducoes.GetNew("PROD", BETRACEDLL.Class_RstGlobais.secçao)
+        mov = Class_RstGlobais.myEtiApp.Movimentos.MovProducoes.GetNew("PROD", BETRACEDLL.Class_RstGlobais.secçao)
         Dim ListaDefinida As New List(Of String)
         If mov.IsNew Then
             Try
@@ -109,10 +109,10 @@ Partial Public Class FormRst3CozinhaCores
                         obj_LoteProducao.ProcuraValidade(CodArtigo, Lote, DataValidade)
                         ' The lot is created before Update, and only when it is missing, so the
                         ' production line's lot already exists when the document is saved.
-                        If Not Obj_RstRegistry.myEtiApp.Tabelas.Artigos.ExisteLote(CodArtigo, Lote) Then
-                            Obj_RstRegistry.myEtiApp.Tabelas.Artigos.GravaLote(CodArtigo, Lote, "", Date.Now.ToShortDateString, DataValidade.ToShortDateString)
+                        If Not Class_RstGlobais.myEtiApp.Tabelas.Artigos.ExisteLote(CodArtigo, Lote) Then
+                            Class_RstGlobais.myEtiApp.Tabelas.Artigos.GravaLote(CodArtigo, Lote, "", Date.Now.ToShortDateString, DataValidade.ToShortDateString)
                         End If
-                        Obj_RstRegistry.myEtiApp.Movimentos.MovProducoes.Update(mov, True, False)
+                        Class_RstGlobais.myEtiApp.Movimentos.MovProducoes.Update(mov, True, False)
                         ' Update reports failure through EtiErrorCode, not by throwing. An empty
                         ' code means the document was saved.
                         If mov.EtiErrorCode <> "" Then

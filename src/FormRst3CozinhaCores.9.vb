@@ -88,19 +88,19 @@ Partial Public Class FormRst3CozinhaCores
 
         '   *************** Guardar informação da Folha de Obra ***************
 
-        Dim ArtigoFolhaObra As Eticadata.ERP.Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(ArtigoCodigoFolhaObra)
+        Dim ArtigoFolhaObra As Eticadata.ERP.Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(ArtigoCodigoFolhaObra)
         FormRst0Principal.ToolStripProgressBar1.Value = 15
 
         ' Only an article code unknown to the ERP is created here. An existing article keeps its
         ' stored composition.
         If ArtigoFolhaObra.IsNew Then
 
-            ArtigoFolhaObra.CodigoInterno = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.DaCodigoInterno()
+            ArtigoFolhaObra.CodigoInterno = Class_RstGlobais.myEtiApp.Tabelas.Artigos.DaCodigoInterno()
             ArtigoFolhaObra.Codigo = ArtigoCodigoFolhaObra
             ArtigoFolhaObra.Descricao = ArtigoDescricao
             ArtigoFolhaObra.TipoArtigo = "MP"
 
-            Dim myCategorias As System.Data.DataView = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias()
+            Dim myCategorias As System.Data.DataView = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias()
             Dim catCod As String = ""
             For i = 0 To (myCategorias.Count - 1)
 
@@ -195,7 +195,7 @@ Partial Public Class FormRst3CozinhaCores
                 ' the article code.
                 If ArtigoFolhaObra.Validate() Then
 
-                    Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Update(ArtigoFolhaObra)
+                    Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(ArtigoFolhaObra)
 
                     'GRAVAR LOTE
 
@@ -206,10 +206,10 @@ Partial Public Class FormRst3CozinhaCores
                     MovLote.ProcuraValidade(ArtigoCodigoFolhaObra, LoteFolhaObra, Dta_Validade)
 
                     'ADICIONAR LOTE ELETICADATA
-                    If Not Obj_RstRegistry.myEtiApp.Tabelas.Artigos.ExisteLote(ArtigoCodigoFolhaObra, LoteFolhaObra) Then
+                    If Not Class_RstGlobais.myEtiApp.Tabelas.Artigos.ExisteLote(ArtigoCodigoFolhaObra, LoteFolhaObra) Then
                         ' LoteNovo and LoteFolhaObra hold the same value. Both dates are passed as
                         ' current-culture short date text.
-                        Obj_RstRegistry.myEtiApp.Tabelas.Artigos.GravaLote(ArtigoCodigoFolhaObra, LoteNovo, "", DateTime.Now.ToShortDateString(), Dta_Validade.ToShortDateString(), "", "", "", "", "")
+                        Class_RstGlobais.myEtiApp.Tabelas.Artigos.GravaLote(ArtigoCodigoFolhaObra, LoteNovo, "", DateTime.Now.ToShortDateString(), Dta_Validade.ToShortDateString(), "", "", "", "", "")
                     End If
 
                     ' An empty EtiErrorCode is the only success test after Update and GravaLote.
@@ -245,14 +245,14 @@ Partial Public Class FormRst3CozinhaCores
 
         ' *************** GUARDAR INFORMAÇÃO ACERCA DO ARTIGO A PRODUZIR ***************
 
-        Dim MovProd As MovProducao = Obj_RstRegistry.myEtiApp.Movimentos.MovProducoes.FindFormat("PROD", LabelDocEti.Text, Class_RstGlobais.secçao)
+        Dim MovProd As MovProducao = Class_RstGlobais.myEtiApp.Movimentos.MovProducoes.FindFormat("PROD", LabelDocEti.Text, Class_RstGlobais.secçao)
 
         ' The earlier order is cancelled and saved before the new one exists, so the cancellation
         ' stands even if creating the new order fails.
         If MovProd.IsNew = False Then
             MovProd.AlteraStatusAnulada(True)
             If MovProd.Validate() Then
-                Obj_RstRegistry.myEtiApp.Movimentos.MovProducoes.Update(MovProd, True, False)
+                Class_RstGlobais.myEtiApp.Movimentos.MovProducoes.Update(MovProd, True, False)
                 If Not String.IsNullOrEmpty(MovProd.EtiErrorCode) Then
                     ErroGravacao = True
                     MsgBox("Código Erro: " & MovProd.EtiErrorCode & vbNewLine & "Descrição Erro: " & MovProd.EtiErrorDescription, MsgBoxStyle.Exclamation, "Eticadata")
@@ -261,7 +261,7 @@ Partial Public Class FormRst3CozinhaCores
             End If
         End If
 
-        Dim myMovProd As MovProducao = Obj_RstRegistry.myEtiApp.Movimentos.MovProducoes.GetNew("PROD", Class_RstGlobais.secçao)
+        Dim myMovProd As MovProducao = Class_RstGlobais.myEtiApp.Movimentos.MovProducoes.GetNew("PROD", Class_RstGlobais.secçao)
 
         If myMovProd.IsNew Then
 
@@ -370,7 +370,7 @@ Partial Public Class FormRst3CozinhaCores
 
                 Try
                     If myMovProd.Validate() Then
-                        Obj_RstRegistry.myEtiApp.Movimentos.MovProducoes.Update(myMovProd, True, False)
+                        Class_RstGlobais.myEtiApp.Movimentos.MovProducoes.Update(myMovProd, True, False)
 
                         If Not String.IsNullOrEmpty(myMovProd.EtiErrorCode) Then
                             ErroGravacao = True

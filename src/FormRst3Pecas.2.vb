@@ -9,8 +9,8 @@ Partial Public Class FormRst3Pecas
         DataGridViewTamanhos.Columns.Clear()
         DataGridViewTamanhos.Rows.Clear()
 
-        Dim cp As Eticadata.ERP.Grelha = Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.Find("PEÇAS")
-        Dim cod As Eticadata.ERP.Grelha = Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.Find(tamanho)
+        Dim cp As Eticadata.ERP.Grelha = Class_RstGlobais.myEtiApp.Tabelas.Grelhas.Find("PEÇAS")
+        Dim cod As Eticadata.ERP.Grelha = Class_RstGlobais.myEtiApp.Tabelas.Grelhas.Find(tamanho)
 
         Dim curr_lin_grelha_ver As Integer = cp.CountLin()
         Dim curr_lin_cod As Integer = cod.CountLin()
@@ -93,13 +93,13 @@ Partial Public Class FormRst3Pecas
     ''' </summary>
     Private Sub CarregaTpTamanhos()
         ComboBoxTpTamanhos.Items.Clear()
-        Dim DView As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.GetLista
+        Dim DView As DataView = Class_RstGlobais.myEtiApp.Tabelas.Grelhas.GetLista
         Dim i As Integer
         For i = 0 To DView.Count - 1
             Try
                 ' First column of the list is the grid code.
                 Dim cod As String = DView.Item(i)(0)
-                If Obj_RstRegistry.myEtiApp.Tabelas.Grelhas.Find(cod).Descricao.StartsWith("TAMANHO") Then
+                If Class_RstGlobais.myEtiApp.Tabelas.Grelhas.Find(cod).Descricao.StartsWith("TAMANHO") Then
                     ComboBoxTpTamanhos.Items.Add(cod)
                 End If
             Catch ex As Exception
@@ -186,7 +186,7 @@ Partial Public Class FormRst3Pecas
         Dim numLin As Integer = DataGridViewTamanhos.Rows.Count - 1
 
         'preço da peça a atribuir ao artigo peça
-        Dim art As Eticadata.ERP.Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(ComboBoxCodDesenho.Text)
+        Dim art As Eticadata.ERP.Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(ComboBoxCodDesenho.Text)
         Dim preco As Double = 0
         ' If no article exists with the design code, the price stays 0. Otherwise the first price
         ' is used.
@@ -235,13 +235,13 @@ Partial Public Class FormRst3Pecas
         Dim Flag_Validacao(numCol, numLin) As Boolean
 
         'Verificar se já existe a peça
-        Dim selrefdesing As Eticadata.ERP.Referencia = Obj_RstRegistry.myEtiApp.Tabelas.Referencias.Find(Des_rst_cod_desenho)
+        Dim selrefdesing As Eticadata.ERP.Referencia = Class_RstGlobais.myEtiApp.Tabelas.Referencias.Find(Des_rst_cod_desenho)
         ' Only a missing reference is created. An existing one keeps its description, notes and
         ' settings.
         If selrefdesing.IsNew Then
             'a referência não existe no Eticadata ... então há que inserir
             'criar
-            Dim aux_ref As Eticadata.ERP.Referencia = Obj_RstRegistry.myEtiApp.Tabelas.Referencias.GetNew()
+            Dim aux_ref As Eticadata.ERP.Referencia = Class_RstGlobais.myEtiApp.Tabelas.Referencias.GetNew()
             ' The grids set here must be the ones used to build the grid columns (PEÇAS) and rows
             ' (the selected size grid).
             aux_ref.Codigo = Des_rst_cod_desenho
@@ -261,7 +261,7 @@ Partial Public Class FormRst3Pecas
 
             End Try
 
-            Dim dvGrupos As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias
+            Dim dvGrupos As DataView = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias
             Dim CodGrupo As String = ""
 
             ' The last category whose name is "Serviço" wins. If none matches, the code stays
@@ -290,7 +290,7 @@ Partial Public Class FormRst3Pecas
             ' Any failure creating the reference exits before any article is touched.
             Try
                 If aux_ref.Validate Then
-                    Obj_RstRegistry.myEtiApp.Tabelas.Referencias.Update(aux_ref)
+                    Class_RstGlobais.myEtiApp.Tabelas.Referencias.Update(aux_ref)
                     If String.IsNullOrEmpty(aux_ref.EtiErrorCode) Then
                         'ok
                     Else
@@ -332,15 +332,15 @@ Partial Public Class FormRst3Pecas
 
                     ' Article code is design, piece column code and size row code joined by dots.
                     ' For example, design "D100", piece "02" and size "1" give "D100.02.1".
-                    Dim art_temp As Eticadata.ERP.Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(Des_rst_cod_desenho & "." & curr_cod_grelha_ver & "." & curr_cod_grelha_hor_lin)
+                    Dim art_temp As Eticadata.ERP.Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(Des_rst_cod_desenho & "." & curr_cod_grelha_ver & "." & curr_cod_grelha_hor_lin)
                     ' An existing article is only flagged, not updated. A failed creation leaves
                     ' the flag False and moves on to the next cell.
                     If art_temp.IsNew Then
                         'artigo não existe no ERP registry ... inserir no eticadata
-                        Dim variante As Eticadata.ERP.Artigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.GetNew()
+                        Dim variante As Eticadata.ERP.Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.GetNew()
 
                         'definir codigo interno
-                        variante.CodigoInterno = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.DaCodigoInterno()
+                        variante.CodigoInterno = Class_RstGlobais.myEtiApp.Tabelas.Artigos.DaCodigoInterno()
 
                         variante.Codigo = Des_rst_cod_desenho & "." & curr_cod_grelha_ver & "." & curr_cod_grelha_hor_lin
                         ' Description is uppercased, in the form design description, piece
@@ -348,7 +348,7 @@ Partial Public Class FormRst3Pecas
                         variante.Descricao = UCase(Des_rst_desc_desenho & " - " & DataGridViewTamanhos.Columns(curr_col).HeaderText & " - " & DataGridViewTamanhos.Rows(curr_row).HeaderCell.Value)
                         variante.TipoArtigo = "PEÇA"
 
-                        Dim dvGrupos As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias
+                        Dim dvGrupos As DataView = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias
                         Dim CodGrupo As String = ""
 
                         For i As Integer = 0 To dvGrupos.Count - 1
@@ -381,7 +381,7 @@ Partial Public Class FormRst3Pecas
                         Try
 
                             If variante.Validate Then
-                                Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Update(variante)
+                                Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(variante)
                                 If String.IsNullOrEmpty(variante.EtiErrorCode) Then
                                     'ok ... agora falta inserir a configuracao
                                     Dim StrInsert3RefArt As String = "INSERT INTO [Tbl_Gce_ArtigosReferencias] ([strCodArtigo],[strCodReferencia],[strCodGrelhaHor],[strCodGrelhaHorLin],[strCodGrelhaVer],[strCodGrelhaVerLin]) VALUES(@CodArtigo,@CodReferencia,'PEÇAS',@CodGrelhaHorLin,@CodGrelhaVer,@CodGrelhaVerLin) "
@@ -406,7 +406,7 @@ Partial Public Class FormRst3Pecas
 
                                         'inserir tambem nas configuracoes armazens o novo artigo
                                         'inserir artigo em todos os armazens
-                                        Dim dtarms As DataTable = Obj_RstRegistry.myEtiApp.Tabelas.Armazens.lstArmazens
+                                        Dim dtarms As DataTable = Class_RstGlobais.myEtiApp.Tabelas.Armazens.lstArmazens
                                         ' Adds one stock parameter row per warehouse, with
                                         ' minimum, maximum and reorder all 0.
                                         For i As Integer = 0 To dtarms.Rows.Count - 1

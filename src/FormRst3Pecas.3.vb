@@ -27,18 +27,18 @@ Partial Public Class FormRst3Pecas
 
         Dim theArtigo As Eticadata.ERP.Artigo
 
-        theArtigo = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.GetNew
+        theArtigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.GetNew
 
         ' Field defaults are applied only when GetNew returns an unsaved article. Otherwise
         ' nothing is written.
         If theArtigo.IsNew Then
-            theArtigo.CodigoInterno = CType(Obj_RstRegistry.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).DaCodigoInterno
+            theArtigo.CodigoInterno = CType(Class_RstGlobais.myEtiApp.Tabelas.Artigos, Eticadata.ERP.ArtigosBD).DaCodigoInterno
             theArtigo.Codigo = ComboBoxCodDesenho.Text
             ' Descriptions are stored in upper case.
             theArtigo.Descricao = UCase(TextBoxDescDesenho.Text)
             theArtigo.TipoArtigo = "Desenho"
             'CATEGORIA DE SERVIÇO
-            Dim dvCategorias As DataView = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias
+            Dim dvCategorias As DataView = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias
             Dim CodCategoria As String = ""
             ' Column 1 holds the category name and column 0 its code. The last "Serviço" row wins,
             ' and the code stays "" when none exists.
@@ -67,7 +67,7 @@ Partial Public Class FormRst3Pecas
                 ' Validate runs before Update so that rule errors are shown without writing to the
                 ' ERP.
                 If theArtigo.Validate Then
-                    Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Update(theArtigo)
+                    Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(theArtigo)
                     ' Update reports failure through EtiErrorCode rather than by throwing, so the
                     ' code must be checked after the call.
                     If String.IsNullOrEmpty(theArtigo.EtiErrorCode) = False Then

@@ -408,7 +408,7 @@ Partial Public Class FormRst3Pecas
         Me.Refresh()
     End Sub
 
-    Private Sub DataGridViewDelTamanhos_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewDelTamanhos_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewDelTamanhos.CellClick
         Dim ErroAoEliminar As Boolean = False
         ' Column 4 is the delete column. Clicks on other cells do nothing.
         If e.ColumnIndex = 4 Then
@@ -416,9 +416,9 @@ Partial Public Class FormRst3Pecas
             ' Cell 1 holds the ERP article code. Cell 0 holds the local sub-article code used
             ' further down.
             Dim EtiCodArtigo As String = CStr(DataGridViewDelTamanhos.Rows(e.RowIndex).Cells(1).Value)
-            Dim ArtigoEti = Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Find(EtiCodArtigo)
+            Dim ArtigoEti = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(EtiCodArtigo)
             Try
-                Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Delete(ArtigoEti)
+                Class_RstGlobais.myEtiApp.Tabelas.Artigos.Delete(ArtigoEti)
                 ' An empty EtiErrorCode is taken as success. Only then are the local configuration
                 ' rows removed.
                 If String.IsNullOrEmpty(ArtigoEti.EtiErrorCode) Then
@@ -467,7 +467,7 @@ Partial Public Class FormRst3Pecas
                         End Try
                     End If
 
-                    Obj_RstRegistry.myEtiApp.Tabelas.Artigos.Delete(ArtigoEti)
+                    Class_RstGlobais.myEtiApp.Tabelas.Artigos.Delete(ArtigoEti)
                 Else
                     MsgBox("Erro " & ArtigoEti.EtiErrorDescription & " ao criar o artigo " & ArtigoEti.Codigo & "!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Eticadata")
                     ErroAoEliminar = True

@@ -104,7 +104,7 @@ Partial Public Class FormRst3Pecas
     End Sub
 
 
-    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged
         If CheckBox3.Enabled = True Then
             TextBoxQtdPecasHora.Enabled = True
         Else
@@ -139,7 +139,7 @@ Partial Public Class FormRst3Pecas
         CarregaComboboxAno()
     End Sub
 
-    Private Sub Cb_Ano_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Cb_Ano_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Cb_Ano.SelectedIndexChanged
         CarregaDesenhosCliente()
     End Sub
 End Class

@@ -146,7 +146,7 @@ Partial Public Class FormRst3QuadroCamada
         Me.WindowState = FormWindowState.Maximized
     End Sub
 
-    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
         Me.Close()
     End Sub
 
@@ -204,7 +204,7 @@ Partial Public Class FormRst3QuadroCamada
         End Try
     End Sub
 
-    Private Sub Button9_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles Button9.Click
 
 
         ' A version and a layer must both be selected before duplicating. Tag holds the version id

@@ -13,7 +13,7 @@ Partial Public Class FormRst3QuadroCamada
     ''' Clears the layer, version, picture and text fields on every validation, even when the client
     ''' is unchanged.
     ''' </summary>
-    Private Sub ComboBoxRstCodCli_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub ComboBoxRstCodCli_Validating(sender As Object, e As CancelEventArgs) Handles ComboBoxRstCodCli.Validating
         LimpaCamadaInfo()
 
         FlowLayoutPanelRstCamadas.Controls.Clear()
@@ -62,7 +62,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub ComboBoxRstNomeCli_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub ComboBoxRstNomeCli_Validating(sender As Object, e As CancelEventArgs) Handles ComboBoxRstNomeCli.Validating
         LimpaCamadaInfo()
 
         FlowLayoutPanelRstCamadas.Controls.Clear()
@@ -112,7 +112,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub ComboBoxRstNomeCli_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub ComboBoxRstNomeCli_KeyDown(sender As Object, e As KeyEventArgs) Handles ComboBoxRstNomeCli.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' Committing the typed name here makes the next Validating skip the lookup, because
             ' SelectedItem is no longer Nothing.
@@ -121,7 +121,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub ComboBoxRstCodCli_DropDown(sender As Object, e As EventArgs)
+    Private Sub ComboBoxRstCodCli_DropDown(sender As Object, e As EventArgs) Handles ComboBoxRstCodCli.DropDown
         ' The list is reloaded each time it opens, so clients added meanwhile appear.
         CarregaCodCliente()
     End Sub
@@ -129,7 +129,7 @@ Partial Public Class FormRst3QuadroCamada
 #End Region
 
 #Region "Detalhes"
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Dim Form As New FormRst3VisualizaDesenho
 
         ' The viewer opens only once a picture has loaded.
@@ -143,7 +143,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub ComboBoxDesenhoPrincipal_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxDesenhoPrincipal_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxDesenhoPrincipal.SelectedIndexChanged
         CarregaDesenhosPercentagem(ComboBoxDesenhoPrincipal.Text)
         CarregaVersoes()
     End Sub
@@ -152,7 +152,7 @@ Partial Public Class FormRst3QuadroCamada
 
 #Region "_Quadros"
 
-    Private Sub BtnAdicionarQuadro_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAdicionarQuadro_Click(sender As Object, e As EventArgs) Handles BtnAdicionarQuadro.Click
         Dim CodMotivo As Integer
         Dim CodCamada As Integer
         Dim TipoQuadro As Integer
@@ -186,7 +186,7 @@ Partial Public Class FormRst3QuadroCamada
         ' Reloads the grid so the new frame shows.
         CarregaQuadrosPorProcesso(CodCamada)
     End Sub
-    Private Sub BtnEliminarQuadro_Click(sender As Object, e As EventArgs)
+    Private Sub BtnEliminarQuadro_Click(sender As Object, e As EventArgs) Handles BtnEliminarQuadro.Click
         Dim handle As Integer
         Dim CodCamada As Integer
 

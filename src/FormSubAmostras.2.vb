@@ -4,7 +4,7 @@ Imports BETRACEDLL
 Partial Public Class FormSubAmostras
     Inherits System.Windows.Forms.Form
 
-    Private Sub FormSubAmostras_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormSubAmostras_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'Para o Dataview o dataset tem de estar cheio para iniciar os componentes 
         LimpaDadosDetalhe()
         CarregaCodCliente()

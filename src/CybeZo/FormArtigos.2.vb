@@ -7,7 +7,6 @@ Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
 
-Namespace Global.CybeZo
 Partial Public Class FormArtigos
     Inherits DevExpress.XtraEditors.XtraForm
 
@@ -300,7 +299,7 @@ Partial Public Class FormArtigos
                 Dim lstCategoriasDv As DataView
                 Dim varAuxiliar As String
 
-                lstCategoriasDv = Obj_RstRegistry.myEtiApp.Tabelas.Categorias.GetLstCategorias
+                lstCategoriasDv = Class_RstGlobais.myEtiApp.Tabelas.Categorias.GetLstCategorias
                 varAuxiliar = ""
                 For Reg = 0 To lstCategoriasDv.Count - 1
 
@@ -509,4 +508,3 @@ Partial Public Class FormArtigos
     End Sub
 
 End Class
-End Namespace

@@ -3,12 +3,9 @@ Imports System.Data.OleDb
 Imports GenericsNET20
 
 
-Namespace Global.CybeZo
 Partial Public Class FormCmpImportCompras
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents txtDescontoDoc As System.Windows.Forms.TextBox
-    Friend WithEvents txtDescontoFinanceiro As TextBox
 
     Private Sub ValidaDescontoCab()
 
@@ -53,4 +50,3 @@ Partial Public Class FormCmpImportCompras
     End Sub
 
 End Class
-End Namespace

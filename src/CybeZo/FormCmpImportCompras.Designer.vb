@@ -1,5 +1,4 @@
 Imports BeTrace
-Namespace Global.CybeZo
 Partial Class FormCmpImportCompras
     Inherits System.Windows.Forms.Form
 
@@ -1065,4 +1064,3 @@ Partial Class FormCmpImportCompras
     End Sub
 
 End Class
-End Namespace

@@ -3,54 +3,9 @@ Imports System.Data.SqlClient
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports Eticadata.ERP
 
-Namespace Global.CybeZo
 Partial Public Class FormCmpImportCompras
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents dgvFicheiro As DataGridView
-    Friend WithEvents cbFornecedores As ComboBox
-    Friend WithEvents cbPerfis As ComboBox
-    Friend WithEvents pnlArtigos As Panel
-    Friend WithEvents dgvArtigos As DataGridView
-    Friend WithEvents pnlDocumento As Panel
-    Friend WithEvents dtpDataDoc As DateTimePicker
-    Friend WithEvents dtpDataLancamento As DateTimePicker
-    Friend WithEvents Panel26 As Panel
-    Friend WithEvents Panel25 As Panel
-    Friend WithEvents Panel24 As Panel
-    Friend WithEvents Label15 As Label
-    Friend WithEvents Panel23 As Panel
-    Friend WithEvents Panel22 As Panel
-    Friend WithEvents Panel21 As Panel
-    Friend WithEvents Panel16 As Panel
-    Friend WithEvents Panel15 As Panel
-    Friend WithEvents Panel14 As Panel
-    Friend WithEvents Panel13 As Panel
-    Friend WithEvents Panel9 As Panel
-    Friend WithEvents Panel10 As Panel
-    Friend WithEvents Panel11 As Panel
-    Friend WithEvents Panel12 As Panel
-
-    Dim campos(,) As String
-    Dim camposArtigo(,) As String
-    Dim countColunas, countColunasArtigo As Integer
-
-    Dim Fornecedores As List(Of Class_CmpFornecedores)
-    Dim Perfis As List(Of Class_CmpPerfisImportacao)
-    Dim Medidas As List(Of String)
-
-    Dim selected_fornecedor As Class_CmpFornecedores
-    Dim selected_documento As Class_CmpTiposDocumentos
-    Dim selected_perfil As Class_CmpPerfisImportacao
-    Dim selected_familia As Class_CmpFamilias
-    Dim selected_categoria As Class_CmpCategorias
-    Dim selected_taxaIVA As Class_CmpTaxasIVA
-    Dim selected_medida, selected_seccao, selected_exercicio As String
-    Dim selected_armazem As Class_CmpArmazens
-
-    Dim file_reffornecedor, file_barcode, file_desc, file_qtd, file_preco, file_iva, file_medida,
-        file_desconto1, file_desconto2, file_desconto3, file_total, file_PVP As Integer
-    Dim art_reffornecedor, art_barcode, art_desc, art_iva, art_medida, art_PVP As Integer
 
     Private Sub FormRst3ImportCompras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
@@ -616,4 +571,3 @@ Partial Public Class FormCmpImportCompras
 #End Region
 
 End Class
-End Namespace

@@ -10,23 +10,9 @@ Imports DevExpress.Utils.Menu
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.Images
 Imports CYBEZODLL
-Namespace Global.CybeZo
 Partial Public Class FormEncomendas
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Friend WithEvents rpgEdicao As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents btnGuardar As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents rpgNavegacao As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents glueTipoDoc As DevExpress.XtraEditors.GridLookUpEdit
-    Friend WithEvents gc_gvLinhas As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents gcResumoJogador As DevExpress.XtraGrid.GridControl
-    Friend WithEvents gc_gvResumoJogador As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents glueExercicio As DevExpress.XtraEditors.GridLookUpEdit
-    Friend WithEvents txtTotalDesconto As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtTotal As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtTotalIVA As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtTotalValorLiquido As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtTotalMercadoria As DevExpress.XtraEditors.TextEdit
 
 #Region "Friend Class - DataEncomenda"
     Partial Public Class encomenda
@@ -37,8 +23,8 @@ Partial Public Class FormEncomendas
         ''' </summary>
         Public Sub New()
             MyBase.New()
-            _Seccao = Obj_RstRegistry.myEtiApp.ActiveSeccao.Codigo
-            _Exercicio = Obj_RstRegistry.myEtiApp.ActiveExercicio.Codigo
+            _Seccao = Class_RstGlobais.myEtiApp.ActiveSeccao.Codigo
+            _Exercicio = Class_RstGlobais.myEtiApp.ActiveExercicio.Codigo
         End Sub
 
         ''' <summary>
@@ -47,7 +33,7 @@ Partial Public Class FormEncomendas
         ''' </summary>
         Public Sub New(ByVal tipoDoc As String, ByVal exercicio As String)
             MyBase.New()
-            _Seccao = Obj_RstRegistry.myEtiApp.ActiveSeccao.Codigo
+            _Seccao = Class_RstGlobais.myEtiApp.ActiveSeccao.Codigo
             _Exercicio = exercicio
             _TipoDoc = tipoDoc
             ' The number depends on the section, exercise and type set just above, so those
@@ -57,47 +43,16 @@ Partial Public Class FormEncomendas
             Me.getdata()
         End Sub
 
-        Private _Id As Integer = 0
-        Private _Seccao As String = String.Empty
-        Private _Exercicio As String = String.Empty
-        Private _TipoDoc As String = String.Empty
-        Private _Numero As Integer = 0
-        Private _Hash As String = String.Empty
         ''' <summary>
         ''' The date defaults to the moment the object is created.
         ''' </summary>
-        Private _Data As DateTime = DateTime.Now
-        Private _Anulado As Boolean = False
         Public Property Concluida As Boolean = False
-        Private _Cliente_Codigo As String = String.Empty
-        Private _Cliente_Nome As String = String.Empty
-        Private _NumeroExterno As String = String.Empty
-        Private _Desconto As Decimal = 0
-        Private _Condicao_Pagamento As String = String.Empty
-        Private _Moeda_Codigo As String = String.Empty
-        Private _Observao As String = String.Empty
-        Private _Estado_Codigo As String = String.Empty
-        Private _Estado_Data As DateTime = DateTime.Now
-        Private _Estado_Observacao As String = String.Empty
-        Private _Total_Desconto As Decimal = 0
-        Private _Total_Documento As Decimal = 0
         'ERP
-        Private _ERP_Seccao As String = String.Empty
-        Private _ERP_Exercicio As String = String.Empty
-        Private _ERP_Tipo_Doc As String = String.Empty
-        Private _ERP_Numero As Integer = 0
         ''' <summary>
         ''' The initial value converts to the string "0", not an empty string.
         ''' </summary>
-        Private _ERP_StrNumero As String = 0
 
-        Private _Linhas As New List(Of linha)
-        Private _Modelos As New List(Of modelo)
 
-        Private _DataRegisto As DateTime = DateTime.Now
-        Private _UserRegisto As String = String.Empty
-        Private _DataAlteracao As DateTime = DateTime.Now
-        Private _UserAlteracao As String = String.Empty
 
         Public Property Id() As Integer
             Get
@@ -386,7 +341,6 @@ Partial Public Class FormEncomendas
     ''' This is the order currently shown on the form. The per-player summary and the report's Hash
     ''' parameter read from it.
     ''' </summary>
-    Private item As encomenda
 
 
     ''' <summary>
@@ -748,4 +702,3 @@ Partial Public Class FormEncomendas
 
 
 End Class
-End Namespace

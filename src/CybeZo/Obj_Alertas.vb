@@ -2,7 +2,6 @@ Imports BeTrace
 Imports System.Data.SqlClient
 Imports CYBEZODLL
 
-Namespace Global.CybeZo
 ''' <summary>
 ''' Alerts go one row per login, so each user in the department gets their own copy in Tbl_Alertas.
 ''' </summary>
@@ -98,4 +97,3 @@ Public Class Obj_Alertas
     End Sub
 
 End Class
-End Namespace

@@ -2,7 +2,6 @@ Imports BeTrace
 Imports System.Data.SqlClient
 Imports CYBEZODLL
 
-Namespace Global.CybeZo
 ''' <summary>
 ''' Keeps the article register in T01_Artigos. Writes report failure through ErroStr instead of
 ''' throwing.
@@ -197,4 +196,3 @@ Public Class Obj_Artigos
         End Try
     End Sub
 End Class
-End Namespace

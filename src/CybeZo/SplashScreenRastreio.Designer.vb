@@ -1,5 +1,4 @@
 Imports BeTrace
-Namespace Global.CybeZo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class SplashScreenRastreio
     Inherits DevExpress.XtraEditors.XtraForm
@@ -128,4 +127,3 @@ Partial Class SplashScreenRastreio
     Friend WithEvents lblSobre As Label
     Friend WithEvents lblCYBEZO As DevExpress.XtraEditors.LabelControl
 End Class
-End Namespace

@@ -1,9 +1,7 @@
 Imports BeTrace
-Namespace Global.CybeZo
 ''' <summary>
 ''' Layout, text and images live in the designer part of this partial class.
 ''' </summary>
 Public NotInheritable Class SplashScreenRastreio
 
 End Class
-End Namespace

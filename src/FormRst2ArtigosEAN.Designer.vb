@@ -1,0 +1,130 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FormRst2ArtigosEAN
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TextBoxFiltro = New System.Windows.Forms.TextBox()
+        Me.DataGridViewArtigos = New System.Windows.Forms.DataGridView()
+        Me.Codigo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Descricao = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.EAN = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ButtonFechar = New System.Windows.Forms.Button()
+        CType(Me.DataGridViewArtigos, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(12, 12)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(90, 24)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Procurar:"
+        '
+        'TextBoxFiltro
+        '
+        Me.TextBoxFiltro.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBoxFiltro.Location = New System.Drawing.Point(108, 9)
+        Me.TextBoxFiltro.Name = "TextBoxFiltro"
+        Me.TextBoxFiltro.Size = New System.Drawing.Size(472, 29)
+        Me.TextBoxFiltro.TabIndex = 1
+        '
+        'DataGridViewArtigos
+        '
+        Me.DataGridViewArtigos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Codigo, Me.Descricao, Me.EAN})
+        Me.DataGridViewArtigos.AllowUserToAddRows = False
+        Me.DataGridViewArtigos.AllowUserToDeleteRows = False
+        Me.DataGridViewArtigos.AllowUserToResizeRows = False
+        Me.DataGridViewArtigos.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.DataGridViewArtigos.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DataGridViewArtigos.Location = New System.Drawing.Point(12, 44)
+        Me.DataGridViewArtigos.MultiSelect = False
+        Me.DataGridViewArtigos.Name = "DataGridViewArtigos"
+        Me.DataGridViewArtigos.ReadOnly = True
+        Me.DataGridViewArtigos.RowHeadersVisible = False
+        Me.DataGridViewArtigos.RowTemplate.Height = 40
+        Me.DataGridViewArtigos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DataGridViewArtigos.Size = New System.Drawing.Size(568, 330)
+        Me.DataGridViewArtigos.TabIndex = 2
+        '
+        'Codigo
+        '
+        Me.Codigo.FillWeight = 30.0!
+        Me.Codigo.HeaderText = "Código"
+        Me.Codigo.Name = "Codigo"
+        Me.Codigo.ReadOnly = True
+        '
+        'Descricao
+        '
+        Me.Descricao.FillWeight = 45.0!
+        Me.Descricao.HeaderText = "Descrição"
+        Me.Descricao.Name = "Descricao"
+        Me.Descricao.ReadOnly = True
+        '
+        'EAN
+        '
+        Me.EAN.FillWeight = 25.0!
+        Me.EAN.HeaderText = "EAN"
+        Me.EAN.Name = "EAN"
+        Me.EAN.ReadOnly = True
+        '
+        'ButtonFechar
+        '
+        Me.ButtonFechar.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonFechar.Location = New System.Drawing.Point(430, 380)
+        Me.ButtonFechar.Name = "ButtonFechar"
+        Me.ButtonFechar.Size = New System.Drawing.Size(150, 50)
+        Me.ButtonFechar.TabIndex = 3
+        Me.ButtonFechar.Text = "Fechar"
+        Me.ButtonFechar.UseVisualStyleBackColor = True
+        '
+        'FormRst2ArtigosEAN
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(592, 442)
+        Me.CancelButton = Me.ButtonFechar
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Controls.Add(Me.ButtonFechar)
+        Me.Controls.Add(Me.DataGridViewArtigos)
+        Me.Controls.Add(Me.TextBoxFiltro)
+        Me.Controls.Add(Me.Label1)
+        Me.Name = "FormRst2ArtigosEAN"
+        Me.Text = "Artigos EAN"
+        CType(Me.DataGridViewArtigos, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxFiltro As System.Windows.Forms.TextBox
+    Friend WithEvents DataGridViewArtigos As System.Windows.Forms.DataGridView
+    Friend WithEvents Codigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Descricao As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EAN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ButtonFechar As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,29 @@
+Imports System.Drawing.Printing
+
+''' <summary>
+''' Label of a sample pallet (SSCC): customer, design (LabelArtigoCodigo), customer reference
+''' (LabelArtigoDescricao), version (LabelPecaDescricao), quantity, batch, date and the GS1-128
+''' barcode of the SSCC. The sample-production screen fills it, then shows it.
+''' Once shown it prints itself on the label printer (Class_RstGlobais.Impressora) and closes.
+''' </summary>
+Public Class FormRst9EtiquetaAmostrasCydaro
+
+    Private Sub FormRst9EtiquetaAmostrasCydaro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        PrintForm1.PrinterSettings.DefaultPageSettings.Margins = New Margins(0, 0, 0, 0)
+        PrintForm1.PrinterSettings.PrinterName = Class_RstGlobais.Impressora
+    End Sub
+
+    Private Sub FormRst9EtiquetaAmostrasCydaro_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Me.BringToFront()
+        ' Drawn in full before PrintForm captures the form's image.
+        Me.Refresh()
+        Try
+            PrintForm1.Print()
+        Catch ex As Exception
+            ' A printing failure only shows its message; the form still closes.
+            MsgBox(ex.Message)
+        End Try
+        Me.Close()
+    End Sub
+
+End Class
