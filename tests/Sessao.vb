@@ -1,3 +1,6 @@
+' The tests share the program's globals, its screens and one database: they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Reads the program's settings (put in place as the README says) once for all tests, as the start does.
 ''' </summary>

@@ -270,6 +270,8 @@ Public Class DbSession
                     e = New SqlServerError(207, 16, $"Invalid column name '{objName("no such column:")}'.")
                 ElseIf msg.Contains(" has no column named ") Then
                     e = New SqlServerError(207, 16, $"Invalid column name '{objName(" has no column named ")}'.")
+                ElseIf msg.StartsWith("ambiguous column name:") Then
+                    e = New SqlServerError(209, 16, $"Ambiguous column name '{objName("ambiguous column name:")}'.")
                 ElseIf msg.StartsWith("no such function:") Then
                     e = New SqlServerError(195, 15, $"'{objName("no such function:")}' is not a recognized built-in function name.")
                 ElseIf msg.Contains("syntax error") OrElse msg.StartsWith("incomplete input") Then

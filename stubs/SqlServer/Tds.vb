@@ -309,6 +309,7 @@ Public Class TdsSession
         Dim isLong(o.Columns.Count - 1) As Boolean
         For i = 0 To o.Columns.Count - 1
             Dim c = o.Columns(i)
+            Dim ord = i
             w.I32(0) : w.U16(&H9)
             Select Case c.SqlType
                 Case "int" : w.B(&H26) : w.B(4)
@@ -323,10 +324,10 @@ Public Class TdsSession
                 Case "date" : w.B(&H28)
                 Case "time" : w.B(&H29) : w.B(7)
                 Case "varbinary"
-                    isLong(i) = o.Rows.Exists(Function(r) TypeOf r(i) Is Byte() AndAlso DirectCast(r(i), Byte()).Length > 8000)
+                    isLong(i) = o.Rows.Exists(Function(r) TypeOf r(ord) Is Byte() AndAlso DirectCast(r(ord), Byte()).Length > 8000)
                     w.B(&HA5) : w.U16(If(isLong(i), &HFFFF, 8000))
                 Case Else
-                    isLong(i) = o.Rows.Exists(Function(r) TypeOf r(i) Is String AndAlso CStr(r(i)).Length > 4000)
+                    isLong(i) = o.Rows.Exists(Function(r) TypeOf r(ord) Is String AndAlso CStr(r(ord)).Length > 4000)
                     w.B(&HE7) : w.U16(If(isLong(i), &HFFFF, 8000)) : w.Bytes(Collation)
             End Select
             w.BVarChar(If(c.Name, ""))

@@ -117,11 +117,12 @@ Public Class Translator
     ' ---- passes ----
 
     Private Sub NormalizeNames(t As List(Of Token))
+        For k = t.Count - 2 To 1 Step -1
+            If t(k).IsOp(".") AndAlso t(k - 1).IsWord("FROM", "JOIN", "INTO", "UPDATE") AndAlso t(k + 1).IsName Then t.RemoveAt(k)
+        Next
         Dim i = 0
         While i < t.Count
-            If t(i).IsOp(".") AndAlso i > 0 AndAlso t(i - 1).IsWord("FROM", "JOIN", "INTO", "UPDATE") AndAlso i + 1 < t.Count AndAlso t(i + 1).IsName Then
-                t.RemoveAt(i) : Continue While
-            End If
+            If t(i).IsWord("FROM", "JOIN", "INTO", "UPDATE", "SELECT", "WHERE", "AND", "OR", "ON", "BY") Then i += 1 : Continue While
             If t(i).IsName AndAlso (i = 0 OrElse Not t(i - 1).IsOp(".")) Then
                 Dim parts As New List(Of Token) From {t(i)}
                 Dim j = i
