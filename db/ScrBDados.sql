@@ -2,7 +2,7 @@
 -- Its views read the ERP company catalog by the three-part name Emp_CYDARO.dbo.<table>, so ERPBDados.sql runs first.
 
 CREATE TABLE [dbo].[M01_PLN_OrdensFabrico_Cab] (
-    [bitIniciado] bit DEFAULT 0,
+    [bitIniciado] bit,
     [chrEmp] nvarchar(255),
     [dtmDataInicio] datetime,
     [intIdMovimentoProd] int,
@@ -18,8 +18,8 @@ CREATE TABLE [dbo].[M01_PLN_OrdensFabrico_Cab] (
     [fltQtdPrevista] float,
     [fltPecasHora] float,
     [intTempoSetup] int,
-    [bitEliminado] bit DEFAULT 0,
-    [bitConcluido] bit DEFAULT 0,
+    [bitEliminado] bit,
+    [bitConcluido] bit,
     [updateStamp] rowversion
 )
 GO
@@ -38,8 +38,8 @@ CREATE TABLE [dbo].[M01_PLN_OrdensFabrico_Lin] (
 GO
 
 CREATE TABLE [dbo].[M01_SSCC_Cab] (
-    [bitEliminado] bit DEFAULT 0,
-    [bitRecuperacao] bit DEFAULT 0,
+    [bitEliminado] bit,
+    [bitRecuperacao] bit,
     [dtmDataAlteracao] datetime,
     [dtmDataRecurepacao] datetime,
     [dtmDataTransArm] datetime,
@@ -77,17 +77,17 @@ CREATE TABLE [dbo].[M01_SSCC_Cab] (
     [strUserTransArm] nvarchar(255),
     [strIA_01_GTIN] nvarchar(255),
     [dtmDataRegisto] datetime,
-    [bitSSCCMisto] bit DEFAULT 0,
-    [bitGOTS] bit DEFAULT 0,
+    [bitSSCCMisto] bit,
+    [bitGOTS] bit,
     [strOrdemFabrico] nvarchar(255),
-    [bitBloqueado] bit DEFAULT 0,
+    [bitBloqueado] bit,
     [dtmEntradaEstufa] datetime,
     [strCarroNaoConforme] nvarchar(255)
 )
 GO
 
 CREATE TABLE [dbo].[M02_SSCC_Lin] (
-    [bitM2004Eliminado] bit DEFAULT 0,
+    [bitM2004Eliminado] bit,
     [fltM2004Quantidade] float,
     [intM2004IdLinSSCC] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [strM2003SSCCCab] nvarchar(255),
@@ -100,12 +100,12 @@ CREATE TABLE [dbo].[M02_SSCC_Lin] (
     [dtmM2004DataRegisto] datetime,
     [strM2004UserEliminado] nvarchar(255),
     [dtmM2004DataAlteracao] datetime,
-    [bitM2004Integrado] bit DEFAULT 0
+    [bitM2004Integrado] bit
 )
 GO
 
 CREATE TABLE [dbo].[M03_MovimentosProducao] (
-    [BitWarning] bit DEFAULT 0,
+    [BitWarning] bit,
     [intIdMovimentoMaq] int,
     [StrSSCC] nvarchar(255),
     [strUserWarning] nvarchar(255),
@@ -123,7 +123,7 @@ CREATE TABLE [dbo].[M03_MovimentosProducao] (
 GO
 
 CREATE TABLE [dbo].[M03_TintasProducao] (
-    [bitConcluido] bit DEFAULT 0,
+    [bitConcluido] bit,
     [dtmDataAlteracao] datetime,
     [dtmDataRegisto] datetime,
     [fltQtdAtual] float,
@@ -160,7 +160,7 @@ CREATE TABLE [dbo].[M04_MaquinaPausas] (
 GO
 
 CREATE TABLE [dbo].[M04_MovimentosMaquina] (
-    [BitConcluida] bit DEFAULT 0,
+    [BitConcluida] bit,
     [IntId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [StrCodDesenho] nvarchar(255),
     [StrCodMaquina] nvarchar(255),
@@ -172,7 +172,7 @@ CREATE TABLE [dbo].[M04_MovimentosMaquina] (
 GO
 
 CREATE TABLE [dbo].[M06_MovimentosEntrada_Cab] (
-    [bitIntegradoEti] bit DEFAULT 0,
+    [bitIntegradoEti] bit,
     [intId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [intNumDocumentoExterno] int,
     [intIdTipoDocumento] int,
@@ -189,8 +189,8 @@ CREATE TABLE [dbo].[M06_MovimentosEntrada_Cab] (
 GO
 
 CREATE TABLE [dbo].[M07_MovimentosEntrada_Lin] (
-    [bitEliminado] bit DEFAULT 0,
-    [bitIntegrado] bit DEFAULT 0,
+    [bitEliminado] bit,
+    [bitIntegrado] bit,
     [intIdLin] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [intIdMovimentoCab] int,
     [strNumEncomenda] nvarchar(255),
@@ -211,7 +211,7 @@ CREATE TABLE [dbo].[M07_MovimentosEntrada_Lin] (
 GO
 
 CREATE TABLE [dbo].[M09_Solidez_Cab] (
-    [BitFlorescente] bit DEFAULT 0,
+    [BitFlorescente] bit,
     [IntId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [IntNumPartida] int,
     [StrCodArtigo] nvarchar(255),
@@ -248,7 +248,7 @@ CREATE TABLE [dbo].[M16_AmostrasCab] (
 GO
 
 CREATE TABLE [dbo].[M17_AmostrasLin] (
-    [bitEliminado] bit DEFAULT 0,
+    [bitEliminado] bit,
     [dtmAmostraEntregue] datetime,
     [dtmRegisto] datetime,
     [fltQtdOperadores] float,
@@ -267,9 +267,9 @@ CREATE TABLE [dbo].[M17_AmostrasLin] (
 GO
 
 CREATE TABLE [dbo].[M18_SubAmostrasLin] (
-    [bitEliminado] bit DEFAULT 0,
-    [bitOcsRcs] bit DEFAULT 0,
-    [bitVersaoBloqueada] bit DEFAULT 0,
+    [bitEliminado] bit,
+    [bitOcsRcs] bit,
+    [bitVersaoBloqueada] bit,
     [dtmAlteracao] datetime,
     [dtmRegisto] datetime,
     [fltConsTintaAmostras_C] float,
@@ -855,7 +855,6 @@ CREATE TABLE [dbo].[Mov_SSCC_Cab] (
     [dtmDataProducao] datetime,
     [strPartida] nvarchar(255),
     [strCarro] nvarchar(255),
-    [fltQtdProd] float,
     [fltPeso] float,
     [strModulo] nvarchar(255),
     [strObs] nvarchar(255),
@@ -885,9 +884,9 @@ CREATE TABLE [dbo].[T000_CoresPantone] (
 GO
 
 CREATE TABLE [dbo].[T01_Artigos] (
-    [BitActivo] bit DEFAULT 0,
-    [BitEliminado] bit DEFAULT 0,
-    [BitFechado] bit DEFAULT 0,
+    [BitActivo] bit,
+    [BitEliminado] bit,
+    [BitFechado] bit,
     [DtmAlteracao] datetime,
     [DtmDataRegisto] datetime,
     [FltQtdPrevista] float,
@@ -904,8 +903,8 @@ CREATE TABLE [dbo].[T01_Artigos] (
 GO
 
 CREATE TABLE [dbo].[T02_SubArtigos] (
-    [BitActivo] bit DEFAULT 0,
-    [BitFechado] bit DEFAULT 0,
+    [BitActivo] bit,
+    [BitFechado] bit,
     [DtmAlteracao] datetime,
     [DtmDataRegisto] datetime,
     [StrCodArtigoFilho] nvarchar(255),
@@ -922,9 +921,9 @@ CREATE TABLE [dbo].[T02_SubArtigos] (
 GO
 
 CREATE TABLE [dbo].[T030_DesenhosCab] (
-    [bitAmostra] bit DEFAULT 0,
-    [BitEliminado] bit DEFAULT 0,
-    [BitFechado] bit DEFAULT 0,
+    [bitAmostra] bit,
+    [BitEliminado] bit,
+    [BitFechado] bit,
     [DtmDataFechado] datetime,
     [FltPercentagem] float,
     [IntIdDesenho] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -963,7 +962,7 @@ CREATE TABLE [dbo].[T030_DesenhosComunicaoCliente] (
 GO
 
 CREATE TABLE [dbo].[T031_DesenhosVersoes] (
-    [BitVersaoFinalizada] bit DEFAULT 0,
+    [BitVersaoFinalizada] bit,
     [DtmDataFinalizada] datetime,
     [IntIdVersao] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [StrUserFinalizada] nvarchar(255),
@@ -973,8 +972,8 @@ CREATE TABLE [dbo].[T031_DesenhosVersoes] (
     [StrCodVersao] nvarchar(255),
     [StrDescritivoVersao] nvarchar(max),
     [StrObsVersao] nvarchar(max),
-    [BitVersaoAprovada] bit DEFAULT 0,
-    [BitVersaoEncomendada] bit DEFAULT 0,
+    [BitVersaoAprovada] bit,
+    [BitVersaoEncomendada] bit,
     [FltAltura] float,
     [FltLargura] float,
     [IntIdTipoAlteracao] int,
@@ -990,8 +989,8 @@ CREATE TABLE [dbo].[T031_DesenhosVersoes] (
 GO
 
 CREATE TABLE [dbo].[T032_DesenhosProcesso] (
-    [BitEliminado] bit DEFAULT 0,
-    [BitVersaoDuplicada] bit DEFAULT 0,
+    [BitEliminado] bit,
+    [BitVersaoDuplicada] bit,
     [DtmDataCamada] datetime,
     [DtmDataFormula] datetime,
     [IntIdFormula] int,
@@ -1010,7 +1009,7 @@ CREATE TABLE [dbo].[T032_DesenhosProcesso] (
     [StrUserGravura] nvarchar(255),
     [IntTpRegua] int,
     [IntQtdRecladas] int,
-    [BitCamadaDuplicadaGravura] bit DEFAULT 0,
+    [BitCamadaDuplicadaGravura] bit,
     [StrNumEti] nvarchar(255),
     [IntTipoCamada] int,
     [FltAlturaQuadro] float,
@@ -1023,7 +1022,7 @@ CREATE TABLE [dbo].[T032_DesenhosProcesso] (
 GO
 
 CREATE TABLE [dbo].[T033_DesenhosQuadros] (
-    [BitEliminado] bit DEFAULT 0,
+    [BitEliminado] bit,
     [DtmDataEliminado] datetime,
     [DtmDataRegisto] datetime,
     [FltAlturaQuadro] float,
@@ -1042,9 +1041,9 @@ CREATE TABLE [dbo].[T033_DesenhosQuadros] (
 GO
 
 CREATE TABLE [dbo].[T033_TiposQuadros] (
-    [BitEliminado] bit DEFAULT 0,
+    [BitEliminado] bit,
     [intAngulo] int,
-    [IntIdTpQuadro] int,
+    [IntIdTpQuadro] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [intNumeroLinhas] int,
     [StrCodTpQuadro] nvarchar(255),
     [StrDescTpQuadro] nvarchar(255)
@@ -1052,7 +1051,7 @@ CREATE TABLE [dbo].[T033_TiposQuadros] (
 GO
 
 CREATE TABLE [dbo].[T034_TintasFormulas] (
-    [BitEliminado] bit DEFAULT 0,
+    [BitEliminado] bit,
     [StrCodArtigo] nvarchar(255),
     [StrSSCC] nvarchar(255),
     [IntIdFormula] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -1093,8 +1092,8 @@ CREATE TABLE [dbo].[T039_TiposRegrasControloQualidade] (
 GO
 
 CREATE TABLE [dbo].[T03_Desenhos] (
-    [BitActivo] bit DEFAULT 0,
-    [BitFechado] bit DEFAULT 0,
+    [BitActivo] bit,
+    [BitFechado] bit,
     [DtmAlteracao] datetime,
     [DtmDataRegisto] datetime,
     [FltAltura] float,
@@ -1123,7 +1122,7 @@ CREATE TABLE [dbo].[T04_Tamanhos] (
 GO
 
 CREATE TABLE [dbo].[T07_Maquinas] (
-    [BitManutencao] bit DEFAULT 0,
+    [BitManutencao] bit,
     [intid] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [IntQtdCamadas] int,
     [intTipoMaquina] int,
@@ -1157,7 +1156,7 @@ CREATE TABLE [dbo].[T12_TiposRecepcao] (
 GO
 
 CREATE TABLE [dbo].[T14_Empresa] (
-    [bitAtivo] bit DEFAULT 0,
+    [bitAtivo] bit,
     [StrCharEmp] nvarchar(255),
     [StrDescricao] nvarchar(255)
 )
@@ -1172,13 +1171,13 @@ CREATE TABLE [dbo].[T18_Marcas_CadernosEncargos] (
     [StrCodCadernoEncargos] nvarchar(255),
     [StrCodMarca] nvarchar(255),
     [StrDescricao] nvarchar(255),
-    [BitAlertaRisco] bit DEFAULT 0,
-    [BitImpedeRisco] bit DEFAULT 0
+    [BitAlertaRisco] bit,
+    [BitImpedeRisco] bit
 )
 GO
 
 CREATE TABLE [dbo].[T19_TiposProducao] (
-    [bitNecessitaPesagem] bit DEFAULT 0,
+    [bitNecessitaPesagem] bit,
     [strCodigo] nvarchar(255)
 )
 GO
@@ -1233,7 +1232,7 @@ CREATE TABLE [dbo].[T27_TiposCertificacao] (
 GO
 
 CREATE TABLE [dbo].[T99_0204_SubArtTam] (
-    [BitEliminado] bit DEFAULT 0,
+    [BitEliminado] bit,
     [DtmDataRegisto] datetime,
     [fltPesoReferencia] float,
     [StrCodArtigo] nvarchar(255),
@@ -1751,7 +1750,7 @@ CREATE TABLE [dbo].[T035_TintasFormulasLin] (
     [StrSSCCOrigem] nvarchar(255),
     [StrUser] nvarchar(255),
     [DtmDataRegisto] datetime,
-    [BitEliminado] bit DEFAULT 0
+    [BitEliminado] bit
 );
 GO
 

@@ -34,7 +34,7 @@ Partial Public Class Class_RstGlobais
     ''' </summary>
     Public Shared Function getImageLocation(codigo As String) As String
         Dim root As String = If(PathImagensRoot, String.Empty)
-        Return root & If(root = String.Empty OrElse root.EndsWith("\"), "", "\") & codigo & ".jpg"
+        Return root & If(root = String.Empty OrElse root.EndsWith("\") OrElse root.EndsWith("/"), "", IO.Path.DirectorySeparatorChar) & codigo & ".jpg"
     End Function
 
     ''' <summary>

@@ -60,9 +60,9 @@ Partial Public Class Class_RstSSCC
             ' without relying on identity functions; the real SSCC is derived from that id.
             Dim provisorio As String = Guid.NewGuid.ToString("N")
             Using cmd As New SqlCommand("INSERT INTO Mov_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strTamanho, strPeca, dtmDataProducao, " &
-                                        "strPartida, strCarro, strIA_10_Lote, fltQuantidadeInicial, fltQtdActual, fltQtdProd, fltPeso, strModulo, bitSSCCMisto, " &
+                                        "strPartida, strCarro, strIA_10_Lote, fltQuantidadeInicial, fltQtdActual, fltPeso, strModulo, bitSSCCMisto, " &
                                         "strCodArmazem, strObs, strOrdemFabrico, strLocalizacao, bitFechado, bitEliminado, strHashOrdem, dtmDataRegisto, strUserRegisto) " &
-                                        "VALUES (@SSCC, @Artigo, @Descricao, @Tamanho, @Peca, @DataProducao, @Partida, @Carro, @Lote, @QtdInicial, @QtdActual, @QtdProd, " &
+                                        "VALUES (@SSCC, @Artigo, @Descricao, @Tamanho, @Peca, @DataProducao, @Partida, @Carro, @Lote, @QtdInicial, @QtdActual, " &
                                         "@Peso, @Modulo, @Misto, @Armazem, @Obs, @OrdemFabrico, @Localizacao, @Fechado, 0, @HashOrdem, @DataRegisto, @User)", conn, trans)
                 cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = provisorio
                 cmd.Parameters.Add("@Artigo", SqlDbType.NVarChar).Value = If(codArtigo, String.Empty)
@@ -75,7 +75,6 @@ Partial Public Class Class_RstSSCC
                 cmd.Parameters.Add("@Lote", SqlDbType.NVarChar).Value = If(lote, String.Empty)
                 cmd.Parameters.Add("@QtdInicial", SqlDbType.Float).Value = CDbl(qtdInicial)
                 cmd.Parameters.Add("@QtdActual", SqlDbType.Float).Value = CDbl(qtdActual)
-                cmd.Parameters.Add("@QtdProd", SqlDbType.Float).Value = CDbl(qtdProd)
                 cmd.Parameters.Add("@Peso", SqlDbType.Float).Value = peso
                 cmd.Parameters.Add("@Modulo", SqlDbType.NVarChar).Value = If(modulo, String.Empty)
                 cmd.Parameters.Add("@Misto", SqlDbType.Bit).Value = ssccMisto
@@ -101,6 +100,17 @@ Partial Public Class Class_RstSSCC
                 cmd.Parameters.Add("@Id", SqlDbType.Int).Value = novoId
                 cmd.ExecuteNonQuery()
             End Using
+
+            ' The pallet's produced quantity is kept per production row (Mov_Producao), where the
+            ' pallet lists sum it.
+            If CDbl(qtdProd) <> 0 Then
+                Using cmd As New SqlCommand("INSERT INTO Mov_Producao (strSSCC, fltQtdProd, dtmDataRegisto, strUserRegisto) VALUES (@SSCC, @Qtd, GETDATE(), @User)", conn, trans)
+                    cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = novoSSCC
+                    cmd.Parameters.Add("@Qtd", SqlDbType.Float).Value = CDbl(qtdProd)
+                    cmd.Parameters.Add("@User", SqlDbType.NVarChar).Value = If(Class_RstGlobais.GlobalUtilizador, String.Empty)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End If
 
             If estado > 0 Then
                 Dim msgEstado As String = String.Empty

@@ -246,23 +246,20 @@ Partial Class Form2Entradas
         'TabPage2
         '
         Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "2"
+        Me.TabPage2.Text = "Encomendas / Artigos"
         Me.TabPage2.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage2)
         '
         'TabPage3
         '
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "3"
+        Me.TabPage3.Text = "Peças"
         Me.TabPage3.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage3)
         '
         'TableLayoutPanel3
         '
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
         Me.TableLayoutPanel3.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel3.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel3)
         '
         'Button10
         '
@@ -281,7 +278,7 @@ Partial Class Form2Entradas
         'Button12
         '
         Me.Button12.Name = "Button12"
-        Me.Button12.Text = "12"
+        Me.Button12.Text = "Criar SSCC / Imprimir"
         Me.Button12.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button12)
         '
@@ -295,37 +292,38 @@ Partial Class Form2Entradas
         'Button14
         '
         Me.Button14.Name = "Button14"
-        Me.Button14.Text = "14"
+        Me.Button14.Text = "Limpar Artigo"
         Me.Button14.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button14)
         '
         'Button15
         '
         Me.Button15.Name = "Button15"
-        Me.Button15.Text = "15"
+        Me.Button15.Text = "Limpar Resumo"
         Me.Button15.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button15)
         '
         'Button16
         '
         Me.Button16.Name = "Button16"
-        Me.Button16.Text = "16"
+        Me.Button16.Text = ""
         Me.Button16.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button16)
         '
         'FlowLayoutPanelPecas
         '
         Me.FlowLayoutPanelPecas.Name = "FlowLayoutPanelPecas"
-        Me.FlowLayoutPanelPecas.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelPecas.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelPecas)
+        Me.FlowLayoutPanelPecas.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage3.Controls.Add(Me.FlowLayoutPanelPecas)
         '
         'FlowLayoutPanelTamanhos
         '
         Me.FlowLayoutPanelTamanhos.Name = "FlowLayoutPanelTamanhos"
-        Me.FlowLayoutPanelTamanhos.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelTamanhos.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelTamanhos)
+        Me.FlowLayoutPanelTamanhos.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage4.Controls.Add(Me.FlowLayoutPanelTamanhos)
+        Me.FlowLayoutPanelTamanhos.BringToFront()
         '
         'LabelPeça
         '
@@ -365,14 +363,12 @@ Partial Class Form2Entradas
         Me.GroupBox3.Name = "GroupBox3"
         Me.GroupBox3.Text = "3"
         Me.GroupBox3.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox3)
         '
         'GroupBox2
         '
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Text = "2"
         Me.GroupBox2.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox2)
         '
         'TextBoxLote
         '
@@ -441,16 +437,14 @@ Partial Class Form2Entradas
         'TabPage4
         '
         Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Text = "4"
+        Me.TabPage4.Text = "Tamanhos / Partidas"
         Me.TabPage4.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage4)
         '
         'Panel1
         '
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(420, 260)
         Me.Panel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel1)
         '
         'PictureBox1
         '
@@ -463,96 +457,94 @@ Partial Class Form2Entradas
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(420, 260)
         Me.Panel2.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel2)
         '
         'TableLayoutPanel4
         '
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
         Me.TableLayoutPanel4.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel4.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel4)
         '
         'Button29
         '
         Me.Button29.Name = "Button29"
-        Me.Button29.Text = "29"
+        Me.Button29.Text = "<"
         Me.Button29.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button29)
         '
         'Button28
         '
         Me.Button28.Name = "Button28"
-        Me.Button28.Text = "28"
+        Me.Button28.Text = "0"
         Me.Button28.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button28)
         '
         'Button27
         '
         Me.Button27.Name = "Button27"
-        Me.Button27.Text = "27"
+        Me.Button27.Text = "C"
         Me.Button27.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button27)
         '
         'Button26
         '
         Me.Button26.Name = "Button26"
-        Me.Button26.Text = "26"
+        Me.Button26.Text = "3"
         Me.Button26.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button26)
         '
         'Button25
         '
         Me.Button25.Name = "Button25"
-        Me.Button25.Text = "25"
+        Me.Button25.Text = "2"
         Me.Button25.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button25)
         '
         'Button24
         '
         Me.Button24.Name = "Button24"
-        Me.Button24.Text = "24"
+        Me.Button24.Text = "1"
         Me.Button24.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button24)
         '
         'Button23
         '
         Me.Button23.Name = "Button23"
-        Me.Button23.Text = "23"
+        Me.Button23.Text = "6"
         Me.Button23.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button23)
         '
         'Button22
         '
         Me.Button22.Name = "Button22"
-        Me.Button22.Text = "22"
+        Me.Button22.Text = "5"
         Me.Button22.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button22)
         '
         'Button21
         '
         Me.Button21.Name = "Button21"
-        Me.Button21.Text = "21"
+        Me.Button21.Text = "4"
         Me.Button21.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button21)
         '
         'Button20
         '
         Me.Button20.Name = "Button20"
-        Me.Button20.Text = "20"
+        Me.Button20.Text = "9"
         Me.Button20.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button20)
         '
         'Button19
         '
         Me.Button19.Name = "Button19"
-        Me.Button19.Text = "19"
+        Me.Button19.Text = "8"
         Me.Button19.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button19)
         '
         'Button18
         '
         Me.Button18.Name = "Button18"
-        Me.Button18.Text = "18"
+        Me.Button18.Text = "7"
         Me.Button18.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button18)
         '
@@ -586,12 +578,11 @@ Partial Class Form2Entradas
         Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
         Me.TableLayoutPanel5.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel5.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel5)
         '
         'Button2
         '
         Me.Button2.Name = "Button2"
-        Me.Button2.Text = "2"
+        Me.Button2.Text = "Fechar"
         Me.Button2.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button2)
         '
@@ -614,14 +605,13 @@ Partial Class Form2Entradas
         Me.TabPage5.Name = "TabPage5"
         Me.TabPage5.Text = "5"
         Me.TabPage5.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage5)
         '
         'FlowLayoutPanelClientes
         '
         Me.FlowLayoutPanelClientes.Name = "FlowLayoutPanelClientes"
-        Me.FlowLayoutPanelClientes.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelClientes.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelClientes)
+        Me.FlowLayoutPanelClientes.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage1.Controls.Add(Me.FlowLayoutPanelClientes)
         '
         'DataGridViewDesenhosTamanhos
         '
@@ -632,14 +622,14 @@ Partial Class Form2Entradas
         'Button31
         '
         Me.Button31.Name = "Button31"
-        Me.Button31.Text = "31"
+        Me.Button31.Text = "Eliminar Etiqueta"
         Me.Button31.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button31)
         '
         'Button30
         '
         Me.Button30.Name = "Button30"
-        Me.Button30.Text = "30"
+        Me.Button30.Text = "Reimprimir"
         Me.Button30.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button30)
         '
@@ -648,14 +638,12 @@ Partial Class Form2Entradas
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel1)
         '
         'TableLayoutPanel2
         '
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         Me.TableLayoutPanel2.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel2.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel2)
         '
         'ButtonRstSair
         '
@@ -758,7 +746,6 @@ Partial Class Form2Entradas
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Text = "1"
         Me.GroupBox1.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox1)
         '
         'Label9
         '
@@ -813,7 +800,6 @@ Partial Class Form2Entradas
         Me.PanelRSTParametrosSSCC.Name = "PanelRSTParametrosSSCC"
         Me.PanelRSTParametrosSSCC.Size = New System.Drawing.Size(420, 260)
         Me.PanelRSTParametrosSSCC.AutoScroll = True
-        PainelEcra.Controls.Add(Me.PanelRSTParametrosSSCC)
         '
         'LabelRstGeralPrecoCusto
         '
@@ -1639,20 +1625,18 @@ Partial Class Form2Entradas
         '
         Me.SplitContainer1.Name = "SplitContainer1"
         Me.SplitContainer1.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainer1)
         '
         'TabControl1
         '
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.Size = New System.Drawing.Size(1000, 560)
-        PainelEcra.Controls.Add(Me.TabControl1)
+        Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'TabPage1
         '
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Text = "1"
+        Me.TabPage1.Text = "Clientes"
         Me.TabPage1.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage1)
+        Me.TabControl1.TabPages.AddRange({Me.TabPage1, Me.TabPage2, Me.TabPage3, Me.TabPage4})
         '
         'Label67
         '
@@ -1692,49 +1676,50 @@ Partial Class Form2Entradas
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(420, 260)
         Me.Panel3.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel3)
         '
         'FlowLayoutPanelEncomendas
         '
         Me.FlowLayoutPanelEncomendas.Name = "FlowLayoutPanelEncomendas"
-        Me.FlowLayoutPanelEncomendas.Size = New System.Drawing.Size(640, 300)
+        Me.FlowLayoutPanelEncomendas.Height = 140
         Me.FlowLayoutPanelEncomendas.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelEncomendas)
+        Me.FlowLayoutPanelEncomendas.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TabPage2.Controls.Add(Me.FlowLayoutPanelEncomendas)
         '
         'FlowLayoutPanelArtigos
         '
         Me.FlowLayoutPanelArtigos.Name = "FlowLayoutPanelArtigos"
-        Me.FlowLayoutPanelArtigos.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelArtigos.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelArtigos)
+        Me.FlowLayoutPanelArtigos.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage2.Controls.Add(Me.FlowLayoutPanelArtigos)
+        Me.FlowLayoutPanelArtigos.BringToFront()
         '
         'GroupBox5
         '
         Me.GroupBox5.Name = "GroupBox5"
         Me.GroupBox5.Text = "5"
         Me.GroupBox5.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox5)
         '
         'GroupBox4
         '
         Me.GroupBox4.Name = "GroupBox4"
         Me.GroupBox4.Text = "4"
         Me.GroupBox4.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox4)
         '
         'FlowLayoutPanelDesenhos
         '
         Me.FlowLayoutPanelDesenhos.Name = "FlowLayoutPanelDesenhos"
-        Me.FlowLayoutPanelDesenhos.Size = New System.Drawing.Size(640, 300)
+        Me.FlowLayoutPanelDesenhos.Height = 140
         Me.FlowLayoutPanelDesenhos.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelDesenhos)
+        Me.FlowLayoutPanelDesenhos.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.TabPage4.Controls.Add(Me.FlowLayoutPanelDesenhos)
         '
         'FlowLayoutPanelPartidas
         '
         Me.FlowLayoutPanelPartidas.Name = "FlowLayoutPanelPartidas"
-        Me.FlowLayoutPanelPartidas.Size = New System.Drawing.Size(640, 300)
+        Me.FlowLayoutPanelPartidas.Height = 140
         Me.FlowLayoutPanelPartidas.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelPartidas)
+        Me.FlowLayoutPanelPartidas.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TabPage4.Controls.Add(Me.FlowLayoutPanelPartidas)
         '
         'TextBoxPartida
         '
@@ -1766,7 +1751,7 @@ Partial Class Form2Entradas
         'Button32
         '
         Me.Button32.Name = "Button32"
-        Me.Button32.Text = "32"
+        Me.Button32.Text = "Atualizar Partidas"
         Me.Button32.Size = New System.Drawing.Size(130, 45)
         PainelEcra.Controls.Add(Me.Button32)
         '
@@ -1832,19 +1817,21 @@ Partial Class Form2Entradas
         '
         'TimerBalanca
         '
+        Me.TimerBalanca.Enabled = True
         Me.TimerBalanca.Interval = 500
         '
         'PainelEcra
         '
         PainelEcra.AutoScroll = True
-        PainelEcra.Dock = System.Windows.Forms.DockStyle.Fill
+        PainelEcra.Dock = System.Windows.Forms.DockStyle.Bottom
+        PainelEcra.Height = 360
         PainelEcra.Name = "PainelEcra"
         '
         'Form2Entradas
         '
         Me.ClientSize = New System.Drawing.Size(1280, 800)
+        Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(PainelEcra)
-        PainelEcra.BringToFront()
         Me.Name = "Form2Entradas"
         Me.Text = "Entradas"
         Me.ResumeLayout(False)

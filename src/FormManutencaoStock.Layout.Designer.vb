@@ -347,6 +347,7 @@ Partial Class FormManutencaoStock
         '
         Me.col_artigo.Caption = "col artigo"
         Me.col_artigo.Name = "col_artigo"
+        Me.col_artigo.FieldName = "col_artigo"
         Me.col_artigo.Visible = True
         Me.GridView1.Columns.Add(Me.col_artigo)
         '
@@ -354,6 +355,7 @@ Partial Class FormManutencaoStock
         '
         Me.col_qtd.Caption = "col qtd"
         Me.col_qtd.Name = "col_qtd"
+        Me.col_qtd.FieldName = "col_qtd"
         Me.col_qtd.Visible = True
         Me.GridView1.Columns.Add(Me.col_qtd)
         '
@@ -361,6 +363,7 @@ Partial Class FormManutencaoStock
         '
         Me.col_armazem.Caption = "col armazem"
         Me.col_armazem.Name = "col_armazem"
+        Me.col_armazem.FieldName = "col_armazem"
         Me.col_armazem.Visible = True
         Me.GridView1.Columns.Add(Me.col_armazem)
         '
@@ -368,6 +371,7 @@ Partial Class FormManutencaoStock
         '
         Me.col_lote.Caption = "col lote"
         Me.col_lote.Name = "col_lote"
+        Me.col_lote.FieldName = "col_lote"
         Me.col_lote.Visible = True
         Me.GridView1.Columns.Add(Me.col_lote)
         '
@@ -375,6 +379,7 @@ Partial Class FormManutencaoStock
         '
         Me.col_pcr.Caption = "col pcr"
         Me.col_pcr.Name = "col_pcr"
+        Me.col_pcr.FieldName = "col_pcr"
         Me.col_pcr.Visible = True
         Me.GridView1.Columns.Add(Me.col_pcr)
         '
@@ -457,8 +462,9 @@ Partial Class FormManutencaoStock
         '
         Me.col_localizacao.Caption = "col localizacao"
         Me.col_localizacao.Name = "col_localizacao"
+        Me.col_localizacao.FieldName = "col_localizacao"
         Me.col_localizacao.Visible = True
-        Me.gluevLocalizacoes.Columns.Add(Me.col_localizacao)
+        Me.GridView1.Columns.Add(Me.col_localizacao)
         '
         'gbEstado
         '

@@ -115,10 +115,9 @@ Partial Public Class FormProdAmostras
 
                     Dim cmd As New SqlCommand(query, cn)
                     cmd.Parameters.AddWithValue("@IntIdCab", idCabecalho)
-                    ' Takes the ten characters from index 7 of the form-level SSCC as the numeric
-                    ' SSCC id. This needs SSCC to be at least 17 characters long, and CInt fails
-                    ' above 2147483647.
-                    cmd.Parameters.AddWithValue("@IntIdSSCCAmostra", CInt(SSCC.Substring(7, 10)))
+                    ' The id NovoSSCC gave the sample's SSCC (the serial inside the code only
+                    ' matches it for a 7-character GS1 prefix).
+                    cmd.Parameters.AddWithValue("@IntIdSSCCAmostra", IdSSCC)
                     cmd.Parameters.AddWithValue("@UserRegisto", GlobalUtilizador)
                     ' A new sample line always starts with one operator. ProducaoAmostra can
                     ' change it later when called with operadores > 0.

@@ -25,11 +25,13 @@ Public Class FormRst1Utilizadores
             Dim i As Integer = DataGridViewUtilizadores.Rows.Add(r("IntT1001IdUtilizador"), r("StrT1001Login").ToString, r("StrT1001Utilizador").ToString)
             If CInt(r("IntT1001IdUtilizador")) = idSelecionado Then DataGridViewUtilizadores.CurrentCell = DataGridViewUtilizadores.Rows(i).Cells("Login")
         Next
+        ' A row can become current while it is added, before its values are set: the fields are filled now.
+        DataGridViewUtilizadores_SelectionChanged(DataGridViewUtilizadores, EventArgs.Empty)
     End Sub
 
     Private Sub DataGridViewUtilizadores_SelectionChanged(sender As Object, e As EventArgs) Handles DataGridViewUtilizadores.SelectionChanged
         Dim linha As DataGridViewRow = DataGridViewUtilizadores.CurrentRow
-        If linha Is Nothing Then Exit Sub
+        If linha Is Nothing OrElse linha.Cells("IdUtilizador").Value Is Nothing Then Exit Sub
         Dim utilizador As New Class_RstUtilizador
         utilizador.IdUtilizador = CInt(linha.Cells("IdUtilizador").Value)
         utilizador.editar()

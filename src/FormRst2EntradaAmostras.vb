@@ -33,7 +33,7 @@ Public Class FormRst2EntradaAmostras
         CarregaAnosTrabalho()
 
         'Carrega com ano atual
-        Dim Anos As List(Of String) = CarregaAnosTrabalho()
+        Dim Anos As List(Of String) = If(CarregaAnosTrabalho(), New List(Of String))
         ' Fills the year list and selects the current year when any designs exist for it.
         For i As Integer = 0 To Anos.Count - 1
             ComboBoxAno.Items.Add(Anos(i))

@@ -209,7 +209,7 @@ Partial Class FormRst2EntradaForn
         'LabelRstNumEntrada
         '
         Me.LabelRstNumEntrada.Name = "LabelRstNumEntrada"
-        Me.LabelRstNumEntrada.Text = "Rst Num Entrada"
+        Me.LabelRstNumEntrada.Text = "0"
         Me.LabelRstNumEntrada.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelRstNumEntrada)
         '
@@ -326,7 +326,7 @@ Partial Class FormRst2EntradaForn
         'LabelRstIdLinEnc
         '
         Me.LabelRstIdLinEnc.Name = "LabelRstIdLinEnc"
-        Me.LabelRstIdLinEnc.Text = "Rst Id Lin Enc"
+        Me.LabelRstIdLinEnc.Text = "0"
         Me.LabelRstIdLinEnc.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelRstIdLinEnc)
         '
@@ -354,7 +354,7 @@ Partial Class FormRst2EntradaForn
         'LabelRstIdTipoDocumento
         '
         Me.LabelRstIdTipoDocumento.Name = "LabelRstIdTipoDocumento"
-        Me.LabelRstIdTipoDocumento.Text = "Rst Id Tipo Documento"
+        Me.LabelRstIdTipoDocumento.Text = ""
         Me.LabelRstIdTipoDocumento.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelRstIdTipoDocumento)
         '
@@ -375,7 +375,7 @@ Partial Class FormRst2EntradaForn
         'LabelRstIdCab
         '
         Me.LabelRstIdCab.Name = "LabelRstIdCab"
-        Me.LabelRstIdCab.Text = "Rst Id Cab"
+        Me.LabelRstIdCab.Text = ""
         Me.LabelRstIdCab.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelRstIdCab)
         '
@@ -680,6 +680,7 @@ Partial Class FormRst2EntradaForn
         '
         Me.DateTimePickerRstEntrega.Name = "DateTimePickerRstEntrega"
         Me.DateTimePickerRstEntrega.Size = New System.Drawing.Size(180, 22)
+        Me.DateTimePickerRstEntrega.Format = System.Windows.Forms.DateTimePickerFormat.Short
         PainelEcra.Controls.Add(Me.DateTimePickerRstEntrega)
         '
         'Label2

@@ -564,10 +564,6 @@ Partial Public Class FormRst3CozinhaCores
                     End While
                 Loop While oReader.NextResult()
                 oReader.Close()
-            Else
-                ' With no rows this returns Nothing rather than an empty list, so callers must
-                ' check before using Count.
-                etiValue = Nothing
             End If
 
 

@@ -654,28 +654,26 @@ Partial Class FormRst3CozinhaCores
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(420, 260)
         Me.Panel2.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel2)
         '
         'GroupBox4
         '
         Me.GroupBox4.Name = "GroupBox4"
         Me.GroupBox4.Text = "4"
         Me.GroupBox4.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox4)
         '
         'FlowLayoutPanelBaldesEmAberto
         '
         Me.FlowLayoutPanelBaldesEmAberto.Name = "FlowLayoutPanelBaldesEmAberto"
-        Me.FlowLayoutPanelBaldesEmAberto.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelBaldesEmAberto.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelBaldesEmAberto)
+        Me.FlowLayoutPanelBaldesEmAberto.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage11.Controls.Add(Me.FlowLayoutPanelBaldesEmAberto)
+        Me.FlowLayoutPanelBaldesEmAberto.BringToFront()
         '
         'TableLayoutPanel2
         '
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         Me.TableLayoutPanel2.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel2.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel2)
         '
         'BtnEliminaSSCC
         '
@@ -721,9 +719,8 @@ Partial Class FormRst3CozinhaCores
         'TabPage9
         '
         Me.TabPage9.Name = "TabPage9"
-        Me.TabPage9.Text = "9"
+        Me.TabPage9.Text = "Produção"
         Me.TabPage9.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage9)
         '
         'LabelFormula
         '
@@ -737,28 +734,26 @@ Partial Class FormRst3CozinhaCores
         Me.PanelRstPastas.Name = "PanelRstPastas"
         Me.PanelRstPastas.Size = New System.Drawing.Size(420, 260)
         Me.PanelRstPastas.AutoScroll = True
-        PainelEcra.Controls.Add(Me.PanelRstPastas)
         '
         'GroupBoxArtigos
         '
         Me.GroupBoxArtigos.Name = "GroupBoxArtigos"
         Me.GroupBoxArtigos.Text = "Artigos"
         Me.GroupBoxArtigos.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxArtigos)
         '
         'FlowLayoutPanelArtigos
         '
         Me.FlowLayoutPanelArtigos.Name = "FlowLayoutPanelArtigos"
-        Me.FlowLayoutPanelArtigos.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelArtigos.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelArtigos)
+        Me.FlowLayoutPanelArtigos.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage9.Controls.Add(Me.FlowLayoutPanelArtigos)
+        Me.FlowLayoutPanelArtigos.BringToFront()
         '
         'Panel10
         '
         Me.Panel10.Name = "Panel10"
         Me.Panel10.Size = New System.Drawing.Size(420, 260)
         Me.Panel10.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel10)
         '
         'Label1
         '
@@ -807,7 +802,6 @@ Partial Class FormRst3CozinhaCores
         Me.TableLayoutPadPanelProd.Name = "TableLayoutPadPanelProd"
         Me.TableLayoutPadPanelProd.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPadPanelProd.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPadPanelProd)
         '
         'Button26
         '
@@ -898,7 +892,6 @@ Partial Class FormRst3CozinhaCores
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
         Me.TableLayoutPanel3.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel3.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel3)
         '
         'btnPC1
         '
@@ -1042,7 +1035,6 @@ Partial Class FormRst3CozinhaCores
         Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
         Me.TableLayoutPanel5.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel5.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel5)
         '
         'BtnEliminaSSCCProd
         '
@@ -1134,9 +1126,8 @@ Partial Class FormRst3CozinhaCores
         'TabPage11
         '
         Me.TabPage11.Name = "TabPage11"
-        Me.TabPage11.Text = "11"
+        Me.TabPage11.Text = "Baldes em Aberto"
         Me.TabPage11.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage11)
         '
         'ComboBoxAno
         '
@@ -1181,9 +1172,10 @@ Partial Class FormRst3CozinhaCores
         'FlowLayoutPanelDesenhosAprv
         '
         Me.FlowLayoutPanelDesenhosAprv.Name = "FlowLayoutPanelDesenhosAprv"
-        Me.FlowLayoutPanelDesenhosAprv.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelDesenhosAprv.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelDesenhosAprv)
+        Me.FlowLayoutPanelDesenhosAprv.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage2.Controls.Add(Me.FlowLayoutPanelDesenhosAprv)
+        Me.FlowLayoutPanelDesenhosAprv.BringToFront()
         '
         'Art
         '
@@ -1256,14 +1248,12 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox12.Name = "GroupBox12"
         Me.GroupBox12.Text = "12"
         Me.GroupBox12.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox12)
         '
         'TabPage12
         '
         Me.TabPage12.Name = "TabPage12"
-        Me.TabPage12.Text = "12"
+        Me.TabPage12.Text = "Testes"
         Me.TabPage12.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage12)
         '
         'LabelArtigoProd
         '
@@ -1284,7 +1274,6 @@ Partial Class FormRst3CozinhaCores
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(420, 260)
         Me.Panel3.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel3)
         '
         'ButtonImprimeTeste
         '
@@ -1298,7 +1287,6 @@ Partial Class FormRst3CozinhaCores
         Me.TableLayoutPanel7.Name = "TableLayoutPanel7"
         Me.TableLayoutPanel7.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel7.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel7)
         '
         'BtnEliminaSSCCTeste
         '
@@ -1326,14 +1314,12 @@ Partial Class FormRst3CozinhaCores
         Me.Panel4.Name = "Panel4"
         Me.Panel4.Size = New System.Drawing.Size(420, 260)
         Me.Panel4.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel4)
         '
         'TableLayoutPanel8
         '
         Me.TableLayoutPanel8.Name = "TableLayoutPanel8"
         Me.TableLayoutPanel8.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel8.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel8)
         '
         'BtnTB0
         '
@@ -1590,7 +1576,6 @@ Partial Class FormRst3CozinhaCores
         Me.TableLayoutPadPanelTeste.Name = "TableLayoutPadPanelTeste"
         Me.TableLayoutPadPanelTeste.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPadPanelTeste.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPadPanelTeste)
         '
         'BtnTX
         '
@@ -1736,16 +1721,18 @@ Partial Class FormRst3CozinhaCores
         'FlowLayoutDesenhosPercentagem
         '
         Me.FlowLayoutDesenhosPercentagem.Name = "FlowLayoutDesenhosPercentagem"
-        Me.FlowLayoutDesenhosPercentagem.Size = New System.Drawing.Size(640, 300)
+        Me.FlowLayoutDesenhosPercentagem.Height = 150
         Me.FlowLayoutDesenhosPercentagem.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutDesenhosPercentagem)
+        Me.FlowLayoutDesenhosPercentagem.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TabPage3.Controls.Add(Me.FlowLayoutDesenhosPercentagem)
         '
         'FlowLayoutPanel1
         '
         Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
-        Me.FlowLayoutPanel1.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanel1)
+        Me.FlowLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage12.Controls.Add(Me.FlowLayoutPanel1)
+        Me.FlowLayoutPanel1.BringToFront()
         '
         'Label42
         '
@@ -1849,14 +1836,12 @@ Partial Class FormRst3CozinhaCores
         '
         Me.SplitContainer1.Name = "SplitContainer1"
         Me.SplitContainer1.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainer1)
         '
         'TableLayoutPanel1
         '
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel1)
         '
         'ButtonExit
         '
@@ -1933,21 +1918,18 @@ Partial Class FormRst3CozinhaCores
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(420, 260)
         Me.Panel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel1)
         '
         'GroupBox1
         '
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Text = "1"
         Me.GroupBox1.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox1)
         '
         'GroupBox2
         '
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Text = "2"
         Me.GroupBox2.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox2)
         '
         'LabelPesoBalanca
         '
@@ -1959,36 +1941,32 @@ Partial Class FormRst3CozinhaCores
         'TabControl1
         '
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.Size = New System.Drawing.Size(1000, 560)
-        PainelEcra.Controls.Add(Me.TabControl1)
+        Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl1.TabPages.AddRange({Me.TabPage1, Me.TabPage2, Me.TabPage3, Me.TabPage4, Me.TabPage9, Me.TabPage11})
         '
         'TabPage1
         '
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Text = "1"
+        Me.TabPage1.Text = "Clientes"
         Me.TabPage1.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage1)
         '
         'TabPage2
         '
         Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "2"
+        Me.TabPage2.Text = "Desenhos"
         Me.TabPage2.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage2)
         '
         'TabPage3
         '
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "3"
+        Me.TabPage3.Text = "Versões"
         Me.TabPage3.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage3)
         '
         'TabPage4
         '
         Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Text = "4"
+        Me.TabPage4.Text = "Camadas / Fórmula"
         Me.TabPage4.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage4)
         '
         'Label4
         '
@@ -2014,9 +1992,10 @@ Partial Class FormRst3CozinhaCores
         'FlowLayoutPanelClientes
         '
         Me.FlowLayoutPanelClientes.Name = "FlowLayoutPanelClientes"
-        Me.FlowLayoutPanelClientes.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelClientes.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelClientes)
+        Me.FlowLayoutPanelClientes.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage1.Controls.Add(Me.FlowLayoutPanelClientes)
+        Me.FlowLayoutPanelClientes.BringToFront()
         '
         'PictureBoxDesenho
         '
@@ -2089,9 +2068,10 @@ Partial Class FormRst3CozinhaCores
         'FlowLayoutPanelAmostras
         '
         Me.FlowLayoutPanelAmostras.Name = "FlowLayoutPanelAmostras"
-        Me.FlowLayoutPanelAmostras.Size = New System.Drawing.Size(640, 300)
+        Me.FlowLayoutPanelAmostras.Height = 150
         Me.FlowLayoutPanelAmostras.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelAmostras)
+        Me.FlowLayoutPanelAmostras.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TabPage2.Controls.Add(Me.FlowLayoutPanelAmostras)
         '
         'TabPage6
         '
@@ -2103,9 +2083,10 @@ Partial Class FormRst3CozinhaCores
         'FlowLayoutPanelDesenhosProd
         '
         Me.FlowLayoutPanelDesenhosProd.Name = "FlowLayoutPanelDesenhosProd"
-        Me.FlowLayoutPanelDesenhosProd.Size = New System.Drawing.Size(640, 300)
+        Me.FlowLayoutPanelDesenhosProd.Height = 150
         Me.FlowLayoutPanelDesenhosProd.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelDesenhosProd)
+        Me.FlowLayoutPanelDesenhosProd.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TabPage2.Controls.Add(Me.FlowLayoutPanelDesenhosProd)
         '
         'LabelObsVersao
         '
@@ -2124,16 +2105,18 @@ Partial Class FormRst3CozinhaCores
         'FlowLayoutPanelVersoes
         '
         Me.FlowLayoutPanelVersoes.Name = "FlowLayoutPanelVersoes"
-        Me.FlowLayoutPanelVersoes.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelVersoes.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelVersoes)
+        Me.FlowLayoutPanelVersoes.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage3.Controls.Add(Me.FlowLayoutPanelVersoes)
+        Me.FlowLayoutPanelVersoes.BringToFront()
         '
         'FlowLayoutPanelCamadas
         '
         Me.FlowLayoutPanelCamadas.Name = "FlowLayoutPanelCamadas"
-        Me.FlowLayoutPanelCamadas.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelCamadas.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelCamadas)
+        Me.FlowLayoutPanelCamadas.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabPage4.Controls.Add(Me.FlowLayoutPanelCamadas)
+        Me.FlowLayoutPanelCamadas.BringToFront()
         '
         'LabelCamada
         '
@@ -2154,7 +2137,6 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox6.Name = "GroupBox6"
         Me.GroupBox6.Text = "6"
         Me.GroupBox6.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox6)
         '
         'LabelArtigo
         '
@@ -2189,14 +2171,12 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox5.Name = "GroupBox5"
         Me.GroupBox5.Text = "5"
         Me.GroupBox5.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox5)
         '
         'TableLayoutPanelPad
         '
         Me.TableLayoutPanelPad.Name = "TableLayoutPanelPad"
         Me.TableLayoutPanelPad.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanelPad.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanelPad)
         '
         'TabControl3
         '
@@ -2229,14 +2209,12 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox3.Name = "GroupBox3"
         Me.GroupBox3.Text = "3"
         Me.GroupBox3.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox3)
         '
         'TableLayoutPanel4
         '
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
         Me.TableLayoutPanel4.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel4.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel4)
         '
         'BtnE1
         '
@@ -2298,7 +2276,6 @@ Partial Class FormRst3CozinhaCores
         Me.PanelQtdPlaneada.Name = "PanelQtdPlaneada"
         Me.PanelQtdPlaneada.Size = New System.Drawing.Size(420, 260)
         Me.PanelQtdPlaneada.AutoScroll = True
-        PainelEcra.Controls.Add(Me.PanelQtdPlaneada)
         '
         'ButtonValidaQtdPlaneada
         '
@@ -2312,7 +2289,6 @@ Partial Class FormRst3CozinhaCores
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
         Me.TableLayoutPanel6.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel6.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel6)
         '
         'Button40
         '
@@ -2444,7 +2420,6 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox7.Name = "GroupBox7"
         Me.GroupBox7.Text = "7"
         Me.GroupBox7.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox7)
         '
         'TextBoxSSCC
         '
@@ -2534,14 +2509,12 @@ Partial Class FormRst3CozinhaCores
         Me.PanelRstEtiqueta.Name = "PanelRstEtiqueta"
         Me.PanelRstEtiqueta.Size = New System.Drawing.Size(420, 260)
         Me.PanelRstEtiqueta.AutoScroll = True
-        PainelEcra.Controls.Add(Me.PanelRstEtiqueta)
         '
         'GroupBox8
         '
         Me.GroupBox8.Name = "GroupBox8"
         Me.GroupBox8.Text = "8"
         Me.GroupBox8.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox8)
         '
         'LabelRstArmazem
         '
@@ -2555,7 +2528,6 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox9.Name = "GroupBox9"
         Me.GroupBox9.Text = "9"
         Me.GroupBox9.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox9)
         '
         'Label33
         '
@@ -2646,7 +2618,6 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox10.Name = "GroupBox10"
         Me.GroupBox10.Text = "10"
         Me.GroupBox10.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox10)
         '
         'LabelRstSSCCOld
         '
@@ -2674,7 +2645,6 @@ Partial Class FormRst3CozinhaCores
         Me.GroupBox11.Name = "GroupBox11"
         Me.GroupBox11.Text = "11"
         Me.GroupBox11.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox11)
         '
         'LabelRstEliminado
         '
@@ -2721,14 +2691,15 @@ Partial Class FormRst3CozinhaCores
         'PainelEcra
         '
         PainelEcra.AutoScroll = True
-        PainelEcra.Dock = System.Windows.Forms.DockStyle.Fill
+        PainelEcra.Dock = System.Windows.Forms.DockStyle.Bottom
+        PainelEcra.Height = 360
         PainelEcra.Name = "PainelEcra"
         '
         'FormRst3CozinhaCores
         '
         Me.ClientSize = New System.Drawing.Size(1280, 800)
+        Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(PainelEcra)
-        PainelEcra.BringToFront()
         Me.Name = "FormRst3CozinhaCores"
         Me.Text = "Cozinha Cores"
         Me.ResumeLayout(False)

@@ -37,6 +37,8 @@ Public Class FormRst3DesenhoVersoes
     End Sub
 
     Private Sub DataGridViewDesenhos_SelectionChanged(sender As Object, e As EventArgs) Handles DataGridViewDesenhos.SelectionChanged
+        ' Closing the screen clears the selection while the grids are being disposed.
+        If Disposing OrElse IsDisposed Then Exit Sub
         CarregaVersoes()
     End Sub
 
@@ -45,11 +47,12 @@ Public Class FormRst3DesenhoVersoes
         Dim desenho As DataGridViewRow = DataGridViewDesenhos.CurrentRow
         If desenho Is Nothing Then
             LabelDesenho.Text = ""
-            PictureBoxDesenho.ImageLocation = Nothing
+            PictureBoxDesenho.Image = Nothing
             Exit Sub
         End If
         LabelDesenho.Text = desenho.Cells("CodDesenho").Value & " - " & desenho.Cells("Descricao").Value
-        PictureBoxDesenho.ImageLocation = Class_RstGlobais.getImageLocation(desenho.Cells("CodDesenho").Value)
+        Dim imagem As String = Class_RstGlobais.getImageLocation(desenho.Cells("CodDesenho").Value)
+        PictureBoxDesenho.Image = If(IO.File.Exists(imagem), Class_RstGlobais.getImageFromFile(imagem), Nothing)
         For Each r As DataRow In Tabela("SELECT IntIdVersao, ChrTipo, IntNumVersao, StrDescritivoVersao, StrObsVersao, BitVersaoAprovada, BitVersaoEncomendada, BitVersaoFinalizada " &
                                         "FROM View_ListaVersoesDesenho WHERE IntIdDesenho = @Id ORDER BY IntNumVersao", "@Id", CInt(desenho.Cells("IdDesenho").Value)).Rows
             DataGridViewVersoes.Rows.Add(r("IntIdVersao"), r("ChrTipo").ToString & r("IntNumVersao").ToString, r("StrDescritivoVersao").ToString, r("StrObsVersao").ToString,
@@ -85,7 +88,7 @@ Public Class FormRst3DesenhoVersoes
     Private Sub PictureBoxDesenho_DoubleClick(sender As Object, e As EventArgs) Handles PictureBoxDesenho.DoubleClick
         If PictureBoxDesenho.Image Is Nothing Then Exit Sub
         Dim frm As New FormRst3VisualizaDesenho
-        frm.PictureBox1.ImageLocation = PictureBoxDesenho.ImageLocation
+        frm.PictureBox1.Image = PictureBoxDesenho.Image
         frm.ShowDialog()
         frm.Dispose()
     End Sub

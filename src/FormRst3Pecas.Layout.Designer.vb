@@ -177,6 +177,7 @@ Partial Class FormRst3Pecas
         '
         Me.DataGridViewTamanhos.Name = "DataGridViewTamanhos"
         Me.DataGridViewTamanhos.Size = New System.Drawing.Size(640, 260)
+        Me.DataGridViewTamanhos.AllowUserToAddRows = False
         PainelEcra.Controls.Add(Me.DataGridViewTamanhos)
         '
         'Button11

@@ -90,7 +90,7 @@ Partial Class FormRst3Planeamento
         Me.tsbAssociarProd = New ToolStripButton()
         Me.chkUltimaProducao = New CheckBox()
         Me.Label6 = New Label()
-        Me.cbEncomendas = New ComboBox()
+        Me.cbEncomendas = New DevExpress.XtraEditors.ComboBox()
         Me.SuspendLayout()
         '
         'SimpleButton1

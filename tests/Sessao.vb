@@ -10,6 +10,7 @@ Public Class Sessao
     Public Shared Sub Inicia(Optional login As String = "admin", Optional password As String = "admin")
         If Not lido Then
             Class_RstGlobais.LerRegistry()
+            Program.AbreERP()
             lido = True
         End If
         Assert.Equal("", FormRst1Login.Autentica(login, password))

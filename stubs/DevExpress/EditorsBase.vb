@@ -42,6 +42,8 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Sub New(ByVal item As RepositoryItem)
+            ' The editors draw their own background, so a transparent appearance is allowed.
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             _item = If(item, CreateRepositoryItem())
             If item Is Nothing Then _item.OwnerEdit = Me
             AddHandler _item.PropertiesChanged, Sub(s, e) If Not IsDisposed Then OnPropertiesChanged()

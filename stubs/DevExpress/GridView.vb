@@ -421,6 +421,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend View As GridView
         Friend Syncing As Integer
 
+        ' Mono can report leaving a cell of column -1 while it moves the current cell off rows
+        ' being cleared; there is no such cell to leave.
+        Protected Overrides Sub OnCellLeave(ByVal e As DataGridViewCellEventArgs)
+            If e.ColumnIndex >= 0 Then MyBase.OnCellLeave(e)
+        End Sub
+
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             If Syncing = 0 AndAlso View IsNot Nothing AndAlso rowIndex <> CurrentCellAddress.Y AndAlso CurrentCellAddress.Y >= 0 Then
                 If Not View.CanLeaveRow(CurrentCellAddress.Y) Then Return False

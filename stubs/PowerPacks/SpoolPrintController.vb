@@ -1,9 +1,9 @@
-' Stands in for the label printer: the printer named LabelSpool (put that name in the label printer setting).
+' Stands in for the label printer: the printer named BeTrace-Etiquetas (the label printer setting's value).
 ' Each page printed to it is saved as a PNG file in the folder named by the environment variable
 ' LABEL_SPOOL_DIR (by default a LabelSpool folder in the temporary folder), one file per page, named by the
 ' time it was printed, a running number, the document name and the page number.
 ' Mono accepts as PrinterSettings.PrinterName only the name of a printer that CUPS knows, so the machine needs
-' a CUPS queue named LabelSpool (a raw queue: nothing is ever sent to it, the pages stop here).
+' a CUPS queue of that name (a raw queue: nothing is ever sent to it, the pages stop here).
 Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.IO
@@ -11,7 +11,7 @@ Imports System.IO
 Friend Class SpoolPrintController
     Inherits PrintController
 
-    Public Const PrinterName As String = "LabelSpool"
+    Public Const PrinterName As String = "BeTrace-Etiquetas"
 
     Private _page As Bitmap
     Private _graphics As Graphics

@@ -290,6 +290,7 @@ Public Class DbSession
                 End If
         End Select
         Console.Error.WriteLine($"error {e.Number}: {e.Message} | {sql}")
+        e.Logged = True
         Return e
     End Function
 End Class

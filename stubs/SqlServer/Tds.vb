@@ -208,10 +208,15 @@ Public Class TdsSession
             _db.RunBatch(sql, Nothing, Sub(o) WriteOutcome(w, o, False))
             Done(w, &HFD, 0, 0, 0)
         Catch ex As SqlServerError
+            LogError(ex, sql)
             ErrorToken(w, ex)
             Done(w, &HFD, 2, 0, 0)
         End Try
         Send(w)
+    End Sub
+
+    Private Shared Sub LogError(ex As SqlServerError, sql As String)
+        If Not ex.Logged Then Console.Error.WriteLine($"error {ex.Number}: {ex.Message} | {sql}")
     End Sub
 
     Private Sub Rpc(m As Byte())
@@ -243,6 +248,7 @@ Public Class TdsSession
                 w.B(&H79) : w.I32(ret)
                 Done(w, &HFE, If(r.AtEnd, 0, 1), 0, 0)
             Catch ex As SqlServerError
+                LogError(ex, If(vals.Count > 0 AndAlso name = "sp_executesql", CStr(vals(0)), name))
                 ErrorToken(w, ex)
                 w.B(&H79) : w.I32(-6)
                 Done(w, &HFE, 2 Or If(r.AtEnd, 0, 1), 0, 0)

@@ -1,5 +1,5 @@
 ' Stand-in for SQL Server: rewrites one T-SQL statement (as tokens) into SQLite's dialect:
-' brackets, dbo. and three-part names, TOP, GETDATE(), string +, 'True'/'False' for bits,
+' brackets, dbo. and three-part names, INFORMATION_SCHEMA.TABLES/VIEWS, TOP, GETDATE(), string +, 'True'/'False' for bits,
 ' INSERT/DELETE without INTO/FROM, CAST/CONVERT, ISNULL, LEFT/RIGHT, DATEADD/DATEDIFF parts.
 Imports System.Text
 
@@ -37,6 +37,7 @@ Public Class Translator
         Dim r As New Translation
         r.Kind = If(t.Count > 0, t(0).Upper, "")
         NormalizeNames(t)
+        InformationSchema(t)
         CheckTables(t)
         r.Items = SelectItems(t, 0)
         MarkConcat(t)
@@ -164,6 +165,22 @@ Public Class Translator
             End If
             i += 1
         End While
+    End Sub
+
+    ''' <summary>INFORMATION_SCHEMA.TABLES and .VIEWS, read from the catalog's own schema.</summary>
+    Private Sub InformationSchema(t As List(Of Token))
+        For i = t.Count - 3 To 0 Step -1
+            If Not (t(i).IsName AndAlso t(i).Text.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase) AndAlso t(i + 1).IsOp(".")) Then Continue For
+            Dim view = t(i + 2).Text.ToUpperInvariant()
+            If view <> "VIEWS" AndAlso view <> "TABLES" Then Continue For
+            Dim cat = _s.CatalogName.Replace("'", "''")
+            Dim sql = $"(SELECT '{cat}' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE CI_AS AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE " &
+                $"FROM main.sqlite_master WHERE type IN ({If(view = "VIEWS", "'view'", "'table','view'")}) AND name NOT LIKE 'sqlite%' AND name NOT LIKE '\_\_tsql%' ESCAPE '\' " &
+                "UNION SELECT '" & cat & "', 'dbo', name, 'VIEW' FROM main.__tsql_views)"
+            Dim aliased = i + 3 < t.Count AndAlso (t(i + 3).IsWord("AS") OrElse (t(i + 3).IsName AndAlso Not t(i + 3).IsWord(ClauseEnd)))
+            t.RemoveRange(i, 3)
+            t.Insert(i, New Token(TokKind.Raw, sql & If(aliased, "", " AS " & view)))
+        Next
     End Sub
 
     Private Shared ReadOnly ClauseEnd As String() = {"WHERE", "GROUP", "ORDER", "HAVING", "UNION", "EXCEPT", "INTERSECT", "ON", "JOIN",

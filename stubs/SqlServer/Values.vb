@@ -84,6 +84,7 @@ Public Class SqlServerError
     Public ReadOnly Number As Integer
     Public ReadOnly Severity As Byte
     Public ReadOnly State As Byte
+    Public Logged As Boolean                   ' already written to the error log with its SQL
 
     Public Sub New(number As Integer, severity As Byte, message As String, Optional state As Byte = 1)
         MyBase.New(message)

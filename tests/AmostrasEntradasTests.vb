@@ -1,0 +1,302 @@
+Imports System.Reflection
+
+''' <summary>
+''' Receiving customer pieces (client, order, article, piece, size: an SSCC with its label) and
+''' creating a sample drawing whose version is then approved, through their screens as the main
+''' window opens them. Codes start with "AE".
+''' </summary>
+Public Class AmostrasEntradasTests
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
+    End Sub
+
+#Region "Screen helpers"
+
+    Private Const Membros As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+
+    ''' <summary>Opens the screen as a child of the main window, as its menu does.</summary>
+    Private Shared Function Abre(Of T As Form)(ecra As T) As T
+        Dim projeto = GetType(FormRst0Principal).Assembly.GetType("BeTrace.My.MyProject")
+        Dim forms = projeto.GetProperty("Forms", Membros).GetValue(Nothing)
+        Dim principal = CType(forms.GetType.GetProperty("FormRst0Principal", Membros).GetValue(forms), Form)
+        If Not principal.Visible Then Dialogos.Corre(Sub() principal.Show())
+        ecra.MdiParent = principal
+        ecra.Tag = "Teste"
+        Dialogos.Corre(Sub()
+                           ecra.Show()
+                           Application.DoEvents()
+                       End Sub)
+        Return ecra
+    End Function
+
+    ''' <summary>A control (or any field) of the screen, by its name.</summary>
+    Private Shared Function Campo(Of T)(ecra As Object, nome As String) As T
+        Dim tipo = ecra.GetType
+        Do While tipo IsNot Nothing
+            Dim p = tipo.GetProperty(nome, Membros Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return CType(p.GetValue(ecra), T)
+            Dim f = tipo.GetField(nome, Membros Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return CType(f.GetValue(ecra), T)
+            tipo = tipo.BaseType
+        Loop
+        Throw New MissingMemberException(ecra.GetType.Name, nome)
+    End Function
+
+    Private Shared Function Texto(ecra As Object, nome As String) As String
+        Return Campo(Of Control)(ecra, nome).Text
+    End Function
+
+    Private Shared Sub Escreve(ecra As Object, nome As String, valor As String)
+        Campo(Of Control)(ecra, nome).Text = valor
+    End Sub
+
+    ''' <summary>Runs one of the screen's handlers, answering the dialogs it opens; returns their texts.</summary>
+    Private Shared Function Chama(ecra As Object, metodo As String, sender As Object, Optional resposta As Func(Of Form, DialogResult) = Nothing) As List(Of String)
+        Dim m = ecra.GetType.GetMethod(metodo, Membros)
+        If m Is Nothing Then Throw New MissingMethodException(ecra.GetType.Name, metodo)
+        Return Dialogos.Corre(Sub()
+                                  Try
+                                      m.Invoke(ecra, {sender, EventArgs.Empty})
+                                  Catch ex As TargetInvocationException
+                                      Throw ex.InnerException
+                                  End Try
+                              End Sub, resposta)
+    End Function
+
+    ''' <summary>Clicks the button of the panel whose tag (or its text, for tags that are objects) is given, as its AddHandler does.</summary>
+    Private Shared Function Escolhe(ecra As Object, painel As String, chave As String, handler As String) As List(Of String)
+        Dim b = Campo(Of Control)(ecra, painel).Controls.OfType(Of Button).Single(Function(x) If(TypeOf x.Tag Is String, CStr(x.Tag), x.Text) = chave)
+        Return Chama(ecra, handler, b)
+    End Function
+
+    Private Shared Function Sql(bd As String, comando As String, ParamArray p() As Object) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(comando, bd)
+            For i = 0 To p.Length - 2 Step 2
+                da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
+            Next
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Shared Function Rst(comando As String, ParamArray p() As Object) As DataTable
+        Return Sql(Class_RstGlobais.conexao, comando, p)
+    End Function
+
+    Private Shared Function Erp(comando As String, ParamArray p() As Object) As DataTable
+        Return Sql(Class_RstGlobais.conexao.Replace(Class_RstGlobais.BdRst, Class_RstGlobais.BDados), comando, p)
+    End Function
+
+    Private Shared Function Linha(comando As String, ParamArray p() As Object) As DataRow
+        Dim dt = Rst(comando, p)
+        Assert.Equal(1, dt.Rows.Count)
+        Return dt.Rows(0)
+    End Function
+
+    Private Shared Function Etiquetas() As Integer
+        Return IO.Directory.GetFiles(Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")).Length
+    End Function
+
+#End Region
+
+#Region "Customer receipt"
+
+    ''' <summary>
+    ''' Client 92nn with one open order AEnn of article AEARTnn, whose piece AEPnn (type FR, colour AZ)
+    ''' comes in size M (sub-article AEPnnT02); the article's production type needs no weighing.
+    ''' </summary>
+    Private Shared Sub SeedEncomenda(n As Integer)
+        Dim art = "AEART" & n, peca = "AEP" & n
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (@c, @n, 0)", "@c", 9200 + n, "@n", "Cliente AE" & n)
+        Erp("INSERT INTO Tbl_Exercicios (strCodigo) SELECT @e WHERE NOT EXISTS (SELECT 1 FROM Tbl_Exercicios WHERE strCodigo = @e)", "@e", Class_RstGlobais.Exercicio)
+        Erp("INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, strNumRequisicao, bitAnulado) " &
+            "VALUES ('1', 'ENCCL', @e, @num, @str, @c, 'REQ', 0)", "@e", Class_RstGlobais.Exercicio, "@num", 9200 + n, "@str", "AE" & n, "@c", 9200 + n)
+        Erp("INSERT INTO Mov_Encomenda_Lin (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, intNumLinha, strCodArtigo, fltQuantidade, fltQuantidadeSatisfeita) " &
+            "VALUES ('1', 'ENCCL', @e, @num, 1, @a, 100, 0)", "@e", Class_RstGlobais.Exercicio, "@num", 9200 + n, "@a", art)
+        Rst("INSERT INTO T01_Artigos (StrCodigo, StrDescricao, StrCodCliente, strTipo, BitEliminado) VALUES (@a, @d, @c, 'AETP', 0)",
+            "@a", art, "@d", "Artigo AE" & n, "@c", CStr(9200 + n))
+        Rst("INSERT INTO T02_SubArtigos (StrCodArtigoPai, StrCodArtigoFilho, StrCodTipoPeca, StrCodCor) VALUES (@a, @p, 'FR', 'AZ')", "@a", art, "@p", peca)
+        Rst("INSERT INTO T99_0204_SubArtTam (StrCodArtigo, StrCodSubArtigo, StrCodTamanho, StrCodTpPeca, fltPesoReferencia, BitEliminado) VALUES (@a, @s, 'M', 'FR', 0.2, 0)",
+            "@a", art, "@s", peca & "T02")
+        Rst("INSERT INTO T19_TiposProducao (strCodigo, bitNecessitaPesagem) SELECT 'AETP', 0 WHERE NOT EXISTS (SELECT 1 FROM T19_TiposProducao WHERE strCodigo = 'AETP')")
+    End Sub
+
+    ''' <summary>Opens the receipt screen and picks client, order, article and piece of SeedEncomenda(n).</summary>
+    Private Shared Function AbreRececao(n As Integer) As Form2Entradas
+        Dim f = Abre(New Form2Entradas)
+        Assert.Empty(Escolhe(f, "FlowLayoutPanelClientes", CStr(9200 + n), "RespondeBotoesClientes"))
+        Assert.Equal("Cliente AE" & n, Texto(f, "ComboBoxNomeCliente"))
+        Assert.Empty(Escolhe(f, "FlowLayoutPanelEncomendas", "AE" & n, "RespondeBotoesEncomendas"))
+        Assert.Empty(Escolhe(f, "FlowLayoutPanelArtigos", "AEART" & n, "RespondeBotoesArtigos"))
+        Assert.Equal("Artigo AE" & n, Texto(f, "TextBoxNomeArtigo"))
+        Assert.Empty(Escolhe(f, "FlowLayoutPanelPecas", "FR" & vbCrLf & "AZ", "RespondeBotoesPecas"))
+        Assert.Equal("AEP" & n, Texto(f, "TextBoxCodPeca"))
+        Escreve(f, "TextBoxDocEntrada", "GR-AE" & n)
+        Escreve(f, "TextBoxCarro", "C" & n)
+        Escreve(f, "TextBoxLote", "LAE" & n)
+        Escreve(f, "TextBoxPartida", "PAE" & n)
+        Chama(f, "Button22_Click", Nothing)
+        Chama(f, "Button28_Click", Nothing)
+        Assert.Equal("50", Texto(f, "TextBoxQtd"))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub CustomerPiecesAreReceivedAsAnSsccWithItsLabel()
+        Sessao.Inicia()
+        SeedEncomenda(1)
+        Dim f = AbreRececao(1)
+        Assert.Empty(Escolhe(f, "FlowLayoutPanelTamanhos", "M", "RespondeBotoesTamanhos"))
+        Assert.Equal("M", Texto(f, "LabelTamanho"))
+        Dim antes = Etiquetas()
+
+        Assert.Empty(Chama(f, "Button12_Click", Nothing))
+        For i = 1 To 100
+            If Etiquetas() > antes Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+
+        Dim grelha = Campo(Of DataGridView)(f, "DataGridView2")
+        Dim sscc = CStr(grelha.Rows(0).Cells("SSCC").Value)
+        Dim r = Linha("SELECT strDocEntradaERP, strArtigoCodigo, StrPeça, StrTamanho, fltQuantidadeInicial, fltQtdActual, strIA_10_Lote, StrCarro, strPartidaCliente " &
+                      "FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)
+        Assert.Equal("AE1", r("strDocEntradaERP"))
+        Assert.Equal("AEART1", r("strArtigoCodigo"))
+        Assert.Equal("AEP1T02", r("StrPeça"))
+        Assert.Equal("M", r("StrTamanho"))
+        Assert.Equal(50.0, CDbl(r("fltQuantidadeInicial")))
+        Assert.Equal(50.0, CDbl(r("fltQtdActual")))
+        Assert.Equal("LAE1", r("strIA_10_Lote"))
+        Assert.Equal("C1", r("StrCarro"))
+        Assert.Equal("PAE1", r("strPartidaCliente"))
+        Dim doc = Linha("SELECT c.strCodCliente, c.strDocumento, l.strNumEncomenda FROM M05_EntradasCliente_Lin l JOIN M05_EntradasCliente_Cab c ON c.intId = l.intIdCab WHERE l.strSSCC = @s", "@s", sscc)
+        Assert.Equal("9201", doc("strCodCliente"))
+        Assert.Equal("GR-AE1", doc("strDocumento"))
+        Assert.Equal("AE1", doc("strNumEncomenda"))
+        Assert.Equal(antes + 1, Etiquetas())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptWithoutASizeIsRefused()
+        Sessao.Inicia()
+        SeedEncomenda(2)
+        Dim f = AbreRececao(2)
+        Dim textos = Chama(f, "Button12_Click", Nothing)
+        Assert.Contains(textos, Function(t) t.Contains("Preencha o Tamanho"))
+        Assert.Equal(0, Rst("SELECT * FROM M01_SSCC_Cab WHERE strIA_10_Lote = 'LAE2'").Rows.Count)
+        f.Close()
+    End Sub
+
+#End Region
+
+#Region "Sample drawings"
+
+    Private Shared Function Controlos(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Controlos(x)))
+    End Function
+
+    ''' <summary>Picks the file in an open-file dialog as a user would (types its name, presses Open); other dialogs get Yes.</summary>
+    Private Shared Function EscolheFicheiro(ficheiro As String) As Func(Of Form, DialogResult)
+        Return Function(d)
+                   Dim nome = Controlos(d).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If nome Is Nothing Then Return DialogResult.Yes
+                   nome.Text = ficheiro
+                   d.AcceptButton.PerformClick()
+                   Return DialogResult.OK
+               End Function
+    End Function
+
+    ''' <summary>Chooses the item of a combo the user has clicked into (its handlers act only then).</summary>
+    Private Shared Function Seleciona(ecra As Form, combo As String, item As String) As List(Of String)
+        Dim c = Campo(Of ComboBox)(ecra, combo)
+        ecra.Activate()
+        c.Focus()
+        For i = 1 To 20
+            Application.DoEvents()
+            If c.Focused Then Exit For
+            Threading.Thread.Sleep(20)
+        Next
+        Assert.True(c.Focused)
+        Return Dialogos.Corre(Sub() c.SelectedItem = item)
+    End Function
+
+    ''' <summary>Opens the drawing of client cliente in the evaluation screen and clicks its only version.</summary>
+    Private Shared Function AbreVersao(cliente As Integer, desenho As String) As FormRst3AvaliaAmostras
+        Dim f = Abre(New FormRst3AvaliaAmostras)
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", CStr(cliente)))
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", desenho))
+        Dim versao = Campo(Of Control)(f, "FlowLayoutPanelVersoes").Controls.OfType(Of Button).Single()
+        Assert.Empty(Chama(f, "RespondeBotoesVersoes", versao))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SampleDrawingIsCreatedAndItsVersionApproved()
+        Sessao.Inicia()
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9211, 'Cliente AE11', 0)")
+        Rst("INSERT INTO T039_TiposRegrasControloQualidade (strRegra) SELECT 'Regra AE' WHERE NOT EXISTS (SELECT 1 FROM T039_TiposRegrasControloQualidade)")
+        Dim imagem = IO.Path.Combine(IO.Path.GetTempPath(), "ae11.jpg")
+        Using b As New Bitmap(80, 60)
+            b.Save(imagem, Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim ano = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2)
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, BitEliminado, bitAmostra) VALUES ('9210', @c, 0, 1)", "@c", ano & ".9210.00001")
+        Dim codigo = ano & ".9211.00001"
+
+        Dim f = Abre(New FormRst2EntradaAmostras)
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9211"))
+        Assert.Equal(codigo, Texto(f, "TextBoxRstCodDesenho"))
+        Escreve(f, "TextBoxRstRefCli", "REFAE11")
+        Escreve(f, "TextBoxRstDescDesenho", "Flor AE")
+        Escreve(f, "TextBoxRstLocal", "Peito")
+        Escreve(f, "TextBoxRstRespCliente", "Ana")
+        Campo(Of ComboBox)(f, "ComboBoxRstIdade").SelectedIndex = 1
+        Dim textos = Chama(f, "Button2_Click", Nothing, EscolheFicheiro(imagem))
+        Assert.StartsWith("Guardar Imagem do Desenho", Assert.Single(textos))
+        Dim cab = Linha("SELECT IntIdDesenho, StrCodCliente, StrCodDesenhoCliente, StrDescricaoDesenho, bitAmostra FROM T030_DesenhosCab WHERE StrCodDesenho = @c", "@c", codigo)
+        Assert.Equal("9211", cab("StrCodCliente"))
+        Assert.Equal("REFAE11", cab("StrCodDesenhoCliente"))
+        Assert.Equal("FLOR AE REF. CLI.: REFAE11", cab("StrDescricaoDesenho"))
+        Assert.True(CBool(cab("bitAmostra")))
+        Assert.True(IO.File.Exists(Class_RstGlobais.getImageLocation(codigo)))
+        Assert.False(Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(codigo).IsNew)
+        f.Close()
+
+        Dim a = AbreVersao(9211, codigo)
+        Assert.Empty(Chama(a, "Button6_Click", Nothing))
+        Assert.Empty(Chama(a, "CrystalClearButton1_Click", Nothing))
+        Dim v = Linha("SELECT IntNumVersao, BitVersaoFinalizada, BitVersaoAprovada, StrUserAprovada FROM T031_DesenhosVersoes WHERE IntIdDesenho = @d", "@d", cab("IntIdDesenho"))
+        Assert.Equal(1, CInt(v("IntNumVersao")))
+        Assert.True(CBool(v("BitVersaoAprovada")))
+        Assert.Equal(Class_RstGlobais.GlobalUtilizador, v("StrUserAprovada"))
+        Assert.True(CBool(Linha("SELECT BitFechado FROM T030_DesenhosCab WHERE IntIdDesenho = @d", "@d", cab("IntIdDesenho"))(0)))
+        Assert.Equal(Color.GreenYellow, Campo(Of Control)(a, "FlowLayoutPanelVersoes").Controls.OfType(Of Button).Single().BackColor)
+        a.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ApprovalNeedsAChosenFinishedVersion()
+        Sessao.Inicia()
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9212.00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9212, 'Cliente AE12', 0)")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9212", codigo, "REFAE12", "Estrela AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Assert.Equal("", erro)
+        Dim f = Abre(New FormRst3AvaliaAmostras)
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9212"))
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
+        Assert.Contains("Selecione a Versão", Assert.Single(Chama(f, "CrystalClearButton1_Click", Nothing)))
+
+        Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelVersoes").Controls.OfType(Of Button).Single())
+        Assert.Contains("não está finalizada", Assert.Single(Chama(f, "CrystalClearButton1_Click", Nothing)))
+        Assert.True(IsDBNull(Linha("SELECT v.BitVersaoAprovada FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)(0)))
+        f.Close()
+    End Sub
+
+#End Region
+
+End Class

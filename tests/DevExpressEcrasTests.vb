@@ -1,0 +1,245 @@
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Views.Base
+Imports DevExpress.XtraGrid.Views.Tile
+
+''' <summary>
+''' The warehouse, stock and map screens built on the grid, tile and tree controls, opened as the
+''' main window opens them and used through their own controls.
+''' </summary>
+Public Class DevExpressEcrasTests
+
+    Private Shared Sub Sql(comando As String)
+        Using cn As New SqlConnection(Class_RstGlobais.conexao), cmd As New SqlCommand(comando, cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Valor(consulta As String) As Object
+        Using cn As New SqlConnection(Class_RstGlobais.conexao), cmd As New SqlCommand(consulta, cn)
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Abre(f As Form) As Form
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Controlo(f As Form, nome As String) As Object
+        Return f.Controls.Find(nome, True).Single()
+    End Function
+
+    Private Shared Function Vista(f As Form, grelha As String) As ColumnView
+        Return CType(CType(Controlo(f, grelha), GridControl).MainView, ColumnView)
+    End Function
+
+    ''' <summary>Lets the screen's background loads finish and their results reach the controls.</summary>
+    Private Shared Sub Espera(condicao As Func(Of Boolean))
+        Dim limite = Now.AddSeconds(20)
+        While Not condicao() AndAlso Now < limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.True(condicao(), "the screen did not finish loading")
+    End Sub
+
+    ''' <summary>A left click on the tile of a row, where the tiles are laid out.</summary>
+    Private Shared Sub ClicaTile(v As TileView, linha As Integer)
+        Dim o = v.OptionsTiles, painel = v.ViewControl
+        Dim porLinha = If(o.ColumnCount > 0, o.ColumnCount, Math.Max(1, (painel.ClientSize.Width - o.Padding.Horizontal + o.IndentBetweenItems) \ (o.ItemSize.Width + o.IndentBetweenItems)))
+        Dim col = linha Mod porLinha, lin = linha \ porLinha
+        If o.Orientation = Orientation.Horizontal AndAlso o.RowCount > 0 Then col = linha \ o.RowCount : lin = linha Mod o.RowCount
+        Clica(painel, New Point(o.Padding.Left + col * (o.ItemSize.Width + o.IndentBetweenItems) + 5, o.Padding.Top + lin * (o.ItemSize.Height + o.IndentBetweenItems) + 5))
+    End Sub
+
+    ''' <summary>A left click on the first cell of a row of a grid.</summary>
+    Private Shared Sub ClicaLinha(v As ColumnView, linha As Integer)
+        Dim grelha = v.ViewControl.Controls.OfType(Of DataGridView).Single()
+        Dim r = grelha.GetCellDisplayRectangle(0, linha, False)
+        Clica(grelha, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
+    End Sub
+
+    Private Shared Sub Clica(c As Control, p As Point)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0)
+        For Each nome In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Coluna(v As ColumnView, campo As String) As List(Of String)
+        Return Enumerable.Range(0, v.DataRowCount).Select(Function(h) CStr(v.GetRowCellValue(h, campo))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub StockQueryShowsWarehouseTilesAndATileClickListsItsLocationsAndSSCCs()
+        Sessao.Inicia()
+        Sql("INSERT INTO Mov_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, strLocalizacao, fltQtdActual, bitEliminado) VALUES " &
+            "('DES0001', 'DES-A1', 'DEA1', 'DEA1L1', 5, 0), ('DES0002', 'DES-A1', 'DEA1', 'DEA1L2', 3, 0), " &
+            "('DES0003', 'DES-A1', 'DEA2', 'DEA2L1', 7, 0), ('DES0004', 'DES-A1', 'DEA1', 'DEA1L1', 4, 1)")
+        Dim f = Abre(New FormConsultaStock)
+        Try
+            Dim glue = Controlo(f, "glueArtigos")
+            glue.Focus()
+            glue.EditValue = "DES-A1"
+            glue.PerformClick(glue.Properties.Buttons(2))
+
+            Dim armazens = CType(Vista(f, "gcArmazens"), TileView)
+            Assert.Equal({"DEA1", "DEA2"}, Coluna(armazens, "Código"))
+            Assert.Equal(8.0, CDbl(armazens.GetRowCellValue(0, "StockTotal")))
+
+            ClicaTile(armazens, 0)
+            Dim localizacoes = CType(Vista(f, "gcLocalizacoes"), TileView)
+            Assert.Equal({"DEA1L1", "DEA1L2"}, Coluna(localizacoes, "Código").OrderBy(Function(x) x))
+
+            ClicaTile(localizacoes, localizacoes.LocateByValue("Código", "DEA1L1"))
+            Assert.Equal({"DES0001"}, Coluna(Vista(f, "gcSSCC"), "SSCC"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InkControlShowsTheMachinesAndAMachineTileClickListsItsOpenInks()
+        Sessao.Inicia()
+        Sql("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao) VALUES ('DET1', 'Máquina DET')")
+        Sql("INSERT INTO M04_MovimentosMaquina (StrCodMaquina, StrCodDesenho, BitConcluida, DtmInicio) VALUES ('DET1', 'DED1', NULL, GETDATE())")
+        Dim mov = Valor("SELECT MAX(IntId) FROM M04_MovimentosMaquina WHERE StrCodMaquina = 'DET1'")
+        Sql("INSERT INTO M01_PLN_OrdensFabrico_Cab (intNumero, strNumero, strCodDesenho, intIdMovimentoProd) VALUES (9101, 'DEOF1', 'DED1', " & mov & ")")
+        Sql("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoDescricao) VALUES ('DETS1', 'Tinta azul DET'), ('DETS2', 'Tinta gasta DET')")
+        Sql("INSERT INTO M03_TintasProducao (strSSCC, strMaquina, intIdMovimentoMaq, fltQtdEntrada, fltQtdAtual, bitConcluido, dtmDataRegisto) VALUES " &
+            "('DETS1', 'Maq DET1', " & mov & ", 2.5, NULL, NULL, GETDATE()), ('DETS2', 'Maq DET1', " & mov & ", 1, NULL, 1, GETDATE())")
+        Dim f = Abre(New FormControloTintasProd)
+        Try
+            Dim maquinas = CType(Vista(f, "gcMaquinas"), TileView)
+            Dim linha = maquinas.LocateByValue("Maquina", "DET1")
+            Assert.Equal("9101", CStr(maquinas.GetRowCellValue(linha, "Ordem")).Trim)
+            Assert.False(CType(Controlo(f, "gpSSCCEmMaquina"), Control).Enabled)
+
+            ClicaTile(maquinas, linha)
+            Assert.True(CType(Controlo(f, "gpSSCCEmMaquina"), Control).Enabled)
+            Dim tintas = Vista(f, "gcSSCCEmMaquina")
+            Assert.Equal({"DETS1"}, Coluna(tintas, "SSCC"))
+            Assert.Equal("Tinta azul DET", tintas.GetRowCellValue(0, "Camada"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WarehouseScreenAddsSavesAndDeletesAWarehouseThroughItsButtons()
+        Sessao.Inicia()
+        Sql("INSERT INTO Tbl_Armazens (StrCodigo, StrDescricao, strCodigoERP, bitEliminado) VALUES ('DEW0', 'Armazém DEW0', 'A1', 0)")
+        Dim f = Abre(New FormArmazens)
+        Try
+            Dim grelha = Vista(f, "GridControl1")
+            Dim clica = Sub(botao As String) CType(Controlo(f, botao), Button).PerformClick()
+            clica("sbNovaLinha")
+            Controlo(f, "txtCodigo").Text = "DEW1"
+            Controlo(f, "txtDescricao").Text = "Armazém DEW"
+            Controlo(f, "glueCodigoERP").EditValue = "A1"
+            Assert.Empty(Dialogos.Corre(Sub() clica("sbGravar")))
+
+            Dim linha = grelha.LocateByValue("col_codigo", "DEW1")
+            Assert.Equal("A1", grelha.GetRowCellValue(linha, "col_codigo_ERP"))
+            ClicaLinha(grelha, linha)
+            Assert.Equal("Armazém DEW", Controlo(f, "txtDescricao").Text)
+            Assert.NotEqual("0", Controlo(f, "txtId").Text)
+
+            Dim textos = Dialogos.Corre(Sub() clica("sbEliminar"), Function(d) DialogResult.Yes)
+            Assert.Contains("DEW1", Assert.Single(textos))
+            Assert.DoesNotContain("DEW1", Coluna(grelha, "col_codigo"))
+            Assert.True(CBool(Valor("SELECT bitEliminado FROM Tbl_Armazens WHERE StrCodigo = 'DEW1'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WarehouseScreenRefusesToSaveWithoutAnErpWarehouse()
+        Sessao.Inicia()
+        Dim f = Abre(New FormArmazens)
+        Try
+            CType(Controlo(f, "sbNovaLinha"), Button).PerformClick()
+            Controlo(f, "txtCodigo").Text = "DEW9"
+            Controlo(f, "txtDescricao").Text = "Sem ERP"
+            Dim textos = Dialogos.Corre(Sub() CType(Controlo(f, "sbGravar"), Button).PerformClick())
+            Assert.Contains("Código ERP não válido.", Assert.Single(textos))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Tbl_Armazens WHERE StrCodigo = 'DEW9'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>Seeds a map of the family DEM over the SSCC view, open to the admin's profile.</summary>
+    Private Shared Sub SemeiaMapa()
+        Sql("INSERT INTO Mov_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, strLocalizacao, fltQtdActual, bitEliminado) VALUES ('DEM0001', 'DEM-A1', 'DEMA', 'DEMAL1', 2, 0)")
+        If Valor("SELECT COUNT(*) FROM Tbl_Mapas WHERE strFamilia = 'DEM Família'") = 0 Then
+            Sql("INSERT INTO Tbl_Mapas (strFamilia, strNome, strView, bitEliminado) VALUES ('DEM Família', 'DEM Stock', 'USR_RST3_VIEW_SSCCs', 0)")
+            Sql("INSERT INTO Tbl_Mapas_Perfis (intIdMapa, intIdPerfil) SELECT intId, " & Class_RstGlobais.GlobalIdPerfil & " FROM Tbl_Mapas WHERE strFamilia = 'DEM Família'")
+        End If
+    End Sub
+
+    ''' <summary>Opens the maps screen, picks the seeded map in the tree and runs it.</summary>
+    Private Shared Function AbreMapa() As Form
+        SemeiaMapa()
+        Dim f = Abre(New FormMapas)
+        Dim arvore = CType(Controlo(f, "tlMapas"), DevExpress.XtraTreeList.TreeList)
+        Espera(Function() arvore.FindNodeByFieldValue("col_mapa", "DEM Stock") IsNot Nothing)
+        Dim familia = arvore.FindNodeByFieldValue("col_mapa", "DEM Família")
+        Assert.Equal(0, familia.Level)
+        arvore.FocusedNode = familia.Nodes.Single()
+        CType(Controlo(f, "btnAplicarFiltros"), Button).PerformClick()
+        Dim mapa = Vista(f, "gcMapa")
+        Espera(Function() mapa.DataRowCount > 0)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub MapsScreenShowsTheProfileMapsAsATreeAndAMapRowsInTheGrid()
+        Sessao.Inicia()
+        Dim f = AbreMapa()
+        Try
+            Dim mapa = Vista(f, "gcMapa")
+            Assert.Contains("DEM0001", Coluna(mapa, "strIA_00_SSCC"))
+            Assert.Equal("DEM Família > DEM Stock", CType(Controlo(f, "gbCaminhoMapa"), Control).Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MapExportWritesTheShownRowsToTheWorkbookTheScreenNames()
+        Sessao.Inicia()
+        Dim pasta = IO.Path.Combine(IO.Path.GetTempPath(), "dem-" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(pasta)
+        Dim f = AbreMapa()
+        Try
+            ' The save dialog keeps the name the screen gives; only the folder is chosen.
+            Dialogos.Corre(Sub() CType(Controlo(f, "btnExportar"), Button).PerformClick(),
+                           Function(d)
+                               Dim nome = AllControls(d).OfType(Of ComboBox).First(Function(c) c.Text.StartsWith("Mapa - "))
+                               nome.Text = IO.Path.Combine(pasta, nome.Text)
+                               AllControls(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                               Return DialogResult.OK
+                           End Function)
+            Dim ficheiro = Assert.Single(IO.Directory.GetFiles(pasta, "Mapa - *.xlsx"))
+            Using livro As New ClosedXML.Excel.XLWorkbook(ficheiro)
+                Dim folha = livro.Worksheet(1)
+                Assert.Equal("strIA_00_SSCC", folha.Cell(1, 1).GetString())
+                Assert.Contains("DEM0001", folha.Column(1).CellsUsed().Select(Function(c) c.GetString()))
+            End Using
+        Finally
+            f.Close()
+            IO.Directory.Delete(pasta, True)
+        End Try
+    End Sub
+
+    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+End Class

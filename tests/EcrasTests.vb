@@ -1,0 +1,509 @@
+Imports System.Reflection
+
+''' <summary>
+''' The touch screens whose layouts and missing handlers were written anew (goods in, ink kitchen, stock
+''' maintenance, planning, picking, samples) and the keypads and pickers they open, run as the main window
+''' opens them. Codes start with "EC" (numeric codes with 93).
+''' </summary>
+Public Class EcrasTests
+
+#Region "Screen helpers"
+
+    ''' <summary>The screens are written for the shop floor's Portuguese settings (dates as dd-MM-yyyy, decimal comma).</summary>
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
+    End Sub
+
+    Private Const Membros As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+
+    ''' <summary>Opens the screen as a child of the main window, as its menu does.</summary>
+    Private Shared Function Abre(Of T As Form)(ecra As T) As T
+        If Not Principal.Visible Then Principal.Show()
+        ecra.MdiParent = Principal()
+        ecra.Tag = "Teste"
+        ecra.Show()
+        Application.DoEvents()
+        Return ecra
+    End Function
+
+    ''' <summary>The main window: the program's default instance of FormRst0Principal, which the screens also use.</summary>
+    Private Shared Function Principal() As FormRst0Principal
+        Dim forms = GetType(FormRst0Principal).Assembly.GetType("BeTrace.My.MyProject").GetProperty("Forms", Membros).GetValue(Nothing)
+        Return CType(forms.GetType.GetProperty("FormRst0Principal", Membros).GetValue(forms), FormRst0Principal)
+    End Function
+
+    ''' <summary>A control (or any field) of the screen, by its name.</summary>
+    Private Shared Function Campo(Of T)(ecra As Object, nome As String) As T
+        Dim tipo = ecra.GetType
+        Do While tipo IsNot Nothing
+            Dim p = tipo.GetProperty(nome, Membros Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return CType(p.GetValue(ecra), T)
+            Dim f = tipo.GetField(nome, Membros Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return CType(f.GetValue(ecra), T)
+            tipo = tipo.BaseType
+        Loop
+        Throw New MissingMemberException(ecra.GetType.Name, nome)
+    End Function
+
+    Private Shared Function Ctl(ecra As Object, nome As String) As Control
+        Return Campo(Of Control)(ecra, nome)
+    End Function
+
+    ''' <summary>Calls one of the screen's methods (a handler: sender and the event's args).</summary>
+    Private Shared Function Chama(ecra As Object, metodo As String, ParamArray args() As Object) As Object
+        Dim m = ecra.GetType.GetMethod(metodo, Membros)
+        If m Is Nothing Then Throw New MissingMethodException(ecra.GetType.Name, metodo)
+        Try
+            Return m.Invoke(ecra, args)
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            Return Nothing
+        End Try
+    End Function
+
+    Private Shared Function Clica(ecra As Object, metodo As String, Optional resposta As Func(Of Form, DialogResult) = Nothing) As List(Of String)
+        Return Dialogos.Corre(Sub() Chama(ecra, metodo, Nothing, EventArgs.Empty), resposta)
+    End Function
+
+    Private Shared Function Enter(ecra As Object, metodo As String, Optional resposta As Func(Of Form, DialogResult) = Nothing) As List(Of String)
+        Return Dialogos.Corre(Sub() Chama(ecra, metodo, Nothing, New KeyEventArgs(Keys.Enter)), resposta)
+    End Function
+
+    ''' <summary>The run-time button (or picture) of a panel whose Tag is the given value.</summary>
+    Private Shared Function Botao(painel As Control, tag As Object) As Control
+        Return painel.Controls.Cast(Of Control).FirstOrDefault(Function(c) CStr(c.Tag) = CStr(tag))
+    End Function
+
+    Private Shared ReadOnly Property Erp As String
+        Get
+            Dim csb As New SqlConnectionStringBuilder(Class_RstGlobais.conexao)
+            csb.InitialCatalog = Class_RstGlobais.BDados
+            Return csb.ConnectionString
+        End Get
+    End Property
+
+    Private Shared Function Sql(bd As String, texto As String, ParamArray p() As Object) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(texto, bd)
+            For i = 0 To p.Length - 2 Step 2
+                da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), If(p(i + 1), DBNull.Value))
+            Next
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Shared Function Rst(texto As String, ParamArray p() As Object) As DataTable
+        Return Sql(Class_RstGlobais.conexao, texto, p)
+    End Function
+
+    ''' <summary>Logs in to the ERP as the program's start does.</summary>
+    Private Shared Sub LigaErp()
+        Class_RstGlobais.ERPLigado = Class_RstGlobais.myEtiApp.Login(Class_RstGlobais.GlobalUtilizadoreticadata, Class_RstGlobais.GlobalPassEticadata,
+            Class_RstGlobais.BDados, Class_RstGlobais.Exercicio, Class_RstGlobais.secçao, Class_RstGlobais.Sistema, Class_RstGlobais.ErpURL,
+            "Data Source=" & Class_RstGlobais.Server & ";User ID=" & Class_RstGlobais.usersql & ";Password=" & Class_RstGlobais.Pass)
+    End Sub
+
+    Private Shared Sub Cliente(codigo As Integer, nome As String)
+        Sql(Erp, "INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (@c, @n, 0)", "@c", codigo, "@n", nome)
+    End Sub
+
+#End Region
+
+#Region "Screens open and start their first job"
+
+    <Fact>
+    Public Sub GoodsInListsTheClients()
+        Sessao.Inicia()
+        Cliente(93101, "EC Cliente Entradas")
+        Dim f = Abre(New Form2Entradas)
+        Try
+            Assert.NotNull(Botao(Ctl(f, "FlowLayoutPanelClientes"), "93101"))
+            Assert.Contains("93101", Campo(Of ComboBox)(f, "ComboBoxCodCliente").Items.Cast(Of Object).Select(Function(x) CStr(x)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InkKitchenListsClientsAndTheirDrawings()
+        Sessao.Inicia()
+        Cliente(93102, "EC Cliente Cozinha")
+        Dim desenho As String = Class_RstGlobais.ScrCharEmp & (Now.Year Mod 100).ToString("00") & "93102"
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado) VALUES ('93102', @d, 'EC desenho', 1, 1, 0)", "@d", desenho)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Dim b = Botao(Ctl(f, "FlowLayoutPanelClientes"), "93102")
+            Assert.NotNull(b)
+            Assert.Empty(Dialogos.Corre(Sub() CType(b, Button).PerformClick()))
+            Assert.Equal("EC Cliente Cozinha", Ctl(f, "LabelNomeCliente").Text)
+            Assert.NotNull(Botao(Ctl(f, "FlowLayoutPanelAmostras"), desenho))
+            Assert.NotNull(Botao(Ctl(f, "FlowLayoutPanelDesenhosAprv"), desenho))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SupplierGoodsInFindsTheSuppliersOpenOrder()
+        Sessao.Inicia()
+        LigaErp()
+        Sql(Erp, "INSERT INTO Tbl_Fornecedores (intCodigo, strNome) VALUES (93103, 'EC Fornecedor')")
+        Sql(Erp, "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, dtmDataRequisicao, dtmDataVencimento, bitAnulado) " &
+                 "VALUES (@s, 'ENCFO', @e, 93103, 'ENCFO 93103', 93103, @d, @d, 0)", "@s", Class_RstGlobais.secçao, "@e", Class_RstGlobais.Exercicio, "@d", Today)
+        Dim f = Abre(New FormRst2EntradaForn)
+        Try
+            Ctl(f, "TextBoxRstFornecedor").Text = "93103"
+            Assert.Empty(Enter(f, "TextBoxRstFornecedor_KeyDown"))
+            Assert.NotNull(Botao(Ctl(f, "FlowLayoutPanelEncomendas"), 93103))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StockMaintenanceLoadsAnSscc()
+        Sessao.Inicia()
+        Const sscc As String = "356012345679310401"
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, fltQtdActual, strIA_10_Lote, strCodArmazem, bitEliminado) " &
+            "VALUES (@s, 'EC-ART', 'EC artigo', 12, 'ECL1', 'A1', 0)", "@s", sscc)
+        Dim f As FormManutencaoStock = Nothing
+        Try
+            Assert.Empty(Dialogos.Corre(Sub() f = Abre(New FormManutencaoStock(sscc))))
+            Assert.Equal("EC-ART", Ctl(f, "LabelRstCodArtigo").Text)
+            Assert.Equal("ECL1", Ctl(f, "LabelRstLote").Text)
+            Assert.Equal("12", Ctl(f, "LabelRstQtd").Text)
+        Finally
+            f?.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PlanningShowsAMachinesPlan()
+        Sessao.Inicia()
+        Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, IntQtdCamadas, intTipoMaquina, BitManutencao) VALUES ('Q1', 'EC Maquina Q1', 6, 1, 0)")
+        Rst("INSERT INTO M01_PLN_OrdensFabrico_Cab (strAno, chrEmp, strDoc, intNumero, strNumero, strHash, strCodDesenho, strRefCliente, fltQtdPrevista, fltPecasHora, bitEliminado, bitConcluido, bitIniciado) " &
+            "VALUES ('2026', 'E', 'PL', 93105, 'EC-PL-93105', 'ec93105', 'E2693105', 'REF', 100, 50, NULL, NULL, 0)")
+        Rst("INSERT INTO M01_PLN_OrdensFabrico_Lin (strAno, chrEmp, strDoc, intNumero, strCodMaquina, intOrdem, dtmInicio, dtmFim) VALUES ('2026', 'E', 'PL', 93105, 'Q1', 1, @i, @f)",
+            "@i", Now, "@f", Now.AddHours(2))
+        Dim f = Abre(New FormRst3Planeamento)
+        Try
+            Dim b = Botao(Ctl(f, "flpMaquinas"), "EC Maquina Q1")
+            Assert.NotNull(b)
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesMaquina", b, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))))
+            Assert.Equal("EC Maquina Q1", Ctl(f, "lblMaquina").Text)
+            Assert.NotNull(Botao(Ctl(f, "flpOrdens"), "EC-PL-93105"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Keypads and pickers"
+
+    ''' <summary>Presses the buttons of a dialog whose captions (or names) are given, in turn.</summary>
+    Private Shared Sub Prime(dialogo As Control, ParamArray teclas() As String)
+        Dim botoes As New List(Of Button)
+        Dim junta As Action(Of Control) = Nothing
+        junta = Sub(c)
+                    If TypeOf c Is Button Then botoes.Add(CType(c, Button))
+                    For Each filho As Control In c.Controls
+                        junta(filho)
+                    Next
+                End Sub
+        junta(dialogo)
+        For Each t In teclas
+            botoes.First(Function(b) b.Text = t OrElse b.Name = t).PerformClick()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TouchKeyboardTypesIntoTheFieldAndCancelLeavesIt()
+        Sessao.Inicia()
+        Dim f = Abre(New FormRst2EntradaForn)
+        Dim lote = Ctl(f, "TextBoxRstLoteForn")
+        Class_RstGlobais.Teclado = True
+        Try
+            Dialogos.Corre(Sub() Chama(f, "TextBoxRstTeclado_MouseClick", lote, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)),
+                           Function(d)
+                               Prime(d, "E", "C", "1", "ButtonOK")
+                               Return DialogResult.OK
+                           End Function)
+            Assert.Equal("EC1", lote.Text)
+            Dialogos.Corre(Sub() Chama(f, "TextBoxRstTeclado_MouseClick", lote, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)),
+                           Function(d)
+                               Prime(d, "9", "ButtonCancelar")
+                               Return DialogResult.Cancel
+                           End Function)
+            Assert.Equal("EC1", lote.Text)
+        Finally
+            Class_RstGlobais.Teclado = False
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MachinePickerReturnsTheChosenMachineCode()
+        Sessao.Inicia()
+        Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, intTipoMaquina, BitManutencao) VALUES ('Q2', 'EC Maquina Q2', 1, 0)")
+        Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, intTipoMaquina, BitManutencao) VALUES ('Q3', 'EC Maquina Q3', 1, 1)")
+        Dim f = Abre(New Form2EstufaSaida)
+        Try
+            Dim listadas As New List(Of String)
+            Dialogos.Corre(Sub() Chama(f, "TextBoxMaq1_MouseClick", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)),
+                           Function(d)
+                               listadas.AddRange(Ctl(d, "FlowLayoutPanelMaq").Controls.Cast(Of Control).Select(Function(b) CStr(b.Tag)))
+                               Prime(d, "EC Maquina Q2")
+                               Return DialogResult.OK
+                           End Function)
+            Assert.Equal("Q2", Ctl(f, "TextBoxMaq1").Text)
+            Assert.DoesNotContain("Q3", listadas)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DrawingVersionsShowTheVersionsOfTheChosenDrawing()
+        Sessao.Inicia()
+        Cliente(947, "EC Cliente Versoes")
+        Const desenho As String = "E26.947.00001"
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitEliminado) VALUES ('947', @d, 'EC versoes', 0)", "@d", desenho)
+        Dim id = CInt(Rst("SELECT IntIdDesenho FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", desenho).Rows(0)(0))
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoAprovada) VALUES (@i, 'V', 1, 'EC primeira', 1)", "@i", id)
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoAprovada) VALUES (@i, 'V', 2, 'EC segunda', 0)", "@i", id)
+        Dim f = Abre(New FormRst2EntradaAmostras)
+        Dim versoes As Form = Nothing
+        Try
+            Dim pic As New PictureBox With {.Tag = desenho}
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesDesenhosPercentagem", pic, EventArgs.Empty)))
+            versoes = Principal.MdiChildren.First(Function(x) TypeOf x Is FormRst3DesenhoVersoes)
+            Assert.Contains(desenho, Ctl(versoes, "LabelDesenho").Text)
+            Dim linhas = Campo(Of DataGridView)(versoes, "DataGridViewVersoes").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Versao").Value)).ToList
+            Assert.Equal({"V1", "V2"}, linhas)
+        Finally
+            versoes?.Close()
+            f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Supplier goods in"
+
+    <Fact>
+    Public Sub SupplierChecklistIsSavedWithP6AsChosen()
+        Sessao.Inicia()
+        LigaErp()
+        Dim app = Class_RstGlobais.myEtiApp
+        app.Tabelas.Artigos.Update(New Eticadata.ERP.Artigo With {.Codigo = "ECMP1", .Descricao = "Tinta EC"})
+        app.Tabelas.Fornecedores.Update(New Eticadata.ERP.Fornecedor With {.Codigo = "93106", .Nome = "Fornecedor EC"})
+        Dim enc = app.Movimentos.MovEncomendasFor.GetNew("ENCFO", Class_RstGlobais.secçao)
+        enc.AlteraEntidade(2, 93106)
+        enc.AlteraArtigo(1, "ECMP1")
+        enc.AlteraQuantidade(1, 100)
+        enc.AlteraArmazem(1, "A1")
+        app.Movimentos.MovEncomendasFor.Update(enc)
+        Sql(Erp, "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, dtmDataRequisicao, dtmDataVencimento, bitAnulado) " &
+                 "VALUES (@s, 'ENCFO', @e, @n, @str, 93106, @d, @d, 0)",
+            "@s", enc.Cabecalho.CodSeccao, "@e", enc.Cabecalho.CodExercicio, "@n", enc.Cabecalho.Numero, "@str", enc.Cabecalho.NumeroStr, "@d", Today)
+
+        Dim f = Abre(New FormRst2EntradaForn)
+        Try
+            Ctl(f, "TextBoxRstFornecedor").Text = "93106"
+            Assert.Empty(Enter(f, "TextBoxRstFornecedor_KeyDown"))
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "respondebotoesEncomenda", Botao(Ctl(f, "FlowLayoutPanelEncomendas"), enc.Cabecalho.Numero), EventArgs.Empty)))
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "respondebotoes", Botao(Ctl(f, "FlowLayoutPanelRstLinhasEncomenda"), 1), EventArgs.Empty)))
+            Ctl(f, "ComboBoxRstTiposDocumento").Text = "GR"
+            Ctl(f, "TextBoxRstNumDoc").Text = "ECGR1"
+            Ctl(f, "TextBoxRstLoteForn").Text = "ecl51"
+            Campo(Of DateTimePicker)(f, "DateTimePickerRstDataValidade").Value = Today.AddDays(30)
+            Ctl(f, "TextBoxRstQtdSSCC").Text = "25"
+            Assert.Empty(Clica(f, "Button3_Click"))
+            Campo(Of Timer)(f, "TimerEtiquetasMultiplas").Enabled = False
+            Assert.Empty(Clica(f, "TimerEtiquetasMultiplas_Tick"))
+            Dim entrada = Ctl(f, "LabelRstNumEntrada").Text
+
+            ' Any nonconformity? Yes: the checklist opens with every answer at SIM.
+            Clica(f, "Button7_Click", Function(d) DialogResult.Yes)
+            Assert.True(Ctl(f, "Panel_Conformidades").Visible)
+            Campo(Of RadioButton)(f, "RadioButton6_nao").Checked = True
+            Clica(f, "Button11_Click")
+
+            Dim t11 = Rst("SELECT strParametro1, strParametro6 FROM T11_ControlFornecedores WHERE intCodFornecedor = 93106 AND intCodEntrada = @e", "@e", CInt(entrada))
+            Assert.Equal(1, t11.Rows.Count)
+            Assert.Equal("SIM", t11.Rows(0)("strParametro1"))
+            Assert.Equal("NÃO", t11.Rows(0)("strParametro6"))
+            Assert.False(Ctl(f, "Panel_Conformidades").Visible)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Planning"
+
+    ''' <summary>Fills the order on screen as the planner does: client (Enter), drawing, machine, quantities.</summary>
+    Private Shared Sub PreencheOrdem(f As Form, cliente As String, desenho As String, maquina As String, qtd As String)
+        Ctl(f, "cbCliente").Text = cliente
+        Assert.Empty(Enter(f, "cbCliente_KeyDown"))
+        Dim desenhos = Campo(Of ComboBox)(f, "cbDesenhos")
+        desenhos.SelectedIndex = desenhos.Items.IndexOf(desenho)
+        Dim maquinas = Campo(Of ComboBox)(f, "cbMaquina")
+        maquinas.SelectedIndex = maquinas.Items.IndexOf(maquina)
+        Ctl(f, "txtQtdPecasHoras").Text = "100"
+        Ctl(f, "txtQtdPrevista").Text = qtd
+    End Sub
+
+    <Fact>
+    Public Sub PlannedOrderIsSavedBrowsedAndFinished()
+        Sessao.Inicia()
+        Rst("INSERT INTO T14_Empresa (StrCharEmp, StrDescricao, bitAtivo) SELECT @e, 'Empresa', 1 WHERE NOT EXISTS (SELECT 1 FROM T14_Empresa WHERE StrCharEmp = @e)",
+            "@e", Class_RstGlobais.ScrCharEmp)
+        Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, IntQtdCamadas, intTipoMaquina, BitManutencao) VALUES ('Q4', 'EC Maquina Q4', 6, 1, 0)")
+        Cliente(93108, "EC Cliente Planeamento")
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitEliminado) VALUES ('93108', 'E2693108', 'EC planeado', 0)")
+        Dim f = Abre(New FormRst3Planeamento)
+        Try
+            Ctl(f, "cbAno").Text = Now.Year.ToString
+            Clica(f, "tsbNovoDoc_Click")
+            Dim primeiro = CInt(Ctl(f, "txtNumero").Text)
+            PreencheOrdem(f, "93108", "E2693108", "EC Maquina Q4", "200")
+            Assert.Equal("EC Cliente Planeamento", Ctl(f, "txtNomeCliente").Text)
+            Assert.Equal(Campo(Of DateTimePicker)(f, "dtpInicio").Value.AddHours(2), Campo(Of DateTimePicker)(f, "dtpFim").Value)
+            Assert.Empty(Clica(f, "tsbGuardarDoc_Click"))
+            Dim numero1 = Ctl(f, "txtStrNumero").Text
+            Assert.NotEqual("", Ctl(f, "lblHash").Text)
+
+            ' A second order for the same machine takes the next number and the next place in the plan.
+            Clica(f, "tsbNovoDoc_Click")
+            Assert.Equal(primeiro + 1, CInt(Ctl(f, "txtNumero").Text))
+            PreencheOrdem(f, "93108", "E2693108", "EC Maquina Q4", "300")
+            Assert.Empty(Clica(f, "tsbGuardarDoc_Click"))
+            Dim numero2 = Ctl(f, "txtStrNumero").Text
+            Dim plano = Rst("SELECT c.strNumero, l.intOrdem, c.fltQtdPrevista FROM M01_PLN_OrdensFabrico_Cab c JOIN M01_PLN_OrdensFabrico_Lin l ON l.strAno = c.strAno AND l.chrEmp = c.chrEmp AND l.strDoc = c.strDoc AND l.intNumero = c.intNumero " &
+                            "WHERE l.strCodMaquina = 'Q4' ORDER BY l.intOrdem")
+            Assert.Equal({numero1, numero2}, plano.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("strNumero"))))
+            Assert.Equal({1, 2}, plano.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("intOrdem"))))
+            Assert.NotNull(Botao(Ctl(f, "flpOrdens"), numero1))
+            Assert.NotNull(Botao(Ctl(f, "flpOrdens"), numero2))
+
+            Clica(f, "tsbDocAnterior_Click")
+            Assert.Equal(numero1, Ctl(f, "txtStrNumero").Text)
+            Assert.Equal("200", Ctl(f, "txtQtdPrevista").Text)
+            Clica(f, "tsbDocSeguinte_Click")
+            Assert.Equal(numero2, Ctl(f, "txtStrNumero").Text)
+
+            ' Finishing asks first; the finished order leaves the machine's plan.
+            Assert.Single(Clica(f, "tsbFinalizarOrdem_Click", Function(d) DialogResult.Yes))
+            Assert.True(CBool(Rst("SELECT bitConcluido FROM M01_PLN_OrdensFabrico_Cab WHERE strNumero = @n", "@n", numero2).Rows(0)(0)))
+            Assert.Null(Botao(Ctl(f, "flpOrdens"), numero2))
+            Assert.NotNull(Botao(Ctl(f, "flpOrdens"), numero1))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Picking for expedition"
+
+    Private Shared Sub SsccProduzido(sscc As String, artigo As String, qtd As Double, carro As String)
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, [StrPeça], StrTamanho, fltQtdActual, StrCarro, dtmFimProducao, bitEliminado) " &
+            "VALUES (@s, @a, 'PEC', 'M', @q, @c, @d, 0)", "@s", sscc, "@a", artigo, "@q", qtd, "@c", carro, "@d", Now)
+    End Sub
+
+    <Fact>
+    Public Sub ExpeditionPicksAnSsccOfItsClientAndShipsIt()
+        Sessao.Inicia()
+        Cliente(93109, "EC Cliente Expedicao")
+        Rst("INSERT INTO T01_Artigos (StrCodigo, StrDescricao, StrCodCliente) VALUES ('ECART9', 'EC artigo expedido', '93109')")
+        Rst("INSERT INTO T01_Artigos (StrCodigo, StrDescricao, StrCodCliente) VALUES ('ECART8', 'EC artigo de outro', '93110')")
+        Const sscc1 As String = "356012345679310901", sscc2 As String = "356012345679310902", alheio As String = "356012345679310903"
+        SsccProduzido(sscc1, "ECART9", 10, "C9")
+        SsccProduzido(sscc2, "ECART9", 5, "C9")
+        SsccProduzido(alheio, "ECART8", 7, "C8")
+        Dim f = Abre(New Form2Expedicao)
+        Try
+            CType(Botao(Ctl(f, "FlowLayoutPanelClientes"), "93109"), Button).PerformClick()
+            Dim resumo = Campo(Of DataGridView)(f, "DataGridViewResPecasPorExp")
+            Assert.Equal(15.0, CDbl(resumo.Rows(0).Cells("Qtd").Value))
+            Assert.NotNull(Botao(Ctl(f, "FlowLayoutPanelCarrosParaExpedir"), "C9"))
+
+            Assert.Empty(Clica(f, "Button6_Click"))
+            Dim numero = Ctl(f, "TextBoxNumExpedicao").Text
+            Assert.StartsWith("EXP" & Now.Year & "/", numero)
+
+            ' A scanned label of another client's SSCC is refused; the client's own is picked.
+            Ctl(f, "TextBoxSSCC").Text = "(00)" & alheio
+            Assert.Single(Enter(f, "TextBoxSSCC_KeyDown"))
+            Ctl(f, "TextBoxSSCC").Text = "(00)" & sscc1
+            Assert.Empty(Enter(f, "TextBoxSSCC_KeyDown"))
+            Assert.Equal(1, Rst("SELECT COUNT(*) FROM Mov_Expedicao_Lin WHERE strNumExpedicao = @n AND strSSCC = @s", "@n", numero, "@s", sscc1).Rows(0)(0))
+            Assert.Equal(5.0, CDbl(resumo.Rows(0).Cells("Qtd").Value))
+
+            Ctl(f, "TextBoxMatricula").Text = "EC-01-EC"
+            Dim textos = Clica(f, "Button11_Click", Function(d) DialogResult.Yes)
+            Assert.Equal(2, textos.Count)
+            Dim cab = Rst("SELECT bitCompleto, strMatricula FROM Mov_Expedicao_Cab WHERE strNumero = @n", "@n", numero).Rows(0)
+            Assert.True(CBool(cab("bitCompleto")))
+            Assert.Equal("EC-01-EC", cab("strMatricula"))
+            Assert.Equal(0.0, CDbl(Rst("SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc1).Rows(0)(0)))
+            Assert.Equal(5.0, CDbl(Rst("SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc2).Rows(0)(0)))
+            Assert.Null(Botao(Ctl(f, "FlowLayoutPanelExpedicoesPendentes"), numero))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Samples"
+
+    <Fact>
+    Public Sub SampleIsPrintedThenDelivered()
+        Sessao.Inicia()
+        Cliente(93111, "EC Cliente Amostras")
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, StrCodDesenhoCliente, BitEliminado) VALUES ('93111', 'E2693111', 'EC amostra', 'REF-EC', 0)")
+        Dim id = CInt(Rst("SELECT IntIdDesenho FROM T030_DesenhosCab WHERE StrCodDesenho = 'E2693111'").Rows(0)(0))
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoEncomendada) VALUES (@i, 'V', 1, 'EC v1', 0)", "@i", id)
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoEncomendada) VALUES (@i, 'V', 2, 'EC v2', 1)", "@i", id)
+        Dim etiquetas = IO.Directory.GetFiles(Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")).Length
+        Dim f = Abre(New FormProdAmostras)
+        Try
+            CType(Botao(Ctl(f, "FlowLayoutPanelClientes"), "93111"), Button).PerformClick()
+            Dim desenho = Botao(Ctl(f, "FlowLayoutPanelDesenhosPai"), "E2693111")
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesDesenhosPai", desenho, EventArgs.Empty)))
+            Assert.Equal("2", Ctl(f, "ComboBoxVersao").Text)
+            Assert.Equal("REF-EC", Ctl(f, "TextBoxRefCliente").Text)
+
+            ' Without a quantity nothing is printed.
+            Assert.Single(Clica(f, "BtnImprimir_Click"))
+            Ctl(f, "TextBoxQtd").Text = "3"
+            Assert.Empty(Clica(f, "BtnImprimir_Click"))
+            Dim linha = Rst("SELECT l.intIdSSCCAmostra, l.intIdVersao, c.strCodCliente, s.fltQtdActual FROM M17_AmostrasLin l JOIN M16_AmostrasCab c ON c.intId = l.intIdCab " &
+                            "JOIN M01_SSCC_Cab s ON s.intIdCabSSCC = l.intIdSSCCAmostra WHERE c.strCodDesenho = 'E2693111'")
+            Assert.Equal(1, linha.Rows.Count)
+            Assert.Equal("93111", linha.Rows(0)("strCodCliente"))
+            Assert.Equal(3.0, CDbl(linha.Rows(0)("fltQtdActual")))
+            Assert.Equal(CInt(Rst("SELECT IntIdVersao FROM T031_DesenhosVersoes WHERE IntIdDesenho = @i AND IntNumVersao = 2", "@i", id).Rows(0)(0)), CInt(linha.Rows(0)("intIdVersao")))
+            Assert.Equal(etiquetas + 1, IO.Directory.GetFiles(Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")).Length)
+            Dim idSscc = CInt(linha.Rows(0)("intIdSSCCAmostra"))
+
+            Dim lote = Botao(Ctl(f, "FlowLayoutPanelLotesAmostras"), idSscc)
+            Assert.NotNull(lote)
+            CType(lote, Button).PerformClick()
+            Campo(Of TabControl)(f, "TabControl1").SelectedIndex = 2
+            Assert.Empty(Clica(f, "Button13_Click"))
+            Assert.False(IsDBNull(Rst("SELECT dtmAmostraEntregue FROM M17_AmostrasLin WHERE intIdSSCCAmostra = @i", "@i", idSscc).Rows(0)(0)))
+            Assert.Null(Botao(Ctl(f, "FlowLayoutPanelLotesAmostras"), idSscc))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+End Class

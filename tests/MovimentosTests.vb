@@ -1,0 +1,318 @@
+Imports System.Reflection
+
+''' <summary>
+''' Shop-floor jobs that rest on the movement classes (SSCCs, lots, receipts, production, drawings),
+''' run through their screens as the main window opens them. Codes start with "MV".
+''' </summary>
+Public Class MovimentosTests
+
+    ''' <summary>The screens parse and format dates and numbers the Portuguese way, as on the shop floor.</summary>
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
+    End Sub
+
+#Region "Screen helpers"
+
+    Private Const Membros As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+
+    ''' <summary>Opens the screen as a child of the main window, as its menu does.</summary>
+    Private Shared Function Abre(Of T As Form)(ecra As T, Optional menu As String = "Teste") As T
+        ecra.MdiParent = Principal()
+        ecra.Tag = menu
+        ecra.Show()
+        Application.DoEvents()
+        Return ecra
+    End Function
+
+    ''' <summary>The main window: the program's default instance of FormRst0Principal, which the screens also use.</summary>
+    Private Shared Function Principal() As FormRst0Principal
+        Dim projeto = GetType(FormRst0Principal).Assembly.GetType("BeTrace.My.MyProject")
+        Dim forms = projeto.GetProperty("Forms", Membros).GetValue(Nothing)
+        Return CType(forms.GetType.GetProperty("FormRst0Principal", Membros).GetValue(forms), FormRst0Principal)
+    End Function
+
+    ''' <summary>A control (or any field) of the screen, by its name.</summary>
+    Private Shared Function Campo(Of T)(ecra As Object, nome As String) As T
+        Dim tipo = ecra.GetType
+        Do While tipo IsNot Nothing
+            Dim p = tipo.GetProperty(nome, Membros Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return CType(p.GetValue(ecra), T)
+            Dim f = tipo.GetField(nome, Membros Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return CType(f.GetValue(ecra), T)
+            tipo = tipo.BaseType
+        Loop
+        Throw New MissingMemberException(ecra.GetType.Name, nome)
+    End Function
+
+    Private Shared Sub Escreve(ecra As Object, nome As String, texto As String)
+        Dim c = Campo(Of Control)(ecra, nome)
+        If c Is Nothing Then Throw New MissingMemberException(ecra.GetType.Name, nome & " (Nothing)")
+        c.Text = texto
+    End Sub
+
+    ''' <summary>Calls one of the screen's methods (a handler: sender Nothing and the event's args).</summary>
+    Private Shared Function Chama(ecra As Object, metodo As String, ParamArray args() As Object) As Object
+        Dim m = ecra.GetType.GetMethod(metodo, Membros)
+        If m Is Nothing Then Throw New MissingMethodException(ecra.GetType.Name, metodo)
+        Try
+            Return m.Invoke(ecra, args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    Private Shared Function Clica(ecra As Object, metodo As String, Optional resposta As Func(Of Form, DialogResult) = Nothing) As List(Of String)
+        Return Dialogos.Corre(Sub() Chama(ecra, metodo, Nothing, EventArgs.Empty), resposta)
+    End Function
+
+    Private Shared Function Sql(bd As String, texto As String, ParamArray p() As Object) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(texto, bd)
+            For i = 0 To p.Length - 2 Step 2
+                da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
+            Next
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Shared Function Rst(texto As String, ParamArray p() As Object) As DataTable
+        Return Sql(Class_RstGlobais.conexao, texto, p)
+    End Function
+
+    Private Shared Function Tecla(ecra As Object, metodo As String, Optional resposta As Func(Of Form, DialogResult) = Nothing) As List(Of String)
+        Return Dialogos.Corre(Sub() Chama(ecra, metodo, Nothing, New KeyEventArgs(Keys.Enter)), resposta)
+    End Function
+
+    Private Shared Function Linha(texto As String, ParamArray p() As Object) As DataRow
+        Dim dt = Rst(texto, p)
+        Assert.Equal(1, dt.Rows.Count)
+        Return dt.Rows(0)
+    End Function
+
+#End Region
+
+    <Fact>
+    Public Sub PrintedSsccEntersAndLeavesTheOven()
+        Sessao.Inicia()
+        Const sscc As String = "356099000000000031"
+        Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao) VALUES ('MVM31', 'Máquina MV')")
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQuantidadeInicial, fltQuantidadeRecepcionada, fltQtdActual, dtmInicioProducao, bitEliminado) " &
+            "VALUES (@s, 'MVART', 'Artigo MV', 'MVL31', 50, 50, 50, GETDATE(), 0)", "@s", sscc)
+        Rst("INSERT INTO M04_MovimentosMaquina (StrCodMaquina, StrCodDesenho, DtmInicio) VALUES ('MVM31', 'MVD31', GETDATE())")
+        Rst("INSERT INTO M03_MovimentosProducao (intIdMovimentoMaq, StrSSCC, StrCodMaquina, StrCodDesenho, dtmInicioProducao) " &
+            "SELECT MAX(IntId), @s, 'MVM31', 'MVD31', GETDATE() FROM M04_MovimentosMaquina WHERE StrCodMaquina = 'MVM31'", "@s", sscc)
+
+        Dim entrada = Abre(New Form2EstampagemSaida)
+        Escreve(entrada, "TextBoxMaq1", "MVM31")
+        Escreve(entrada, "TextBoxUser1", "admi")
+        Escreve(entrada, "TextBoxSSCC", sscc)
+        Assert.Empty(Tecla(entrada, "TextBoxSSCC_KeyDown"))
+        Dim r = Linha("SELECT dtmEntradaEstufa, fltQuantidadeEstampada, StrUserRespEntEstufa FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)
+        Assert.False(IsDBNull(r("dtmEntradaEstufa")))
+        Assert.Equal(50.0, CDbl(r("fltQuantidadeEstampada")))
+        Assert.Equal("admi", r("StrUserRespEntEstufa"))
+        entrada.Close()
+
+        Dim saida = Abre(New Form2EstufaSaida)
+        Escreve(saida, "TextBoxMaq1", "MVM31")
+        Escreve(saida, "TextBoxUser1", "admi")
+        Escreve(saida, "TextBoxSSCC", sscc)
+        Assert.Empty(Tecla(saida, "TextBoxSSCC_KeyDown"))
+        Assert.Equal("50", Campo(Of Control)(saida, "TextBoxQTDEstampada").Text)
+        Escreve(saida, "ButtonCarroOk1", "7")
+        Assert.Empty(Clica(saida, "ButtonCarroOk1_Click"))
+        r = Linha("SELECT dtmFimProducao, fltQtdActual, StrCarro FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)
+        Assert.False(IsDBNull(r("dtmFimProducao")))
+        Assert.Equal(50.0, CDbl(r("fltQtdActual")))
+        Assert.Equal("7", r("StrCarro"))
+        Assert.Equal("", Campo(Of Control)(saida, "TextBoxSSCC").Text)
+        saida.Close()
+    End Sub
+
+    Private Shared Sub SeedSscc(sscc As String, lote As String, qtd As Double)
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQuantidadeInicial, fltQuantidadeRecepcionada, fltQtdActual, strCodArmazem, bitEliminado) " &
+            "VALUES (@s, 'MVART', 'Artigo MV', @l, @q, @q, @q, 'A1', 0)", "@s", sscc, "@l", lote, "@q", qtd)
+    End Sub
+
+    Private Shared Function Qtd(sscc As String) As Double
+        Return CDbl(Linha("SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)(0))
+    End Function
+
+    <Fact>
+    Public Sub SsccIsSplitAndItsQuantityChanged()
+        Sessao.Inicia()
+        Const sscc As String = "356099000000000041"
+        SeedSscc(sscc, "MVL41", 30)
+        Dim f = Abre(New FormManutencaoStock)
+        Campo(Of Object)(f, "txtSSCC").EditValue = sscc
+        Assert.Empty(Tecla(f, "txtSSCC_KeyDown"))
+        Assert.Equal("30", Campo(Of Control)(f, "LabelRstQtd").Text)
+
+        Clica(f, "btnDividirSSCC_Click")
+        Campo(Of Object)(f, "txtQtdDividir").EditValue = 10
+        Assert.Empty(Clica(f, "btnConfirmarDivisao_Click"))
+        Dim novo = Campo(Of Control)(f, "txtSSCC").Text
+        Assert.NotEqual(sscc, novo)
+        Assert.Equal("10", Campo(Of Control)(f, "LabelRstQtd").Text)
+        Assert.Equal("MVL41", Campo(Of Control)(f, "LabelRstLote").Text)
+        Assert.Equal(20.0, Qtd(sscc))
+        Assert.Equal(10.0, Qtd(novo))
+
+        Clica(f, "btnEntradaStock_Click")
+        Campo(Of Object)(f, "txtQtdCorreta").EditValue = 12
+        Assert.Empty(Clica(f, "btnConfirmarAcerto_Click"))
+        Assert.Equal(12.0, Qtd(novo))
+        Assert.Equal("12", Campo(Of Control)(f, "LabelRstQtd").Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SsccCheckDigitIsGs1Mod10()
+        Sessao.Inicia()
+        Dim codigo = "10614141123456789"
+        Dim digito As Integer = -1
+        Call New obj_RstMovSSCC().calculaCheckDiditSSCC(codigo, digito)
+        Assert.Equal(7, digito)
+        Dim sscc = obj_RstMovSSCC.CodigoSSCC(42)
+        Assert.Equal(18, sscc.Length)
+        Assert.StartsWith("3" & Class_RstGlobais.CodPaisEAN & Class_RstGlobais.CodRegCodipor, sscc)
+        Assert.EndsWith("42" & sscc.Last, sscc)
+        Call New obj_RstMovSSCC().calculaCheckDiditSSCC(sscc.Substring(0, 17), digito)
+        Assert.Equal(CInt(Char.GetNumericValue(sscc.Last)), digito)
+    End Sub
+
+    <Fact>
+    Public Sub SplitOfTheWholeQuantityIsRefused()
+        Sessao.Inicia()
+        Const sscc As String = "356099000000000051"
+        SeedSscc(sscc, "MVL51", 30)
+        Dim f = Abre(New FormManutencaoStock)
+        Campo(Of Object)(f, "txtSSCC").EditValue = sscc
+        Tecla(f, "txtSSCC_KeyDown")
+        Assert.Equal("30", Campo(Of Control)(f, "LabelRstQtd").Text)
+        Clica(f, "btnDividirSSCC_Click")
+        Campo(Of Object)(f, "txtQtdDividir").EditValue = 30
+        Dim textos = Clica(f, "btnConfirmarDivisao_Click")
+        Assert.Contains(textos, Function(t) t.Contains("menor que a quantidade atual"))
+        Assert.Equal(sscc, Campo(Of Control)(f, "txtSSCC").Text)
+        Assert.Equal(30.0, Qtd(sscc))
+        Assert.Equal(1, Rst("SELECT * FROM M01_SSCC_Cab WHERE strIA_10_Lote = 'MVL51'").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExpiredLotIsRefusedAtReceipt()
+        Sessao.Inicia()
+        Dim ontem = Date.Today.AddDays(-1)
+        obj_RstMovLotes.GravaLote(0, "mvl61", "MVART", ontem.ToString("yyMMdd"), ontem.ToString("yyMMdd"))
+        Dim validade As Date
+        Call New obj_RstMovLotes().ProcuraValidade("MVART", "MVL61", validade)
+        Assert.Equal(ontem, validade)
+
+        Dim f = Abre(New FormRst2EntradaForn)
+        Campo(Of DateTimePicker)(f, "DateTimePickerRstDataValidade").Value = ontem
+        Escreve(f, "TextBoxRstQtdSSCC", "5")
+        Escreve(f, "TextBoxRstLoteForn", "MVL61")
+        Dim textos = Clica(f, "Button3_Click")
+        Assert.Contains(textos, Function(t) t.Contains("validade igual ou inferior"))
+        Assert.False(Campo(Of Timer)(f, "TimerEtiquetasMultiplas").Enabled)
+        f.Close()
+    End Sub
+
+    ''' <summary>Opens the ERP session as the program's start does.</summary>
+    Private Shared Function Erp() As Eticadata.ERP.EtiAplicacao
+        Dim app = Class_RstGlobais.myEtiApp
+        Assert.True(app.Login(Class_RstGlobais.GlobalUtilizadoreticadata, Class_RstGlobais.GlobalPassEticadata, Class_RstGlobais.BDados,
+                              Class_RstGlobais.Exercicio, Class_RstGlobais.secçao, Class_RstGlobais.Sistema, Class_RstGlobais.ErpURL,
+                              "Data Source=" & Class_RstGlobais.Server & ";User ID=" & Class_RstGlobais.usersql & ";Password=" & Class_RstGlobais.Pass))
+        Return app
+    End Function
+
+    Private Shared Function Botao(painel As Control, tag As String) As Button
+        Return painel.Controls.OfType(Of Button).Single(Function(b) CStr(b.Tag) = tag)
+    End Function
+
+    <Fact>
+    Public Sub SupplierRawMaterialIsReceivedAndItsSsccPrinted()
+        Sessao.Inicia()
+        Dim app = Erp()
+        app.Tabelas.Artigos.Update(New Eticadata.ERP.Artigo With {.Codigo = "MVMP1", .Descricao = "Tinta MV"})
+        app.Tabelas.Fornecedores.Update(New Eticadata.ERP.Fornecedor With {.Codigo = "9101", .Nome = "Fornecedor MV"})
+        Dim enc = app.Movimentos.MovEncomendasFor.GetNew("ENCFO", Class_RstGlobais.secçao)
+        enc.AlteraEntidade(2, 9101)
+        enc.AlteraArtigo(1, "MVMP1")
+        enc.AlteraQuantidade(1, 100)
+        enc.AlteraArmazem(1, "A1")
+        app.Movimentos.MovEncomendasFor.Update(enc)
+        Assert.Equal("", enc.EtiErrorDescription)
+        Sql(Class_RstGlobais.conexao.Replace(Class_RstGlobais.BdRst, Class_RstGlobais.BDados),
+            "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, dtmDataRequisicao, dtmDataVencimento, bitAnulado) " &
+            "VALUES (@Seccao, 'ENCFO', @Ex, @Num, @Str, 9101, GETDATE(), GETDATE(), 0)",
+            "@Seccao", enc.Cabecalho.CodSeccao, "@Ex", enc.Cabecalho.CodExercicio, "@Num", enc.Cabecalho.Numero, "@Str", enc.Cabecalho.NumeroStr)
+        Dim etiquetas = IO.Directory.GetFiles(Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")).Length
+
+        Dim f = Abre(New FormRst2EntradaForn)
+        Escreve(f, "TextBoxRstFornecedor", "9101")
+        Assert.Empty(Tecla(f, "TextBoxRstFornecedor_KeyDown"))
+        Dim b = Botao(Campo(Of Control)(f, "FlowLayoutPanelEncomendas"), CStr(enc.Cabecalho.Numero))
+        Assert.Empty(Dialogos.Corre(Sub() Chama(f, "respondebotoesEncomenda", b, EventArgs.Empty)))
+        Assert.Equal("Fornecedor MV", Campo(Of Control)(f, "LabelRstNomeFornecedor").Text)
+        b = Botao(Campo(Of Control)(f, "FlowLayoutPanelRstLinhasEncomenda"), "1")
+        Assert.Empty(Dialogos.Corre(Sub() Chama(f, "respondebotoes", b, EventArgs.Empty)))
+        Assert.Equal("MVMP1", Campo(Of Control)(f, "LabelRstCodigoArtigo").Text)
+
+        Escreve(f, "ComboBoxRstTiposDocumento", "GR")
+        Escreve(f, "TextBoxRstNumDoc", "MVGR1")
+        Escreve(f, "TextBoxRstLoteForn", "mvl11")
+        Campo(Of DateTimePicker)(f, "DateTimePickerRstDataValidade").Value = Date.Today.AddDays(30)
+        Escreve(f, "TextBoxRstQtdSSCC", "25")
+        Assert.Empty(Clica(f, "Button3_Click"))
+        Dim timer = Campo(Of Timer)(f, "TimerEtiquetasMultiplas")
+        Assert.True(timer.Enabled)
+        timer.Enabled = False
+        Assert.Empty(Clica(f, "TimerEtiquetasMultiplas_Tick"))
+
+        Dim rec = Linha("SELECT l.strSSCC, l.fltQuantidade, l.strNumEncomenda, c.strNumDocumento, c.strNomeFornecedor FROM M07_MovimentosEntrada_Lin l " &
+                          "JOIN M06_MovimentosEntrada_Cab c ON c.intId = l.intIdMovimentoCab WHERE l.strLoteFornecedor = 'MVL11'")
+        Assert.Equal(25.0, CDbl(rec("fltQuantidade")))
+        Assert.Equal("MVGR1", rec("strNumDocumento"))
+        Assert.Equal("Fornecedor MV", rec("strNomeFornecedor"))
+        Dim sscc = CStr(rec("strSSCC"))
+        Dim cab = Linha("SELECT strArtigoCodigo, strIA_10_Lote, fltQtdActual, strCodArmazem FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)
+        Assert.Equal("MVMP1", cab("strArtigoCodigo"))
+        Assert.Equal("MVL11", cab("strIA_10_Lote"))
+        Assert.Equal(25.0, CDbl(cab("fltQtdActual")))
+        Assert.Equal("A1", cab("strCodArmazem"))
+        Assert.Equal(Date.Today.AddDays(30).ToShortDateString, obj_RstMovLotes.ProcuraValidade("MVMP1", "MVL11", Nothing, Nothing))
+        Assert.Single(Campo(Of Control)(f, "FlowLayoutPanelRstSSCCRececionados").Controls.OfType(Of Button), Function(x) x.Text = sscc)
+        Assert.Equal(etiquetas + 1, IO.Directory.GetFiles(Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")).Length)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FrameTypeIsCreatedAndDeleted()
+        Sessao.Inicia()
+        Dim f = Abre(New FormRst3CriarQuadros)
+        Clica(f, "BtnAbrirTpQuadro_Click")
+        Escreve(f, "TextBoxCodigo", "MVQ1")
+        Escreve(f, "TextBoxDescricao", "Quadro MV")
+        Escreve(f, "txtNumLinhas", "4")
+        Escreve(f, "txtAngulo", "22")
+        Assert.Empty(Clica(f, "BtnGravarTpQuadro_Click"))
+        Dim quadro = Rst("SELECT IntIdTpQuadro, intNumeroLinhas, intAngulo, BitEliminado FROM T033_TiposQuadros WHERE StrCodTpQuadro = 'MVQ1'")
+        Assert.Equal(1, quadro.Rows.Count)
+        Assert.Equal(4, CInt(quadro.Rows(0)("intNumeroLinhas")))
+
+        Dim grelha = Campo(Of DataGridView)(f, "DataGridViewRstQuadros")
+        Dim linha = grelha.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("codigo").Value) = "MVQ1").Index
+        Dialogos.Corre(Sub() Chama(f, "DataGridViewRstQuadros_CellClick", grelha, New DataGridViewCellEventArgs(0, linha)))
+        Assert.Equal("22", Campo(Of Control)(f, "txtAngulo").Text)
+        Dim textos = Clica(f, "Button1_Click", Function(d) DialogResult.Yes)
+        Assert.Single(textos)
+        Assert.True(CBool(Rst("SELECT BitEliminado FROM T033_TiposQuadros WHERE StrCodTpQuadro = 'MVQ1'").Rows(0)(0)))
+        Assert.DoesNotContain(grelha.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("codigo").Value) = "MVQ1")
+        f.Close()
+    End Sub
+
+End Class
