@@ -26,7 +26,7 @@ Partial Public Class Class_RstSSCC
     End Function
 
     ''' <summary>
-    ''' Creates a pallet in Mov_SSCC_Cab and returns its id and SSCC. With validaArtigo the
+    ''' Creates a pallet in Mov_SSCC_Cab (and M01_SSCC_Cab) and returns its id and SSCC. With validaArtigo the
     ''' article must exist in the ERP. estado, when above 0, is recorded as the pallet's first
     ''' state. Runs on the caller's connection and transaction when given; otherwise in its own
     ''' transaction. Any failure is returned in erro and nothing is written.
@@ -94,10 +94,23 @@ Partial Public Class Class_RstSSCC
                 cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = provisorio
                 novoId = CInt(cmd.ExecuteScalar)
             End Using
-            Dim novoSSCC As String = GeraSSCC(novoId)
-            Using cmd As New SqlCommand("UPDATE Mov_SSCC_Cab SET strIA_00_SSCC = @SSCC WHERE intId = @Id", conn, trans)
+            ' The pallet is also kept in the shop-floor table (M01_SSCC_Cab), where the stock screens
+            ' and labels read SSCCs; its id there numbers the SSCC, as for every other SSCC.
+            Dim idM01 As Integer
+            Using cmd As New SqlCommand("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, StrPeça, StrTamanho, strIA_10_Lote, fltQuantidadeInicial, " &
+                                        "fltQtdActual, fltPeso, strModulo, bitSSCCMisto, strCodArmazem, strObs, strOrdemFabrico, strUser, dtmDataRegisto, bitEliminado) " &
+                                        "SELECT strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strPeca, strTamanho, strIA_10_Lote, fltQuantidadeInicial, " &
+                                        "fltQtdActual, fltPeso, strModulo, bitSSCCMisto, strCodArmazem, strObs, strOrdemFabrico, strUserRegisto, dtmDataRegisto, 0 FROM Mov_SSCC_Cab WHERE intId = @Id; " &
+                                        "SELECT intIdCabSSCC FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @SSCC", conn, trans)
+                cmd.Parameters.Add("@Id", SqlDbType.Int).Value = novoId
+                cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = provisorio
+                idM01 = CInt(cmd.ExecuteScalar)
+            End Using
+            Dim novoSSCC As String = GeraSSCC(idM01)
+            Using cmd As New SqlCommand("UPDATE Mov_SSCC_Cab SET strIA_00_SSCC = @SSCC WHERE intId = @Id; UPDATE M01_SSCC_Cab SET strIA_00_SSCC = @SSCC WHERE intIdCabSSCC = @IdM01", conn, trans)
                 cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = novoSSCC
                 cmd.Parameters.Add("@Id", SqlDbType.Int).Value = novoId
+                cmd.Parameters.Add("@IdM01", SqlDbType.Int).Value = idM01
                 cmd.ExecuteNonQuery()
             End Using
 

@@ -50,4 +50,38 @@ Public Class DadosTests
         Assert.StartsWith(Class_RstArmazem.Mensagens.msg_save_duplicated, b.message)
     End Sub
 
+    Private Shared Function Valor(sql As String, ParamArray p() As Object) As Object
+        Using cn As New SqlConnection(Class_RstGlobais.conexao), cmd As New SqlCommand(sql, cn)
+            For i = 0 To p.Length - 2 Step 2
+                cmd.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Printing start writes the production record, then marks the SSCC started; an SSCC not in
+    ''' stock fails the second step, so the transaction rolls the record back and the job says why.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintingStartOfAnSsccNotInStockLeavesNoProductionRecord()
+        Sessao.Inicia()
+        Valor("INSERT INTO M04_MovimentosMaquina (StrCodMaquina, StrCodDesenho, DtmInicio) VALUES ('DTM1', 'DTD1', GETDATE())")
+        Valor("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, fltQtdActual, bitEliminado) VALUES ('356099000000000092', 'DTART', 10, 0)")
+        Dim mov As New Obj_RstMovProducao
+        Dim id As Integer = 0
+        Dim msg As String = ""
+
+        Assert.Empty(Dialogos.Corre(Sub() mov.InicioProducaoSSCC("DTM1", "DTD1", "356099000000000091", "admin", "Estampagem", id, msg)))
+        Assert.Equal("SSCC 356099000000000091 não encontrado.", msg)
+        Assert.NotEqual(0, id)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM M03_MovimentosProducao WHERE StrCodMaquina = 'DTM1'")))
+
+        mov.InicioProducaoSSCC("DTM1", "DTD1", "356099000000000092", "admin", "Estampagem", id, msg)
+        Assert.Equal("", msg)
+        Assert.Equal("356099000000000092", Valor("SELECT StrSSCC FROM M03_MovimentosProducao WHERE StrCodMaquina = 'DTM1' AND intIdMovimentoMaq = @Id", "@Id", id))
+        Assert.False(IsDBNull(Valor("SELECT dtmInicioProducao FROM M01_SSCC_Cab WHERE strIA_00_SSCC = '356099000000000092'")))
+    End Sub
+
 End Class

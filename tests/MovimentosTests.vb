@@ -315,4 +315,36 @@ Public Class MovimentosTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub InventorySsccIsCreatedLoadedAndItsLabelPrinted()
+        Sessao.Inicia()
+        Dim pasta = Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")
+        Dim etiquetas = IO.Directory.GetFiles(pasta).Length
+        Dim f = Abre(New FormManutencaoStock)
+        Clica(f, "btnCriarSSCC_Click")
+        Campo(Of Object)(f, "glueArtigos").EditValue = "MVMP7"
+        Escreve(f, "txtLote", "mvl71")
+        Escreve(f, "txtArmazem", "A1")
+        Escreve(f, "txtEstante", "03")
+        Escreve(f, "txtPosicaoNivel", "2")
+        Campo(Of Object)(f, "txtQtdSSCC").EditValue = 7
+        Campo(Of DateTimePicker)(f, "dtpValidade").Value = Date.Today.AddDays(60)
+        Assert.Empty(Clica(f, "btnConfirmarNovoSSCC_Click"))
+        Dim sscc = Campo(Of Control)(f, "txtSSCC").Text
+        Assert.Equal(sscc, Campo(Of Control)(f, "LabelRstSSCC").Text)
+        Assert.Equal("7", Campo(Of Control)(f, "LabelRstQtd").Text)
+        Assert.Equal("MVL71", Campo(Of Control)(f, "LabelRstLote").Text)
+
+        ' The job prints the label, then commits the new SSCC.
+        Dim fim = Date.Now.AddSeconds(20)
+        Do While (IO.Directory.GetFiles(pasta).Length = etiquetas OrElse Rst("SELECT * FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc).Rows.Count = 0) AndAlso Date.Now < fim
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.Equal(etiquetas + 1, IO.Directory.GetFiles(pasta).Length)
+        Assert.Equal(7.0, Qtd(sscc))
+        Assert.Equal(3, Class_RstSSCC.GetEstado(sscc))
+        f.Close()
+    End Sub
+
 End Class
