@@ -4,7 +4,6 @@ Partial Class FormMapas
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim PainelEcra As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
         Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
         Me.gcMapa = New DevExpress.XtraGrid.GridControl()
         Me.gc_gvMapa = New DevExpress.XtraGrid.Views.Grid.GridView()
@@ -92,19 +91,27 @@ Partial Class FormMapas
         Me.hideContainerLeft = New DevExpress.XtraBars.Docking.AutoHideContainer()
         Me.tnpFiltrosLoading = New DevExpress.XtraLayout.LayoutControlGroup()
         Me.LayoutControlItem7 = New DevExpress.XtraLayout.LayoutControlItem()
+        CType(Me.DockManager1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lcFiltros, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'SplitContainerControl1
         '
         Me.SplitContainerControl1.Name = "SplitContainerControl1"
-        Me.SplitContainerControl1.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainerControl1)
+        Me.SplitContainerControl1.Size = New System.Drawing.Size(1258, 750)
+        Me.SplitContainerControl1.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.Panel1
+        Me.SplitContainerControl1.SplitterPosition = 300
+        Me.SplitContainerControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainerControl1.Panel1.Controls.Add(Me.tlMapas)
+        Me.SplitContainerControl1.Panel1.Controls.Add(Me.ppTreeMapas)
+        Me.SplitContainerControl1.Panel1.Controls.Add(Me.chkMostrarTodos)
+        Me.SplitContainerControl1.Panel2.Controls.Add(Me.SplitContainerControl2)
         '
         'gcMapa
         '
         Me.gcMapa.Name = "gcMapa"
-        Me.gcMapa.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.gcMapa)
+        Me.gcMapa.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'gc_gvMapa
         '
@@ -115,75 +122,100 @@ Partial Class FormMapas
         'pnlButtons
         '
         Me.pnlButtons.Name = "pnlButtons"
-        Me.pnlButtons.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.pnlButtons)
+        Me.pnlButtons.Height = 50
+        Me.pnlButtons.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlButtons.Controls.Add(Me.btnAtualizar)
+        Me.pnlButtons.Controls.Add(Me.btnExportar)
+        Me.pnlButtons.Controls.Add(Me.btnGravar)
+        Me.pnlButtons.Controls.Add(Me.btnSair)
         '
         'btnAtualizar
         '
         Me.btnAtualizar.Name = "btnAtualizar"
         Me.btnAtualizar.Text = "Atualizar"
-        Me.btnAtualizar.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnAtualizar)
+        Me.btnAtualizar.Width = 120
+        Me.btnAtualizar.Dock = System.Windows.Forms.DockStyle.Right
         '
         'btnSair
         '
         Me.btnSair.Name = "btnSair"
         Me.btnSair.Text = "Sair"
-        Me.btnSair.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnSair)
+        Me.btnSair.Width = 120
+        Me.btnSair.Dock = System.Windows.Forms.DockStyle.Right
         '
         'DockManager1
         '
+        Me.DockManager1.AutoHideContainers.AddRange(New DevExpress.XtraBars.Docking.AutoHideContainer() {Me.hideContainerLeft})
+        Me.DockManager1.Form = Me
         '
         'dpCriarMapa
         '
         Me.dpCriarMapa.Name = "dpCriarMapa"
-        Me.dpCriarMapa.Size = New System.Drawing.Size(300, 400)
-        Me.dpCriarMapa.Dock = System.Windows.Forms.DockStyle.Left
-        Me.Controls.Add(Me.dpCriarMapa)
+        Me.dpCriarMapa.Text = "Criar Mapa"
+        Me.dpCriarMapa.OriginalSize = New System.Drawing.Size(430, 600)
+        Me.dpCriarMapa.Size = New System.Drawing.Size(430, 600)
+        Me.dpCriarMapa.SavedDock = DevExpress.XtraBars.Docking.DockingStyle.Left
+        Me.dpCriarMapa.Controls.Add(Me.dp_cpCriarMapa)
+        Me.dpCriarMapa.Visibility = DevExpress.XtraBars.Docking.DockVisibility.AutoHide
         '
         'dp_cpCriarMapa
         '
         Me.dp_cpCriarMapa.Name = "dp_cpCriarMapa"
-        Me.dp_cpCriarMapa.Size = New System.Drawing.Size(420, 260)
-        Me.dpCriarMapa.Controls.Add(Me.dp_cpCriarMapa)
+        Me.dp_cpCriarMapa.Controls.Add(Me.LayoutControl1)
         '
         'LayoutControl1
         '
         Me.LayoutControl1.Name = "LayoutControl1"
-        Me.LayoutControl1.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.LayoutControl1)
+        Me.LayoutControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LayoutControl1.Root = Me.LayoutControlGroup1
+        Me.LayoutControl1.Controls.Add(Me.glueFamilia)
+        Me.LayoutControl1.Controls.Add(Me.txtNomeMapa)
+        Me.LayoutControl1.Controls.Add(Me.glueViews)
+        Me.LayoutControl1.Controls.Add(Me.txtIdMapa)
+        Me.LayoutControl1.Controls.Add(Me.btnCriar)
+        Me.LayoutControl1.Controls.Add(Me.gcColunasIdentificadoras)
+        Me.LayoutControl1.Controls.Add(Me.ProgressPanel1)
+        Me.LayoutControl1.Controls.Add(Me.gcFiltros)
+        Me.LayoutControl1.Controls.Add(Me.ProgressPanel2)
+        Me.LayoutControl1.Controls.Add(Me.gcPerfis)
+        Me.LayoutControl1.Controls.Add(Me.ProgressPanel3)
         '
         'LayoutControlGroup1
         '
         Me.LayoutControlGroup1.Name = "LayoutControlGroup1"
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.lblFamilia, Me.lblNomeMapa, Me.lblView, Me.lblIdMapa, Me.LayoutControlItem1, Me.tabColunasIdentificadoras, Me.tabGridFiltros, Me.tabPermissoes})
         '
         'txtNomeMapa
         '
         Me.txtNomeMapa.Name = "txtNomeMapa"
-        Me.txtNomeMapa.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.txtNomeMapa)
+        Me.txtNomeMapa.Properties.NullText = "Nome do Mapa"
+        Me.txtNomeMapa.Location = New System.Drawing.Point(210, 10)
+        Me.txtNomeMapa.Size = New System.Drawing.Size(200, 22)
         '
         'lblNomeMapa
         '
         Me.lblNomeMapa.Name = "lblNomeMapa"
+        Me.lblNomeMapa.Text = "Nome"
+        Me.lblNomeMapa.Control = Me.txtNomeMapa
         '
         'btnCriar
         '
         Me.btnCriar.Name = "btnCriar"
         Me.btnCriar.Text = "Criar"
-        Me.btnCriar.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnCriar)
+        Me.btnCriar.Location = New System.Drawing.Point(290, 36)
+        Me.btnCriar.Size = New System.Drawing.Size(120, 30)
         '
         'LayoutControlItem1
         '
         Me.LayoutControlItem1.Name = "LayoutControlItem1"
+        Me.LayoutControlItem1.Control = Me.btnCriar
         '
         'glueViews
         '
         Me.glueViews.Name = "glueViews"
-        Me.glueViews.Size = New System.Drawing.Size(200, 22)
-        PainelEcra.Controls.Add(Me.glueViews)
+        Me.glueViews.Properties.NullText = "View"
+        Me.glueViews.Location = New System.Drawing.Point(10, 40)
+        Me.glueViews.Size = New System.Drawing.Size(190, 22)
         '
         'gluevViews
         '
@@ -193,8 +225,9 @@ Partial Class FormMapas
         'glueFamilia
         '
         Me.glueFamilia.Name = "glueFamilia"
-        Me.glueFamilia.Size = New System.Drawing.Size(200, 22)
-        PainelEcra.Controls.Add(Me.glueFamilia)
+        Me.glueFamilia.Properties.NullText = "Família"
+        Me.glueFamilia.Location = New System.Drawing.Point(10, 10)
+        Me.glueFamilia.Size = New System.Drawing.Size(190, 22)
         '
         'gluevFamilia
         '
@@ -204,50 +237,55 @@ Partial Class FormMapas
         'lblFamilia
         '
         Me.lblFamilia.Name = "lblFamilia"
+        Me.lblFamilia.Text = "Família"
+        Me.lblFamilia.Control = Me.glueFamilia
         '
         'lblView
         '
         Me.lblView.Name = "lblView"
+        Me.lblView.Text = "View"
+        Me.lblView.Control = Me.glueViews
         '
         'btnExportar
         '
         Me.btnExportar.Name = "btnExportar"
         Me.btnExportar.Text = "Exportar"
-        Me.btnExportar.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnExportar)
+        Me.btnExportar.Width = 120
+        Me.btnExportar.Dock = System.Windows.Forms.DockStyle.Right
         '
         'tlMapas
         '
         Me.tlMapas.Name = "tlMapas"
-        Me.tlMapas.Size = New System.Drawing.Size(320, 400)
-        PainelEcra.Controls.Add(Me.tlMapas)
+        Me.tlMapas.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'gbCaminhoMapa
         '
         Me.gbCaminhoMapa.Name = "gbCaminhoMapa"
-        Me.gbCaminhoMapa.Text = "Caminho Mapa"
-        Me.gbCaminhoMapa.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.gbCaminhoMapa)
+        Me.gbCaminhoMapa.Text = ""
+        Me.gbCaminhoMapa.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gbCaminhoMapa.Controls.Add(Me.gcMapa)
+        Me.gbCaminhoMapa.Controls.Add(Me.ppGridMapas)
         '
         'btnGravar
         '
         Me.btnGravar.Name = "btnGravar"
-        Me.btnGravar.Text = "Gravar"
-        Me.btnGravar.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnGravar)
+        Me.btnGravar.Text = "Gravar Vista"
+        Me.btnGravar.Width = 120
+        Me.btnGravar.Dock = System.Windows.Forms.DockStyle.Right
         '
         'chkMostrarTodos
         '
         Me.chkMostrarTodos.Name = "chkMostrarTodos"
         Me.chkMostrarTodos.Text = "Mostrar Todos"
-        Me.chkMostrarTodos.AutoSize = True
-        PainelEcra.Controls.Add(Me.chkMostrarTodos)
+        Me.chkMostrarTodos.Height = 24
+        Me.chkMostrarTodos.Dock = System.Windows.Forms.DockStyle.Top
         '
         'gcFiltros
         '
         Me.gcFiltros.Name = "gcFiltros"
-        Me.gcFiltros.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.gcFiltros)
+        Me.gcFiltros.Location = New System.Drawing.Point(10, 305)
+        Me.gcFiltros.Size = New System.Drawing.Size(400, 220)
+        Me.gcFiltros.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         '
         'gc_gvFiltros
         '
@@ -258,42 +296,56 @@ Partial Class FormMapas
         'SplitContainerControl2
         '
         Me.SplitContainerControl2.Name = "SplitContainerControl2"
-        Me.SplitContainerControl2.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainerControl2)
+        Me.SplitContainerControl2.Size = New System.Drawing.Size(954, 750)
+        Me.SplitContainerControl2.Horizontal = False
+        Me.SplitContainerControl2.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.Panel2
+        Me.SplitContainerControl2.SplitterPosition = 480
+        Me.SplitContainerControl2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainerControl2.Panel1.Controls.Add(Me.gbCaminhoMapa)
+        Me.SplitContainerControl2.Panel2.Controls.Add(Me.lcFiltros)
+        Me.SplitContainerControl2.Panel2.Controls.Add(Me.gcFiltros1)
         '
         'lcFiltros
         '
         Me.lcFiltros.Name = "lcFiltros"
-        Me.lcFiltros.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.lcFiltros)
+        Me.lcFiltros.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lcFiltros.Root = Me.lcgFiltros1
+        Me.lcFiltros.Controls.Add(Me.ppFiltros)
         '
         'lcgFiltros1
         '
         Me.lcgFiltros1.Name = "lcgFiltros1"
+        Me.lcgFiltros1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.gbFiltros, Me.tabFiltros})
         '
         'gcFiltros1
         '
         Me.gcFiltros1.Name = "gcFiltros1"
-        Me.gcFiltros1.Text = "gc Filtros 1"
-        Me.gcFiltros1.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.gcFiltros1)
+        Me.gcFiltros1.Text = "Filtros"
+        Me.gcFiltros1.Height = 60
+        Me.gcFiltros1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.gcFiltros1.Controls.Add(Me.glueColunaData)
+        Me.gcFiltros1.Controls.Add(Me.dtpDataInicio)
+        Me.gcFiltros1.Controls.Add(Me.dtpDataFim)
+        Me.gcFiltros1.Controls.Add(Me.btnAplicarFiltros)
         '
         'btnAplicarFiltros
         '
         Me.btnAplicarFiltros.Name = "btnAplicarFiltros"
         Me.btnAplicarFiltros.Text = "Aplicar Filtros"
-        Me.btnAplicarFiltros.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnAplicarFiltros)
+        Me.btnAplicarFiltros.Location = New System.Drawing.Point(560, 20)
+        Me.btnAplicarFiltros.Size = New System.Drawing.Size(130, 30)
         '
         'LayoutControlItem5
         '
         Me.LayoutControlItem5.Name = "LayoutControlItem5"
+        Me.LayoutControlItem5.Control = Me.btnAplicarFiltros
         '
         'glueColunaData
         '
         Me.glueColunaData.Name = "glueColunaData"
+        Me.glueColunaData.Properties.NullText = "Coluna de Data"
+        Me.glueColunaData.Location = New System.Drawing.Point(10, 24)
         Me.glueColunaData.Size = New System.Drawing.Size(200, 22)
-        PainelEcra.Controls.Add(Me.glueColunaData)
         '
         'gluevColunaData
         '
@@ -303,32 +355,41 @@ Partial Class FormMapas
         'dtpDataFim
         '
         Me.dtpDataFim.Name = "dtpDataFim"
+        Me.dtpDataFim.Properties.NullText = "Data Fim"
+        Me.dtpDataFim.Location = New System.Drawing.Point(390, 24)
         Me.dtpDataFim.Size = New System.Drawing.Size(160, 22)
-        PainelEcra.Controls.Add(Me.dtpDataFim)
         '
         'dtpDataInicio
         '
         Me.dtpDataInicio.Name = "dtpDataInicio"
+        Me.dtpDataInicio.Properties.NullText = "Data Início"
+        Me.dtpDataInicio.Location = New System.Drawing.Point(220, 24)
         Me.dtpDataInicio.Size = New System.Drawing.Size(160, 22)
-        PainelEcra.Controls.Add(Me.dtpDataInicio)
         '
         'lblDataInicio
         '
         Me.lblDataInicio.Name = "lblDataInicio"
+        Me.lblDataInicio.Text = "Data Início"
+        Me.lblDataInicio.Control = Me.dtpDataInicio
         '
         'lblDataFim
         '
         Me.lblDataFim.Name = "lblDataFim"
+        Me.lblDataFim.Text = "Data Fim"
+        Me.lblDataFim.Control = Me.dtpDataFim
         '
         'lblColunaData
         '
         Me.lblColunaData.Name = "lblColunaData"
+        Me.lblColunaData.Text = "Coluna de Data"
+        Me.lblColunaData.Control = Me.glueColunaData
         '
         'gcColunasIdentificadoras
         '
         Me.gcColunasIdentificadoras.Name = "gcColunasIdentificadoras"
-        Me.gcColunasIdentificadoras.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.gcColunasIdentificadoras)
+        Me.gcColunasIdentificadoras.Location = New System.Drawing.Point(10, 75)
+        Me.gcColunasIdentificadoras.Size = New System.Drawing.Size(400, 220)
+        Me.gcColunasIdentificadoras.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         '
         'gc_gvColunasIdentificadoras
         '
@@ -339,8 +400,9 @@ Partial Class FormMapas
         'gcPerfis
         '
         Me.gcPerfis.Name = "gcPerfis"
-        Me.gcPerfis.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.gcPerfis)
+        Me.gcPerfis.Location = New System.Drawing.Point(10, 535)
+        Me.gcPerfis.Size = New System.Drawing.Size(400, 220)
+        Me.gcPerfis.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         '
         'gc_gvPerfis
         '
@@ -351,27 +413,29 @@ Partial Class FormMapas
         'txtIdMapa
         '
         Me.txtIdMapa.Name = "txtIdMapa"
-        Me.txtIdMapa.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.txtIdMapa)
+        Me.txtIdMapa.Location = New System.Drawing.Point(210, 40)
+        Me.txtIdMapa.Size = New System.Drawing.Size(70, 22)
         '
         'lblIdMapa
         '
         Me.lblIdMapa.Name = "lblIdMapa"
+        Me.lblIdMapa.Text = "Id"
+        Me.lblIdMapa.Control = Me.txtIdMapa
         '
         'GridLookUpEdit1
         '
         Me.GridLookUpEdit1.Name = "GridLookUpEdit1"
         Me.GridLookUpEdit1.Size = New System.Drawing.Size(200, 22)
-        PainelEcra.Controls.Add(Me.GridLookUpEdit1)
         '
         'GridView1
         '
         Me.GridView1.Name = "GridView1"
-        Me.GridView1.GridControl = Me.gcPerfis
+        Me.GridLookUpEdit1.Properties.View = Me.GridView1
         '
         'lblView1
         '
         Me.lblView1.Name = "lblView1"
+        Me.lblView1.Control = Me.GridLookUpEdit1
         '
         'bwGridMapa
         '
@@ -394,46 +458,52 @@ Partial Class FormMapas
         'ppGridMapas
         '
         Me.ppGridMapas.Name = "ppGridMapas"
-        Me.ppGridMapas.Size = New System.Drawing.Size(200, 60)
-        PainelEcra.Controls.Add(Me.ppGridMapas)
+        Me.ppGridMapas.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ppGridMapas.Visible = False
         '
         'ppTreeMapas
         '
         Me.ppTreeMapas.Name = "ppTreeMapas"
-        Me.ppTreeMapas.Size = New System.Drawing.Size(200, 60)
-        PainelEcra.Controls.Add(Me.ppTreeMapas)
+        Me.ppTreeMapas.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ppTreeMapas.Visible = False
         '
         'ppFiltros
         '
         Me.ppFiltros.Name = "ppFiltros"
-        Me.ppFiltros.Size = New System.Drawing.Size(200, 60)
-        PainelEcra.Controls.Add(Me.ppFiltros)
+        Me.ppFiltros.Location = New System.Drawing.Point(5, 5)
         '
         'ProgressPanel1
         '
         Me.ProgressPanel1.Name = "ProgressPanel1"
-        Me.ProgressPanel1.Size = New System.Drawing.Size(200, 60)
-        PainelEcra.Controls.Add(Me.ProgressPanel1)
+        Me.ProgressPanel1.Location = New System.Drawing.Point(10, 75)
         '
         'tabPermissoes
         '
         Me.tabPermissoes.Name = "tabPermissoes"
+        Me.tabPermissoes.Text = "Permissões"
+        Me.tabPermissoes.TabPages.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.tnpPermissoes, Me.tnpPermissoesLoading})
+        Me.tabPermissoes.SelectedTabPage = Me.tnpPermissoes
         '
         'tnpPermissoesLoading
         '
         Me.tnpPermissoesLoading.Name = "tnpPermissoesLoading"
+        Me.tnpPermissoesLoading.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem8})
         '
         'LayoutControlItem8
         '
         Me.LayoutControlItem8.Name = "LayoutControlItem8"
+        Me.LayoutControlItem8.Control = Me.ProgressPanel3
         '
         'tnpPermissoes
         '
         Me.tnpPermissoes.Name = "tnpPermissoes"
+        Me.tnpPermissoes.Text = "Permissões"
+        Me.tnpPermissoes.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem6})
         '
         'LayoutControlItem6
         '
         Me.LayoutControlItem6.Name = "LayoutControlItem6"
+        Me.LayoutControlItem6.Control = Me.gcPerfis
         '
         'LayoutControlGroup2
         '
@@ -442,46 +512,58 @@ Partial Class FormMapas
         'ProgressPanel3
         '
         Me.ProgressPanel3.Name = "ProgressPanel3"
-        Me.ProgressPanel3.Size = New System.Drawing.Size(200, 60)
-        PainelEcra.Controls.Add(Me.ProgressPanel3)
+        Me.ProgressPanel3.Location = New System.Drawing.Point(10, 535)
         '
         'tabGridFiltros
         '
         Me.tabGridFiltros.Name = "tabGridFiltros"
+        Me.tabGridFiltros.Text = "Filtros"
+        Me.tabGridFiltros.TabPages.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.tnpGridFiltros, Me.tnpGridFiltrosLoading})
+        Me.tabGridFiltros.SelectedTabPage = Me.tnpGridFiltros
         '
         'tnpGridFiltrosLoading
         '
         Me.tnpGridFiltrosLoading.Name = "tnpGridFiltrosLoading"
+        Me.tnpGridFiltrosLoading.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem12})
         '
         'LayoutControlItem12
         '
         Me.LayoutControlItem12.Name = "LayoutControlItem12"
+        Me.LayoutControlItem12.Control = Me.ProgressPanel2
         '
         'tnpGridFiltros
         '
         Me.tnpGridFiltros.Name = "tnpGridFiltros"
+        Me.tnpGridFiltros.Text = "Filtros"
+        Me.tnpGridFiltros.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem2})
         '
         'LayoutControlItem2
         '
         Me.LayoutControlItem2.Name = "LayoutControlItem2"
+        Me.LayoutControlItem2.Control = Me.gcFiltros
         '
         'ProgressPanel2
         '
         Me.ProgressPanel2.Name = "ProgressPanel2"
-        Me.ProgressPanel2.Size = New System.Drawing.Size(200, 60)
-        PainelEcra.Controls.Add(Me.ProgressPanel2)
+        Me.ProgressPanel2.Location = New System.Drawing.Point(10, 305)
         '
         'tabColunasIdentificadoras
         '
         Me.tabColunasIdentificadoras.Name = "tabColunasIdentificadoras"
+        Me.tabColunasIdentificadoras.Text = "Colunas Identificadoras"
+        Me.tabColunasIdentificadoras.TabPages.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.tnpColunasIdent, Me.tnpColunasIdentLoading})
+        Me.tabColunasIdentificadoras.SelectedTabPage = Me.tnpColunasIdent
         '
         'tnpColunasIdentLoading
         '
         Me.tnpColunasIdentLoading.Name = "tnpColunasIdentLoading"
+        Me.tnpColunasIdentLoading.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem9})
         '
         'tnpColunasIdent
         '
         Me.tnpColunasIdent.Name = "tnpColunasIdent"
+        Me.tnpColunasIdent.Text = "Colunas Identificadoras"
+        Me.tnpColunasIdent.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem3})
         '
         'bwFiltros2
         '
@@ -489,6 +571,8 @@ Partial Class FormMapas
         'tabFiltros
         '
         Me.tabFiltros.Name = "tabFiltros"
+        Me.tabFiltros.TabPages.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.tnpFiltros, Me.tnpFiltrosLoading})
+        Me.tabFiltros.SelectedTabPage = Me.tnpFiltros
         '
         'tnpFiltros
         '
@@ -505,41 +589,47 @@ Partial Class FormMapas
         'gbFiltros
         '
         Me.gbFiltros.Name = "gbFiltros"
+        Me.gbFiltros.Text = "Filtros"
+        Me.gbFiltros.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.lblColunaData, Me.lblDataInicio, Me.lblDataFim, Me.LayoutControlItem5})
         '
         'LayoutControlItem9
         '
         Me.LayoutControlItem9.Name = "LayoutControlItem9"
+        Me.LayoutControlItem9.Control = Me.ProgressPanel1
         '
         'LayoutControlItem3
         '
         Me.LayoutControlItem3.Name = "LayoutControlItem3"
+        Me.LayoutControlItem3.Control = Me.gcColunasIdentificadoras
         '
         'hideContainerLeft
         '
         Me.hideContainerLeft.Name = "hideContainerLeft"
-        PainelEcra.Controls.Add(Me.hideContainerLeft)
+        Me.hideContainerLeft.Width = 90
+        Me.hideContainerLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.hideContainerLeft.Controls.Add(Me.dpCriarMapa)
         '
         'tnpFiltrosLoading
         '
         Me.tnpFiltrosLoading.Name = "tnpFiltrosLoading"
+        Me.tnpFiltrosLoading.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem7})
         '
         'LayoutControlItem7
         '
         Me.LayoutControlItem7.Name = "LayoutControlItem7"
-        '
-        'PainelEcra
-        '
-        PainelEcra.AutoScroll = True
-        PainelEcra.Dock = System.Windows.Forms.DockStyle.Fill
-        PainelEcra.Name = "PainelEcra"
+        Me.LayoutControlItem7.Control = Me.ppFiltros
         '
         'FormMapas
         '
         Me.ClientSize = New System.Drawing.Size(1280, 800)
-        Me.Controls.Add(PainelEcra)
-        PainelEcra.BringToFront()
+        Me.Controls.Add(Me.SplitContainerControl1)
+        Me.Controls.Add(Me.pnlButtons)
+        Me.Controls.Add(Me.hideContainerLeft)
         Me.Name = "FormMapas"
         Me.Text = "Mapas"
+        CType(Me.DockManager1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lcFiltros, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

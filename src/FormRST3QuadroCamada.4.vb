@@ -6,7 +6,7 @@ Imports Eticadata.ERP
 Partial Public Class FormRst3QuadroCamada
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' Tag holds the selected version id, and 0 means none. The same id reloads the layers
         ' after a deletion.
         If GroupBoxVersoes.Tag = 0 Then
@@ -65,7 +65,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub ComboBoxTipoQuadro_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxTipoQuadro_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxRstTipoQuadro.SelectedIndexChanged
         'selecionar o tipo de quadro e colocar o tipo num label 
         LabelRstQuadro.Tag = CInt(Microsoft.VisualBasic.Strings.Left(ComboBoxRstTipoQuadro.SelectedItem.Text, ComboBoxRstTipoQuadro.SelectedItem.Text.ToString.IndexOf(" ")))
         ' Loading a frame type replaces whatever line count and angle the operator had typed with
@@ -109,7 +109,7 @@ Partial Public Class FormRst3QuadroCamada
         End Try
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         ' Only layers marked as created at engraving may be deleted.
         If CheckBoxDuplicadoGravura.Checked = True Then
             If MsgBox("Deseja Eliminar a Camada " & LabelRstCamadaInfo.Text, MsgBoxStyle.YesNo, "Be-Trace") = MsgBoxResult.Yes Then
@@ -140,7 +140,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub TextBoxRstLargura_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBoxRstLargura_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxRstLargura.MouseClick
         If Teclado = True Then
             Dim frm As New FormRst2Keyboard
             frm.ShowDialog()
@@ -148,7 +148,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub TextBoxRstAltura_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBoxRstAltura_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxRstAltura.MouseClick
         If Teclado = True Then
             Dim frm As New FormRst2Keyboard
             frm.ShowDialog()
@@ -156,7 +156,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub ComboBoxRstCodCli_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxRstCodCli_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxRstCodCli.SelectedIndexChanged
         LimpaCamadaInfo()
         FlowLayoutPanelRstCamadas.Controls.Clear()
         FlowLayoutPanelRstVersoes.Controls.Clear()
@@ -303,7 +303,7 @@ Partial Public Class FormRst3QuadroCamada
     End Sub
 
 
-    Private Sub ComboBoxRstNomeCli_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxRstNomeCli_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxRstNomeCli.SelectedIndexChanged
         LimpaCamadaInfo()
         FlowLayoutPanelRstCamadas.Controls.Clear()
         FlowLayoutPanelRstVersoes.Controls.Clear()
@@ -333,7 +333,7 @@ Partial Public Class FormRst3QuadroCamada
         End If
     End Sub
 
-    Private Sub ComboBoxRstCodDesenho_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxRstCodDesenho_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxRstCodDesenho.SelectedIndexChanged
         If ComboBoxRstCodDesenho.SelectedItem = Nothing Then
             GroupBoxVersoes.Enabled = False
             GroupBoxCamadas.Enabled = False
@@ -499,7 +499,7 @@ Partial Public Class FormRst3QuadroCamada
         Refresh()
     End Sub
 
-    Private Sub ComboBoxRstCodCli_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub ComboBoxRstCodCli_KeyDown(sender As Object, e As KeyEventArgs) Handles ComboBoxRstCodCli.KeyDown
         If Not ComboBoxRstCodCli.Text = "" Then
             ' Enter or Tab accepts the typed code. The combo still has focus here, so the
             ' selection handler cascades before focus moves on.

@@ -657,7 +657,7 @@ Partial Public Class FormRst3QuadroCamada
 
     End Sub
 
-    Private Sub TextBoxLargura_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxLargura_Leave(sender As Object, e As EventArgs) Handles TextBoxRstLargura.Leave
 
         If TextBoxRstLargura.Text = "" Then
         Else
@@ -685,7 +685,7 @@ Partial Public Class FormRst3QuadroCamada
 
     End Sub
 
-    Private Sub TextBoxAltura_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxAltura_Leave(sender As Object, e As EventArgs) Handles TextBoxRstAltura.Leave
 
         If TextBoxRstAltura.Text = "" Then
         Else

@@ -8,7 +8,23 @@ Partial Class FormSubAmostras
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim PainelEcra As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoDesenho As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoInfo As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoGbInfo As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoMateria As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoGpMateria As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoComposicao As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoParImp As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoGpParImp As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoColorBalance As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoColorReplacement As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoParSub As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoGpParSub As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoConsumos As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoConsTinta As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoConsCusto As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoConsSimulador As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoQtdEmb As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
         Me.TbComposicaoOutro2 = New TextBox()
         Me.TbComposicaoTipoOutro2 = New TextBox()
         Me.LblComposicaoOutro2 = New Label()
@@ -292,1851 +308,2038 @@ Partial Class FormSubAmostras
         'TbComposicaoOutro2
         '
         Me.TbComposicaoOutro2.Name = "TbComposicaoOutro2"
-        Me.TbComposicaoOutro2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbComposicaoOutro2)
+        Me.TbComposicaoOutro2.Size = New System.Drawing.Size(60, 22)
         '
         'TbComposicaoTipoOutro2
         '
         Me.TbComposicaoTipoOutro2.Name = "TbComposicaoTipoOutro2"
-        Me.TbComposicaoTipoOutro2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbComposicaoTipoOutro2)
+        Me.TbComposicaoTipoOutro2.Size = New System.Drawing.Size(120, 22)
         '
         'LblComposicaoOutro2
         '
         Me.LblComposicaoOutro2.Name = "LblComposicaoOutro2"
-        Me.LblComposicaoOutro2.Text = "Composicao Outro 2"
+        Me.LblComposicaoOutro2.Text = "Outro 2:"
         Me.LblComposicaoOutro2.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblComposicaoOutro2)
         '
         'TbComposicaoOutro1
         '
         Me.TbComposicaoOutro1.Name = "TbComposicaoOutro1"
-        Me.TbComposicaoOutro1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbComposicaoOutro1)
+        Me.TbComposicaoOutro1.Size = New System.Drawing.Size(60, 22)
         '
         'TbComposicaoTipoOutro1
         '
         Me.TbComposicaoTipoOutro1.Name = "TbComposicaoTipoOutro1"
-        Me.TbComposicaoTipoOutro1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbComposicaoTipoOutro1)
+        Me.TbComposicaoTipoOutro1.Size = New System.Drawing.Size(120, 22)
         '
         'LblComposicaoOutro1
         '
         Me.LblComposicaoOutro1.Name = "LblComposicaoOutro1"
-        Me.LblComposicaoOutro1.Text = "Composicao Outro 1"
+        Me.LblComposicaoOutro1.Text = "Outro 1:"
         Me.LblComposicaoOutro1.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblComposicaoOutro1)
         '
         'TbTotalComposicao
         '
         Me.TbTotalComposicao.Name = "TbTotalComposicao"
         Me.TbTotalComposicao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbTotalComposicao)
         '
         'TbElastane
         '
         Me.TbElastane.Name = "TbElastane"
         Me.TbElastane.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbElastane)
         '
         'LblElastane
         '
         Me.LblElastane.Name = "LblElastane"
-        Me.LblElastane.Text = "Elastane"
+        Me.LblElastane.Text = "Elastano:"
         Me.LblElastane.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblElastane)
         '
         'TbCotton
         '
         Me.TbCotton.Name = "TbCotton"
         Me.TbCotton.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbCotton)
         '
         'LblCotton
         '
         Me.LblCotton.Name = "LblCotton"
-        Me.LblCotton.Text = "Cotton"
+        Me.LblCotton.Text = "Algodão:"
         Me.LblCotton.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblCotton)
         '
         'TbPoliester
         '
         Me.TbPoliester.Name = "TbPoliester"
         Me.TbPoliester.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbPoliester)
         '
         'LblPoliester
         '
         Me.LblPoliester.Name = "LblPoliester"
-        Me.LblPoliester.Text = "Poliester"
+        Me.LblPoliester.Text = "Poliéster:"
         Me.LblPoliester.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblPoliester)
         '
         'TpParImp
         '
         Me.TpParImp.Name = "TpParImp"
-        Me.TpParImp.Text = "Par Imp"
+        Me.TpParImp.Text = "Parâmetros Impressão"
         Me.TpParImp.UseVisualStyleBackColor = True
-        Me.TcAmostasVersao.TabPages.Add(Me.TpParImp)
         '
         'GpParImpObs
         '
         Me.GpParImpObs.Name = "GpParImpObs"
-        Me.GpParImpObs.Text = "Gp Par Imp Obs"
-        Me.GpParImpObs.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GpParImpObs)
+        Me.GpParImpObs.Text = "Observações"
+        Me.GpParImpObs.Size = New System.Drawing.Size(420, 160)
         '
         'TbParImpObs
         '
         Me.TbParImpObs.Name = "TbParImpObs"
-        Me.TbParImpObs.Size = New System.Drawing.Size(180, 22)
+        Me.TbParImpObs.Size = New System.Drawing.Size(400, 130)
         Me.TbParImpObs.Multiline = True
-        PainelEcra.Controls.Add(Me.TbParImpObs)
+        Me.TbParImpObs.Location = New System.Drawing.Point(8, 20)
         '
         'GpParImp
         '
         Me.GpParImp.Name = "GpParImp"
-        Me.GpParImp.Text = "Gp Par Imp"
-        Me.GpParImp.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GpParImp)
+        Me.GpParImp.Text = "Parâmetros Impressão"
+        Me.GpParImp.Size = New System.Drawing.Size(440, 350)
         '
         'TbParImpDesignacaoPerfil
         '
         Me.TbParImpDesignacaoPerfil.Name = "TbParImpDesignacaoPerfil"
         Me.TbParImpDesignacaoPerfil.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbParImpDesignacaoPerfil)
         '
         'LblParImpDesignacaoPerfil
         '
         Me.LblParImpDesignacaoPerfil.Name = "LblParImpDesignacaoPerfil"
-        Me.LblParImpDesignacaoPerfil.Text = "Par Imp Designacao Perfil"
+        Me.LblParImpDesignacaoPerfil.Text = "Designação Perfil:"
         Me.LblParImpDesignacaoPerfil.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpDesignacaoPerfil)
         '
         'TbParImpLarguraImpressao
         '
         Me.TbParImpLarguraImpressao.Name = "TbParImpLarguraImpressao"
         Me.TbParImpLarguraImpressao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbParImpLarguraImpressao)
         '
         'LblParImpLarguraImpressao
         '
         Me.LblParImpLarguraImpressao.Name = "LblParImpLarguraImpressao"
-        Me.LblParImpLarguraImpressao.Text = "Par Imp Largura Impressao"
+        Me.LblParImpLarguraImpressao.Text = "Largura Impressão:"
         Me.LblParImpLarguraImpressao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpLarguraImpressao)
         '
         'GbParImpColorBalance
         '
         Me.GbParImpColorBalance.Name = "GbParImpColorBalance"
-        Me.GbParImpColorBalance.Text = "Par Imp Color Balance"
-        Me.GbParImpColorBalance.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbParImpColorBalance)
+        Me.GbParImpColorBalance.Text = "Color Balance"
+        Me.GbParImpColorBalance.Size = New System.Drawing.Size(260, 160)
         '
         'TbColorBalanceBlack
         '
         Me.TbColorBalanceBlack.Name = "TbColorBalanceBlack"
         Me.TbColorBalanceBlack.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorBalanceBlack)
         '
         'LblColorBalanceBlack
         '
         Me.LblColorBalanceBlack.Name = "LblColorBalanceBlack"
-        Me.LblColorBalanceBlack.Text = "Color Balance Black"
+        Me.LblColorBalanceBlack.Text = "Black:"
         Me.LblColorBalanceBlack.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblColorBalanceBlack)
         '
         'TbColorBalanceYellow
         '
         Me.TbColorBalanceYellow.Name = "TbColorBalanceYellow"
         Me.TbColorBalanceYellow.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorBalanceYellow)
         '
         'LblColorBalanceYellow
         '
         Me.LblColorBalanceYellow.Name = "LblColorBalanceYellow"
-        Me.LblColorBalanceYellow.Text = "Color Balance Yellow"
+        Me.LblColorBalanceYellow.Text = "Yellow:"
         Me.LblColorBalanceYellow.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblColorBalanceYellow)
         '
         'TbColorBalanceMagenta
         '
         Me.TbColorBalanceMagenta.Name = "TbColorBalanceMagenta"
         Me.TbColorBalanceMagenta.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorBalanceMagenta)
         '
         'LblColorBalanceMagenta
         '
         Me.LblColorBalanceMagenta.Name = "LblColorBalanceMagenta"
-        Me.LblColorBalanceMagenta.Text = "Color Balance Magenta"
+        Me.LblColorBalanceMagenta.Text = "Magenta:"
         Me.LblColorBalanceMagenta.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblColorBalanceMagenta)
         '
         'TbColorBalanceCyan
         '
         Me.TbColorBalanceCyan.Name = "TbColorBalanceCyan"
         Me.TbColorBalanceCyan.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorBalanceCyan)
         '
         'LblColorBalanceCyan
         '
         Me.LblColorBalanceCyan.Name = "LblColorBalanceCyan"
-        Me.LblColorBalanceCyan.Text = "Color Balance Cyan"
+        Me.LblColorBalanceCyan.Text = "Cyan:"
         Me.LblColorBalanceCyan.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblColorBalanceCyan)
         '
         'LblParImpMultiPass
         '
         Me.LblParImpMultiPass.Name = "LblParImpMultiPass"
-        Me.LblParImpMultiPass.Text = "Par Imp Multi Pass"
+        Me.LblParImpMultiPass.Text = "Multi Pass:"
         Me.LblParImpMultiPass.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpMultiPass)
         '
         'CbParImpMultiPass
         '
         Me.CbParImpMultiPass.Name = "CbParImpMultiPass"
         Me.CbParImpMultiPass.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpMultiPass)
         '
         'LblParImpQualidade
         '
         Me.LblParImpQualidade.Name = "LblParImpQualidade"
-        Me.LblParImpQualidade.Text = "Par Imp Qualidade"
+        Me.LblParImpQualidade.Text = "Qualidade:"
         Me.LblParImpQualidade.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpQualidade)
         '
         'CbParImpQualidade
         '
         Me.CbParImpQualidade.Name = "CbParImpQualidade"
         Me.CbParImpQualidade.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpQualidade)
         '
         'LblParImpPerfil
         '
         Me.LblParImpPerfil.Name = "LblParImpPerfil"
-        Me.LblParImpPerfil.Text = "Par Imp Perfil"
+        Me.LblParImpPerfil.Text = "Perfil:"
         Me.LblParImpPerfil.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpPerfil)
         '
         'CbParImpPerfil
         '
         Me.CbParImpPerfil.Name = "CbParImpPerfil"
         Me.CbParImpPerfil.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpPerfil)
         '
         'LblParImpFornecedor2
         '
         Me.LblParImpFornecedor2.Name = "LblParImpFornecedor2"
-        Me.LblParImpFornecedor2.Text = "Par Imp Fornecedor 2"
+        Me.LblParImpFornecedor2.Text = "Fornecedor 2:"
         Me.LblParImpFornecedor2.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpFornecedor2)
         '
         'CbParImpFornecedor2
         '
         Me.CbParImpFornecedor2.Name = "CbParImpFornecedor2"
         Me.CbParImpFornecedor2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpFornecedor2)
         '
         'LblParImpFornecedor1
         '
         Me.LblParImpFornecedor1.Name = "LblParImpFornecedor1"
-        Me.LblParImpFornecedor1.Text = "Par Imp Fornecedor 1"
+        Me.LblParImpFornecedor1.Text = "Fornecedor 1:"
         Me.LblParImpFornecedor1.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpFornecedor1)
         '
         'CbParImpFornecedor1
         '
         Me.CbParImpFornecedor1.Name = "CbParImpFornecedor1"
         Me.CbParImpFornecedor1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpFornecedor1)
         '
         'LblParImpPapelImpressao
         '
         Me.LblParImpPapelImpressao.Name = "LblParImpPapelImpressao"
-        Me.LblParImpPapelImpressao.Text = "Par Imp Papel Impressao"
+        Me.LblParImpPapelImpressao.Text = "Papel Impressão:"
         Me.LblParImpPapelImpressao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpPapelImpressao)
         '
         'CbParImpPapelImpressao
         '
         Me.CbParImpPapelImpressao.Name = "CbParImpPapelImpressao"
         Me.CbParImpPapelImpressao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpPapelImpressao)
         '
         'LblParImpTinta
         '
         Me.LblParImpTinta.Name = "LblParImpTinta"
-        Me.LblParImpTinta.Text = "Par Imp Tinta"
+        Me.LblParImpTinta.Text = "Tinta:"
         Me.LblParImpTinta.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpTinta)
         '
         'CbParImpTinta
         '
         Me.CbParImpTinta.Name = "CbParImpTinta"
         Me.CbParImpTinta.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpTinta)
         '
         'LblParImpMaquina
         '
         Me.LblParImpMaquina.Name = "LblParImpMaquina"
-        Me.LblParImpMaquina.Text = "Par Imp Maquina"
+        Me.LblParImpMaquina.Text = "Máquina:"
         Me.LblParImpMaquina.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpMaquina)
         '
         'CbParImpMaquina
         '
         Me.CbParImpMaquina.Name = "CbParImpMaquina"
         Me.CbParImpMaquina.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpMaquina)
         '
         'GpColorReplacement
         '
         Me.GpColorReplacement.Name = "GpColorReplacement"
-        Me.GpColorReplacement.Text = "Gp Color Replacement"
-        Me.GpColorReplacement.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GpColorReplacement)
+        Me.GpColorReplacement.Text = "Color Replacement"
+        Me.GpColorReplacement.Size = New System.Drawing.Size(1000, 170)
         '
         'TbColorReplace4
         '
         Me.TbColorReplace4.Name = "TbColorReplace4"
-        Me.TbColorReplace4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace4)
+        Me.TbColorReplace4.Size = New System.Drawing.Size(120, 22)
         '
         'Label48
         '
         Me.Label48.Name = "Label48"
-        Me.Label48.Text = "48"
+        Me.Label48.Text = "Cor 4:"
         Me.Label48.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label48)
         '
         'TbColorReplaceOut_K4
         '
         Me.TbColorReplaceOut_K4.Name = "TbColorReplaceOut_K4"
-        Me.TbColorReplaceOut_K4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_K4)
+        Me.TbColorReplaceOut_K4.Size = New System.Drawing.Size(45, 22)
         '
         'Label49
         '
         Me.Label49.Name = "Label49"
-        Me.Label49.Text = "49"
+        Me.Label49.Text = "K"
         Me.Label49.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label49)
         '
         'TbColorReplaceOut_Y4
         '
         Me.TbColorReplaceOut_Y4.Name = "TbColorReplaceOut_Y4"
-        Me.TbColorReplaceOut_Y4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_Y4)
+        Me.TbColorReplaceOut_Y4.Size = New System.Drawing.Size(45, 22)
         '
         'Label50
         '
         Me.Label50.Name = "Label50"
-        Me.Label50.Text = "50"
+        Me.Label50.Text = "Y"
         Me.Label50.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label50)
         '
         'TbColorReplaceOut_M4
         '
         Me.TbColorReplaceOut_M4.Name = "TbColorReplaceOut_M4"
-        Me.TbColorReplaceOut_M4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_M4)
+        Me.TbColorReplaceOut_M4.Size = New System.Drawing.Size(45, 22)
         '
         'Label51
         '
         Me.Label51.Name = "Label51"
-        Me.Label51.Text = "51"
+        Me.Label51.Text = "M"
         Me.Label51.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label51)
         '
         'Label52
         '
         Me.Label52.Name = "Label52"
-        Me.Label52.Text = "52"
+        Me.Label52.Text = "→"
         Me.Label52.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label52)
         '
         'Label53
         '
         Me.Label53.Name = "Label53"
         Me.Label53.Text = "53"
         Me.Label53.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label53)
         '
         'TbColorReplaceOut_C4
         '
         Me.TbColorReplaceOut_C4.Name = "TbColorReplaceOut_C4"
-        Me.TbColorReplaceOut_C4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_C4)
+        Me.TbColorReplaceOut_C4.Size = New System.Drawing.Size(45, 22)
         '
         'Label54
         '
         Me.Label54.Name = "Label54"
-        Me.Label54.Text = "54"
+        Me.Label54.Text = "C"
         Me.Label54.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label54)
         '
         'TbColorReplace_G4
         '
         Me.TbColorReplace_G4.Name = "TbColorReplace_G4"
-        Me.TbColorReplace_G4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_G4)
+        Me.TbColorReplace_G4.Size = New System.Drawing.Size(45, 22)
         '
         'Label55
         '
         Me.Label55.Name = "Label55"
-        Me.Label55.Text = "55"
+        Me.Label55.Text = "B"
         Me.Label55.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label55)
         '
         'TbColorReplace_B4
         '
         Me.TbColorReplace_B4.Name = "TbColorReplace_B4"
-        Me.TbColorReplace_B4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_B4)
+        Me.TbColorReplace_B4.Size = New System.Drawing.Size(45, 22)
         '
         'Label56
         '
         Me.Label56.Name = "Label56"
-        Me.Label56.Text = "56"
+        Me.Label56.Text = "G"
         Me.Label56.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label56)
         '
         'TbColorReplace_R4
         '
         Me.TbColorReplace_R4.Name = "TbColorReplace_R4"
-        Me.TbColorReplace_R4.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_R4)
+        Me.TbColorReplace_R4.Size = New System.Drawing.Size(45, 22)
         '
         'Label57
         '
         Me.Label57.Name = "Label57"
-        Me.Label57.Text = "57"
+        Me.Label57.Text = "R"
         Me.Label57.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label57)
         '
         'TbColorReplace3
         '
         Me.TbColorReplace3.Name = "TbColorReplace3"
-        Me.TbColorReplace3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace3)
+        Me.TbColorReplace3.Size = New System.Drawing.Size(120, 22)
         '
         'Label38
         '
         Me.Label38.Name = "Label38"
-        Me.Label38.Text = "38"
+        Me.Label38.Text = "Cor 3:"
         Me.Label38.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label38)
         '
         'TbColorReplaceOut_K3
         '
         Me.TbColorReplaceOut_K3.Name = "TbColorReplaceOut_K3"
-        Me.TbColorReplaceOut_K3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_K3)
+        Me.TbColorReplaceOut_K3.Size = New System.Drawing.Size(45, 22)
         '
         'Label39
         '
         Me.Label39.Name = "Label39"
-        Me.Label39.Text = "39"
+        Me.Label39.Text = "K"
         Me.Label39.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label39)
         '
         'TbColorReplaceOut_Y3
         '
         Me.TbColorReplaceOut_Y3.Name = "TbColorReplaceOut_Y3"
-        Me.TbColorReplaceOut_Y3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_Y3)
+        Me.TbColorReplaceOut_Y3.Size = New System.Drawing.Size(45, 22)
         '
         'Label40
         '
         Me.Label40.Name = "Label40"
-        Me.Label40.Text = "40"
+        Me.Label40.Text = "Y"
         Me.Label40.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label40)
         '
         'TbColorReplaceOut_M3
         '
         Me.TbColorReplaceOut_M3.Name = "TbColorReplaceOut_M3"
-        Me.TbColorReplaceOut_M3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_M3)
+        Me.TbColorReplaceOut_M3.Size = New System.Drawing.Size(45, 22)
         '
         'Label41
         '
         Me.Label41.Name = "Label41"
-        Me.Label41.Text = "41"
+        Me.Label41.Text = "M"
         Me.Label41.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label41)
         '
         'Label42
         '
         Me.Label42.Name = "Label42"
-        Me.Label42.Text = "42"
+        Me.Label42.Text = "→"
         Me.Label42.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label42)
         '
         'Label43
         '
         Me.Label43.Name = "Label43"
         Me.Label43.Text = "43"
         Me.Label43.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label43)
         '
         'TbColorReplaceOut_C3
         '
         Me.TbColorReplaceOut_C3.Name = "TbColorReplaceOut_C3"
-        Me.TbColorReplaceOut_C3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_C3)
+        Me.TbColorReplaceOut_C3.Size = New System.Drawing.Size(45, 22)
         '
         'Label44
         '
         Me.Label44.Name = "Label44"
-        Me.Label44.Text = "44"
+        Me.Label44.Text = "C"
         Me.Label44.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label44)
         '
         'TbColorReplace_G3
         '
         Me.TbColorReplace_G3.Name = "TbColorReplace_G3"
-        Me.TbColorReplace_G3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_G3)
+        Me.TbColorReplace_G3.Size = New System.Drawing.Size(45, 22)
         '
         'Label45
         '
         Me.Label45.Name = "Label45"
-        Me.Label45.Text = "45"
+        Me.Label45.Text = "B"
         Me.Label45.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label45)
         '
         'TbColorReplace_B3
         '
         Me.TbColorReplace_B3.Name = "TbColorReplace_B3"
-        Me.TbColorReplace_B3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_B3)
+        Me.TbColorReplace_B3.Size = New System.Drawing.Size(45, 22)
         '
         'Label46
         '
         Me.Label46.Name = "Label46"
-        Me.Label46.Text = "46"
+        Me.Label46.Text = "G"
         Me.Label46.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label46)
         '
         'TbColorReplace_R3
         '
         Me.TbColorReplace_R3.Name = "TbColorReplace_R3"
-        Me.TbColorReplace_R3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_R3)
+        Me.TbColorReplace_R3.Size = New System.Drawing.Size(45, 22)
         '
         'Label47
         '
         Me.Label47.Name = "Label47"
-        Me.Label47.Text = "47"
+        Me.Label47.Text = "R"
         Me.Label47.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label47)
         '
         'TbColorReplace2
         '
         Me.TbColorReplace2.Name = "TbColorReplace2"
-        Me.TbColorReplace2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace2)
+        Me.TbColorReplace2.Size = New System.Drawing.Size(120, 22)
         '
         'Label28
         '
         Me.Label28.Name = "Label28"
-        Me.Label28.Text = "28"
+        Me.Label28.Text = "Cor 2:"
         Me.Label28.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label28)
         '
         'TbColorReplaceOut_K2
         '
         Me.TbColorReplaceOut_K2.Name = "TbColorReplaceOut_K2"
-        Me.TbColorReplaceOut_K2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_K2)
+        Me.TbColorReplaceOut_K2.Size = New System.Drawing.Size(45, 22)
         '
         'Label29
         '
         Me.Label29.Name = "Label29"
-        Me.Label29.Text = "29"
+        Me.Label29.Text = "K"
         Me.Label29.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label29)
         '
         'TbColorReplaceOut_Y2
         '
         Me.TbColorReplaceOut_Y2.Name = "TbColorReplaceOut_Y2"
-        Me.TbColorReplaceOut_Y2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_Y2)
+        Me.TbColorReplaceOut_Y2.Size = New System.Drawing.Size(45, 22)
         '
         'Label30
         '
         Me.Label30.Name = "Label30"
-        Me.Label30.Text = "30"
+        Me.Label30.Text = "Y"
         Me.Label30.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label30)
         '
         'TbColorReplaceOut_M2
         '
         Me.TbColorReplaceOut_M2.Name = "TbColorReplaceOut_M2"
-        Me.TbColorReplaceOut_M2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_M2)
+        Me.TbColorReplaceOut_M2.Size = New System.Drawing.Size(45, 22)
         '
         'Label31
         '
         Me.Label31.Name = "Label31"
-        Me.Label31.Text = "31"
+        Me.Label31.Text = "M"
         Me.Label31.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label31)
         '
         'Label32
         '
         Me.Label32.Name = "Label32"
-        Me.Label32.Text = "32"
+        Me.Label32.Text = "→"
         Me.Label32.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label32)
         '
         'Label33
         '
         Me.Label33.Name = "Label33"
         Me.Label33.Text = "33"
         Me.Label33.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label33)
         '
         'TbColorReplaceOut_C2
         '
         Me.TbColorReplaceOut_C2.Name = "TbColorReplaceOut_C2"
-        Me.TbColorReplaceOut_C2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_C2)
+        Me.TbColorReplaceOut_C2.Size = New System.Drawing.Size(45, 22)
         '
         'Label34
         '
         Me.Label34.Name = "Label34"
-        Me.Label34.Text = "34"
+        Me.Label34.Text = "C"
         Me.Label34.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label34)
         '
         'TbColorReplace_G2
         '
         Me.TbColorReplace_G2.Name = "TbColorReplace_G2"
-        Me.TbColorReplace_G2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_G2)
+        Me.TbColorReplace_G2.Size = New System.Drawing.Size(45, 22)
         '
         'Label35
         '
         Me.Label35.Name = "Label35"
-        Me.Label35.Text = "35"
+        Me.Label35.Text = "B"
         Me.Label35.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label35)
         '
         'TbColorReplace_B2
         '
         Me.TbColorReplace_B2.Name = "TbColorReplace_B2"
-        Me.TbColorReplace_B2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_B2)
+        Me.TbColorReplace_B2.Size = New System.Drawing.Size(45, 22)
         '
         'Label36
         '
         Me.Label36.Name = "Label36"
-        Me.Label36.Text = "36"
+        Me.Label36.Text = "G"
         Me.Label36.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label36)
         '
         'TbColorReplace_R2
         '
         Me.TbColorReplace_R2.Name = "TbColorReplace_R2"
-        Me.TbColorReplace_R2.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_R2)
+        Me.TbColorReplace_R2.Size = New System.Drawing.Size(45, 22)
         '
         'Label37
         '
         Me.Label37.Name = "Label37"
-        Me.Label37.Text = "37"
+        Me.Label37.Text = "R"
         Me.Label37.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label37)
         '
         'TbColorReplace1
         '
         Me.TbColorReplace1.Name = "TbColorReplace1"
-        Me.TbColorReplace1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace1)
+        Me.TbColorReplace1.Size = New System.Drawing.Size(120, 22)
         '
         'Label21
         '
         Me.Label21.Name = "Label21"
-        Me.Label21.Text = "21"
+        Me.Label21.Text = "Cor 1:"
         Me.Label21.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label21)
         '
         'TbColorReplaceOut_K1
         '
         Me.TbColorReplaceOut_K1.Name = "TbColorReplaceOut_K1"
-        Me.TbColorReplaceOut_K1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_K1)
+        Me.TbColorReplaceOut_K1.Size = New System.Drawing.Size(45, 22)
         '
         'Label20
         '
         Me.Label20.Name = "Label20"
-        Me.Label20.Text = "20"
+        Me.Label20.Text = "K"
         Me.Label20.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label20)
         '
         'TbColorReplaceOut_Y1
         '
         Me.TbColorReplaceOut_Y1.Name = "TbColorReplaceOut_Y1"
-        Me.TbColorReplaceOut_Y1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_Y1)
+        Me.TbColorReplaceOut_Y1.Size = New System.Drawing.Size(45, 22)
         '
         'Label19
         '
         Me.Label19.Name = "Label19"
-        Me.Label19.Text = "19"
+        Me.Label19.Text = "Y"
         Me.Label19.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label19)
         '
         'TbColorReplaceOut_M1
         '
         Me.TbColorReplaceOut_M1.Name = "TbColorReplaceOut_M1"
-        Me.TbColorReplaceOut_M1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_M1)
+        Me.TbColorReplaceOut_M1.Size = New System.Drawing.Size(45, 22)
         '
         'Label18
         '
         Me.Label18.Name = "Label18"
-        Me.Label18.Text = "18"
+        Me.Label18.Text = "M"
         Me.Label18.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label18)
         '
         'Label17
         '
         Me.Label17.Name = "Label17"
-        Me.Label17.Text = "17"
+        Me.Label17.Text = "→"
         Me.Label17.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label17)
         '
         'Label12
         '
         Me.Label12.Name = "Label12"
         Me.Label12.Text = "12"
         Me.Label12.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label12)
         '
         'TbColorReplaceOut_C1
         '
         Me.TbColorReplaceOut_C1.Name = "TbColorReplaceOut_C1"
-        Me.TbColorReplaceOut_C1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplaceOut_C1)
+        Me.TbColorReplaceOut_C1.Size = New System.Drawing.Size(45, 22)
         '
         'Label13
         '
         Me.Label13.Name = "Label13"
-        Me.Label13.Text = "13"
+        Me.Label13.Text = "C"
         Me.Label13.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label13)
         '
         'TbColorReplace_G1
         '
         Me.TbColorReplace_G1.Name = "TbColorReplace_G1"
-        Me.TbColorReplace_G1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_G1)
+        Me.TbColorReplace_G1.Size = New System.Drawing.Size(45, 22)
         '
         'Label14
         '
         Me.Label14.Name = "Label14"
-        Me.Label14.Text = "14"
+        Me.Label14.Text = "B"
         Me.Label14.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label14)
         '
         'TbColorReplace_B1
         '
         Me.TbColorReplace_B1.Name = "TbColorReplace_B1"
-        Me.TbColorReplace_B1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_B1)
+        Me.TbColorReplace_B1.Size = New System.Drawing.Size(45, 22)
         '
         'Label15
         '
         Me.Label15.Name = "Label15"
-        Me.Label15.Text = "15"
+        Me.Label15.Text = "G"
         Me.Label15.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label15)
         '
         'TbColorReplace_R1
         '
         Me.TbColorReplace_R1.Name = "TbColorReplace_R1"
-        Me.TbColorReplace_R1.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbColorReplace_R1)
+        Me.TbColorReplace_R1.Size = New System.Drawing.Size(45, 22)
         '
         'Label16
         '
         Me.Label16.Name = "Label16"
-        Me.Label16.Text = "16"
+        Me.Label16.Text = "R"
         Me.Label16.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label16)
         '
         'TpParSub
         '
         Me.TpParSub.Name = "TpParSub"
-        Me.TpParSub.Text = "Par Sub"
+        Me.TpParSub.Text = "Parâmetros Sublimação"
         Me.TpParSub.UseVisualStyleBackColor = True
-        Me.TcAmostasVersao.TabPages.Add(Me.TpParSub)
         '
         'GbParSubObs
         '
         Me.GbParSubObs.Name = "GbParSubObs"
-        Me.GbParSubObs.Text = "Par Sub Obs"
-        Me.GbParSubObs.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbParSubObs)
+        Me.GbParSubObs.Text = "Observações"
+        Me.GbParSubObs.Size = New System.Drawing.Size(420, 160)
         '
         'TbParSubObs
         '
         Me.TbParSubObs.Name = "TbParSubObs"
-        Me.TbParSubObs.Size = New System.Drawing.Size(180, 22)
+        Me.TbParSubObs.Size = New System.Drawing.Size(400, 130)
         Me.TbParSubObs.Multiline = True
-        PainelEcra.Controls.Add(Me.TbParSubObs)
+        Me.TbParSubObs.Location = New System.Drawing.Point(8, 20)
         '
         'GpParSub
         '
         Me.GpParSub.Name = "GpParSub"
-        Me.GpParSub.Text = "Gp Par Sub"
-        Me.GpParSub.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GpParSub)
+        Me.GpParSub.Text = "Parâmetros Sublimação"
+        Me.GpParSub.Size = New System.Drawing.Size(420, 160)
         '
         'TbParSubPressao
         '
         Me.TbParSubPressao.Name = "TbParSubPressao"
         Me.TbParSubPressao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbParSubPressao)
         '
         'Label26
         '
         Me.Label26.Name = "Label26"
-        Me.Label26.Text = "26"
+        Me.Label26.Text = "Pressão:"
         Me.Label26.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label26)
         '
         'TbParSubTemperatura
         '
         Me.TbParSubTemperatura.Name = "TbParSubTemperatura"
         Me.TbParSubTemperatura.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbParSubTemperatura)
         '
         'Label25
         '
         Me.Label25.Name = "Label25"
-        Me.Label25.Text = "25"
+        Me.Label25.Text = "Temperatura:"
         Me.Label25.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label25)
         '
         'TbParSubVelocidade
         '
         Me.TbParSubVelocidade.Name = "TbParSubVelocidade"
         Me.TbParSubVelocidade.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbParSubVelocidade)
         '
         'Label24
         '
         Me.Label24.Name = "Label24"
-        Me.Label24.Text = "24"
+        Me.Label24.Text = "Velocidade:"
         Me.Label24.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label24)
         '
         'Label23
         '
         Me.Label23.Name = "Label23"
-        Me.Label23.Text = "23"
+        Me.Label23.Text = "Máquina:"
         Me.Label23.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label23)
         '
         'CbParSubMaquina
         '
         Me.CbParSubMaquina.Name = "CbParSubMaquina"
         Me.CbParSubMaquina.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParSubMaquina)
         '
         'TabPage3
         '
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "3"
+        Me.TabPage3.Text = "Consumos"
         Me.TabPage3.UseVisualStyleBackColor = True
-        Me.TcAmostasVersao.TabPages.Add(Me.TabPage3)
         '
         'GbConsSimulador
         '
         Me.GbConsSimulador.Name = "GbConsSimulador"
-        Me.GbConsSimulador.Text = "Cons Simulador"
-        Me.GbConsSimulador.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbConsSimulador)
+        Me.GbConsSimulador.Text = "Simulador"
+        Me.GbConsSimulador.Size = New System.Drawing.Size(560, 300)
         '
         'TbConsSimCapEmbCyan
         '
         Me.TbConsSimCapEmbCyan.Name = "TbConsSimCapEmbCyan"
-        Me.TbConsSimCapEmbCyan.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimCapEmbCyan)
+        Me.TbConsSimCapEmbCyan.Size = New System.Drawing.Size(60, 22)
         '
         'Label64
         '
         Me.Label64.Name = "Label64"
-        Me.Label64.Text = "64"
+        Me.Label64.Text = "Cap. Embalagem (C/M/Y/K):"
         Me.Label64.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label64)
         '
         'GroupBox10
         '
         Me.GroupBox10.Name = "GroupBox10"
-        Me.GroupBox10.Text = "10"
-        Me.GroupBox10.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox10)
+        Me.GroupBox10.Text = "Qtd. Embalagens"
+        Me.GroupBox10.Size = New System.Drawing.Size(260, 150)
         '
         'TbConsSimQtdEmbBlack
         '
         Me.TbConsSimQtdEmbBlack.Name = "TbConsSimQtdEmbBlack"
         Me.TbConsSimQtdEmbBlack.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimQtdEmbBlack)
         '
         'Label77
         '
         Me.Label77.Name = "Label77"
-        Me.Label77.Text = "77"
+        Me.Label77.Text = "Black:"
         Me.Label77.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label77)
         '
         'Label79
         '
         Me.Label79.Name = "Label79"
         Me.Label79.Text = "79"
         Me.Label79.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label79)
         '
         'TbConsSimQtdEmbYellow
         '
         Me.TbConsSimQtdEmbYellow.Name = "TbConsSimQtdEmbYellow"
         Me.TbConsSimQtdEmbYellow.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimQtdEmbYellow)
         '
         'Label80
         '
         Me.Label80.Name = "Label80"
-        Me.Label80.Text = "80"
+        Me.Label80.Text = "Yellow:"
         Me.Label80.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label80)
         '
         'TbConsSimQtdEmbMagenta
         '
         Me.TbConsSimQtdEmbMagenta.Name = "TbConsSimQtdEmbMagenta"
         Me.TbConsSimQtdEmbMagenta.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimQtdEmbMagenta)
         '
         'Label81
         '
         Me.Label81.Name = "Label81"
-        Me.Label81.Text = "81"
+        Me.Label81.Text = "Magenta:"
         Me.Label81.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label81)
         '
         'TbConsSimQtdEmbCyan
         '
         Me.TbConsSimQtdEmbCyan.Name = "TbConsSimQtdEmbCyan"
         Me.TbConsSimQtdEmbCyan.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimQtdEmbCyan)
         '
         'Label82
         '
         Me.Label82.Name = "Label82"
-        Me.Label82.Text = "82"
+        Me.Label82.Text = "Cyan:"
         Me.Label82.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label82)
         '
         'TbConsSimQtdEnc
         '
         Me.TbConsSimQtdEnc.Name = "TbConsSimQtdEnc"
         Me.TbConsSimQtdEnc.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimQtdEnc)
         '
         'Label76
         '
         Me.Label76.Name = "Label76"
-        Me.Label76.Text = "76"
+        Me.Label76.Text = "Qtd. Encomenda:"
         Me.Label76.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label76)
         '
         'GbConsCusto
         '
         Me.GbConsCusto.Name = "GbConsCusto"
-        Me.GbConsCusto.Text = "Cons Custo"
-        Me.GbConsCusto.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbConsCusto)
+        Me.GbConsCusto.Text = "Custo"
+        Me.GbConsCusto.Size = New System.Drawing.Size(300, 180)
         '
         'TbConsCustoConsTotal
         '
         Me.TbConsCustoConsTotal.Name = "TbConsCustoConsTotal"
         Me.TbConsCustoConsTotal.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsCustoConsTotal)
         '
         'Label63
         '
         Me.Label63.Name = "Label63"
-        Me.Label63.Text = "63"
+        Me.Label63.Text = "Total:"
         Me.Label63.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label63)
         '
         'TbConsCustoConsPapelProt
         '
         Me.TbConsCustoConsPapelProt.Name = "TbConsCustoConsPapelProt"
         Me.TbConsCustoConsPapelProt.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsCustoConsPapelProt)
         '
         'Label69
         '
         Me.Label69.Name = "Label69"
-        Me.Label69.Text = "69"
+        Me.Label69.Text = "Papel Proteção:"
         Me.Label69.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label69)
         '
         'TbConsCustoConsPapelImp
         '
         Me.TbConsCustoConsPapelImp.Name = "TbConsCustoConsPapelImp"
         Me.TbConsCustoConsPapelImp.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsCustoConsPapelImp)
         '
         'Label70
         '
         Me.Label70.Name = "Label70"
-        Me.Label70.Text = "70"
+        Me.Label70.Text = "Papel Impressão:"
         Me.Label70.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label70)
         '
         'TbConsCustoConsTinta
         '
         Me.TbConsCustoConsTinta.Name = "TbConsCustoConsTinta"
         Me.TbConsCustoConsTinta.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsCustoConsTinta)
         '
         'Label71
         '
         Me.Label71.Name = "Label71"
-        Me.Label71.Text = "71"
+        Me.Label71.Text = "Tinta:"
         Me.Label71.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label71)
         '
         'GbConsTinta
         '
         Me.GbConsTinta.Name = "GbConsTinta"
-        Me.GbConsTinta.Text = "Cons Tinta"
-        Me.GbConsTinta.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbConsTinta)
+        Me.GbConsTinta.Text = "Consumo Tinta"
+        Me.GbConsTinta.Size = New System.Drawing.Size(260, 180)
         '
         'TbConsTintaTotal
         '
         Me.TbConsTintaTotal.Name = "TbConsTintaTotal"
         Me.TbConsTintaTotal.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsTintaTotal)
         '
         'Label62
         '
         Me.Label62.Name = "Label62"
-        Me.Label62.Text = "62"
+        Me.Label62.Text = "Total:"
         Me.Label62.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label62)
         '
         'TbConsTintaBlack
         '
         Me.TbConsTintaBlack.Name = "TbConsTintaBlack"
         Me.TbConsTintaBlack.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsTintaBlack)
         '
         'Label65
         '
         Me.Label65.Name = "Label65"
-        Me.Label65.Text = "65"
+        Me.Label65.Text = "Black:"
         Me.Label65.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label65)
         '
         'TbConsTintaYellow
         '
         Me.TbConsTintaYellow.Name = "TbConsTintaYellow"
         Me.TbConsTintaYellow.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsTintaYellow)
         '
         'Label66
         '
         Me.Label66.Name = "Label66"
-        Me.Label66.Text = "66"
+        Me.Label66.Text = "Yellow:"
         Me.Label66.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label66)
         '
         'TbConsTintaMagenta
         '
         Me.TbConsTintaMagenta.Name = "TbConsTintaMagenta"
         Me.TbConsTintaMagenta.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsTintaMagenta)
         '
         'Label67
         '
         Me.Label67.Name = "Label67"
-        Me.Label67.Text = "67"
+        Me.Label67.Text = "Magenta:"
         Me.Label67.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label67)
         '
         'TbConsTintaCyan
         '
         Me.TbConsTintaCyan.Name = "TbConsTintaCyan"
         Me.TbConsTintaCyan.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsTintaCyan)
         '
         'Label68
         '
         Me.Label68.Name = "Label68"
-        Me.Label68.Text = "68"
+        Me.Label68.Text = "Cyan:"
         Me.Label68.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label68)
         '
         'TbConsSimLarguraImp
         '
         Me.TbConsSimLarguraImp.Name = "TbConsSimLarguraImp"
         Me.TbConsSimLarguraImp.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimLarguraImp)
         '
         'Label72
         '
         Me.Label72.Name = "Label72"
-        Me.Label72.Text = "72"
+        Me.Label72.Text = "Largura Impressão:"
         Me.Label72.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label72)
         '
         'TbConsSimCapEmbBlack
         '
         Me.TbConsSimCapEmbBlack.Name = "TbConsSimCapEmbBlack"
-        Me.TbConsSimCapEmbBlack.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimCapEmbBlack)
+        Me.TbConsSimCapEmbBlack.Size = New System.Drawing.Size(60, 22)
         '
         'TbConsSimCapEmbYellow
         '
         Me.TbConsSimCapEmbYellow.Name = "TbConsSimCapEmbYellow"
-        Me.TbConsSimCapEmbYellow.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimCapEmbYellow)
+        Me.TbConsSimCapEmbYellow.Size = New System.Drawing.Size(60, 22)
         '
         'TbConsSimCapEmbMagenta
         '
         Me.TbConsSimCapEmbMagenta.Name = "TbConsSimCapEmbMagenta"
-        Me.TbConsSimCapEmbMagenta.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbConsSimCapEmbMagenta)
+        Me.TbConsSimCapEmbMagenta.Size = New System.Drawing.Size(60, 22)
         '
         'LblVersoes
         '
         Me.LblVersoes.Name = "LblVersoes"
-        Me.LblVersoes.Text = "Versoes"
+        Me.LblVersoes.Text = "Versões"
         Me.LblVersoes.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblVersoes)
+        Me.LblVersoes.Dock = System.Windows.Forms.DockStyle.Top
         '
         'FlpVersoes
         '
         Me.FlpVersoes.Name = "FlpVersoes"
         Me.FlpVersoes.Size = New System.Drawing.Size(640, 300)
         Me.FlpVersoes.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlpVersoes)
+        Me.FlpVersoes.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'Label73
         '
         Me.Label73.Name = "Label73"
-        Me.Label73.Text = "73"
+        Me.Label73.Text = "Ano:"
         Me.Label73.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label73)
         '
         'CbDesAnoFiltro
         '
         Me.CbDesAnoFiltro.Name = "CbDesAnoFiltro"
-        Me.CbDesAnoFiltro.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbDesAnoFiltro)
+        Me.CbDesAnoFiltro.Size = New System.Drawing.Size(70, 22)
         '
         'TbInfoFicheiroImpressao
         '
         Me.TbInfoFicheiroImpressao.Name = "TbInfoFicheiroImpressao"
         Me.TbInfoFicheiroImpressao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbInfoFicheiroImpressao)
         '
         'Label1
         '
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "1"
+        Me.Label1.Text = "Ficheiro Impressão:"
         Me.Label1.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label1)
         '
         'TbInfoSubContrato
         '
         Me.TbInfoSubContrato.Name = "TbInfoSubContrato"
         Me.TbInfoSubContrato.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbInfoSubContrato)
         '
         'Label2
         '
         Me.Label2.Name = "Label2"
-        Me.Label2.Text = "2"
+        Me.Label2.Text = "Subcontrato:"
         Me.Label2.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label2)
         '
         'TbDesCadernoEncargos
         '
         Me.TbDesCadernoEncargos.Name = "TbDesCadernoEncargos"
         Me.TbDesCadernoEncargos.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbDesCadernoEncargos)
         '
         'TbDesGrupoRegras
         '
         Me.TbDesGrupoRegras.Name = "TbDesGrupoRegras"
         Me.TbDesGrupoRegras.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbDesGrupoRegras)
         '
         'TbDesTargetIdade
         '
         Me.TbDesTargetIdade.Name = "TbDesTargetIdade"
         Me.TbDesTargetIdade.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbDesTargetIdade)
         '
         'TbDesMarca
         '
         Me.TbDesMarca.Name = "TbDesMarca"
         Me.TbDesMarca.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbDesMarca)
         '
         'Label3
         '
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "3"
+        Me.Label3.Text = "Motivo Alteração:"
         Me.Label3.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label3)
         '
         'CbInfoMotivoAlteracao
         '
         Me.CbInfoMotivoAlteracao.Name = "CbInfoMotivoAlteracao"
         Me.CbInfoMotivoAlteracao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbInfoMotivoAlteracao)
         '
         'SplitContainer1
         '
         Me.SplitContainer1.Name = "SplitContainer1"
-        Me.SplitContainer1.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainer1)
+        Me.SplitContainer1.Size = New System.Drawing.Size(1280, 800)
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
+        Me.SplitContainer1.SplitterDistance = 145
         '
         'btnNovaVersaoAmostra
         '
         Me.btnNovaVersaoAmostra.Name = "btnNovaVersaoAmostra"
-        Me.btnNovaVersaoAmostra.Text = "Nova Versao Amostra"
+        Me.btnNovaVersaoAmostra.Text = "Nova Versão Amostra"
         Me.btnNovaVersaoAmostra.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnNovaVersaoAmostra)
         '
         'btnNovaVersaoProducao
         '
         Me.btnNovaVersaoProducao.Name = "btnNovaVersaoProducao"
-        Me.btnNovaVersaoProducao.Text = "Nova Versao Producao"
+        Me.btnNovaVersaoProducao.Text = "Nova Versão Produção"
         Me.btnNovaVersaoProducao.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnNovaVersaoProducao)
         '
         'Label10
         '
         Me.Label10.Name = "Label10"
         Me.Label10.Text = "10"
         Me.Label10.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label10)
         '
         'Label9
         '
         Me.Label9.Name = "Label9"
         Me.Label9.Text = "9"
         Me.Label9.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label9)
         '
         'Label8
         '
         Me.Label8.Name = "Label8"
         Me.Label8.Text = "8"
         Me.Label8.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label8)
         '
         'Label7
         '
         Me.Label7.Name = "Label7"
         Me.Label7.Text = "7"
         Me.Label7.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label7)
         '
         'Label6
         '
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "6"
         Me.Label6.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label6)
         '
         'Label5
         '
         Me.Label5.Name = "Label5"
         Me.Label5.Text = "5"
         Me.Label5.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label5)
         '
         'Label4
         '
         Me.Label4.Name = "Label4"
         Me.Label4.Text = "4"
         Me.Label4.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label4)
         '
         'Label22
         '
         Me.Label22.Name = "Label22"
         Me.Label22.Text = "22"
         Me.Label22.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label22)
         '
         'Label11
         '
         Me.Label11.Name = "Label11"
         Me.Label11.Text = "11"
         Me.Label11.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label11)
         '
         'Label83
         '
         Me.Label83.Name = "Label83"
         Me.Label83.Text = "83"
         Me.Label83.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label83)
         '
         'Label78
         '
         Me.Label78.Name = "Label78"
         Me.Label78.Text = "78"
         Me.Label78.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label78)
         '
         'Label75
         '
         Me.Label75.Name = "Label75"
         Me.Label75.Text = "75"
         Me.Label75.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label75)
         '
         'TableLayoutPanel1
         '
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.RowCount = 12
         '
         'Button10
         '
         Me.Button10.Name = "Button10"
-        Me.Button10.Text = "10"
+        Me.Button10.Text = "Sair"
         Me.Button10.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button10)
         '
         'Button9
         '
         Me.Button9.Name = "Button9"
-        Me.Button9.Text = "9"
+        Me.Button9.Text = ""
         Me.Button9.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button9)
         '
         'Button8
         '
         Me.Button8.Name = "Button8"
-        Me.Button8.Text = "8"
+        Me.Button8.Text = ""
         Me.Button8.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button8)
         '
         'Button7
         '
         Me.Button7.Name = "Button7"
-        Me.Button7.Text = "7"
+        Me.Button7.Text = "Gravar"
         Me.Button7.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button7)
         '
         'Button6
         '
         Me.Button6.Name = "Button6"
-        Me.Button6.Text = "6"
+        Me.Button6.Text = "Eliminar"
         Me.Button6.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button6)
         '
         'Button4
         '
         Me.Button4.Name = "Button4"
-        Me.Button4.Text = "4"
+        Me.Button4.Text = "Limpar"
         Me.Button4.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button4)
         '
         'Button3
         '
         Me.Button3.Name = "Button3"
-        Me.Button3.Text = "3"
+        Me.Button3.Text = ""
         Me.Button3.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button3)
         '
         'Button2
         '
         Me.Button2.Name = "Button2"
-        Me.Button2.Text = "2"
+        Me.Button2.Text = ""
         Me.Button2.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button2)
         '
         'Button1
         '
         Me.Button1.Name = "Button1"
-        Me.Button1.Text = "1"
+        Me.Button1.Text = ""
         Me.Button1.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button1)
         '
         'SplitContainer2
         '
         Me.SplitContainer2.Name = "SplitContainer2"
         Me.SplitContainer2.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainer2)
+        Me.SplitContainer2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer2.Orientation = System.Windows.Forms.Orientation.Horizontal
+        Me.SplitContainer2.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
+        Me.SplitContainer2.SplitterDistance = 215
         '
         'TableLayoutPanel2
         '
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         Me.TableLayoutPanel2.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel2.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel2)
         '
         'GbDesenho
         '
         Me.GbDesenho.Name = "GbDesenho"
         Me.GbDesenho.Text = "Desenho"
-        Me.GbDesenho.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbDesenho)
+        Me.GbDesenho.Size = New System.Drawing.Size(720, 215)
+        Me.GbDesenho.Dock = System.Windows.Forms.DockStyle.Left
         '
         'LblCadEncargos
         '
         Me.LblCadEncargos.Name = "LblCadEncargos"
-        Me.LblCadEncargos.Text = "Cad Encargos"
+        Me.LblCadEncargos.Text = "Caderno Encargos:"
         Me.LblCadEncargos.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblCadEncargos)
         '
         'LblGrupoRegras
         '
         Me.LblGrupoRegras.Name = "LblGrupoRegras"
-        Me.LblGrupoRegras.Text = "Grupo Regras"
+        Me.LblGrupoRegras.Text = "Grupo Regras:"
         Me.LblGrupoRegras.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblGrupoRegras)
         '
         'LblTargetIdade
         '
         Me.LblTargetIdade.Name = "LblTargetIdade"
-        Me.LblTargetIdade.Text = "Target Idade"
+        Me.LblTargetIdade.Text = "Target Idade:"
         Me.LblTargetIdade.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblTargetIdade)
         '
         'LblMarca
         '
         Me.LblMarca.Name = "LblMarca"
-        Me.LblMarca.Text = "Marca"
+        Me.LblMarca.Text = "Marca:"
         Me.LblMarca.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblMarca)
         '
         'TbDesRefCliente
         '
         Me.TbDesRefCliente.Name = "TbDesRefCliente"
         Me.TbDesRefCliente.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbDesRefCliente)
         '
         'LblFicheiroImpressao
         '
         Me.LblFicheiroImpressao.Name = "LblFicheiroImpressao"
-        Me.LblFicheiroImpressao.Text = "Ficheiro Impressao"
+        Me.LblFicheiroImpressao.Text = "Ref. Cliente:"
         Me.LblFicheiroImpressao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblFicheiroImpressao)
         '
         'TbRespCliente
         '
         Me.TbRespCliente.Name = "TbRespCliente"
         Me.TbRespCliente.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbRespCliente)
         '
         'LblRespCliente
         '
         Me.LblRespCliente.Name = "LblRespCliente"
-        Me.LblRespCliente.Text = "Resp Cliente"
+        Me.LblRespCliente.Text = "Resp. Cliente:"
         Me.LblRespCliente.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblRespCliente)
         '
         'LblCodDesenho
         '
         Me.LblCodDesenho.Name = "LblCodDesenho"
-        Me.LblCodDesenho.Text = "Cod Desenho"
+        Me.LblCodDesenho.Text = "Desenho:"
         Me.LblCodDesenho.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblCodDesenho)
         '
         'CbCodDesenho
         '
         Me.CbCodDesenho.Name = "CbCodDesenho"
         Me.CbCodDesenho.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbCodDesenho)
         '
         'CbNomeCliente
         '
         Me.CbNomeCliente.Name = "CbNomeCliente"
-        Me.CbNomeCliente.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbNomeCliente)
+        Me.CbNomeCliente.Size = New System.Drawing.Size(360, 22)
         '
         'Lbl_CodCliente
         '
         Me.Lbl_CodCliente.Name = "Lbl_CodCliente"
-        Me.Lbl_CodCliente.Text = "Cod Cliente"
+        Me.Lbl_CodCliente.Text = "Cliente:"
         Me.Lbl_CodCliente.AutoSize = True
-        PainelEcra.Controls.Add(Me.Lbl_CodCliente)
         '
         'CbCodCliente
         '
         Me.CbCodCliente.Name = "CbCodCliente"
-        Me.CbCodCliente.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbCodCliente)
+        Me.CbCodCliente.Size = New System.Drawing.Size(90, 22)
         '
         'PictureBox1
         '
         Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.Size = New System.Drawing.Size(140, 140)
-        PainelEcra.Controls.Add(Me.PictureBox1)
+        Me.PictureBox1.Size = New System.Drawing.Size(200, 200)
+        Me.PictureBox1.Dock = System.Windows.Forms.DockStyle.Right
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         '
         'TcAmostasVersao
         '
         Me.TcAmostasVersao.Name = "TcAmostasVersao"
         Me.TcAmostasVersao.Size = New System.Drawing.Size(1000, 560)
-        PainelEcra.Controls.Add(Me.TcAmostasVersao)
+        Me.TcAmostasVersao.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TcAmostasVersao.TabPages.AddRange({Me.TpInfo, Me.TpMateria, Me.TpParImp, Me.TpParSub, Me.TabPage3})
         '
         'TpInfo
         '
         Me.TpInfo.Name = "TpInfo"
-        Me.TpInfo.Text = "Info"
+        Me.TpInfo.Text = "Informação"
         Me.TpInfo.UseVisualStyleBackColor = True
-        Me.TcAmostasVersao.TabPages.Add(Me.TpInfo)
         '
         'GpInfoObs
         '
         Me.GpInfoObs.Name = "GpInfoObs"
-        Me.GpInfoObs.Text = "Gp Info Obs"
-        Me.GpInfoObs.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GpInfoObs)
+        Me.GpInfoObs.Text = "Observações"
+        Me.GpInfoObs.Size = New System.Drawing.Size(420, 300)
         '
         'tbInfoObs
         '
         Me.tbInfoObs.Name = "tbInfoObs"
-        Me.tbInfoObs.Size = New System.Drawing.Size(180, 22)
+        Me.tbInfoObs.Size = New System.Drawing.Size(400, 270)
         Me.tbInfoObs.Multiline = True
-        PainelEcra.Controls.Add(Me.tbInfoObs)
+        Me.tbInfoObs.Location = New System.Drawing.Point(8, 20)
         '
         'GbInfo
         '
         Me.GbInfo.Name = "GbInfo"
-        Me.GbInfo.Text = "Info"
-        Me.GbInfo.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbInfo)
+        Me.GbInfo.Text = "Versão"
+        Me.GbInfo.Size = New System.Drawing.Size(560, 470)
         '
         'LblInfoDataEdicao
         '
         Me.LblInfoDataEdicao.Name = "LblInfoDataEdicao"
-        Me.LblInfoDataEdicao.Text = "Info Data Edicao"
+        Me.LblInfoDataEdicao.Text = ""
         Me.LblInfoDataEdicao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblInfoDataEdicao)
         '
         'LblInfoUserEdicao
         '
         Me.LblInfoUserEdicao.Name = "LblInfoUserEdicao"
-        Me.LblInfoUserEdicao.Text = "Info User Edicao"
+        Me.LblInfoUserEdicao.Text = ""
         Me.LblInfoUserEdicao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblInfoUserEdicao)
         '
         'ChkInfoBloqueada
         '
         Me.ChkInfoBloqueada.Name = "ChkInfoBloqueada"
-        Me.ChkInfoBloqueada.Text = "Info Bloqueada"
+        Me.ChkInfoBloqueada.Text = "Bloqueada"
         Me.ChkInfoBloqueada.AutoSize = True
-        PainelEcra.Controls.Add(Me.ChkInfoBloqueada)
         '
         'ChkInfoOcsRcs
         '
         Me.ChkInfoOcsRcs.Name = "ChkInfoOcsRcs"
-        Me.ChkInfoOcsRcs.Text = "Info Ocs Rcs"
+        Me.ChkInfoOcsRcs.Text = "OCS / RCS"
         Me.ChkInfoOcsRcs.AutoSize = True
-        PainelEcra.Controls.Add(Me.ChkInfoOcsRcs)
         '
         'TbInfoGuiasEntrada
         '
         Me.TbInfoGuiasEntrada.Name = "TbInfoGuiasEntrada"
         Me.TbInfoGuiasEntrada.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbInfoGuiasEntrada)
         '
         'LblGuiasEntrada
         '
         Me.LblGuiasEntrada.Name = "LblGuiasEntrada"
-        Me.LblGuiasEntrada.Text = "Guias Entrada"
+        Me.LblGuiasEntrada.Text = "Guias Entrada:"
         Me.LblGuiasEntrada.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblGuiasEntrada)
         '
         'LblEstado
         '
         Me.LblEstado.Name = "LblEstado"
-        Me.LblEstado.Text = "Estado"
+        Me.LblEstado.Text = "Estado:"
         Me.LblEstado.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblEstado)
         '
         'CbInfoEstado
         '
         Me.CbInfoEstado.Name = "CbInfoEstado"
         Me.CbInfoEstado.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbInfoEstado)
         '
         'TbInfoArtigoEnc
         '
         Me.TbInfoArtigoEnc.Name = "TbInfoArtigoEnc"
         Me.TbInfoArtigoEnc.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbInfoArtigoEnc)
         '
         'LblArtigoEnc
         '
         Me.LblArtigoEnc.Name = "LblArtigoEnc"
-        Me.LblArtigoEnc.Text = "Artigo Enc"
+        Me.LblArtigoEnc.Text = "Artigo Encomenda:"
         Me.LblArtigoEnc.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblArtigoEnc)
         '
         'LblTipoSub
         '
         Me.LblTipoSub.Name = "LblTipoSub"
-        Me.LblTipoSub.Text = "Tipo Sub"
+        Me.LblTipoSub.Text = "Tipo Sublimação:"
         Me.LblTipoSub.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblTipoSub)
         '
         'CbInfoTipoSub
         '
         Me.CbInfoTipoSub.Name = "CbInfoTipoSub"
         Me.CbInfoTipoSub.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbInfoTipoSub)
         '
         'DtpInfoData
         '
         Me.DtpInfoData.Name = "DtpInfoData"
         Me.DtpInfoData.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.DtpInfoData)
         '
         'LblData
         '
         Me.LblData.Name = "LblData"
-        Me.LblData.Text = "Data"
+        Me.LblData.Text = "Data:"
         Me.LblData.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblData)
         '
         'TbInfoOsPo
         '
         Me.TbInfoOsPo.Name = "TbInfoOsPo"
         Me.TbInfoOsPo.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbInfoOsPo)
         '
         'LblOS_PO
         '
         Me.LblOS_PO.Name = "LblOS_PO"
-        Me.LblOS_PO.Text = "OS PO"
+        Me.LblOS_PO.Text = "OS / PO:"
         Me.LblOS_PO.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblOS_PO)
         '
         'TbInfoVersaoNum
         '
         Me.TbInfoVersaoNum.Name = "TbInfoVersaoNum"
         Me.TbInfoVersaoNum.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbInfoVersaoNum)
         '
         'LblVersaoNum
         '
         Me.LblVersaoNum.Name = "LblVersaoNum"
-        Me.LblVersaoNum.Text = "Versao Num"
+        Me.LblVersaoNum.Text = "Nº:"
         Me.LblVersaoNum.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblVersaoNum)
         '
         'TbInfoTipoVersao
         '
         Me.TbInfoTipoVersao.Name = "TbInfoTipoVersao"
         Me.TbInfoTipoVersao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbInfoTipoVersao)
         '
         'LblTipoVersao
         '
         Me.LblTipoVersao.Name = "LblTipoVersao"
-        Me.LblTipoVersao.Text = "Tipo Versao"
+        Me.LblTipoVersao.Text = "Tipo Versão:"
         Me.LblTipoVersao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblTipoVersao)
         '
         'TpMateria
         '
         Me.TpMateria.Name = "TpMateria"
-        Me.TpMateria.Text = "Materia"
+        Me.TpMateria.Text = "Matéria"
         Me.TpMateria.UseVisualStyleBackColor = True
-        Me.TcAmostasVersao.TabPages.Add(Me.TpMateria)
         '
         'GbMateriaObs
         '
         Me.GbMateriaObs.Name = "GbMateriaObs"
-        Me.GbMateriaObs.Text = "Materia Obs"
-        Me.GbMateriaObs.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbMateriaObs)
+        Me.GbMateriaObs.Text = "Observações"
+        Me.GbMateriaObs.Size = New System.Drawing.Size(420, 200)
         '
         'TbMateriaObs
         '
         Me.TbMateriaObs.Name = "TbMateriaObs"
-        Me.TbMateriaObs.Size = New System.Drawing.Size(180, 22)
+        Me.TbMateriaObs.Size = New System.Drawing.Size(400, 170)
         Me.TbMateriaObs.Multiline = True
-        PainelEcra.Controls.Add(Me.TbMateriaObs)
+        Me.TbMateriaObs.Location = New System.Drawing.Point(8, 20)
         '
         'GpMateria
         '
         Me.GpMateria.Name = "GpMateria"
-        Me.GpMateria.Text = "Gp Materia"
-        Me.GpMateria.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GpMateria)
+        Me.GpMateria.Text = "Matéria"
+        Me.GpMateria.Size = New System.Drawing.Size(420, 130)
         '
         'LblMateriaLadoSublimar
         '
         Me.LblMateriaLadoSublimar.Name = "LblMateriaLadoSublimar"
-        Me.LblMateriaLadoSublimar.Text = "Materia Lado Sublimar"
+        Me.LblMateriaLadoSublimar.Text = "Lado a Sublimar:"
         Me.LblMateriaLadoSublimar.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblMateriaLadoSublimar)
         '
         'CbLadoSublimar
         '
         Me.CbLadoSublimar.Name = "CbLadoSublimar"
         Me.CbLadoSublimar.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbLadoSublimar)
         '
         'TbLarguraMateria
         '
         Me.TbLarguraMateria.Name = "TbLarguraMateria"
         Me.TbLarguraMateria.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbLarguraMateria)
         '
         'LblMateriaLarguraMaterial
         '
         Me.LblMateriaLarguraMaterial.Name = "LblMateriaLarguraMaterial"
-        Me.LblMateriaLarguraMaterial.Text = "Materia Largura Material"
+        Me.LblMateriaLarguraMaterial.Text = "Largura Material:"
         Me.LblMateriaLarguraMaterial.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblMateriaLarguraMaterial)
         '
         'TbMateriaArtigoCliente
         '
         Me.TbMateriaArtigoCliente.Name = "TbMateriaArtigoCliente"
         Me.TbMateriaArtigoCliente.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbMateriaArtigoCliente)
         '
         'LblMateriaArtigoCliente
         '
         Me.LblMateriaArtigoCliente.Name = "LblMateriaArtigoCliente"
-        Me.LblMateriaArtigoCliente.Text = "Materia Artigo Cliente"
+        Me.LblMateriaArtigoCliente.Text = "Artigo Cliente:"
         Me.LblMateriaArtigoCliente.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblMateriaArtigoCliente)
         '
         'GbComposicao
         '
         Me.GbComposicao.Name = "GbComposicao"
-        Me.GbComposicao.Text = "Composicao"
-        Me.GbComposicao.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GbComposicao)
+        Me.GbComposicao.Text = "Composição"
+        Me.GbComposicao.Size = New System.Drawing.Size(460, 240)
         '
         'TbComposicaoOutro3
         '
         Me.TbComposicaoOutro3.Name = "TbComposicaoOutro3"
-        Me.TbComposicaoOutro3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbComposicaoOutro3)
+        Me.TbComposicaoOutro3.Size = New System.Drawing.Size(60, 22)
         '
         'TbComposicaoTipoOutro3
         '
         Me.TbComposicaoTipoOutro3.Name = "TbComposicaoTipoOutro3"
-        Me.TbComposicaoTipoOutro3.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TbComposicaoTipoOutro3)
+        Me.TbComposicaoTipoOutro3.Size = New System.Drawing.Size(120, 22)
         '
         'LblComposicaoOutro3
         '
         Me.LblComposicaoOutro3.Name = "LblComposicaoOutro3"
-        Me.LblComposicaoOutro3.Text = "Composicao Outro 3"
+        Me.LblComposicaoOutro3.Text = "Outro 3:"
         Me.LblComposicaoOutro3.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblComposicaoOutro3)
         '
         'Label74
         '
         Me.Label74.Name = "Label74"
-        Me.Label74.Text = "74"
+        Me.Label74.Text = "Total:"
         Me.Label74.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label74)
         '
         'Label61
         '
         Me.Label61.Name = "Label61"
         Me.Label61.Text = "61"
         Me.Label61.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label61)
         '
         'Label60
         '
         Me.Label60.Name = "Label60"
         Me.Label60.Text = "60"
         Me.Label60.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label60)
         '
         'Label59
         '
         Me.Label59.Name = "Label59"
         Me.Label59.Text = "59"
         Me.Label59.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label59)
         '
         'Label58
         '
         Me.Label58.Name = "Label58"
         Me.Label58.Text = "58"
         Me.Label58.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label58)
         '
         'Label27
         '
         Me.Label27.Name = "Label27"
         Me.Label27.Text = "27"
         Me.Label27.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label27)
         '
         'BtnImprimir
         '
         Me.BtnImprimir.Name = "BtnImprimir"
         Me.BtnImprimir.Text = "Imprimir"
         Me.BtnImprimir.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.BtnImprimir)
         '
         'Label84
         '
         Me.Label84.Name = "Label84"
-        Me.Label84.Text = "84"
+        Me.Label84.Text = "Certificação:"
         Me.Label84.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label84)
         '
         'CbInfoCertificacao
         '
         Me.CbInfoCertificacao.Name = "CbInfoCertificacao"
         Me.CbInfoCertificacao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbInfoCertificacao)
         '
         'LblParImpPapelProtecao
         '
         Me.LblParImpPapelProtecao.Name = "LblParImpPapelProtecao"
-        Me.LblParImpPapelProtecao.Text = "Par Imp Papel Protecao"
+        Me.LblParImpPapelProtecao.Text = "Papel Proteção:"
         Me.LblParImpPapelProtecao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LblParImpPapelProtecao)
         '
         'CbParImpPapelProtecao
         '
         Me.CbParImpPapelProtecao.Name = "CbParImpPapelProtecao"
         Me.CbParImpPapelProtecao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.CbParImpPapelProtecao)
         '
-        'PainelEcra
+        'SplitContainer1.Panel1
         '
-        PainelEcra.AutoScroll = True
-        PainelEcra.Dock = System.Windows.Forms.DockStyle.Fill
-        PainelEcra.Name = "PainelEcra"
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TableLayoutPanel1)
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.Controls.Add(Me.btnNovaVersaoAmostra)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnNovaVersaoProducao)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button7)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button4)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button6)
+        Me.TableLayoutPanel1.Controls.Add(Me.BtnImprimir)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button3)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button2)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button8)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button9)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button10)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.SplitContainer2)
+        '
+        'SplitContainer2.Panel1
+        '
+        Me.SplitContainer2.Panel1.Controls.Add(Me.FlpVersoes)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.LblVersoes)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.PictureBox1)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.GbDesenho)
+        '
+        'SplitContainer2.Panel2
+        '
+        Me.SplitContainer2.Panel2.Controls.Add(Me.TcAmostasVersao)
+        '
+        'FluxoDesenho
+        '
+        FluxoDesenho.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoDesenho.Name = "FluxoDesenho"
+        Me.GbDesenho.Controls.Add(FluxoDesenho)
+        FluxoDesenho.Controls.Add(Me.Lbl_CodCliente)
+        FluxoDesenho.Controls.Add(Me.CbCodCliente)
+        FluxoDesenho.Controls.Add(Me.CbNomeCliente)
+        FluxoDesenho.SetFlowBreak(Me.CbNomeCliente, True)
+        FluxoDesenho.Controls.Add(Me.Label73)
+        FluxoDesenho.Controls.Add(Me.CbDesAnoFiltro)
+        FluxoDesenho.Controls.Add(Me.LblCodDesenho)
+        FluxoDesenho.Controls.Add(Me.CbCodDesenho)
+        FluxoDesenho.SetFlowBreak(Me.CbCodDesenho, True)
+        FluxoDesenho.Controls.Add(Me.LblFicheiroImpressao)
+        FluxoDesenho.Controls.Add(Me.TbDesRefCliente)
+        FluxoDesenho.Controls.Add(Me.LblRespCliente)
+        FluxoDesenho.Controls.Add(Me.TbRespCliente)
+        FluxoDesenho.SetFlowBreak(Me.TbRespCliente, True)
+        FluxoDesenho.Controls.Add(Me.LblMarca)
+        FluxoDesenho.Controls.Add(Me.TbDesMarca)
+        FluxoDesenho.Controls.Add(Me.LblTargetIdade)
+        FluxoDesenho.Controls.Add(Me.TbDesTargetIdade)
+        FluxoDesenho.SetFlowBreak(Me.TbDesTargetIdade, True)
+        FluxoDesenho.Controls.Add(Me.LblGrupoRegras)
+        FluxoDesenho.Controls.Add(Me.TbDesGrupoRegras)
+        FluxoDesenho.Controls.Add(Me.LblCadEncargos)
+        FluxoDesenho.Controls.Add(Me.TbDesCadernoEncargos)
+        FluxoDesenho.SetFlowBreak(Me.TbDesCadernoEncargos, True)
+        '
+        'FluxoInfo
+        '
+        FluxoInfo.AutoScroll = True
+        FluxoInfo.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoInfo.Name = "FluxoInfo"
+        Me.TpInfo.Controls.Add(FluxoInfo)
+        FluxoInfo.Controls.Add(Me.GbInfo)
+        FluxoInfo.Controls.Add(Me.GpInfoObs)
+        '
+        'FluxoGbInfo
+        '
+        FluxoGbInfo.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoGbInfo.Name = "FluxoGbInfo"
+        Me.GbInfo.Controls.Add(FluxoGbInfo)
+        FluxoGbInfo.Controls.Add(Me.LblTipoVersao)
+        FluxoGbInfo.Controls.Add(Me.TbInfoTipoVersao)
+        FluxoGbInfo.Controls.Add(Me.LblVersaoNum)
+        FluxoGbInfo.Controls.Add(Me.TbInfoVersaoNum)
+        FluxoGbInfo.SetFlowBreak(Me.TbInfoVersaoNum, True)
+        FluxoGbInfo.Controls.Add(Me.LblData)
+        FluxoGbInfo.Controls.Add(Me.DtpInfoData)
+        FluxoGbInfo.SetFlowBreak(Me.DtpInfoData, True)
+        FluxoGbInfo.Controls.Add(Me.LblEstado)
+        FluxoGbInfo.Controls.Add(Me.CbInfoEstado)
+        FluxoGbInfo.SetFlowBreak(Me.CbInfoEstado, True)
+        FluxoGbInfo.Controls.Add(Me.LblTipoSub)
+        FluxoGbInfo.Controls.Add(Me.CbInfoTipoSub)
+        FluxoGbInfo.SetFlowBreak(Me.CbInfoTipoSub, True)
+        FluxoGbInfo.Controls.Add(Me.LblOS_PO)
+        FluxoGbInfo.Controls.Add(Me.TbInfoOsPo)
+        FluxoGbInfo.SetFlowBreak(Me.TbInfoOsPo, True)
+        FluxoGbInfo.Controls.Add(Me.LblArtigoEnc)
+        FluxoGbInfo.Controls.Add(Me.TbInfoArtigoEnc)
+        FluxoGbInfo.SetFlowBreak(Me.TbInfoArtigoEnc, True)
+        FluxoGbInfo.Controls.Add(Me.LblGuiasEntrada)
+        FluxoGbInfo.Controls.Add(Me.TbInfoGuiasEntrada)
+        FluxoGbInfo.SetFlowBreak(Me.TbInfoGuiasEntrada, True)
+        FluxoGbInfo.Controls.Add(Me.Label2)
+        FluxoGbInfo.Controls.Add(Me.TbInfoSubContrato)
+        FluxoGbInfo.SetFlowBreak(Me.TbInfoSubContrato, True)
+        FluxoGbInfo.Controls.Add(Me.Label1)
+        FluxoGbInfo.Controls.Add(Me.TbInfoFicheiroImpressao)
+        FluxoGbInfo.SetFlowBreak(Me.TbInfoFicheiroImpressao, True)
+        FluxoGbInfo.Controls.Add(Me.Label3)
+        FluxoGbInfo.Controls.Add(Me.CbInfoMotivoAlteracao)
+        FluxoGbInfo.SetFlowBreak(Me.CbInfoMotivoAlteracao, True)
+        FluxoGbInfo.Controls.Add(Me.Label84)
+        FluxoGbInfo.Controls.Add(Me.CbInfoCertificacao)
+        FluxoGbInfo.SetFlowBreak(Me.CbInfoCertificacao, True)
+        FluxoGbInfo.Controls.Add(Me.ChkInfoBloqueada)
+        FluxoGbInfo.Controls.Add(Me.ChkInfoOcsRcs)
+        FluxoGbInfo.SetFlowBreak(Me.ChkInfoOcsRcs, True)
+        FluxoGbInfo.Controls.Add(Me.LblInfoUserEdicao)
+        FluxoGbInfo.Controls.Add(Me.LblInfoDataEdicao)
+        FluxoGbInfo.SetFlowBreak(Me.LblInfoDataEdicao, True)
+        '
+        'GpInfoObs
+        '
+        Me.GpInfoObs.Controls.Add(Me.tbInfoObs)
+        '
+        'FluxoMateria
+        '
+        FluxoMateria.AutoScroll = True
+        FluxoMateria.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoMateria.Name = "FluxoMateria"
+        Me.TpMateria.Controls.Add(FluxoMateria)
+        FluxoMateria.Controls.Add(Me.GpMateria)
+        FluxoMateria.Controls.Add(Me.GbComposicao)
+        FluxoMateria.Controls.Add(Me.GbMateriaObs)
+        '
+        'FluxoGpMateria
+        '
+        FluxoGpMateria.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoGpMateria.Name = "FluxoGpMateria"
+        Me.GpMateria.Controls.Add(FluxoGpMateria)
+        FluxoGpMateria.Controls.Add(Me.LblMateriaArtigoCliente)
+        FluxoGpMateria.Controls.Add(Me.TbMateriaArtigoCliente)
+        FluxoGpMateria.SetFlowBreak(Me.TbMateriaArtigoCliente, True)
+        FluxoGpMateria.Controls.Add(Me.LblMateriaLarguraMaterial)
+        FluxoGpMateria.Controls.Add(Me.TbLarguraMateria)
+        FluxoGpMateria.SetFlowBreak(Me.TbLarguraMateria, True)
+        FluxoGpMateria.Controls.Add(Me.LblMateriaLadoSublimar)
+        FluxoGpMateria.Controls.Add(Me.CbLadoSublimar)
+        FluxoGpMateria.SetFlowBreak(Me.CbLadoSublimar, True)
+        '
+        'FluxoComposicao
+        '
+        FluxoComposicao.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoComposicao.Name = "FluxoComposicao"
+        Me.GbComposicao.Controls.Add(FluxoComposicao)
+        FluxoComposicao.Controls.Add(Me.LblPoliester)
+        FluxoComposicao.Controls.Add(Me.TbPoliester)
+        FluxoComposicao.SetFlowBreak(Me.TbPoliester, True)
+        FluxoComposicao.Controls.Add(Me.LblCotton)
+        FluxoComposicao.Controls.Add(Me.TbCotton)
+        FluxoComposicao.SetFlowBreak(Me.TbCotton, True)
+        FluxoComposicao.Controls.Add(Me.LblElastane)
+        FluxoComposicao.Controls.Add(Me.TbElastane)
+        FluxoComposicao.SetFlowBreak(Me.TbElastane, True)
+        FluxoComposicao.Controls.Add(Me.LblComposicaoOutro1)
+        FluxoComposicao.Controls.Add(Me.TbComposicaoTipoOutro1)
+        FluxoComposicao.Controls.Add(Me.TbComposicaoOutro1)
+        FluxoComposicao.SetFlowBreak(Me.TbComposicaoOutro1, True)
+        FluxoComposicao.Controls.Add(Me.LblComposicaoOutro2)
+        FluxoComposicao.Controls.Add(Me.TbComposicaoTipoOutro2)
+        FluxoComposicao.Controls.Add(Me.TbComposicaoOutro2)
+        FluxoComposicao.SetFlowBreak(Me.TbComposicaoOutro2, True)
+        FluxoComposicao.Controls.Add(Me.LblComposicaoOutro3)
+        FluxoComposicao.Controls.Add(Me.TbComposicaoTipoOutro3)
+        FluxoComposicao.Controls.Add(Me.TbComposicaoOutro3)
+        FluxoComposicao.SetFlowBreak(Me.TbComposicaoOutro3, True)
+        FluxoComposicao.Controls.Add(Me.Label74)
+        FluxoComposicao.Controls.Add(Me.TbTotalComposicao)
+        FluxoComposicao.SetFlowBreak(Me.TbTotalComposicao, True)
+        '
+        'GbMateriaObs
+        '
+        Me.GbMateriaObs.Controls.Add(Me.TbMateriaObs)
+        '
+        'FluxoParImp
+        '
+        FluxoParImp.AutoScroll = True
+        FluxoParImp.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoParImp.Name = "FluxoParImp"
+        Me.TpParImp.Controls.Add(FluxoParImp)
+        FluxoParImp.Controls.Add(Me.GpParImp)
+        FluxoParImp.Controls.Add(Me.GbParImpColorBalance)
+        FluxoParImp.Controls.Add(Me.GpParImpObs)
+        FluxoParImp.SetFlowBreak(Me.GpParImpObs, True)
+        FluxoParImp.Controls.Add(Me.GpColorReplacement)
+        '
+        'FluxoGpParImp
+        '
+        FluxoGpParImp.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoGpParImp.Name = "FluxoGpParImp"
+        Me.GpParImp.Controls.Add(FluxoGpParImp)
+        FluxoGpParImp.Controls.Add(Me.LblParImpMaquina)
+        FluxoGpParImp.Controls.Add(Me.CbParImpMaquina)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpMaquina, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpTinta)
+        FluxoGpParImp.Controls.Add(Me.CbParImpTinta)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpTinta, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpPapelImpressao)
+        FluxoGpParImp.Controls.Add(Me.CbParImpPapelImpressao)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpPapelImpressao, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpPapelProtecao)
+        FluxoGpParImp.Controls.Add(Me.CbParImpPapelProtecao)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpPapelProtecao, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpFornecedor1)
+        FluxoGpParImp.Controls.Add(Me.CbParImpFornecedor1)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpFornecedor1, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpFornecedor2)
+        FluxoGpParImp.Controls.Add(Me.CbParImpFornecedor2)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpFornecedor2, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpPerfil)
+        FluxoGpParImp.Controls.Add(Me.CbParImpPerfil)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpPerfil, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpQualidade)
+        FluxoGpParImp.Controls.Add(Me.CbParImpQualidade)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpQualidade, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpMultiPass)
+        FluxoGpParImp.Controls.Add(Me.CbParImpMultiPass)
+        FluxoGpParImp.SetFlowBreak(Me.CbParImpMultiPass, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpDesignacaoPerfil)
+        FluxoGpParImp.Controls.Add(Me.TbParImpDesignacaoPerfil)
+        FluxoGpParImp.SetFlowBreak(Me.TbParImpDesignacaoPerfil, True)
+        FluxoGpParImp.Controls.Add(Me.LblParImpLarguraImpressao)
+        FluxoGpParImp.Controls.Add(Me.TbParImpLarguraImpressao)
+        FluxoGpParImp.SetFlowBreak(Me.TbParImpLarguraImpressao, True)
+        '
+        'FluxoColorBalance
+        '
+        FluxoColorBalance.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoColorBalance.Name = "FluxoColorBalance"
+        Me.GbParImpColorBalance.Controls.Add(FluxoColorBalance)
+        FluxoColorBalance.Controls.Add(Me.LblColorBalanceCyan)
+        FluxoColorBalance.Controls.Add(Me.TbColorBalanceCyan)
+        FluxoColorBalance.SetFlowBreak(Me.TbColorBalanceCyan, True)
+        FluxoColorBalance.Controls.Add(Me.LblColorBalanceMagenta)
+        FluxoColorBalance.Controls.Add(Me.TbColorBalanceMagenta)
+        FluxoColorBalance.SetFlowBreak(Me.TbColorBalanceMagenta, True)
+        FluxoColorBalance.Controls.Add(Me.LblColorBalanceYellow)
+        FluxoColorBalance.Controls.Add(Me.TbColorBalanceYellow)
+        FluxoColorBalance.SetFlowBreak(Me.TbColorBalanceYellow, True)
+        FluxoColorBalance.Controls.Add(Me.LblColorBalanceBlack)
+        FluxoColorBalance.Controls.Add(Me.TbColorBalanceBlack)
+        FluxoColorBalance.SetFlowBreak(Me.TbColorBalanceBlack, True)
+        '
+        'GpParImpObs
+        '
+        Me.GpParImpObs.Controls.Add(Me.TbParImpObs)
+        '
+        'FluxoColorReplacement
+        '
+        FluxoColorReplacement.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoColorReplacement.Name = "FluxoColorReplacement"
+        Me.GpColorReplacement.Controls.Add(FluxoColorReplacement)
+        FluxoColorReplacement.Controls.Add(Me.Label21)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace1)
+        FluxoColorReplacement.Controls.Add(Me.Label16)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_R1)
+        FluxoColorReplacement.Controls.Add(Me.Label15)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_G1)
+        FluxoColorReplacement.Controls.Add(Me.Label14)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_B1)
+        FluxoColorReplacement.Controls.Add(Me.Label17)
+        FluxoColorReplacement.Controls.Add(Me.Label13)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_C1)
+        FluxoColorReplacement.Controls.Add(Me.Label18)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_M1)
+        FluxoColorReplacement.Controls.Add(Me.Label19)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_Y1)
+        FluxoColorReplacement.Controls.Add(Me.Label20)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_K1)
+        FluxoColorReplacement.SetFlowBreak(Me.TbColorReplaceOut_K1, True)
+        FluxoColorReplacement.Controls.Add(Me.Label28)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace2)
+        FluxoColorReplacement.Controls.Add(Me.Label37)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_R2)
+        FluxoColorReplacement.Controls.Add(Me.Label36)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_G2)
+        FluxoColorReplacement.Controls.Add(Me.Label35)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_B2)
+        FluxoColorReplacement.Controls.Add(Me.Label32)
+        FluxoColorReplacement.Controls.Add(Me.Label34)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_C2)
+        FluxoColorReplacement.Controls.Add(Me.Label31)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_M2)
+        FluxoColorReplacement.Controls.Add(Me.Label30)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_Y2)
+        FluxoColorReplacement.Controls.Add(Me.Label29)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_K2)
+        FluxoColorReplacement.SetFlowBreak(Me.TbColorReplaceOut_K2, True)
+        FluxoColorReplacement.Controls.Add(Me.Label38)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace3)
+        FluxoColorReplacement.Controls.Add(Me.Label47)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_R3)
+        FluxoColorReplacement.Controls.Add(Me.Label46)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_G3)
+        FluxoColorReplacement.Controls.Add(Me.Label45)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_B3)
+        FluxoColorReplacement.Controls.Add(Me.Label42)
+        FluxoColorReplacement.Controls.Add(Me.Label44)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_C3)
+        FluxoColorReplacement.Controls.Add(Me.Label41)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_M3)
+        FluxoColorReplacement.Controls.Add(Me.Label40)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_Y3)
+        FluxoColorReplacement.Controls.Add(Me.Label39)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_K3)
+        FluxoColorReplacement.SetFlowBreak(Me.TbColorReplaceOut_K3, True)
+        FluxoColorReplacement.Controls.Add(Me.Label48)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace4)
+        FluxoColorReplacement.Controls.Add(Me.Label57)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_R4)
+        FluxoColorReplacement.Controls.Add(Me.Label56)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_G4)
+        FluxoColorReplacement.Controls.Add(Me.Label55)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplace_B4)
+        FluxoColorReplacement.Controls.Add(Me.Label52)
+        FluxoColorReplacement.Controls.Add(Me.Label54)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_C4)
+        FluxoColorReplacement.Controls.Add(Me.Label51)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_M4)
+        FluxoColorReplacement.Controls.Add(Me.Label50)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_Y4)
+        FluxoColorReplacement.Controls.Add(Me.Label49)
+        FluxoColorReplacement.Controls.Add(Me.TbColorReplaceOut_K4)
+        FluxoColorReplacement.SetFlowBreak(Me.TbColorReplaceOut_K4, True)
+        '
+        'FluxoParSub
+        '
+        FluxoParSub.AutoScroll = True
+        FluxoParSub.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoParSub.Name = "FluxoParSub"
+        Me.TpParSub.Controls.Add(FluxoParSub)
+        FluxoParSub.Controls.Add(Me.GpParSub)
+        FluxoParSub.Controls.Add(Me.GbParSubObs)
+        '
+        'FluxoGpParSub
+        '
+        FluxoGpParSub.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoGpParSub.Name = "FluxoGpParSub"
+        Me.GpParSub.Controls.Add(FluxoGpParSub)
+        FluxoGpParSub.Controls.Add(Me.Label23)
+        FluxoGpParSub.Controls.Add(Me.CbParSubMaquina)
+        FluxoGpParSub.SetFlowBreak(Me.CbParSubMaquina, True)
+        FluxoGpParSub.Controls.Add(Me.Label24)
+        FluxoGpParSub.Controls.Add(Me.TbParSubVelocidade)
+        FluxoGpParSub.SetFlowBreak(Me.TbParSubVelocidade, True)
+        FluxoGpParSub.Controls.Add(Me.Label25)
+        FluxoGpParSub.Controls.Add(Me.TbParSubTemperatura)
+        FluxoGpParSub.SetFlowBreak(Me.TbParSubTemperatura, True)
+        FluxoGpParSub.Controls.Add(Me.Label26)
+        FluxoGpParSub.Controls.Add(Me.TbParSubPressao)
+        FluxoGpParSub.SetFlowBreak(Me.TbParSubPressao, True)
+        '
+        'GbParSubObs
+        '
+        Me.GbParSubObs.Controls.Add(Me.TbParSubObs)
+        '
+        'FluxoConsumos
+        '
+        FluxoConsumos.AutoScroll = True
+        FluxoConsumos.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoConsumos.Name = "FluxoConsumos"
+        Me.TabPage3.Controls.Add(FluxoConsumos)
+        FluxoConsumos.Controls.Add(Me.GbConsTinta)
+        FluxoConsumos.Controls.Add(Me.GbConsCusto)
+        FluxoConsumos.Controls.Add(Me.GbConsSimulador)
+        '
+        'FluxoConsTinta
+        '
+        FluxoConsTinta.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoConsTinta.Name = "FluxoConsTinta"
+        Me.GbConsTinta.Controls.Add(FluxoConsTinta)
+        FluxoConsTinta.Controls.Add(Me.Label68)
+        FluxoConsTinta.Controls.Add(Me.TbConsTintaCyan)
+        FluxoConsTinta.SetFlowBreak(Me.TbConsTintaCyan, True)
+        FluxoConsTinta.Controls.Add(Me.Label67)
+        FluxoConsTinta.Controls.Add(Me.TbConsTintaMagenta)
+        FluxoConsTinta.SetFlowBreak(Me.TbConsTintaMagenta, True)
+        FluxoConsTinta.Controls.Add(Me.Label66)
+        FluxoConsTinta.Controls.Add(Me.TbConsTintaYellow)
+        FluxoConsTinta.SetFlowBreak(Me.TbConsTintaYellow, True)
+        FluxoConsTinta.Controls.Add(Me.Label65)
+        FluxoConsTinta.Controls.Add(Me.TbConsTintaBlack)
+        FluxoConsTinta.SetFlowBreak(Me.TbConsTintaBlack, True)
+        FluxoConsTinta.Controls.Add(Me.Label62)
+        FluxoConsTinta.Controls.Add(Me.TbConsTintaTotal)
+        FluxoConsTinta.SetFlowBreak(Me.TbConsTintaTotal, True)
+        '
+        'FluxoConsCusto
+        '
+        FluxoConsCusto.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoConsCusto.Name = "FluxoConsCusto"
+        Me.GbConsCusto.Controls.Add(FluxoConsCusto)
+        FluxoConsCusto.Controls.Add(Me.Label71)
+        FluxoConsCusto.Controls.Add(Me.TbConsCustoConsTinta)
+        FluxoConsCusto.SetFlowBreak(Me.TbConsCustoConsTinta, True)
+        FluxoConsCusto.Controls.Add(Me.Label70)
+        FluxoConsCusto.Controls.Add(Me.TbConsCustoConsPapelImp)
+        FluxoConsCusto.SetFlowBreak(Me.TbConsCustoConsPapelImp, True)
+        FluxoConsCusto.Controls.Add(Me.Label69)
+        FluxoConsCusto.Controls.Add(Me.TbConsCustoConsPapelProt)
+        FluxoConsCusto.SetFlowBreak(Me.TbConsCustoConsPapelProt, True)
+        FluxoConsCusto.Controls.Add(Me.Label63)
+        FluxoConsCusto.Controls.Add(Me.TbConsCustoConsTotal)
+        FluxoConsCusto.SetFlowBreak(Me.TbConsCustoConsTotal, True)
+        '
+        'FluxoConsSimulador
+        '
+        FluxoConsSimulador.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoConsSimulador.Name = "FluxoConsSimulador"
+        Me.GbConsSimulador.Controls.Add(FluxoConsSimulador)
+        FluxoConsSimulador.Controls.Add(Me.Label72)
+        FluxoConsSimulador.Controls.Add(Me.TbConsSimLarguraImp)
+        FluxoConsSimulador.SetFlowBreak(Me.TbConsSimLarguraImp, True)
+        FluxoConsSimulador.Controls.Add(Me.Label76)
+        FluxoConsSimulador.Controls.Add(Me.TbConsSimQtdEnc)
+        FluxoConsSimulador.SetFlowBreak(Me.TbConsSimQtdEnc, True)
+        FluxoConsSimulador.Controls.Add(Me.Label64)
+        FluxoConsSimulador.Controls.Add(Me.TbConsSimCapEmbCyan)
+        FluxoConsSimulador.Controls.Add(Me.TbConsSimCapEmbMagenta)
+        FluxoConsSimulador.Controls.Add(Me.TbConsSimCapEmbYellow)
+        FluxoConsSimulador.Controls.Add(Me.TbConsSimCapEmbBlack)
+        FluxoConsSimulador.SetFlowBreak(Me.TbConsSimCapEmbBlack, True)
+        FluxoConsSimulador.Controls.Add(Me.GroupBox10)
+        '
+        'FluxoQtdEmb
+        '
+        FluxoQtdEmb.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoQtdEmb.Name = "FluxoQtdEmb"
+        Me.GroupBox10.Controls.Add(FluxoQtdEmb)
+        FluxoQtdEmb.Controls.Add(Me.Label82)
+        FluxoQtdEmb.Controls.Add(Me.TbConsSimQtdEmbCyan)
+        FluxoQtdEmb.SetFlowBreak(Me.TbConsSimQtdEmbCyan, True)
+        FluxoQtdEmb.Controls.Add(Me.Label81)
+        FluxoQtdEmb.Controls.Add(Me.TbConsSimQtdEmbMagenta)
+        FluxoQtdEmb.SetFlowBreak(Me.TbConsSimQtdEmbMagenta, True)
+        FluxoQtdEmb.Controls.Add(Me.Label80)
+        FluxoQtdEmb.Controls.Add(Me.TbConsSimQtdEmbYellow)
+        FluxoQtdEmb.SetFlowBreak(Me.TbConsSimQtdEmbYellow, True)
+        FluxoQtdEmb.Controls.Add(Me.Label77)
+        FluxoQtdEmb.Controls.Add(Me.TbConsSimQtdEmbBlack)
+        FluxoQtdEmb.SetFlowBreak(Me.TbConsSimQtdEmbBlack, True)
         '
         'FormSubAmostras
         '
         Me.ClientSize = New System.Drawing.Size(1280, 800)
-        Me.Controls.Add(PainelEcra)
-        PainelEcra.BringToFront()
+        Me.Controls.Add(Me.SplitContainer1)
         Me.Name = "FormSubAmostras"
         Me.Text = "Sub Amostras"
         Me.ResumeLayout(False)
