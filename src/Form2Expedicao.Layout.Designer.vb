@@ -8,7 +8,9 @@ Partial Class Form2Expedicao
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim PainelEcra As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoCliente As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoExpedicao As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoPicking As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.LabelCliente = New System.Windows.Forms.Label()
@@ -79,424 +81,383 @@ Partial Class Form2Expedicao
         'SplitContainer1
         '
         Me.SplitContainer1.Name = "SplitContainer1"
-        Me.SplitContainer1.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainer1)
+        Me.SplitContainer1.Size = New System.Drawing.Size(1280, 745)
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
+        Me.SplitContainer1.SplitterDistance = 300
         '
         'GroupBox3
         '
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Text = "3"
-        Me.GroupBox3.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox3)
+        Me.GroupBox3.Text = "Cliente"
+        Me.GroupBox3.Size = New System.Drawing.Size(300, 110)
+        Me.GroupBox3.Dock = System.Windows.Forms.DockStyle.Top
         '
         'LabelCliente
         '
         Me.LabelCliente.Name = "LabelCliente"
         Me.LabelCliente.Text = "Cliente"
         Me.LabelCliente.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelCliente)
         '
         'LabelObra
         '
         Me.LabelObra.Name = "LabelObra"
-        Me.LabelObra.Text = "Obra"
+        Me.LabelObra.Text = ""
         Me.LabelObra.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelObra)
         '
         'GroupBox2
         '
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Text = "2"
+        Me.GroupBox2.Text = "Expedição"
         Me.GroupBox2.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox2)
+        Me.GroupBox2.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'TextBoxMatricula
         '
         Me.TextBoxMatricula.Name = "TextBoxMatricula"
         Me.TextBoxMatricula.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxMatricula)
         '
         'TextBoxNumExpedicao
         '
         Me.TextBoxNumExpedicao.Name = "TextBoxNumExpedicao"
         Me.TextBoxNumExpedicao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxNumExpedicao)
         '
         'TextBoxDocERP
         '
         Me.TextBoxDocERP.Name = "TextBoxDocERP"
         Me.TextBoxDocERP.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxDocERP)
         '
         'Label66
         '
         Me.Label66.Name = "Label66"
-        Me.Label66.Text = "66"
+        Me.Label66.Text = "Nº Doc. ERP"
         Me.Label66.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label66)
         '
         'Label65
         '
         Me.Label65.Name = "Label65"
-        Me.Label65.Text = "65"
+        Me.Label65.Text = "Matrícula"
         Me.Label65.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label65)
         '
         'Label64
         '
         Me.Label64.Name = "Label64"
-        Me.Label64.Text = "64"
+        Me.Label64.Text = "Nº Expedição"
         Me.Label64.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label64)
         '
         'TabControl1
         '
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.Size = New System.Drawing.Size(1000, 560)
-        PainelEcra.Controls.Add(Me.TabControl1)
+        Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'TabPage5
         '
         Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Text = "5"
+        Me.TabPage5.Text = "Clientes"
         Me.TabPage5.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage5)
         '
         'FlowLayoutPanelClientes
         '
         Me.FlowLayoutPanelClientes.Name = "FlowLayoutPanelClientes"
-        Me.FlowLayoutPanelClientes.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelClientes.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelClientes)
+        Me.FlowLayoutPanelClientes.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'TabPage1
         '
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Text = "1"
         Me.TabPage1.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage1)
         '
         'TabPage2
         '
         Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "2"
+        Me.TabPage2.Text = "Expedições Pendentes"
         Me.TabPage2.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage2)
         '
         'FlowLayoutPanelExpedicoesPendentes
         '
         Me.FlowLayoutPanelExpedicoesPendentes.Name = "FlowLayoutPanelExpedicoesPendentes"
-        Me.FlowLayoutPanelExpedicoesPendentes.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelExpedicoesPendentes.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelExpedicoesPendentes)
+        Me.FlowLayoutPanelExpedicoesPendentes.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'TabPage4
         '
         Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Text = "4"
+        Me.TabPage4.Text = "Resumo"
         Me.TabPage4.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage4)
         '
         'TableLayoutPanel3
         '
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
-        Me.TableLayoutPanel3.Size = New System.Drawing.Size(420, 260)
         Me.TableLayoutPanel3.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel3)
+        Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.TableLayoutPanel3.Height = 55
+        Me.TableLayoutPanel3.ColumnCount = 9
+        Me.TableLayoutPanel3.RowCount = 1
         '
         'Button17
         '
         Me.Button17.Name = "Button17"
-        Me.Button17.Text = "17"
+        Me.Button17.Text = "Anular Expedição"
         Me.Button17.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button17)
         '
         'Button6
         '
         Me.Button6.Name = "Button6"
-        Me.Button6.Text = "6"
+        Me.Button6.Text = "Nova Expedição"
         Me.Button6.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button6)
         '
         'Button2
         '
         Me.Button2.Name = "Button2"
-        Me.Button2.Text = "2"
+        Me.Button2.Text = "Sair"
         Me.Button2.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button2)
         '
         'Button11
         '
         Me.Button11.Name = "Button11"
-        Me.Button11.Text = "11"
+        Me.Button11.Text = "Fechar Expedição"
         Me.Button11.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button11)
         '
         'Button12
         '
         Me.Button12.Name = "Button12"
-        Me.Button12.Text = "12"
+        Me.Button12.Text = ""
         Me.Button12.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button12)
         '
         'Button13
         '
         Me.Button13.Name = "Button13"
-        Me.Button13.Text = "13"
+        Me.Button13.Text = "Atualizar"
         Me.Button13.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button13)
         '
         'Button14
         '
         Me.Button14.Name = "Button14"
-        Me.Button14.Text = "14"
+        Me.Button14.Text = "Limpar"
         Me.Button14.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button14)
         '
         'Button15
         '
         Me.Button15.Name = "Button15"
-        Me.Button15.Text = "15"
+        Me.Button15.Text = "Resumo"
         Me.Button15.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button15)
         '
         'Button16
         '
         Me.Button16.Name = "Button16"
-        Me.Button16.Text = "16"
+        Me.Button16.Text = "Imprimir Lista"
         Me.Button16.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button16)
         '
         'TabPage3
         '
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "3"
+        Me.TabPage3.Text = "Expedir"
         Me.TabPage3.UseVisualStyleBackColor = True
-        Me.TabControl1.TabPages.Add(Me.TabPage3)
         '
         'DataGridViewResPecasPorExp
         '
         Me.DataGridViewResPecasPorExp.Name = "DataGridViewResPecasPorExp"
-        Me.DataGridViewResPecasPorExp.Size = New System.Drawing.Size(640, 260)
-        PainelEcra.Controls.Add(Me.DataGridViewResPecasPorExp)
+        Me.DataGridViewResPecasPorExp.Height = 220
+        Me.DataGridViewResPecasPorExp.Dock = System.Windows.Forms.DockStyle.Top
+        Me.DataGridViewResPecasPorExp.ReadOnly = True
+        Me.DataGridViewResPecasPorExp.AllowUserToAddRows = False
         '
         'FlowLayoutPanelCarrosParaExpedir
         '
         Me.FlowLayoutPanelCarrosParaExpedir.Name = "FlowLayoutPanelCarrosParaExpedir"
-        Me.FlowLayoutPanelCarrosParaExpedir.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelCarrosParaExpedir.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelCarrosParaExpedir)
+        Me.FlowLayoutPanelCarrosParaExpedir.Height = 70
+        Me.FlowLayoutPanelCarrosParaExpedir.Dock = System.Windows.Forms.DockStyle.Top
         '
         'TextBoxSSCC
         '
         Me.TextBoxSSCC.Name = "TextBoxSSCC"
         Me.TextBoxSSCC.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxSSCC)
         '
         'Label1
         '
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "1"
+        Me.Label1.Text = "SSCC"
         Me.Label1.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label1)
         '
         'ButtonExpedirProducao
         '
         Me.ButtonExpedirProducao.Name = "ButtonExpedirProducao"
-        Me.ButtonExpedirProducao.Text = "Expedir Producao"
+        Me.ButtonExpedirProducao.Text = "Expedir Produção"
         Me.ButtonExpedirProducao.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.ButtonExpedirProducao)
         '
         'ButtonExpedirCarro
         '
         Me.ButtonExpedirCarro.Name = "ButtonExpedirCarro"
         Me.ButtonExpedirCarro.Text = "Expedir Carro"
         Me.ButtonExpedirCarro.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.ButtonExpedirCarro)
         '
         'DataGridViewSSCCExpedidos
         '
         Me.DataGridViewSSCCExpedidos.Name = "DataGridViewSSCCExpedidos"
-        Me.DataGridViewSSCCExpedidos.Size = New System.Drawing.Size(640, 260)
-        PainelEcra.Controls.Add(Me.DataGridViewSSCCExpedidos)
+        Me.DataGridViewSSCCExpedidos.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridViewSSCCExpedidos.ReadOnly = True
+        Me.DataGridViewSSCCExpedidos.AllowUserToAddRows = False
         '
         'Label2
         '
         Me.Label2.Name = "Label2"
-        Me.Label2.Text = "2"
+        Me.Label2.Text = "Nome"
         Me.Label2.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label2)
         '
         'TextBoxNomeCliente
         '
         Me.TextBoxNomeCliente.Name = "TextBoxNomeCliente"
         Me.TextBoxNomeCliente.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxNomeCliente)
         '
         'TextBoxCodCliente
         '
         Me.TextBoxCodCliente.Name = "TextBoxCodCliente"
         Me.TextBoxCodCliente.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxCodCliente)
         '
         'Label4
         '
         Me.Label4.Name = "Label4"
-        Me.Label4.Text = "4"
+        Me.Label4.Text = "Carro"
         Me.Label4.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label4)
         '
         'LabelNumCarro
         '
         Me.LabelNumCarro.Name = "LabelNumCarro"
-        Me.LabelNumCarro.Text = "Num Carro"
+        Me.LabelNumCarro.Text = ""
         Me.LabelNumCarro.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelNumCarro)
         '
         'Label3
         '
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "3"
+        Me.Label3.Text = "Obs."
         Me.Label3.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label3)
         '
         'Label5
         '
         Me.Label5.Name = "Label5"
-        Me.Label5.Text = "5"
+        Me.Label5.Text = "SSCCs expedidos"
         Me.Label5.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label5)
+        Me.Label5.Dock = System.Windows.Forms.DockStyle.Top
         '
         'DataGridViewConferenciaSSCCsExpedidos
         '
         Me.DataGridViewConferenciaSSCCsExpedidos.Name = "DataGridViewConferenciaSSCCsExpedidos"
         Me.DataGridViewConferenciaSSCCsExpedidos.Size = New System.Drawing.Size(640, 260)
-        PainelEcra.Controls.Add(Me.DataGridViewConferenciaSSCCsExpedidos)
         '
         'Panel1
         '
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(420, 260)
         Me.Panel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel1)
+        Me.Panel1.Height = 110
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
         '
         'SplitContainer2
         '
         Me.SplitContainer2.Name = "SplitContainer2"
-        Me.SplitContainer2.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainer2)
+        Me.SplitContainer2.Size = New System.Drawing.Size(970, 600)
+        Me.SplitContainer2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer2.SplitterDistance = 480
         '
         'DataGridViewDetalheSSCCsParaExpedir
         '
         Me.DataGridViewDetalheSSCCsParaExpedir.Name = "DataGridViewDetalheSSCCsParaExpedir"
-        Me.DataGridViewDetalheSSCCsParaExpedir.Size = New System.Drawing.Size(640, 260)
-        PainelEcra.Controls.Add(Me.DataGridViewDetalheSSCCsParaExpedir)
+        Me.DataGridViewDetalheSSCCsParaExpedir.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridViewDetalheSSCCsParaExpedir.ReadOnly = True
+        Me.DataGridViewDetalheSSCCsParaExpedir.AllowUserToAddRows = False
         '
         'TextBoxObs
         '
         Me.TextBoxObs.Name = "TextBoxObs"
-        Me.TextBoxObs.Size = New System.Drawing.Size(180, 22)
+        Me.TextBoxObs.Size = New System.Drawing.Size(260, 80)
         Me.TextBoxObs.Multiline = True
-        PainelEcra.Controls.Add(Me.TextBoxObs)
         '
         'DataGridViewResumoEntrega
         '
         Me.DataGridViewResumoEntrega.Name = "DataGridViewResumoEntrega"
-        Me.DataGridViewResumoEntrega.Size = New System.Drawing.Size(640, 260)
-        PainelEcra.Controls.Add(Me.DataGridViewResumoEntrega)
+        Me.DataGridViewResumoEntrega.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridViewResumoEntrega.ReadOnly = True
+        Me.DataGridViewResumoEntrega.AllowUserToAddRows = False
         '
         'ButtonEliminarSSCC
         '
         Me.ButtonEliminarSSCC.Name = "ButtonEliminarSSCC"
         Me.ButtonEliminarSSCC.Text = "Eliminar SSCC"
         Me.ButtonEliminarSSCC.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.ButtonEliminarSSCC)
         '
         'Label6
         '
         Me.Label6.Name = "Label6"
-        Me.Label6.Text = "6"
+        Me.Label6.Text = "Tipo Doc."
         Me.Label6.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label6)
         '
         'ComboBoxTpDoc
         '
         Me.ComboBoxTpDoc.Name = "ComboBoxTpDoc"
         Me.ComboBoxTpDoc.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.ComboBoxTpDoc)
         '
         'TextBoxPesoBase
         '
         Me.TextBoxPesoBase.Name = "TextBoxPesoBase"
-        Me.TextBoxPesoBase.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxPesoBase)
+        Me.TextBoxPesoBase.Size = New System.Drawing.Size(90, 22)
         '
         'LabelPesoBase
         '
         Me.LabelPesoBase.Name = "LabelPesoBase"
         Me.LabelPesoBase.Text = "Peso Base"
         Me.LabelPesoBase.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelPesoBase)
         '
         'TextBoxPeso
         '
         Me.TextBoxPeso.Name = "TextBoxPeso"
-        Me.TextBoxPeso.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxPeso)
+        Me.TextBoxPeso.Size = New System.Drawing.Size(90, 22)
         '
         'LabelPeso
         '
         Me.LabelPeso.Name = "LabelPeso"
         Me.LabelPeso.Text = "Peso"
         Me.LabelPeso.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelPeso)
         '
         'TextBoxPesoRef
         '
         Me.TextBoxPesoRef.Name = "TextBoxPesoRef"
-        Me.TextBoxPesoRef.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxPesoRef)
+        Me.TextBoxPesoRef.Size = New System.Drawing.Size(90, 22)
         '
         'LabelPesoRef
         '
         Me.LabelPesoRef.Name = "LabelPesoRef"
-        Me.LabelPesoRef.Text = "Peso Ref"
+        Me.LabelPesoRef.Text = "Peso Ref."
         Me.LabelPesoRef.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelPesoRef)
         '
         'btnPalete
         '
         Me.btnPalete.Name = "btnPalete"
         Me.btnPalete.Text = "Palete"
         Me.btnPalete.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnPalete)
         '
         'btnCarro
         '
         Me.btnCarro.Name = "btnCarro"
         Me.btnCarro.Text = "Carro"
         Me.btnCarro.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.btnCarro)
         '
         'TextBoxQtd
         '
         Me.TextBoxQtd.Name = "TextBoxQtd"
-        Me.TextBoxQtd.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxQtd)
+        Me.TextBoxQtd.Size = New System.Drawing.Size(90, 22)
         '
         'LabelTamanho
         '
         Me.LabelTamanho.Name = "LabelTamanho"
-        Me.LabelTamanho.Text = "Tamanho"
+        Me.LabelTamanho.Text = ""
         Me.LabelTamanho.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelTamanho)
         '
         'Label59
         '
         Me.Label59.Name = "Label59"
-        Me.Label59.Text = "59"
+        Me.Label59.Text = "Qtd"
         Me.Label59.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label59)
         '
         'TimerBalanca
         '
@@ -505,23 +466,117 @@ Partial Class Form2Expedicao
         'LabelNecessarioPesagem
         '
         Me.LabelNecessarioPesagem.Name = "LabelNecessarioPesagem"
-        Me.LabelNecessarioPesagem.Text = "Necessario Pesagem"
+        Me.LabelNecessarioPesagem.Text = ""
         Me.LabelNecessarioPesagem.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelNecessarioPesagem)
+        Me.LabelNecessarioPesagem.Visible = False
         '
-        'PainelEcra
+        'SplitContainer1.Panel1
         '
-        PainelEcra.AutoScroll = True
-        PainelEcra.Dock = System.Windows.Forms.DockStyle.Fill
-        PainelEcra.Name = "PainelEcra"
+        Me.SplitContainer1.Panel1.Controls.Add(Me.GroupBox2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.GroupBox3)
+        '
+        'FluxoCliente
+        '
+        FluxoCliente.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoCliente.Name = "FluxoCliente"
+        Me.GroupBox3.Controls.Add(FluxoCliente)
+        FluxoCliente.Controls.Add(Me.LabelCliente)
+        FluxoCliente.Controls.Add(Me.TextBoxCodCliente)
+        FluxoCliente.SetFlowBreak(Me.TextBoxCodCliente, True)
+        FluxoCliente.Controls.Add(Me.Label2)
+        FluxoCliente.Controls.Add(Me.TextBoxNomeCliente)
+        FluxoCliente.SetFlowBreak(Me.TextBoxNomeCliente, True)
+        FluxoCliente.Controls.Add(Me.LabelObra)
+        '
+        'FluxoExpedicao
+        '
+        FluxoExpedicao.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoExpedicao.Name = "FluxoExpedicao"
+        Me.GroupBox2.Controls.Add(FluxoExpedicao)
+        FluxoExpedicao.Controls.Add(Me.Label64)
+        FluxoExpedicao.Controls.Add(Me.TextBoxNumExpedicao)
+        FluxoExpedicao.SetFlowBreak(Me.TextBoxNumExpedicao, True)
+        FluxoExpedicao.Controls.Add(Me.Label65)
+        FluxoExpedicao.Controls.Add(Me.TextBoxMatricula)
+        FluxoExpedicao.SetFlowBreak(Me.TextBoxMatricula, True)
+        FluxoExpedicao.Controls.Add(Me.Label6)
+        FluxoExpedicao.Controls.Add(Me.ComboBoxTpDoc)
+        FluxoExpedicao.SetFlowBreak(Me.ComboBoxTpDoc, True)
+        FluxoExpedicao.Controls.Add(Me.Label66)
+        FluxoExpedicao.Controls.Add(Me.TextBoxDocERP)
+        FluxoExpedicao.SetFlowBreak(Me.TextBoxDocERP, True)
+        FluxoExpedicao.Controls.Add(Me.Label3)
+        FluxoExpedicao.Controls.Add(Me.TextBoxObs)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.TabControl1)
+        '
+        'TabControl1
+        '
+        Me.TabControl1.TabPages.AddRange({Me.TabPage5, Me.TabPage2, Me.TabPage3, Me.TabPage4})
+        Me.TabPage5.Controls.Add(Me.FlowLayoutPanelClientes)
+        Me.TabPage2.Controls.Add(Me.FlowLayoutPanelExpedicoesPendentes)
+        Me.TabPage4.Controls.Add(Me.DataGridViewResumoEntrega)
+        '
+        'TabPage3
+        '
+        Me.TabPage3.Controls.Add(Me.SplitContainer2)
+        Me.TabPage3.Controls.Add(Me.Panel1)
+        '
+        'FluxoPicking
+        '
+        FluxoPicking.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoPicking.Name = "FluxoPicking"
+        Me.Panel1.Controls.Add(FluxoPicking)
+        FluxoPicking.Controls.Add(Me.Label1)
+        FluxoPicking.Controls.Add(Me.TextBoxSSCC)
+        FluxoPicking.Controls.Add(Me.ButtonEliminarSSCC)
+        FluxoPicking.Controls.Add(Me.Label4)
+        FluxoPicking.Controls.Add(Me.LabelNumCarro)
+        FluxoPicking.Controls.Add(Me.ButtonExpedirCarro)
+        FluxoPicking.Controls.Add(Me.ButtonExpedirProducao)
+        FluxoPicking.SetFlowBreak(Me.ButtonExpedirProducao, True)
+        FluxoPicking.Controls.Add(Me.btnCarro)
+        FluxoPicking.Controls.Add(Me.btnPalete)
+        FluxoPicking.Controls.Add(Me.Label59)
+        FluxoPicking.Controls.Add(Me.TextBoxQtd)
+        FluxoPicking.Controls.Add(Me.LabelTamanho)
+        FluxoPicking.Controls.Add(Me.LabelPesoBase)
+        FluxoPicking.Controls.Add(Me.TextBoxPesoBase)
+        FluxoPicking.Controls.Add(Me.LabelPesoRef)
+        FluxoPicking.Controls.Add(Me.TextBoxPesoRef)
+        FluxoPicking.Controls.Add(Me.LabelPeso)
+        FluxoPicking.Controls.Add(Me.TextBoxPeso)
+        FluxoPicking.Controls.Add(Me.LabelNecessarioPesagem)
+        '
+        'SplitContainer2
+        '
+        Me.SplitContainer2.Panel1.Controls.Add(Me.DataGridViewDetalheSSCCsParaExpedir)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.FlowLayoutPanelCarrosParaExpedir)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.DataGridViewResPecasPorExp)
+        Me.SplitContainer2.Panel2.Controls.Add(Me.DataGridViewSSCCExpedidos)
+        Me.SplitContainer2.Panel2.Controls.Add(Me.Label5)
+        '
+        'TableLayoutPanel3
+        '
+        Me.TableLayoutPanel3.Controls.Add(Me.Button6)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button13)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button14)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button15)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button16)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button11)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button17)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button12)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button2)
         '
         'Form2Expedicao
         '
         Me.ClientSize = New System.Drawing.Size(1280, 800)
-        Me.Controls.Add(PainelEcra)
-        PainelEcra.BringToFront()
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.Controls.Add(Me.TableLayoutPanel3)
         Me.Name = "Form2Expedicao"
-        Me.Text = "Expedicao"
+        Me.Text = "Expedição"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -4,7 +4,11 @@ Partial Class FormRst2EntradaForn
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim PainelEcra As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoEntrada As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoFornecedor As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoArtigo As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoEtiqueta As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
+        Dim FluxoConformidades As System.Windows.Forms.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel()
         Me.ComboBoxRstLocalizacao = New System.Windows.Forms.ComboBox()
         Me.Label19 = New System.Windows.Forms.Label()
         Me.Label18 = New System.Windows.Forms.Label()
@@ -156,228 +160,195 @@ Partial Class FormRst2EntradaForn
         '
         Me.ComboBoxRstLocalizacao.Name = "ComboBoxRstLocalizacao"
         Me.ComboBoxRstLocalizacao.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.ComboBoxRstLocalizacao)
+        Me.ComboBoxRstLocalizacao.Enabled = False
         '
         'Label19
         '
         Me.Label19.Name = "Label19"
-        Me.Label19.Text = "19"
+        Me.Label19.Text = "Matrícula"
         Me.Label19.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label19)
         '
         'Label18
         '
         Me.Label18.Name = "Label18"
-        Me.Label18.Text = "18"
+        Me.Label18.Text = "Nº Doc."
         Me.Label18.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label18)
         '
         'Label17
         '
         Me.Label17.Name = "Label17"
-        Me.Label17.Text = "17"
+        Me.Label17.Text = "Encomenda"
         Me.Label17.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label17)
         '
         'TextBoxRstNumEnc
         '
         Me.TextBoxRstNumEnc.Name = "TextBoxRstNumEnc"
         Me.TextBoxRstNumEnc.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstNumEnc)
         '
         'LabelRstDataEntrega
         '
         Me.LabelRstDataEntrega.Name = "LabelRstDataEntrega"
         Me.LabelRstDataEntrega.Text = "Rst Data Entrega"
         Me.LabelRstDataEntrega.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstDataEntrega)
         '
         'LabelDataEntrega
         '
         Me.LabelDataEntrega.Name = "LabelDataEntrega"
-        Me.LabelDataEntrega.Text = "Data Entrega"
+        Me.LabelDataEntrega.Text = "Data"
         Me.LabelDataEntrega.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelDataEntrega)
         '
         'LabelRstDocEntrada
         '
         Me.LabelRstDocEntrada.Name = "LabelRstDocEntrada"
-        Me.LabelRstDocEntrada.Text = "Rst Doc Entrada"
+        Me.LabelRstDocEntrada.Text = "Entrada"
         Me.LabelRstDocEntrada.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstDocEntrada)
         '
         'LabelRstNumEntrada
         '
         Me.LabelRstNumEntrada.Name = "LabelRstNumEntrada"
         Me.LabelRstNumEntrada.Text = "0"
         Me.LabelRstNumEntrada.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstNumEntrada)
         '
         'ComboBoxRstTiposDocumento
         '
         Me.ComboBoxRstTiposDocumento.Name = "ComboBoxRstTiposDocumento"
         Me.ComboBoxRstTiposDocumento.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.ComboBoxRstTiposDocumento)
         '
         'Label20
         '
         Me.Label20.Name = "Label20"
-        Me.Label20.Text = "20"
+        Me.Label20.Text = "Tipo Doc."
         Me.Label20.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label20)
         '
         'TextBoxRstDepartamento
         '
         Me.TextBoxRstDepartamento.Name = "TextBoxRstDepartamento"
         Me.TextBoxRstDepartamento.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstDepartamento)
         '
         'Panel2
         '
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(420, 260)
-        Me.Panel2.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel2)
+        Me.Panel2.Visible = False
         '
         'GroupBox5
         '
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Text = "5"
+        Me.GroupBox5.Text = "SSCC"
         Me.GroupBox5.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox5)
         '
         'LabelRstSSCC
         '
         Me.LabelRstSSCC.Name = "LabelRstSSCC"
         Me.LabelRstSSCC.Text = "Rst SSCC"
         Me.LabelRstSSCC.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstSSCC)
         '
         'LabelRstArtigoId
         '
         Me.LabelRstArtigoId.Name = "LabelRstArtigoId"
         Me.LabelRstArtigoId.Text = "Rst Artigo Id"
         Me.LabelRstArtigoId.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstArtigoId)
         '
         'LabelRstNat
         '
         Me.LabelRstNat.Name = "LabelRstNat"
         Me.LabelRstNat.Text = "Rst Nat"
         Me.LabelRstNat.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstNat)
         '
         'GroupBox6
         '
         Me.GroupBox6.Name = "GroupBox6"
-        Me.GroupBox6.Text = "6"
+        Me.GroupBox6.Text = "Linha"
         Me.GroupBox6.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox6)
         '
         'LabelRstDesc1
         '
         Me.LabelRstDesc1.Name = "LabelRstDesc1"
         Me.LabelRstDesc1.Text = "Rst Desc 1"
         Me.LabelRstDesc1.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstDesc1)
         '
         'LabelRstDesc2
         '
         Me.LabelRstDesc2.Name = "LabelRstDesc2"
         Me.LabelRstDesc2.Text = "Rst Desc 2"
         Me.LabelRstDesc2.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstDesc2)
         '
         'LabelRstArmazemEntrada
         '
         Me.LabelRstArmazemEntrada.Name = "LabelRstArmazemEntrada"
         Me.LabelRstArmazemEntrada.Text = "Rst Armazem Entrada"
         Me.LabelRstArmazemEntrada.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstArmazemEntrada)
         '
         'LabelRstGTIN
         '
         Me.LabelRstGTIN.Name = "LabelRstGTIN"
         Me.LabelRstGTIN.Text = "Rst GTIN"
         Me.LabelRstGTIN.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstGTIN)
         '
         'LabelRstDesc3
         '
         Me.LabelRstDesc3.Name = "LabelRstDesc3"
         Me.LabelRstDesc3.Text = "Rst Desc 3"
         Me.LabelRstDesc3.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstDesc3)
         '
         'LabelRstCodTaxaIva
         '
         Me.LabelRstCodTaxaIva.Name = "LabelRstCodTaxaIva"
         Me.LabelRstCodTaxaIva.Text = "Rst Cod Taxa Iva"
         Me.LabelRstCodTaxaIva.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstCodTaxaIva)
         '
         'LabelRstTaxaIva
         '
         Me.LabelRstTaxaIva.Name = "LabelRstTaxaIva"
         Me.LabelRstTaxaIva.Text = "Rst Taxa Iva"
         Me.LabelRstTaxaIva.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstTaxaIva)
         '
         'LabelRstIdLinEnc
         '
         Me.LabelRstIdLinEnc.Name = "LabelRstIdLinEnc"
         Me.LabelRstIdLinEnc.Text = "0"
         Me.LabelRstIdLinEnc.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstIdLinEnc)
         '
         'LabelRstPreçoUn
         '
         Me.LabelRstPreçoUn.Name = "LabelRstPreçoUn"
         Me.LabelRstPreçoUn.Text = "Rst Preço Un"
         Me.LabelRstPreçoUn.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstPreçoUn)
         '
         'GroupBox7
         '
         Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Text = "7"
+        Me.GroupBox7.Text = "Cabeçalho"
         Me.GroupBox7.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox7)
         '
         'LabelRstIdDepartamento
         '
         Me.LabelRstIdDepartamento.Name = "LabelRstIdDepartamento"
         Me.LabelRstIdDepartamento.Text = "Rst Id Departamento"
         Me.LabelRstIdDepartamento.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstIdDepartamento)
         '
         'LabelRstIdTipoDocumento
         '
         Me.LabelRstIdTipoDocumento.Name = "LabelRstIdTipoDocumento"
         Me.LabelRstIdTipoDocumento.Text = ""
         Me.LabelRstIdTipoDocumento.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstIdTipoDocumento)
         '
         'LabelRstDescCab
         '
         Me.LabelRstDescCab.Name = "LabelRstDescCab"
         Me.LabelRstDescCab.Text = "Rst Desc Cab"
         Me.LabelRstDescCab.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstDescCab)
         '
         'LabelRstCondPag
         '
         Me.LabelRstCondPag.Name = "LabelRstCondPag"
         Me.LabelRstCondPag.Text = "Rst Cond Pag"
         Me.LabelRstCondPag.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstCondPag)
         '
         'LabelRstIdCab
         '
         Me.LabelRstIdCab.Name = "LabelRstIdCab"
         Me.LabelRstIdCab.Text = ""
         Me.LabelRstIdCab.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstIdCab)
         '
         'TimerEtiquetasMultiplas
         '
@@ -388,754 +359,698 @@ Partial Class FormRst2EntradaForn
         Me.LabelRstNumFornecedor.Name = "LabelRstNumFornecedor"
         Me.LabelRstNumFornecedor.Text = "Rst Num Fornecedor"
         Me.LabelRstNumFornecedor.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstNumFornecedor)
         '
         'CrystalClearButton3
         '
         Me.CrystalClearButton3.Name = "CrystalClearButton3"
-        Me.CrystalClearButton3.Text = "Crystal Clear Button 3"
+        Me.CrystalClearButton3.Text = ""
         Me.CrystalClearButton3.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.CrystalClearButton3)
+        Me.CrystalClearButton3.Visible = False
         '
         'CrystalClearButton4
         '
         Me.CrystalClearButton4.Name = "CrystalClearButton4"
-        Me.CrystalClearButton4.Text = "Crystal Clear Button 4"
+        Me.CrystalClearButton4.Text = ""
         Me.CrystalClearButton4.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.CrystalClearButton4)
+        Me.CrystalClearButton4.Visible = False
         '
         'CrystalClearButton5
         '
         Me.CrystalClearButton5.Name = "CrystalClearButton5"
-        Me.CrystalClearButton5.Text = "Crystal Clear Button 5"
+        Me.CrystalClearButton5.Text = ""
         Me.CrystalClearButton5.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.CrystalClearButton5)
+        Me.CrystalClearButton5.Visible = False
         '
         'Panel_Conformidades
         '
         Me.Panel_Conformidades.Name = "Panel_Conformidades"
-        Me.Panel_Conformidades.Size = New System.Drawing.Size(420, 260)
-        Me.Panel_Conformidades.AutoScroll = True
-        PainelEcra.Controls.Add(Me.Panel_Conformidades)
+        Me.Panel_Conformidades.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel_Conformidades.Visible = False
         '
         'Button11
         '
         Me.Button11.Name = "Button11"
-        Me.Button11.Text = "11"
+        Me.Button11.Text = "Gravar"
         Me.Button11.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button11)
         '
         'Button12
         '
         Me.Button12.Name = "Button12"
-        Me.Button12.Text = "12"
+        Me.Button12.Text = "Cancelar"
         Me.Button12.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button12)
         '
         'GroupBox8
         '
         Me.GroupBox8.Name = "GroupBox8"
-        Me.GroupBox8.Text = "8"
-        Me.GroupBox8.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox8)
+        Me.GroupBox8.Text = "Conformidade do Fornecedor"
+        Me.GroupBox8.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'GroupBoxP6
         '
         Me.GroupBoxP6.Name = "GroupBoxP6"
         Me.GroupBoxP6.Text = "P6"
-        Me.GroupBoxP6.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxP6)
+        Me.GroupBoxP6.Size = New System.Drawing.Size(720, 70)
         '
         'Label67
         '
         Me.Label67.Name = "Label67"
-        Me.Label67.Text = "67"
+        Me.Label67.Text = ""
         Me.Label67.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label67)
+        Me.Label67.Location = New System.Drawing.Point(10, 45)
         '
         'Label_Parametro6
         '
         Me.Label_Parametro6.Name = "Label_Parametro6"
-        Me.Label_Parametro6.Text = "Parametro 6"
+        Me.Label_Parametro6.Text = "Parâmetro 6"
         Me.Label_Parametro6.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label_Parametro6)
+        Me.Label_Parametro6.Location = New System.Drawing.Point(10, 25)
         '
         'RadioButton6_sim
         '
         Me.RadioButton6_sim.Name = "RadioButton6_sim"
-        Me.RadioButton6_sim.Text = "6 sim"
+        Me.RadioButton6_sim.Text = "Sim"
         Me.RadioButton6_sim.AutoSize = True
-        Me.GroupBox6.Controls.Add(Me.RadioButton6_sim)
+        Me.RadioButton6_sim.Location = New System.Drawing.Point(300, 22)
         '
         'RadioButton6_nao
         '
         Me.RadioButton6_nao.Name = "RadioButton6_nao"
-        Me.RadioButton6_nao.Text = "6 nao"
+        Me.RadioButton6_nao.Text = "Não"
         Me.RadioButton6_nao.AutoSize = True
-        Me.GroupBox6.Controls.Add(Me.RadioButton6_nao)
+        Me.RadioButton6_nao.Location = New System.Drawing.Point(410, 22)
         '
         'Label21
         '
         Me.Label21.Name = "Label21"
-        Me.Label21.Text = "21"
+        Me.Label21.Text = "Observações"
         Me.Label21.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label21)
         '
         'TextBoxObs
         '
         Me.TextBoxObs.Name = "TextBoxObs"
-        Me.TextBoxObs.Size = New System.Drawing.Size(180, 22)
+        Me.TextBoxObs.Size = New System.Drawing.Size(710, 60)
         Me.TextBoxObs.Multiline = True
-        PainelEcra.Controls.Add(Me.TextBoxObs)
         '
         'GroupBoxP5
         '
         Me.GroupBoxP5.Name = "GroupBoxP5"
         Me.GroupBoxP5.Text = "P5"
-        Me.GroupBoxP5.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxP5)
+        Me.GroupBoxP5.Size = New System.Drawing.Size(720, 70)
         '
         'RadioButton5_na
         '
         Me.RadioButton5_na.Name = "RadioButton5_na"
-        Me.RadioButton5_na.Text = "5 na"
+        Me.RadioButton5_na.Text = "N/A"
         Me.RadioButton5_na.AutoSize = True
-        Me.GroupBox5.Controls.Add(Me.RadioButton5_na)
+        Me.RadioButton5_na.Location = New System.Drawing.Point(520, 22)
         '
         'Label65
         '
         Me.Label65.Name = "Label65"
-        Me.Label65.Text = "65"
+        Me.Label65.Text = ""
         Me.Label65.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label65)
+        Me.Label65.Location = New System.Drawing.Point(10, 45)
         '
         'Label_Parametro5
         '
         Me.Label_Parametro5.Name = "Label_Parametro5"
-        Me.Label_Parametro5.Text = "Parametro 5"
+        Me.Label_Parametro5.Text = "Parâmetro 5"
         Me.Label_Parametro5.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label_Parametro5)
+        Me.Label_Parametro5.Location = New System.Drawing.Point(10, 25)
         '
         'RadioButton5_sim
         '
         Me.RadioButton5_sim.Name = "RadioButton5_sim"
-        Me.RadioButton5_sim.Text = "5 sim"
+        Me.RadioButton5_sim.Text = "Sim"
         Me.RadioButton5_sim.AutoSize = True
-        Me.GroupBox5.Controls.Add(Me.RadioButton5_sim)
+        Me.RadioButton5_sim.Location = New System.Drawing.Point(300, 22)
         '
         'RadioButton5_nao
         '
         Me.RadioButton5_nao.Name = "RadioButton5_nao"
-        Me.RadioButton5_nao.Text = "5 nao"
+        Me.RadioButton5_nao.Text = "Não"
         Me.RadioButton5_nao.AutoSize = True
-        Me.GroupBox5.Controls.Add(Me.RadioButton5_nao)
+        Me.RadioButton5_nao.Location = New System.Drawing.Point(410, 22)
         '
         'GroupBoxP4
         '
         Me.GroupBoxP4.Name = "GroupBoxP4"
         Me.GroupBoxP4.Text = "P4"
-        Me.GroupBoxP4.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxP4)
+        Me.GroupBoxP4.Size = New System.Drawing.Size(720, 70)
         '
         'RadioButton4_na
         '
         Me.RadioButton4_na.Name = "RadioButton4_na"
-        Me.RadioButton4_na.Text = "4 na"
+        Me.RadioButton4_na.Text = "N/A"
         Me.RadioButton4_na.AutoSize = True
-        Me.GroupBoxP4.Controls.Add(Me.RadioButton4_na)
+        Me.RadioButton4_na.Location = New System.Drawing.Point(520, 22)
         '
         'Label62
         '
         Me.Label62.Name = "Label62"
-        Me.Label62.Text = "62"
+        Me.Label62.Text = ""
         Me.Label62.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label62)
+        Me.Label62.Location = New System.Drawing.Point(10, 45)
         '
         'Label_Parametro4
         '
         Me.Label_Parametro4.Name = "Label_Parametro4"
-        Me.Label_Parametro4.Text = "Parametro 4"
+        Me.Label_Parametro4.Text = "Parâmetro 4"
         Me.Label_Parametro4.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label_Parametro4)
+        Me.Label_Parametro4.Location = New System.Drawing.Point(10, 25)
         '
         'RadioButton4_sim
         '
         Me.RadioButton4_sim.Name = "RadioButton4_sim"
-        Me.RadioButton4_sim.Text = "4 sim"
+        Me.RadioButton4_sim.Text = "Sim"
         Me.RadioButton4_sim.AutoSize = True
-        Me.GroupBoxP4.Controls.Add(Me.RadioButton4_sim)
+        Me.RadioButton4_sim.Location = New System.Drawing.Point(300, 22)
         '
         'RadioButton4_nao
         '
         Me.RadioButton4_nao.Name = "RadioButton4_nao"
-        Me.RadioButton4_nao.Text = "4 nao"
+        Me.RadioButton4_nao.Text = "Não"
         Me.RadioButton4_nao.AutoSize = True
-        Me.GroupBoxP4.Controls.Add(Me.RadioButton4_nao)
+        Me.RadioButton4_nao.Location = New System.Drawing.Point(410, 22)
         '
         'GroupBoxP3
         '
         Me.GroupBoxP3.Name = "GroupBoxP3"
         Me.GroupBoxP3.Text = "P3"
-        Me.GroupBoxP3.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxP3)
+        Me.GroupBoxP3.Size = New System.Drawing.Size(720, 70)
         '
         'SplitContainer1
         '
         Me.SplitContainer1.Name = "SplitContainer1"
-        Me.SplitContainer1.Size = New System.Drawing.Size(640, 300)
-        PainelEcra.Controls.Add(Me.SplitContainer1)
+        Me.SplitContainer1.Size = New System.Drawing.Size(1280, 720)
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.SplitterDistance = 560
         '
         'TableLayoutPanel1
         '
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(420, 260)
-        Me.TableLayoutPanel1.AutoScroll = True
-        PainelEcra.Controls.Add(Me.TableLayoutPanel1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.ColumnCount = 13
+        Me.TableLayoutPanel1.RowCount = 1
         '
         'PanelDadosFor
         '
         Me.PanelDadosFor.Name = "PanelDadosFor"
-        Me.PanelDadosFor.Size = New System.Drawing.Size(420, 260)
         Me.PanelDadosFor.AutoScroll = True
-        PainelEcra.Controls.Add(Me.PanelDadosFor)
+        Me.PanelDadosFor.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'LabelRstObs
         '
         Me.LabelRstObs.Name = "LabelRstObs"
         Me.LabelRstObs.Text = "Rst Obs"
         Me.LabelRstObs.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstObs)
         '
         'LabelObs
         '
         Me.LabelObs.Name = "LabelObs"
-        Me.LabelObs.Text = "Obs"
+        Me.LabelObs.Text = "Obs.:"
         Me.LabelObs.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelObs)
         '
         'LabelRstCodigoPostal
         '
         Me.LabelRstCodigoPostal.Name = "LabelRstCodigoPostal"
         Me.LabelRstCodigoPostal.Text = "Rst Codigo Postal"
         Me.LabelRstCodigoPostal.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstCodigoPostal)
         '
         'LabelRstMoradaLin1
         '
         Me.LabelRstMoradaLin1.Name = "LabelRstMoradaLin1"
         Me.LabelRstMoradaLin1.Text = "Rst Morada Lin 1"
         Me.LabelRstMoradaLin1.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstMoradaLin1)
         '
         'LabelRstNomeFornecedor
         '
         Me.LabelRstNomeFornecedor.Name = "LabelRstNomeFornecedor"
         Me.LabelRstNomeFornecedor.Text = "Rst Nome Fornecedor"
         Me.LabelRstNomeFornecedor.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstNomeFornecedor)
         '
         'GroupBox1
         '
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Text = "1"
-        Me.GroupBox1.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox1)
+        Me.GroupBox1.Text = "Fornecedor"
+        Me.GroupBox1.Height = 140
+        Me.GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
         '
         'Label5
         '
         Me.Label5.Name = "Label5"
-        Me.Label5.Text = "5"
+        Me.Label5.Text = "Cód. Postal:"
         Me.Label5.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label5)
         '
         'Label4
         '
         Me.Label4.Name = "Label4"
-        Me.Label4.Text = "4"
+        Me.Label4.Text = "Morada:"
         Me.Label4.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label4)
         '
         'Label3
         '
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "3"
+        Me.Label3.Text = "Nome:"
         Me.Label3.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label3)
         '
         'GroupBox2
         '
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Text = "2"
-        Me.GroupBox2.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox2)
+        Me.GroupBox2.Text = "Encomendas"
+        Me.GroupBox2.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'FlowLayoutPanelEncomendas
         '
         Me.FlowLayoutPanelEncomendas.Name = "FlowLayoutPanelEncomendas"
-        Me.FlowLayoutPanelEncomendas.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelEncomendas.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelEncomendas)
+        Me.FlowLayoutPanelEncomendas.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'DateTimePickerRstEntrega
         '
         Me.DateTimePickerRstEntrega.Name = "DateTimePickerRstEntrega"
         Me.DateTimePickerRstEntrega.Size = New System.Drawing.Size(180, 22)
         Me.DateTimePickerRstEntrega.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        PainelEcra.Controls.Add(Me.DateTimePickerRstEntrega)
         '
         'Label2
         '
         Me.Label2.Name = "Label2"
-        Me.Label2.Text = "2"
+        Me.Label2.Text = "Data Entrega"
         Me.Label2.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label2)
         '
         'Label1
         '
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "1"
+        Me.Label1.Text = "Fornecedor"
         Me.Label1.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label1)
         '
         'GroupBoxRstNossaEncomenda
         '
         Me.GroupBoxRstNossaEncomenda.Name = "GroupBoxRstNossaEncomenda"
-        Me.GroupBoxRstNossaEncomenda.Text = "Rst Nossa Encomenda"
-        Me.GroupBoxRstNossaEncomenda.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxRstNossaEncomenda)
+        Me.GroupBoxRstNossaEncomenda.Text = "Entrada"
+        Me.GroupBoxRstNossaEncomenda.Height = 250
+        Me.GroupBoxRstNossaEncomenda.Dock = System.Windows.Forms.DockStyle.Top
         '
         'TextBoxRstFornecedor
         '
         Me.TextBoxRstFornecedor.Name = "TextBoxRstFornecedor"
         Me.TextBoxRstFornecedor.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstFornecedor)
         '
         'TextBoxRstNumDoc
         '
         Me.TextBoxRstNumDoc.Name = "TextBoxRstNumDoc"
         Me.TextBoxRstNumDoc.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstNumDoc)
         '
         'TextBoxRstMatricula
         '
         Me.TextBoxRstMatricula.Name = "TextBoxRstMatricula"
         Me.TextBoxRstMatricula.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstMatricula)
         '
         'LabelRstDescricao
         '
         Me.LabelRstDescricao.Name = "LabelRstDescricao"
         Me.LabelRstDescricao.Text = "Rst Descricao"
         Me.LabelRstDescricao.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstDescricao)
         '
         'GroupBox4
         '
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Text = "4"
-        Me.GroupBox4.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox4)
+        Me.GroupBox4.Text = "Linha da Encomenda"
+        Me.GroupBox4.Height = 110
+        Me.GroupBox4.Dock = System.Windows.Forms.DockStyle.Top
         '
         'GroupBox3
         '
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Text = "3"
-        Me.GroupBox3.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBox3)
+        Me.GroupBox3.Text = ""
+        Me.GroupBox3.Height = 70
+        Me.GroupBox3.Dock = System.Windows.Forms.DockStyle.Bottom
         '
         'CrystalClearButton1
         '
         Me.CrystalClearButton1.Name = "CrystalClearButton1"
-        Me.CrystalClearButton1.Text = "Crystal Clear Button 1"
-        Me.CrystalClearButton1.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.CrystalClearButton1)
+        Me.CrystalClearButton1.Text = "Linhas da Encomenda"
+        Me.CrystalClearButton1.Height = 30
+        Me.CrystalClearButton1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CrystalClearButton1.TabStop = False
         '
         'Button10
         '
         Me.Button10.Name = "Button10"
-        Me.Button10.Text = "10"
+        Me.Button10.Text = "Sair"
         Me.Button10.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button10)
         '
         'Button9
         '
         Me.Button9.Name = "Button9"
-        Me.Button9.Text = "9"
+        Me.Button9.Text = ""
         Me.Button9.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button9)
+        Me.Button9.Visible = False
         '
         'Button8
         '
         Me.Button8.Name = "Button8"
-        Me.Button8.Text = "8"
+        Me.Button8.Text = ""
         Me.Button8.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button8)
+        Me.Button8.Visible = False
         '
         'Button7
         '
         Me.Button7.Name = "Button7"
-        Me.Button7.Text = "7"
+        Me.Button7.Text = "Gravar"
         Me.Button7.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button7)
         '
         'Button6
         '
         Me.Button6.Name = "Button6"
-        Me.Button6.Text = "6"
+        Me.Button6.Text = "Eliminar SSCC"
         Me.Button6.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button6)
         '
         'Button5
         '
         Me.Button5.Name = "Button5"
-        Me.Button5.Text = "5"
+        Me.Button5.Text = ""
         Me.Button5.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button5)
+        Me.Button5.Visible = False
         '
         'Button4
         '
         Me.Button4.Name = "Button4"
-        Me.Button4.Text = "4"
+        Me.Button4.Text = "Nova Entrada"
         Me.Button4.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button4)
         '
         'Button3
         '
         Me.Button3.Name = "Button3"
-        Me.Button3.Text = "3"
+        Me.Button3.Text = "Imprimir Etiquetas"
         Me.Button3.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button3)
         '
         'Button2
         '
         Me.Button2.Name = "Button2"
-        Me.Button2.Text = "2"
+        Me.Button2.Text = "Seguinte >"
         Me.Button2.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button2)
         '
         'Button1
         '
         Me.Button1.Name = "Button1"
-        Me.Button1.Text = "1"
+        Me.Button1.Text = "< Anterior"
         Me.Button1.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.Button1)
         '
         'LabelRstNumLinha
         '
         Me.LabelRstNumLinha.Name = "LabelRstNumLinha"
         Me.LabelRstNumLinha.Text = "Rst Num Linha"
         Me.LabelRstNumLinha.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstNumLinha)
         '
         'TextBoxRstLoteForn
         '
         Me.TextBoxRstLoteForn.Name = "TextBoxRstLoteForn"
         Me.TextBoxRstLoteForn.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstLoteForn)
+        Me.TextBoxRstLoteForn.Enabled = False
         '
         'Label10
         '
         Me.Label10.Name = "Label10"
-        Me.Label10.Text = "10"
+        Me.Label10.Text = "Lote Fornecedor"
         Me.Label10.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label10)
         '
         'LabelRstLoteInterno
         '
         Me.LabelRstLoteInterno.Name = "LabelRstLoteInterno"
         Me.LabelRstLoteInterno.Text = "Rst Lote Interno"
         Me.LabelRstLoteInterno.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstLoteInterno)
         '
         'LabelRstQtdPend
         '
         Me.LabelRstQtdPend.Name = "LabelRstQtdPend"
         Me.LabelRstQtdPend.Text = "Rst Qtd Pend"
         Me.LabelRstQtdPend.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstQtdPend)
         '
         'LabelRstQtdSat
         '
         Me.LabelRstQtdSat.Name = "LabelRstQtdSat"
         Me.LabelRstQtdSat.Text = "Rst Qtd Sat"
         Me.LabelRstQtdSat.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstQtdSat)
         '
         'LabelRstQtdEnc
         '
         Me.LabelRstQtdEnc.Name = "LabelRstQtdEnc"
         Me.LabelRstQtdEnc.Text = "Rst Qtd Enc"
         Me.LabelRstQtdEnc.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstQtdEnc)
         '
         'LabelRstCodigoArtigo
         '
         Me.LabelRstCodigoArtigo.Name = "LabelRstCodigoArtigo"
         Me.LabelRstCodigoArtigo.Text = "Rst Codigo Artigo"
         Me.LabelRstCodigoArtigo.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstCodigoArtigo)
         '
         'Label9
         '
         Me.Label9.Name = "Label9"
-        Me.Label9.Text = "9"
+        Me.Label9.Text = "Qtd Pend.:"
         Me.Label9.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label9)
         '
         'Label8
         '
         Me.Label8.Name = "Label8"
-        Me.Label8.Text = "8"
+        Me.Label8.Text = "Qtd Sat.:"
         Me.Label8.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label8)
         '
         'Label7
         '
         Me.Label7.Name = "Label7"
-        Me.Label7.Text = "7"
+        Me.Label7.Text = "Qtd Enc.:"
         Me.Label7.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label7)
         '
         'Label6
         '
         Me.Label6.Name = "Label6"
-        Me.Label6.Text = "6"
+        Me.Label6.Text = "Artigo:"
         Me.Label6.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label6)
         '
         'FlowLayoutPanelRstSSCCRececionados
         '
         Me.FlowLayoutPanelRstSSCCRececionados.Name = "FlowLayoutPanelRstSSCCRececionados"
-        Me.FlowLayoutPanelRstSSCCRececionados.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelRstSSCCRececionados.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelRstSSCCRececionados)
+        Me.FlowLayoutPanelRstSSCCRececionados.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'CrystalClearButton2
         '
         Me.CrystalClearButton2.Name = "CrystalClearButton2"
-        Me.CrystalClearButton2.Text = "Crystal Clear Button 2"
-        Me.CrystalClearButton2.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.CrystalClearButton2)
+        Me.CrystalClearButton2.Text = "SSCC Rececionados"
+        Me.CrystalClearButton2.Height = 30
+        Me.CrystalClearButton2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CrystalClearButton2.TabStop = False
         '
         'FlowLayoutPanelRstLinhasEncomenda
         '
         Me.FlowLayoutPanelRstLinhasEncomenda.Name = "FlowLayoutPanelRstLinhasEncomenda"
-        Me.FlowLayoutPanelRstLinhasEncomenda.Size = New System.Drawing.Size(640, 300)
         Me.FlowLayoutPanelRstLinhasEncomenda.AutoScroll = True
-        PainelEcra.Controls.Add(Me.FlowLayoutPanelRstLinhasEncomenda)
+        Me.FlowLayoutPanelRstLinhasEncomenda.Height = 150
+        Me.FlowLayoutPanelRstLinhasEncomenda.Dock = System.Windows.Forms.DockStyle.Top
         '
         'TextBoxQtdEtiq
         '
         Me.TextBoxQtdEtiq.Name = "TextBoxQtdEtiq"
-        Me.TextBoxQtdEtiq.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxQtdEtiq)
+        Me.TextBoxQtdEtiq.Size = New System.Drawing.Size(60, 22)
         '
         'Label14
         '
         Me.Label14.Name = "Label14"
-        Me.Label14.Text = "14"
+        Me.Label14.Text = "Nº Etiquetas"
         Me.Label14.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label14)
         '
         'TextBoxRstQtdSSCC
         '
         Me.TextBoxRstQtdSSCC.Name = "TextBoxRstQtdSSCC"
-        Me.TextBoxRstQtdSSCC.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstQtdSSCC)
+        Me.TextBoxRstQtdSSCC.Size = New System.Drawing.Size(100, 22)
+        Me.TextBoxRstQtdSSCC.Enabled = False
         '
         'Label13
         '
         Me.Label13.Name = "Label13"
-        Me.Label13.Text = "13"
+        Me.Label13.Text = "Qtd SSCC"
         Me.Label13.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label13)
         '
         'DateTimePickerRstDataValidade
         '
         Me.DateTimePickerRstDataValidade.Name = "DateTimePickerRstDataValidade"
         Me.DateTimePickerRstDataValidade.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.DateTimePickerRstDataValidade)
+        Me.DateTimePickerRstDataValidade.Enabled = False
         '
         'Label12
         '
         Me.Label12.Name = "Label12"
-        Me.Label12.Text = "12"
+        Me.Label12.Text = "Validade"
         Me.Label12.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label12)
         '
         'LabelRstQtdAcumulado
         '
         Me.LabelRstQtdAcumulado.Name = "LabelRstQtdAcumulado"
         Me.LabelRstQtdAcumulado.Text = "Rst Qtd Acumulado"
         Me.LabelRstQtdAcumulado.AutoSize = True
-        PainelEcra.Controls.Add(Me.LabelRstQtdAcumulado)
         '
         'Label11
         '
         Me.Label11.Name = "Label11"
-        Me.Label11.Text = "11"
+        Me.Label11.Text = "Acumulado:"
         Me.Label11.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label11)
         '
         'CrystalClearButton7
         '
         Me.CrystalClearButton7.Name = "CrystalClearButton7"
-        Me.CrystalClearButton7.Text = "Crystal Clear Button 7"
-        Me.CrystalClearButton7.Size = New System.Drawing.Size(130, 45)
-        PainelEcra.Controls.Add(Me.CrystalClearButton7)
+        Me.CrystalClearButton7.Text = "Etiqueta"
+        Me.CrystalClearButton7.Height = 30
+        Me.CrystalClearButton7.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CrystalClearButton7.TabStop = False
         '
         'Label16
         '
         Me.Label16.Name = "Label16"
-        Me.Label16.Text = "16"
+        Me.Label16.Text = "Armazém"
         Me.Label16.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label16)
         '
         'TextBoxRstArmazemDestino
         '
         Me.TextBoxRstArmazemDestino.Name = "TextBoxRstArmazemDestino"
         Me.TextBoxRstArmazemDestino.Size = New System.Drawing.Size(180, 22)
-        PainelEcra.Controls.Add(Me.TextBoxRstArmazemDestino)
+        Me.TextBoxRstArmazemDestino.Enabled = False
         '
         'Label15
         '
         Me.Label15.Name = "Label15"
-        Me.Label15.Text = "15"
+        Me.Label15.Text = "Localização"
         Me.Label15.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label15)
         '
         'Label59
         '
         Me.Label59.Name = "Label59"
-        Me.Label59.Text = "59"
+        Me.Label59.Text = ""
         Me.Label59.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label59)
+        Me.Label59.Location = New System.Drawing.Point(10, 45)
         '
         'Label_Parametro3
         '
         Me.Label_Parametro3.Name = "Label_Parametro3"
-        Me.Label_Parametro3.Text = "Parametro 3"
+        Me.Label_Parametro3.Text = "Parâmetro 3"
         Me.Label_Parametro3.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label_Parametro3)
+        Me.Label_Parametro3.Location = New System.Drawing.Point(10, 25)
         '
         'RadioButton3_sim
         '
         Me.RadioButton3_sim.Name = "RadioButton3_sim"
-        Me.RadioButton3_sim.Text = "3 sim"
+        Me.RadioButton3_sim.Text = "Sim"
         Me.RadioButton3_sim.AutoSize = True
-        Me.GroupBoxP3.Controls.Add(Me.RadioButton3_sim)
+        Me.RadioButton3_sim.Location = New System.Drawing.Point(300, 22)
         '
         'RadioButton3_nao
         '
         Me.RadioButton3_nao.Name = "RadioButton3_nao"
-        Me.RadioButton3_nao.Text = "3 nao"
+        Me.RadioButton3_nao.Text = "Não"
         Me.RadioButton3_nao.AutoSize = True
-        Me.GroupBoxP3.Controls.Add(Me.RadioButton3_nao)
+        Me.RadioButton3_nao.Location = New System.Drawing.Point(410, 22)
         '
         'GroupBoxP2
         '
         Me.GroupBoxP2.Name = "GroupBoxP2"
         Me.GroupBoxP2.Text = "P2"
-        Me.GroupBoxP2.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxP2)
+        Me.GroupBoxP2.Size = New System.Drawing.Size(720, 70)
         '
         'Label22
         '
         Me.Label22.Name = "Label22"
-        Me.Label22.Text = "22"
+        Me.Label22.Text = ""
         Me.Label22.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label22)
+        Me.Label22.Location = New System.Drawing.Point(10, 45)
         '
         'Label23
         '
         Me.Label23.Name = "Label23"
-        Me.Label23.Text = "23"
+        Me.Label23.Text = ""
         Me.Label23.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label23)
+        Me.Label23.Location = New System.Drawing.Point(200, 45)
         '
         'Label_Parametro2
         '
         Me.Label_Parametro2.Name = "Label_Parametro2"
-        Me.Label_Parametro2.Text = "Parametro 2"
+        Me.Label_Parametro2.Text = "Parâmetro 2"
         Me.Label_Parametro2.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label_Parametro2)
+        Me.Label_Parametro2.Location = New System.Drawing.Point(10, 25)
         '
         'RadioButton2_sim
         '
         Me.RadioButton2_sim.Name = "RadioButton2_sim"
-        Me.RadioButton2_sim.Text = "2 sim"
+        Me.RadioButton2_sim.Text = "Sim"
         Me.RadioButton2_sim.AutoSize = True
-        Me.Panel2.Controls.Add(Me.RadioButton2_sim)
+        Me.RadioButton2_sim.Location = New System.Drawing.Point(280, 22)
         '
         'RadioButton2_na
         '
         Me.RadioButton2_na.Name = "RadioButton2_na"
-        Me.RadioButton2_na.Text = "2 na"
+        Me.RadioButton2_na.Text = "N/A"
         Me.RadioButton2_na.AutoSize = True
-        Me.Panel2.Controls.Add(Me.RadioButton2_na)
+        Me.RadioButton2_na.Location = New System.Drawing.Point(610, 22)
         '
         'RadioButton2_nao2
         '
         Me.RadioButton2_nao2.Name = "RadioButton2_nao2"
-        Me.RadioButton2_nao2.Text = "2 nao 2"
+        Me.RadioButton2_nao2.Text = "Não (2)"
         Me.RadioButton2_nao2.AutoSize = True
-        Me.Panel2.Controls.Add(Me.RadioButton2_nao2)
+        Me.RadioButton2_nao2.Location = New System.Drawing.Point(500, 22)
         '
         'RadioButton2_nao1
         '
         Me.RadioButton2_nao1.Name = "RadioButton2_nao1"
-        Me.RadioButton2_nao1.Text = "2 nao 1"
+        Me.RadioButton2_nao1.Text = "Não (1)"
         Me.RadioButton2_nao1.AutoSize = True
-        Me.Panel2.Controls.Add(Me.RadioButton2_nao1)
+        Me.RadioButton2_nao1.Location = New System.Drawing.Point(390, 22)
         '
         'GroupBoxP1
         '
         Me.GroupBoxP1.Name = "GroupBoxP1"
         Me.GroupBoxP1.Text = "P1"
-        Me.GroupBoxP1.Size = New System.Drawing.Size(420, 260)
-        PainelEcra.Controls.Add(Me.GroupBoxP1)
+        Me.GroupBoxP1.Size = New System.Drawing.Size(720, 70)
         '
         'Label60
         '
         Me.Label60.Name = "Label60"
-        Me.Label60.Text = "60"
+        Me.Label60.Text = ""
         Me.Label60.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label60)
+        Me.Label60.Location = New System.Drawing.Point(10, 45)
         '
         'Label_Parametro1
         '
         Me.Label_Parametro1.Name = "Label_Parametro1"
-        Me.Label_Parametro1.Text = "Parametro 1"
+        Me.Label_Parametro1.Text = "Parâmetro 1"
         Me.Label_Parametro1.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label_Parametro1)
+        Me.Label_Parametro1.Location = New System.Drawing.Point(10, 25)
         '
         'RadioButton1_sim
         '
         Me.RadioButton1_sim.Name = "RadioButton1_sim"
-        Me.RadioButton1_sim.Text = "1 sim"
+        Me.RadioButton1_sim.Text = "Sim"
         Me.RadioButton1_sim.AutoSize = True
-        Me.GroupBox1.Controls.Add(Me.RadioButton1_sim)
+        Me.RadioButton1_sim.Location = New System.Drawing.Point(300, 22)
         '
         'RadioButton1_nao
         '
         Me.RadioButton1_nao.Name = "RadioButton1_nao"
-        Me.RadioButton1_nao.Text = "1 nao"
+        Me.RadioButton1_nao.Text = "Não"
         Me.RadioButton1_nao.AutoSize = True
-        Me.GroupBox1.Controls.Add(Me.RadioButton1_nao)
+        Me.RadioButton1_nao.Location = New System.Drawing.Point(410, 22)
         '
         'Label24
         '
         Me.Label24.Name = "Label24"
-        Me.Label24.Text = "24"
+        Me.Label24.Text = "Departamento"
         Me.Label24.AutoSize = True
-        PainelEcra.Controls.Add(Me.Label24)
         '
         'CrystalClearCheckBoxCertificado
         '
         Me.CrystalClearCheckBoxCertificado.Name = "CrystalClearCheckBoxCertificado"
-        Me.CrystalClearCheckBoxCertificado.Text = "Crystal Clear Check Box Certificado"
+        Me.CrystalClearCheckBoxCertificado.Text = "Certificado"
         Me.CrystalClearCheckBoxCertificado.AutoSize = True
-        PainelEcra.Controls.Add(Me.CrystalClearCheckBoxCertificado)
         '
         'ToolTip1
         '
@@ -1143,23 +1058,225 @@ Partial Class FormRst2EntradaForn
         'CheckBox_Gots
         '
         Me.CheckBox_Gots.Name = "CheckBox_Gots"
-        Me.CheckBox_Gots.Text = "Gots"
+        Me.CheckBox_Gots.Text = "GOTS"
         Me.CheckBox_Gots.AutoSize = True
-        PainelEcra.Controls.Add(Me.CheckBox_Gots)
         '
-        'PainelEcra
+        'SplitContainer1.Panel1
         '
-        PainelEcra.AutoScroll = True
-        PainelEcra.Dock = System.Windows.Forms.DockStyle.Fill
-        PainelEcra.Name = "PainelEcra"
+        Me.SplitContainer1.Panel1.Controls.Add(Me.GroupBox2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.GroupBox1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.GroupBoxRstNossaEncomenda)
+        '
+        'FluxoEntrada
+        '
+        FluxoEntrada.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoEntrada.Name = "FluxoEntrada"
+        Me.GroupBoxRstNossaEncomenda.Controls.Add(FluxoEntrada)
+        FluxoEntrada.Controls.Add(Me.Label1)
+        FluxoEntrada.Controls.Add(Me.TextBoxRstFornecedor)
+        FluxoEntrada.Controls.Add(Me.LabelRstNumFornecedor)
+        FluxoEntrada.SetFlowBreak(Me.LabelRstNumFornecedor, True)
+        FluxoEntrada.Controls.Add(Me.Label17)
+        FluxoEntrada.Controls.Add(Me.TextBoxRstNumEnc)
+        FluxoEntrada.SetFlowBreak(Me.TextBoxRstNumEnc, True)
+        FluxoEntrada.Controls.Add(Me.LabelRstDocEntrada)
+        FluxoEntrada.Controls.Add(Me.LabelRstNumEntrada)
+        FluxoEntrada.Controls.Add(Me.LabelDataEntrega)
+        FluxoEntrada.Controls.Add(Me.LabelRstDataEntrega)
+        FluxoEntrada.SetFlowBreak(Me.LabelRstDataEntrega, True)
+        FluxoEntrada.Controls.Add(Me.Label2)
+        FluxoEntrada.Controls.Add(Me.DateTimePickerRstEntrega)
+        FluxoEntrada.SetFlowBreak(Me.DateTimePickerRstEntrega, True)
+        FluxoEntrada.Controls.Add(Me.Label20)
+        FluxoEntrada.Controls.Add(Me.ComboBoxRstTiposDocumento)
+        FluxoEntrada.SetFlowBreak(Me.ComboBoxRstTiposDocumento, True)
+        FluxoEntrada.Controls.Add(Me.Label18)
+        FluxoEntrada.Controls.Add(Me.TextBoxRstNumDoc)
+        FluxoEntrada.SetFlowBreak(Me.TextBoxRstNumDoc, True)
+        FluxoEntrada.Controls.Add(Me.Label19)
+        FluxoEntrada.Controls.Add(Me.TextBoxRstMatricula)
+        FluxoEntrada.SetFlowBreak(Me.TextBoxRstMatricula, True)
+        FluxoEntrada.Controls.Add(Me.Label24)
+        FluxoEntrada.Controls.Add(Me.TextBoxRstDepartamento)
+        '
+        'FluxoFornecedor
+        '
+        Me.GroupBox1.Controls.Add(Me.PanelDadosFor)
+        FluxoFornecedor.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoFornecedor.Name = "FluxoFornecedor"
+        Me.PanelDadosFor.Controls.Add(FluxoFornecedor)
+        FluxoFornecedor.Controls.Add(Me.Label3)
+        FluxoFornecedor.Controls.Add(Me.LabelRstNomeFornecedor)
+        FluxoFornecedor.SetFlowBreak(Me.LabelRstNomeFornecedor, True)
+        FluxoFornecedor.Controls.Add(Me.Label4)
+        FluxoFornecedor.Controls.Add(Me.LabelRstMoradaLin1)
+        FluxoFornecedor.SetFlowBreak(Me.LabelRstMoradaLin1, True)
+        FluxoFornecedor.Controls.Add(Me.Label5)
+        FluxoFornecedor.Controls.Add(Me.LabelRstCodigoPostal)
+        FluxoFornecedor.SetFlowBreak(Me.LabelRstCodigoPostal, True)
+        FluxoFornecedor.Controls.Add(Me.LabelObs)
+        FluxoFornecedor.Controls.Add(Me.LabelRstObs)
+        FluxoFornecedor.SetFlowBreak(Me.LabelRstObs, True)
+        FluxoFornecedor.Controls.Add(Me.CrystalClearCheckBoxCertificado)
+        FluxoFornecedor.Controls.Add(Me.CheckBox_Gots)
+        Me.GroupBox2.Controls.Add(Me.FlowLayoutPanelEncomendas)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.FlowLayoutPanelRstSSCCRececionados)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.CrystalClearButton2)
+        Me.SplitContainer1.Panel2.Controls.Add(FluxoEtiqueta)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.CrystalClearButton7)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.GroupBox4)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.FlowLayoutPanelRstLinhasEncomenda)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.CrystalClearButton1)
+        '
+        'FluxoArtigo
+        '
+        FluxoArtigo.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoArtigo.Name = "FluxoArtigo"
+        Me.GroupBox4.Controls.Add(FluxoArtigo)
+        FluxoArtigo.Controls.Add(Me.Label6)
+        FluxoArtigo.Controls.Add(Me.LabelRstCodigoArtigo)
+        FluxoArtigo.Controls.Add(Me.LabelRstDescricao)
+        FluxoArtigo.SetFlowBreak(Me.LabelRstDescricao, True)
+        FluxoArtigo.Controls.Add(Me.Label7)
+        FluxoArtigo.Controls.Add(Me.LabelRstQtdEnc)
+        FluxoArtigo.Controls.Add(Me.Label8)
+        FluxoArtigo.Controls.Add(Me.LabelRstQtdSat)
+        FluxoArtigo.Controls.Add(Me.Label9)
+        FluxoArtigo.Controls.Add(Me.LabelRstQtdPend)
+        FluxoArtigo.SetFlowBreak(Me.LabelRstQtdPend, True)
+        FluxoArtigo.Controls.Add(Me.Label11)
+        FluxoArtigo.Controls.Add(Me.LabelRstQtdAcumulado)
+        '
+        'FluxoEtiqueta
+        '
+        FluxoEtiqueta.Dock = System.Windows.Forms.DockStyle.Top
+        FluxoEtiqueta.Height = 140
+        FluxoEtiqueta.Name = "FluxoEtiqueta"
+        FluxoEtiqueta.Controls.Add(Me.Label10)
+        FluxoEtiqueta.Controls.Add(Me.TextBoxRstLoteForn)
+        FluxoEtiqueta.Controls.Add(Me.LabelRstLoteInterno)
+        FluxoEtiqueta.SetFlowBreak(Me.LabelRstLoteInterno, True)
+        FluxoEtiqueta.Controls.Add(Me.Label12)
+        FluxoEtiqueta.Controls.Add(Me.DateTimePickerRstDataValidade)
+        FluxoEtiqueta.SetFlowBreak(Me.DateTimePickerRstDataValidade, True)
+        FluxoEtiqueta.Controls.Add(Me.Label13)
+        FluxoEtiqueta.Controls.Add(Me.TextBoxRstQtdSSCC)
+        FluxoEtiqueta.Controls.Add(Me.Label14)
+        FluxoEtiqueta.Controls.Add(Me.TextBoxQtdEtiq)
+        FluxoEtiqueta.SetFlowBreak(Me.TextBoxQtdEtiq, True)
+        FluxoEtiqueta.Controls.Add(Me.Label16)
+        FluxoEtiqueta.Controls.Add(Me.TextBoxRstArmazemDestino)
+        FluxoEtiqueta.Controls.Add(Me.Label15)
+        FluxoEtiqueta.Controls.Add(Me.ComboBoxRstLocalizacao)
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.TableLayoutPanel1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button2)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button4)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button3)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button6)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button7)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button10)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button5)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button8)
+        Me.TableLayoutPanel1.Controls.Add(Me.Button9)
+        Me.TableLayoutPanel1.Controls.Add(Me.CrystalClearButton3)
+        Me.TableLayoutPanel1.Controls.Add(Me.CrystalClearButton4)
+        Me.TableLayoutPanel1.Controls.Add(Me.CrystalClearButton5)
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.GroupBox5)
+        Me.Panel2.Controls.Add(Me.GroupBox6)
+        Me.Panel2.Controls.Add(Me.GroupBox7)
+        Me.GroupBox5.Controls.Add(Me.LabelRstSSCC)
+        Me.GroupBox5.Controls.Add(Me.LabelRstArtigoId)
+        Me.GroupBox5.Controls.Add(Me.LabelRstNat)
+        Me.GroupBox6.Controls.Add(Me.LabelRstNumLinha)
+        Me.GroupBox6.Controls.Add(Me.LabelRstIdLinEnc)
+        Me.GroupBox6.Controls.Add(Me.LabelRstDesc1)
+        Me.GroupBox6.Controls.Add(Me.LabelRstDesc2)
+        Me.GroupBox6.Controls.Add(Me.LabelRstDesc3)
+        Me.GroupBox6.Controls.Add(Me.LabelRstArmazemEntrada)
+        Me.GroupBox6.Controls.Add(Me.LabelRstGTIN)
+        Me.GroupBox6.Controls.Add(Me.LabelRstCodTaxaIva)
+        Me.GroupBox6.Controls.Add(Me.LabelRstTaxaIva)
+        Me.GroupBox6.Controls.Add(Me.LabelRstPreçoUn)
+        Me.GroupBox7.Controls.Add(Me.LabelRstIdCab)
+        Me.GroupBox7.Controls.Add(Me.LabelRstIdTipoDocumento)
+        Me.GroupBox7.Controls.Add(Me.LabelRstIdDepartamento)
+        Me.GroupBox7.Controls.Add(Me.LabelRstDescCab)
+        Me.GroupBox7.Controls.Add(Me.LabelRstCondPag)
+        '
+        'Panel_Conformidades
+        '
+        Me.Panel_Conformidades.Controls.Add(Me.GroupBox8)
+        FluxoConformidades.Dock = System.Windows.Forms.DockStyle.Fill
+        FluxoConformidades.AutoScroll = True
+        FluxoConformidades.Name = "FluxoConformidades"
+        Me.GroupBox8.Controls.Add(FluxoConformidades)
+        FluxoConformidades.Controls.Add(Me.GroupBoxP1)
+        FluxoConformidades.SetFlowBreak(Me.GroupBoxP1, True)
+        FluxoConformidades.Controls.Add(Me.GroupBoxP2)
+        FluxoConformidades.SetFlowBreak(Me.GroupBoxP2, True)
+        FluxoConformidades.Controls.Add(Me.GroupBoxP3)
+        FluxoConformidades.SetFlowBreak(Me.GroupBoxP3, True)
+        FluxoConformidades.Controls.Add(Me.GroupBoxP4)
+        FluxoConformidades.SetFlowBreak(Me.GroupBoxP4, True)
+        FluxoConformidades.Controls.Add(Me.GroupBoxP5)
+        FluxoConformidades.SetFlowBreak(Me.GroupBoxP5, True)
+        FluxoConformidades.Controls.Add(Me.GroupBoxP6)
+        FluxoConformidades.SetFlowBreak(Me.GroupBoxP6, True)
+        FluxoConformidades.Controls.Add(Me.Label21)
+        FluxoConformidades.SetFlowBreak(Me.Label21, True)
+        FluxoConformidades.Controls.Add(Me.TextBoxObs)
+        FluxoConformidades.SetFlowBreak(Me.TextBoxObs, True)
+        FluxoConformidades.Controls.Add(Me.Button11)
+        FluxoConformidades.Controls.Add(Me.Button12)
+        Me.GroupBoxP1.Controls.Add(Me.Label_Parametro1)
+        Me.GroupBoxP1.Controls.Add(Me.Label60)
+        Me.GroupBoxP1.Controls.Add(Me.RadioButton1_sim)
+        Me.GroupBoxP1.Controls.Add(Me.RadioButton1_nao)
+        Me.GroupBoxP2.Controls.Add(Me.Label_Parametro2)
+        Me.GroupBoxP2.Controls.Add(Me.Label22)
+        Me.GroupBoxP2.Controls.Add(Me.Label23)
+        Me.GroupBoxP2.Controls.Add(Me.RadioButton2_sim)
+        Me.GroupBoxP2.Controls.Add(Me.RadioButton2_nao1)
+        Me.GroupBoxP2.Controls.Add(Me.RadioButton2_nao2)
+        Me.GroupBoxP2.Controls.Add(Me.RadioButton2_na)
+        Me.GroupBoxP3.Controls.Add(Me.Label_Parametro3)
+        Me.GroupBoxP3.Controls.Add(Me.Label59)
+        Me.GroupBoxP3.Controls.Add(Me.RadioButton3_sim)
+        Me.GroupBoxP3.Controls.Add(Me.RadioButton3_nao)
+        Me.GroupBoxP4.Controls.Add(Me.Label_Parametro4)
+        Me.GroupBoxP4.Controls.Add(Me.Label62)
+        Me.GroupBoxP4.Controls.Add(Me.RadioButton4_sim)
+        Me.GroupBoxP4.Controls.Add(Me.RadioButton4_nao)
+        Me.GroupBoxP4.Controls.Add(Me.RadioButton4_na)
+        Me.GroupBoxP5.Controls.Add(Me.Label_Parametro5)
+        Me.GroupBoxP5.Controls.Add(Me.Label65)
+        Me.GroupBoxP5.Controls.Add(Me.RadioButton5_sim)
+        Me.GroupBoxP5.Controls.Add(Me.RadioButton5_nao)
+        Me.GroupBoxP5.Controls.Add(Me.RadioButton5_na)
+        Me.GroupBoxP6.Controls.Add(Me.Label_Parametro6)
+        Me.GroupBoxP6.Controls.Add(Me.Label67)
+        Me.GroupBoxP6.Controls.Add(Me.RadioButton6_sim)
+        Me.GroupBoxP6.Controls.Add(Me.RadioButton6_nao)
         '
         'FormRst2EntradaForn
         '
         Me.ClientSize = New System.Drawing.Size(1280, 800)
-        Me.Controls.Add(PainelEcra)
-        PainelEcra.BringToFront()
+        Me.Controls.Add(Me.Panel_Conformidades)
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.Panel2)
         Me.Name = "FormRst2EntradaForn"
-        Me.Text = "Entrada Forn"
+        Me.Text = "Entrada de Fornecedor"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
