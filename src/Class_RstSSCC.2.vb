@@ -3,29 +3,6 @@ Imports System.Data.SqlClient
 Partial Public Class Class_RstSSCC
 
     ''' <summary>
-    ''' Check digit of a GS1 number (SSCC, EAN): weights 3 and 1 from the rightmost digit, then
-    ''' the step up to the next multiple of 10.
-    ''' </summary>
-    Public Shared Function DigitoControlo(corpo As String) As Integer
-        Dim soma As Integer = 0
-        For i As Integer = 0 To corpo.Length - 1
-            Dim d As Integer = AscW(corpo(corpo.Length - 1 - i)) - AscW("0"c)
-            soma += d * If(i Mod 2 = 0, 3, 1)
-        Next
-        Return (10 - soma Mod 10) Mod 10
-    End Function
-
-    ''' <summary>
-    ''' The 18-digit SSCC of pallet number id: extension digit 3, country and company prefixes
-    ''' (CodPaisEAN, CodRegCodipor), the id zero-padded to fill 17 digits, and the check digit.
-    ''' </summary>
-    Public Shared Function GeraSSCC(id As Integer) As String
-        Dim prefixo As String = "3" & Class_RstGlobais.CodPaisEAN & Class_RstGlobais.CodRegCodipor
-        Dim corpo As String = prefixo & id.ToString.PadLeft(Math.Max(17 - prefixo.Length, 1), "0"c)
-        Return corpo & DigitoControlo(corpo)
-    End Function
-
-    ''' <summary>
     ''' Creates a pallet in Mov_SSCC_Cab (and M01_SSCC_Cab) and returns its id and SSCC. With validaArtigo the
     ''' article must exist in the ERP. estado, when above 0, is recorded as the pallet's first
     ''' state. Runs on the caller's connection and transaction when given; otherwise in its own
@@ -106,7 +83,7 @@ Partial Public Class Class_RstSSCC
                 cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = provisorio
                 idM01 = CInt(cmd.ExecuteScalar)
             End Using
-            Dim novoSSCC As String = GeraSSCC(idM01)
+            Dim novoSSCC As String = obj_RstMovSSCC.CodigoSSCC(idM01)
             Using cmd As New SqlCommand("UPDATE Mov_SSCC_Cab SET strIA_00_SSCC = @SSCC WHERE intId = @Id; UPDATE M01_SSCC_Cab SET strIA_00_SSCC = @SSCC WHERE intIdCabSSCC = @IdM01", conn, trans)
                 cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = novoSSCC
                 cmd.Parameters.Add("@Id", SqlDbType.Int).Value = novoId
