@@ -151,9 +151,17 @@ Partial Public Class FormRst0Principal
     Private Sub Adm_Gestao_de_Utilizadores_Click(sender As Object, e As EventArgs) Handles Adm_Gestao_de_Utilizadores.Click
         AbreEcra(FormRst1Utilizadores, sender)
     End Sub
+
+    Private Sub EditarGruposPerfisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarGruposPerfisToolStripMenuItem.Click
+        AbreEcra(New FormRst1Perfis, sender)
+    End Sub
 #End Region
 
 #Region "Ecrãs"
+    Private Sub Tbl_Art_Artigos_Click(sender As Object, e As EventArgs) Handles Tbl_Art_Artigos.Click
+        AbreEcra(New FormRst3Artigos, sender)
+    End Sub
+
     Private Sub Tbl_Art_Pecas_Click(sender As Object, e As EventArgs) Handles Tbl_Art_Pecas.Click
         AbreEcra(New FormRst3Pecas, sender)
     End Sub
@@ -274,7 +282,7 @@ Partial Public Class FormRst0Principal
     ''' <summary>
     ''' Menu items whose screen this version of the program does not have.
     ''' </summary>
-    Private Sub SemEcra_Click(sender As Object, e As EventArgs) Handles EditarGruposPerfisToolStripMenuItem.Click, Tbl_Art_Artigos.Click, Tbl_Art_Tamanho.Click, Tbl_Equip_Maquinas.Click, TiposDeAlteraçõesToolStripMenuItem.Click, TiposDeComponentesToolStripMenuItem.Click, Mov_Prod_PreparaMaq.Click, EtiquetarProdutosToolStripMenuItem.Click, Util_EditarEtiquetas.Click
+    Private Sub SemEcra_Click(sender As Object, e As EventArgs) Handles Tbl_Art_Tamanho.Click, Tbl_Equip_Maquinas.Click, TiposDeAlteraçõesToolStripMenuItem.Click, TiposDeComponentesToolStripMenuItem.Click, Mov_Prod_PreparaMaq.Click, EtiquetarProdutosToolStripMenuItem.Click, Util_EditarEtiquetas.Click
         MsgBox(CType(sender, ToolStripItem).Text & ": não disponível nesta versão.", MsgBoxStyle.Information)
     End Sub
 #End Region

@@ -244,6 +244,47 @@ Public Class EcrasTests
     End Sub
 
     <Fact>
+    Public Sub ArticleOfAClientIsCreatedChangedListedInPecasAndRemoved()
+        Sessao.Inicia()
+        Cliente(93122, "EC Cliente Artigos")
+        Dim f = Abre(New FormRst3Artigos)
+        Try
+            Dim clientes = Campo(Of ComboBox)(f, "ComboBoxCliente")
+            clientes.SelectedItem = clientes.Items.Cast(Of ComboboxItem).Single(Function(c) c.Id = 93122)
+            Ctl(f, "TextBoxCodigo").Text = "EC-ART-93122"
+            Ctl(f, "TextBoxDescricao").Text = "EC artigo"
+            Ctl(f, "TextBoxQtdPrevista").Text = "12,5"
+            Ctl(f, "TextBoxTipo").Text = "Estampado"
+            Assert.Empty(Clica(f, "ButtonGravar_Click"))
+            Dim artigo = Rst("SELECT * FROM T01_Artigos WHERE StrCodigo = 'EC-ART-93122'")
+            Assert.Equal(1, artigo.Rows.Count)
+            Assert.Equal("93122", artigo.Rows(0)("StrCodCliente"))
+            Assert.Equal("EC Cliente Artigos", artigo.Rows(0)("StrNomeCliente"))
+            Assert.Equal(12.5, CDbl(artigo.Rows(0)("FltQtdPrevista")))
+            Assert.True(CBool(artigo.Rows(0)("BitActivo")))
+
+            Ctl(f, "TextBoxDescricao").Text = "EC artigo alterado"
+            Campo(Of CheckBox)(f, "CheckBoxFechado").Checked = True
+            Assert.Empty(Clica(f, "ButtonGravar_Click"))
+            artigo = Rst("SELECT * FROM T01_Artigos WHERE StrCodigo = 'EC-ART-93122'")
+            Assert.Equal(1, artigo.Rows.Count)
+            Assert.Equal("EC artigo alterado", artigo.Rows(0)("StrDescricao"))
+            Assert.True(CBool(artigo.Rows(0)("BitFechado")))
+            Assert.Equal("EC-ART-93122", Ctl(f, "TextBoxCodigo").Text)
+
+            Dim pecas = Abre(New FormRst3Pecas)
+            Assert.Contains("EC-ART-93122", Campo(Of ComboBox)(pecas, "ComboBox_ArtigoCodigo").Items.Cast(Of Object).Select(Function(x) CStr(x)))
+            Dialogos.Corre(Sub() pecas.Close())
+
+            Assert.Single(Clica(f, "ButtonEliminar_Click", Function(d) DialogResult.Yes))
+            Assert.True(CBool(Rst("SELECT BitEliminado FROM T01_Artigos WHERE StrCodigo = 'EC-ART-93122'").Rows(0)(0)))
+            Assert.Equal(0, Campo(Of DataGridView)(f, "DataGridViewArtigos").Rows.Count)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MachinePickerReturnsTheChosenMachineCode()
         Sessao.Inicia()
         Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, intTipoMaquina, BitManutencao) VALUES ('Q2', 'EC Maquina Q2', 1, 0)")

@@ -135,7 +135,8 @@ Public Class MainWindowTests
             "ControloQtdsToolStripMenuItem", "ControloDeTintasEmProduçãoToolStripMenuItem", "Botao_Tinta_Producao",
             "LocalizaçãoQuadrosToolStripMenuItem", "Mov_Arm_TransfArmazem", "Botao_Tranf_Armazem", "ManutençãoEtiquetasToolStripMenuItem",
             "Cons_ReimpressaoEtiquetas", "Mov_Exp_Expedicao", "Botao_Picking_Expedicao", "Cons_Cons_ConsultasStock",
-            "Botao_Cons_ConsultasStock", "ManutençãoDeStockToolStripMenuItem", "EtiquetagemMPToolStripMenuItem", "Util_X64"}
+            "Botao_Cons_ConsultasStock", "ManutençãoDeStockToolStripMenuItem", "EtiquetagemMPToolStripMenuItem", "Util_X64",
+            "EditarGruposPerfisToolStripMenuItem", "Tbl_Art_Artigos"}
         Dim falhas As New List(Of String)
         Dim f = Principal()
         Try
@@ -285,6 +286,49 @@ Public Class MainWindowTests
 
             carrega("ButtonEliminar")
             Assert.Null(Ultimo("SELECT * FROM USR_RST2_T1001Utilizadores WHERE StrT1001Login = @l", "@l", "mwt_ecra"))
+        Finally
+            FechaPrincipal()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProfileScreenSavesTheMenusTheProfileMayUseThenRenamesAndRemovesIt()
+        Sessao.Inicia()
+        Dim f = Principal()
+        Try
+            Clica(f, "EditarGruposPerfisToolStripMenuItem")
+            Dim ecra = f.MdiChildren.OfType(Of FormRst1Perfis).Single
+            Dim menus = Controlo(Of CheckedListBox)(ecra, "CheckedListBoxMenus")
+            Dim indice = Function(nome As String) menus.Items.Cast(Of Object).Select(Function(x) CStr(x).Trim).ToList.IndexOf("> " & Item(f, nome).Text)
+            Dim carrega = Sub(nome As String) SemErros(Corre(Sub() Controlo(Of Button)(ecra, nome).PerformClick()))
+            Dim acesso = Function(p As Object, nome As String) Ultimo("SELECT BitT1005Ativo FROM USR_Rst2_T1005MenusAcessos WHERE IntT1005IdPerfil = @p AND IntT1005NomeMenu = @m", "@p", p, "@m", nome)
+
+            carrega("ButtonNovo")
+            Assert.True(menus.GetItemChecked(indice("Util_Calculadora")))
+            Controlo(Of TextBox)(ecra, "TextBoxNomePerfil").Text = "Perfil MWT"
+            menus.SetItemChecked(indice("Util_Calculadora"), False)
+            carrega("ButtonGravar")
+            Dim perfil = Ultimo("SELECT * FROM USR_RST2_T1003Perfis WHERE StrT1003NomePerfil = @n", "@n", "Perfil MWT")
+            Assert.NotNull(perfil)
+            Assert.True(CBool(perfil("BitT1003Activo")))
+            Dim id = perfil("IntT1003Idperfil")
+            Assert.Equal(CStr(id), Controlo(Of TextBox)(ecra, "TextBoxIdPerfil").Text)
+            Assert.False(CBool(acesso(id, "Util_Calculadora")(0)))
+            Assert.True(CBool(acesso(id, "Util_X64")(0)))
+
+            Controlo(Of TextBox)(ecra, "TextBoxNomePerfil").Text = "Perfil MWT 2"
+            Controlo(Of CheckBox)(ecra, "CheckBoxActivo").Checked = False
+            carrega("ButtonGravar")
+            perfil = Ultimo("SELECT * FROM USR_RST2_T1003Perfis WHERE IntT1003Idperfil = @p", "@p", id)
+            Assert.Equal("Perfil MWT 2", perfil("StrT1003NomePerfil"))
+            Assert.False(CBool(perfil("BitT1003Activo")))
+            Assert.Equal(menus.Items.Count, CInt(Ultimo("SELECT COUNT(*) FROM USR_Rst2_T1005MenusAcessos WHERE IntT1005IdPerfil = @p", "@p", id)(0)))
+            Assert.False(menus.GetItemChecked(indice("Util_Calculadora")))
+            Assert.True(menus.GetItemChecked(indice("Util_X64")))
+
+            carrega("ButtonEliminar")
+            Assert.Null(Ultimo("SELECT * FROM USR_RST2_T1003Perfis WHERE IntT1003Idperfil = @p", "@p", id))
+            Assert.Null(acesso(id, "Util_X64"))
         Finally
             FechaPrincipal()
         End Try
