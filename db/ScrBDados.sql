@@ -267,7 +267,7 @@ CREATE TABLE [dbo].[M17_AmostrasLin] (
 GO
 
 CREATE TABLE [dbo].[M18_SubAmostrasLin] (
-    [bitEliminado] bit,
+    [bitEliminado] bit DEFAULT 0,
     [bitOcsRcs] bit,
     [bitVersaoBloqueada] bit,
     [dtmAlteracao] datetime,
@@ -319,6 +319,7 @@ CREATE TABLE [dbo].[M18_SubAmostrasLin] (
     [intColorOutput4_M] int,
     [intColorOutput4_Y] int,
     [intId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [intIdDesenho] int,
     [intIdEstado] int,
     [intIdLadoSublimar] int,
     [intIdMaquina] int,
@@ -327,6 +328,7 @@ CREATE TABLE [dbo].[M18_SubAmostrasLin] (
     [intIdPapelProtecao] int,
     [intIdTinta] int,
     [intIdTipoSublimado] int,
+    [intIdVersaoPai] int,
     [intNumVersao] int,
     [intPercCotton] int,
     [intPercElastane] int,
@@ -349,17 +351,25 @@ CREATE TABLE [dbo].[M18_SubAmostrasLin] (
     [strFicheiroImpressao] nvarchar(255),
     [strGuiasEntrada] nvarchar(255),
     [strInfoObs] nvarchar(max),
+    [strLadoSublimar] nvarchar(255),
+    [strMaquina] nvarchar(255),
+    [strMaquinaSub] nvarchar(255),
     [strMateriaObs] nvarchar(max),
     [strMPass] nvarchar(255),
     [strOS_PO] nvarchar(255),
+    [strPapelImpressao] nvarchar(255),
+    [strPapelProtecao] nvarchar(255),
     [strParImpObs] nvarchar(max),
     [strParSubObs] nvarchar(max),
     [strPerfil] nvarchar(255),
     [strQualidade] nvarchar(255),
     [strSubContrato] nvarchar(255),
+    [strTinta] nvarchar(255),
     [strTipoCertificacao] nvarchar(255),
+    [strTipoSublimado] nvarchar(255),
     [strTipoVersao] nvarchar(255),
-    [strUserAlteracao] nvarchar(255)
+    [strUserAlteracao] nvarchar(255),
+    [strUserRegisto] nvarchar(255)
 )
 GO
 
@@ -1361,6 +1371,11 @@ CREATE TABLE [dbo].[Tbl_BeReport_Cab] (
     [strHashFicheiro] nvarchar(255),
     [strTipoDoc] nvarchar(255)
 )
+GO
+
+-- The default layouts of the sublimation sheets (FormSubAmostras): <PathBeReportRoot>\SUBAMOSTRA-1_.repx, SUBPROD-1_.repx
+INSERT INTO [dbo].[Tbl_BeReport_Cab] (bitAuditoria, bitDefault, bitEliminado, intNum, strHashFicheiro, strTipoDoc) VALUES (0, 1, 0, 1, NULL, 'SUBAMOSTRA')
+INSERT INTO [dbo].[Tbl_BeReport_Cab] (bitAuditoria, bitDefault, bitEliminado, intNum, strHashFicheiro, strTipoDoc) VALUES (0, 1, 0, 1, NULL, 'SUBPROD')
 GO
 
 CREATE TABLE [dbo].[Tbl_Campos] (

@@ -1,6 +1,7 @@
 ' Stand-in for the vendor's report parts: DevExpress.XtraReports.UI (report loaded from a .repx
 ' layout, print tool) and DevExpress.XtraReports.Parameters. No report engine here: the
-' layout's parameters are read from the file and the preview lists the report and its values.
+' layout's parameters are read from the file, its query (if it has one) is run with them, and the
+' preview lists the report, its parameter values and each row's fields.
 Imports DevExpress.XtraReports.Parameters
 
 Namespace DevExpress.XtraReports.Parameters
@@ -43,6 +44,12 @@ Namespace DevExpress.XtraReports.UI
             End Get
         End Property
         Private _created As Boolean
+        ' The layout's data: a query run with the parameters as @name, on the SQL Server named by
+        ' registry values, and the fields (caption, column) each row shows.
+        Private _query As String
+        Private _ligacao As Xml.Linq.XElement
+        Private ReadOnly _campos As New List(Of KeyValuePair(Of String, String))
+        Private _linhas As DataTable
 
         ''' <summary>Loads a .repx layout; its parameters (elements with a Name under Parameters) become Parameters.</summary>
         Public Shared Function FromFile(ByVal path As String, ByVal loadState As Boolean) As XtraReport
@@ -57,6 +64,14 @@ Namespace DevExpress.XtraReports.UI
                             r.Parameters.Add(New Parameter() With {.Name = n.Value, .Description = If(p.Attribute("Description")?.Value, "")})
                         End If
                     Next
+                Next
+                Dim ds = doc.Root.Element("DataSource")
+                If ds IsNot Nothing Then
+                    r._ligacao = ds
+                    r._query = ds.Element("Query")?.Value
+                End If
+                For Each f In doc.Descendants("Field")
+                    r._campos.Add(New KeyValuePair(Of String, String)(If(f.Attribute("Caption")?.Value, f.Attribute("Name").Value), f.Attribute("Name").Value))
                 Next
                 Dim rn = doc.Root.Attribute("Name")
                 If rn IsNot Nothing Then r.Name = rn.Value
@@ -79,6 +94,21 @@ Namespace DevExpress.XtraReports.UI
         End Sub
 
         Public Sub CreateDocument()
+            _linhas = Nothing
+            If Not String.IsNullOrEmpty(_query) Then
+                ' Registry="HKEY_CURRENT_USER\..." names the key; Server, Database, User and Password
+                ' name the values in it that hold the connection's parts.
+                Dim chave = _ligacao.Attribute("Registry").Value
+                Dim valor = Function(nome As String) CStr(Microsoft.Win32.Registry.GetValue(chave, _ligacao.Attribute(nome).Value, ""))
+                Dim cs As New SqlClient.SqlConnectionStringBuilder() With {.DataSource = valor("Server"), .InitialCatalog = valor("Database"), .UserID = valor("User"), .Password = valor("Password")}
+                Using cn As New SqlClient.SqlConnection(cs.ConnectionString), da As New SqlClient.SqlDataAdapter(_query, cn)
+                    For Each p In Parameters
+                        da.SelectCommand.Parameters.AddWithValue("@" & p.Name, If(p.Value, DBNull.Value))
+                    Next
+                    _linhas = New DataTable()
+                    da.Fill(_linhas)
+                End Using
+            End If
             _created = True
         End Sub
 
@@ -99,6 +129,14 @@ Namespace DevExpress.XtraReports.UI
             For Each p In Parameters
                 sb.AppendLine(p.Name & ": " & Convert.ToString(p.Value))
             Next
+            If _linhas IsNot Nothing Then
+                For Each linha As DataRow In _linhas.Rows
+                    sb.AppendLine()
+                    For Each c In _campos
+                        sb.AppendLine(c.Key & ": " & Convert.ToString(linha(c.Value)))
+                    Next
+                Next
+            End If
             Return sb.ToString()
         End Function
     End Class
@@ -123,7 +161,7 @@ Namespace DevExpress.XtraReports.UI
         End Function
 
         Public Sub ShowPreview()
-            Dim dlg As New PrintPreviewDialog() With {.Document = MakeDocument(), .Text = Report.DisplayName, .Width = 800, .Height = 900}
+            Dim dlg As New PrintPreviewDialog() With {.Document = MakeDocument(), .Text = Report.DisplayName, .Width = 800, .Height = 900, .Tag = Report}
             AddHandler dlg.FormClosed, Sub(s, e) dlg.Dispose()
             dlg.Show()
         End Sub
