@@ -43,7 +43,11 @@ Namespace DevExpress.XtraGrid.Export
                     Next
                 Next
                 ws.Columns().AdjustToContents()
-                wb.SaveAs(filePath)
+                ' Written through a stream: ClosedXML refuses a file name whose extension is not an
+                ' xlsx one, and the workbook goes to the name the caller gave (such as ".xls").
+                Using fs = IO.File.Create(filePath)
+                    wb.SaveAs(fs)
+                End Using
             End Using
         End Sub
 
