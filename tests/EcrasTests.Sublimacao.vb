@@ -133,13 +133,6 @@ Partial Public Class EcrasTests
         Dim idA = Rst("SELECT intId FROM M18_SubAmostrasLin WHERE strCodDesenho = 'S26-941-00003'").Rows(0)(0)
         Rst("INSERT INTO M18_SubAmostrasLin (strCodDesenho, strTipoVersao, intNumVersao, intIdVersaoPai, bitVersaoBloqueada, strEstado, fltQtdEncomendada) VALUES ('S26-941-00003', 'P', 2, @a, 0, 'APROVADO', 1500)", "@a", idA)
         Dim idP = Rst("SELECT intId FROM M18_SubAmostrasLin WHERE strCodDesenho = 'S26-941-00003' AND strTipoVersao = 'P'").Rows(0)(0)
-        ' The default layouts are the ones kept with the program.
-        Dim raiz = Class_RstGlobais.PathBeReportRoot
-        Dim pasta = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until IO.Directory.Exists(IO.Path.Combine(pasta.FullName, "relatorios"))
-            pasta = pasta.Parent
-        Loop
-        Class_RstGlobais.PathBeReportRoot = IO.Path.Combine(pasta.FullName, "relatorios")
         Dim f = Abre(New FormSubAmostras)
         Try
             Escolhe(f, "CbCodCliente", "94103")
@@ -161,7 +154,6 @@ Partial Public Class EcrasTests
             Assert.Contains("Quantidade encomendada: 1500", folha)
         Finally
             f.Close()
-            Class_RstGlobais.PathBeReportRoot = raiz
         End Try
     End Sub
 
