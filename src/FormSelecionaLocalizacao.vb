@@ -1,7 +1,7 @@
 Public Class FormSelecionaLocalizacao
     ''' <summary>
-    ''' Callers should test msgResult. It becomes Ok only after all four codes are set, either
-    ''' through Confirm or through Enter with a valid code.
+    ''' Stays Cancel: callers test the form's DialogResult, which becomes OK only after all four
+    ''' codes are set, either through Confirm or through Enter with a valid code.
     ''' </summary>
     Public msgResult As MsgBoxResult = MsgBoxResult.Cancel
     Public codArmazem As String = String.Empty
@@ -275,13 +275,13 @@ Public Class FormSelecionaLocalizacao
             Return
         End If
 
-        msgResult = MsgBoxResult.Ok
+        Me.DialogResult = DialogResult.OK
         Me.Close()
 
     End Sub
 
     ''' <summary>
-    ''' Clears the codes so a caller that ignores msgResult still gets no location.
+    ''' Clears the codes so a caller that ignores the DialogResult still gets no location.
     ''' </summary>
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
         codArmazem = ""
@@ -298,7 +298,7 @@ Public Class FormSelecionaLocalizacao
 
         If e.KeyCode = Keys.Return Then
             If carregaLocalizacao() = True Then
-                msgResult = MsgBoxResult.Ok
+                Me.DialogResult = DialogResult.OK
                 Me.Close()
             End If
         End If
