@@ -163,6 +163,9 @@ Public Class Obj_RstImpressao
                 Texto(frm, "lblItem" & i, String.Empty)
                 Texto(frm, "txtTamItem" & i, String.Empty)
             End If
+            ' The label form lays the four lines out hidden; those in use are shown.
+            Visivel(frm, "lblItem" & i, i <= itens.Count)
+            Visivel(frm, "txtTamItem" & i, i <= itens.Count)
         Next
 
         Texto(frm, "LabelEquipamento", equipamento)

@@ -73,7 +73,11 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         Public Shared Sub Draw(c As Control, g As Graphics)
             Dim e As New PaintEventArgs(g, New Rectangle(Point.Empty, c.ClientSize))
             Instance.InvokePaintBackground(c, e)
-            Instance.InvokePaint(c, e)
+            If TypeOf c Is Label Then
+                Rotulo(DirectCast(c, Label), g)
+            Else
+                Instance.InvokePaint(c, e)
+            End If
             For i = c.Controls.Count - 1 To 0 Step -1
                 Dim child = c.Controls(i)
                 If Not child.Visible Then Continue For
@@ -83,6 +87,21 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                 Draw(child, g)
                 g.Restore(state)
             Next
+        End Sub
+
+        ' A label's border and text, aligned as the label says and cut at its edges. Mono's own Label leaves
+        ' out a line of text taller than the label, which a label sized for its font often is here, where
+        ' the form's fonts are replaced by others of taller lines.
+        Private Shared Sub Rotulo(l As Label, g As Graphics)
+            If l.BorderStyle <> BorderStyle.None Then ControlPaint.DrawBorder(g, l.ClientRectangle, l.ForeColor, ButtonBorderStyle.Solid)
+            Dim a = l.TextAlign
+            Using brush As New SolidBrush(l.ForeColor), format As New StringFormat
+                format.Alignment = If((a And (ContentAlignment.TopCenter Or ContentAlignment.MiddleCenter Or ContentAlignment.BottomCenter)) <> 0, StringAlignment.Center,
+                                   If((a And (ContentAlignment.TopRight Or ContentAlignment.MiddleRight Or ContentAlignment.BottomRight)) <> 0, StringAlignment.Far, StringAlignment.Near))
+                format.LineAlignment = If((a And (ContentAlignment.MiddleLeft Or ContentAlignment.MiddleCenter Or ContentAlignment.MiddleRight)) <> 0, StringAlignment.Center,
+                                       If((a And (ContentAlignment.BottomLeft Or ContentAlignment.BottomCenter Or ContentAlignment.BottomRight)) <> 0, StringAlignment.Far, StringAlignment.Near))
+                g.DrawString(l.Text, l.Font, brush, New RectangleF(l.Padding.Left, l.Padding.Top, l.ClientSize.Width - l.Padding.Horizontal, l.ClientSize.Height - l.Padding.Vertical), format)
+            End Using
         End Sub
 
     End Class
