@@ -35,18 +35,22 @@ Public Class obj_RstMovLotes
     ''' <summary>Expiry (the earliest of the range) of the article's batch; validade is left as it was when there is none.</summary>
     Public Sub ProcuraValidade(artigo As String, lote As String, ByRef validade As Date)
         Dim texto = ProcuraValidade(artigo, lote, Nothing, Nothing)
-        If texto <> "" Then validade = CDate(texto)
+        If texto IsNot Nothing Then validade = CDate(texto)
     End Sub
 
-    ''' <summary>Expiry of the article's batch as text (short date), or "" when there is none.</summary>
-    Public Shared Function ProcuraValidade(artigo As String, lote As String, conn As SqlConnection, trans As SqlTransaction) As String
+    ''' <summary>
+    ''' Expiry of the article's batch as text (short date), or Nothing when it has none (no row for the
+    ''' batch, or no date on it): callers that keep it as text then show "", and the one that converts
+    ''' it with CDate gets the empty date.
+    ''' </summary>
+    Public Shared Function ProcuraValidade(artigo As String, lote As String, conn As SqlConnection, trans As SqlTransaction) As Object
         Try
             Dim v = MovSql.ScalarOn(conn, trans, "SELECT MIN(dtmDataValidadeMin) FROM Mov_Lotes WHERE strLote = @Lote AND StrCodArtigo = @Artigo",
                                     "@Lote", If(lote, ""), "@Artigo", If(artigo, ""))
-            If v Is Nothing Then Return String.Empty
+            If v Is Nothing Then Return Nothing
             Return CDate(v).ToShortDateString()
         Catch ex As Exception
-            Return String.Empty
+            Return Nothing
         End Try
     End Function
 
