@@ -1974,12 +1974,15 @@ GO
 
 -- SSCC / production (Mov_SSCC_Cab, Mov_Producao)
 
+-- Every SSCC with the quantity, warehouse and state the movements write (M01_SSCC_Cab); the location of a
+-- stock pallet is kept in its row in Mov_SSCC_Cab
 CREATE VIEW [dbo].[USR_RST3_VIEW_SSCCs] AS
-SELECT strIA_00_SSCC, strIA_10_Lote, strArtigoCodigo, strCodArmazem, strLocalizacao AS strCodLocalizacao,
-       fltQtdActual, dtmDataRegisto, ISNULL(bitEliminado, 0) AS bitEliminado,
-       CAST(CASE WHEN ISNULL(bitEliminado, 0) = 0 AND fltQtdActual > 0 THEN 1 ELSE 0 END AS bit) AS bitStock,
+SELECT m.strIA_00_SSCC, m.strIA_10_Lote, m.strArtigoCodigo, m.strCodArmazem, s.strLocalizacao AS strCodLocalizacao,
+       m.fltQtdActual, m.dtmDataRegisto, ISNULL(m.bitEliminado, 0) AS bitEliminado,
+       CAST(CASE WHEN ISNULL(m.bitEliminado, 0) = 0 AND m.fltQtdActual > 0 THEN 1 ELSE 0 END AS bit) AS bitStock,
        1 AS intMultiplicacao
-FROM Mov_SSCC_Cab
+FROM M01_SSCC_Cab m
+LEFT JOIN Mov_SSCC_Cab s ON s.strIA_00_SSCC = m.strIA_00_SSCC
 GO
 
 CREATE VIEW [dbo].[USR_RST3_VIEW_Maquina_Artigos] AS

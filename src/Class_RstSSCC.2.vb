@@ -160,7 +160,8 @@ Partial Public Class Class_RstSSCC
             Dim qtdOrigem As Double = If(IsDBNull(o("fltQtdActual")), 0, CDbl(o("fltQtdActual")))
             If qtd <= 0 OrElse qtd > qtdOrigem Then Throw New Exception("Quantidade a dividir inválida (" & qtd & " de " & qtdOrigem & ").")
 
-            Using cmd As New SqlCommand("UPDATE Mov_SSCC_Cab SET fltQtdActual = fltQtdActual - @Qtd, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strIA_00_SSCC = @SSCC", conn, trans)
+            Using cmd As New SqlCommand("UPDATE Mov_SSCC_Cab SET fltQtdActual = fltQtdActual - @Qtd, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strIA_00_SSCC = @SSCC; " &
+                                        "UPDATE M01_SSCC_Cab SET fltQtdActual = fltQtdActual - @Qtd, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strIA_00_SSCC = @SSCC", conn, trans)
                 cmd.Parameters.Add("@Qtd", SqlDbType.Float).Value = qtd
                 cmd.Parameters.Add("@User", SqlDbType.NVarChar).Value = If(utilizador, String.Empty)
                 cmd.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = sscc

@@ -3,7 +3,8 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' One SSCC (GS1 serial shipping container code: a box of pieces, a paint bucket, a pallet) in
 ''' M01_SSCC_Cab, with its movements: component lines in M02_SSCC_Lin, the customer receipt it
-''' came in with (M05_EntradasCliente_Cab/Lin) and its state in Mov_SSCC_Estados.
+''' came in with (M05_EntradasCliente_Cab/Lin) and its state in Mov_SSCC_Estados. A stock pallet
+''' also has a row in Mov_SSCC_Cab, which holds its location and follows its quantity and state.
 ''' Methods report failure through their ByRef message argument, which stays "" on success.
 ''' </summary>
 Public Class obj_RstMovSSCC
@@ -285,6 +286,13 @@ Public Class obj_RstMovSSCC
                      "", "", MovSql.Str(r("strIA_10_Lote")), qtd, qtd, qtd, pesoBalde, user, "Divisão", False, MovSql.Str(r("strCodArmazem")),
                      "Dividido do SSCC " & sscc, MovSql.Str(r("StrCarro")), MovSql.Str(r("strPartidaCliente")), msg, 0, 0, False)
             If msg <> "" Then Return
+            ' What is split off a stock pallet stays in the pallet's place: it gets a copy of the pallet's
+            ' row in Mov_SSCC_Cab (warehouse, location, order), with its own code and quantity.
+            MovSql.Exec("INSERT INTO Mov_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQuantidadeInicial, fltQtdActual, fltPeso, " &
+                        "strModulo, bitSSCCMisto, strCodArmazem, strLocalizacao, strOrdemFabrico, strHashOrdem, strObs, bitFechado, bitEliminado, dtmDataRegisto, strUserRegisto) " &
+                        "SELECT @Novo, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, @Qtd, @Qtd, @Peso, @Modulo, 0, strCodArmazem, strLocalizacao, strOrdemFabrico, " &
+                        "strHashOrdem, @Obs, 0, 0, GETDATE(), @User FROM Mov_SSCC_Cab WHERE strIA_00_SSCC = @SSCC",
+                        "@Novo", codigo, "@Qtd", qtd, "@Peso", pesoBalde, "@Modulo", "Divisão", "@Obs", "Dividido do SSCC " & sscc, "@User", If(user, ""), "@SSCC", sscc)
             Dim idLin As Integer = 0
             NovoSSCCLin(idLin, id, codigo, 2, sscc, qtd, user, 1, msg)
             If msg <> "" Then Return
@@ -311,6 +319,8 @@ Public Class obj_RstMovSSCC
                                      "@User", If(Class_RstGlobais.GlobalUtilizador, ""), "@SSCC", If(sscc, "")) = 0 Then
                         Throw New InvalidOperationException("SSCC " & sscc & " não encontrado.")
                     End If
+                    MovSql.ExecOn(conn, trans, "UPDATE Mov_SSCC_Cab SET bitEliminado = 1, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strIA_00_SSCC = @SSCC",
+                                  "@User", If(Class_RstGlobais.GlobalUtilizador, ""), "@SSCC", If(sscc, ""))
                     MovSql.AppendNote(conn, trans, "M01_SSCC_Cab", "strObs", "strIA_00_SSCC", sscc, motivo)
                 End Sub)
         Catch ex As Exception
@@ -374,6 +384,16 @@ Public Class obj_RstMovSSCC
         Dim actual = MovSql.Num(MovSql.ScalarOn(conn, trans, "SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @SSCC", "@SSCC", If(sscc, "")))
         MovSql.ExecOn(conn, trans, "UPDATE M01_SSCC_Cab SET fltQtdActual = @Qtd, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strIA_00_SSCC = @SSCC",
                       "@Qtd", Math.Max(0, actual + delta), "@User", If(user, ""), "@SSCC", If(sscc, ""))
+        QtdPalete(conn, trans, sscc, Math.Max(0, actual + delta), user)
+    End Sub
+
+    ''' <summary>
+    ''' A stock pallet (made in stock maintenance, with its place in Mov_SSCC_Cab) keeps there the same
+    ''' current quantity as in M01_SSCC_Cab; an SSCC with no row there is left as it is.
+    ''' </summary>
+    Private Shared Sub QtdPalete(conn As SqlConnection, trans As SqlTransaction, sscc As String, qtd As Double, user As String)
+        MovSql.ExecOn(conn, trans, "UPDATE Mov_SSCC_Cab SET fltQtdActual = @Qtd, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strIA_00_SSCC = @SSCC",
+                      "@Qtd", qtd, "@User", If(user, ""), "@SSCC", If(sscc, ""))
     End Sub
 
     ''' <summary>Sets one column of the SSCC, adds obs to its notes and reports an unknown SSCC.</summary>
@@ -386,6 +406,7 @@ Public Class obj_RstMovSSCC
                                      "@Valor", valor, "@User", If(user, ""), "@SSCC", If(sscc, "")) = 0 Then
                         Throw New InvalidOperationException("SSCC " & sscc & " não encontrado.")
                     End If
+                    If coluna = "fltQtdActual" Then QtdPalete(conn, trans, sscc, CDbl(valor), user)
                     MovSql.AppendNote(conn, trans, "M01_SSCC_Cab", "strObs", "strIA_00_SSCC", sscc, obs)
                 End Sub)
         Catch ex As Exception

@@ -77,6 +77,8 @@ Public Class DevExpressEcrasTests
     <Fact>
     Public Sub StockQueryShowsWarehouseTilesAndATileClickListsItsLocationsAndSSCCs()
         Sessao.Inicia()
+        Sql("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, fltQtdActual, bitEliminado) VALUES " &
+            "('DES0001', 'DES-A1', 'DEA1', 5, 0), ('DES0002', 'DES-A1', 'DEA1', 3, 0), ('DES0003', 'DES-A1', 'DEA2', 7, 0), ('DES0004', 'DES-A1', 'DEA1', 4, 1)")
         Sql("INSERT INTO Mov_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, strLocalizacao, fltQtdActual, bitEliminado) VALUES " &
             "('DES0001', 'DES-A1', 'DEA1', 'DEA1L1', 5, 0), ('DES0002', 'DES-A1', 'DEA1', 'DEA1L2', 3, 0), " &
             "('DES0003', 'DES-A1', 'DEA2', 'DEA2L1', 7, 0), ('DES0004', 'DES-A1', 'DEA1', 'DEA1L1', 4, 1)")
@@ -176,6 +178,7 @@ Public Class DevExpressEcrasTests
 
     ''' <summary>Seeds a map of the family DEM over the SSCC view, open to the admin's profile.</summary>
     Private Shared Sub SemeiaMapa()
+        Sql("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, fltQtdActual, bitEliminado) VALUES ('DEM0001', 'DEM-A1', 'DEMA', 2, 0)")
         Sql("INSERT INTO Mov_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, strLocalizacao, fltQtdActual, bitEliminado) VALUES ('DEM0001', 'DEM-A1', 'DEMA', 'DEMAL1', 2, 0)")
         If Valor("SELECT COUNT(*) FROM Tbl_Mapas WHERE strFamilia = 'DEM Família'") = 0 Then
             Sql("INSERT INTO Tbl_Mapas (strFamilia, strNome, strView, bitEliminado) VALUES ('DEM Família', 'DEM Stock', 'USR_RST3_VIEW_SSCCs', 0)")
