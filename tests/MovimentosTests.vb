@@ -315,18 +315,59 @@ Public Class MovimentosTests
         f.Close()
     End Sub
 
+    ''' <summary>Warehouse armazem (two characters, as location codes are read) with the locations given as shelf, position and level.</summary>
+    Private Shared Sub SeedLocais(armazem As String, ParamArray locais() As String)
+        Rst("INSERT INTO Tbl_Armazens (StrCodigo, StrDescricao, BitRececao, bitEliminado) VALUES (@a, 'Armazém MV', 0, 0)", "@a", armazem)
+        For Each l In locais
+            Rst("INSERT INTO Tbl_ArmazensLocalizacoes (strCodigo, StrCodArmazem, StrEstante, StrPosicao, IntNivel, bitEliminado) VALUES (@c, @a, @e, @p, @n, 0)",
+                "@c", armazem & l, "@a", armazem, "@e", l.Substring(0, 2), "@p", l.Substring(2, 1), "@n", CInt(l.Substring(3, 1)))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Answers the location picker as a user does: clicks the warehouse, shelf, position and level buttons of
+    ''' the codes given, then the button fim; the picker's own answer is handed back.
+    ''' </summary>
+    Private Shared Function Escolhe(d As Form, fim As String, ParamArray codigos() As String) As DialogResult
+        Dim paineis = {"flpArmazem", "flpEstante", "flpPosicao", "flpNivel"}
+        For i = 0 To codigos.Length - 1
+            Botao(Campo(Of Control)(d, paineis(i)), codigos(i)).PerformClick()
+        Next
+        Campo(Of Button)(d, fim).PerformClick()
+        Return d.DialogResult
+    End Function
+
+    ''' <summary>True when the printed label has ink where the label form lays out control nome (one pixel in from its edges).</summary>
+    Private Shared Function Impresso(etiqueta As Bitmap, forma As Form, nome As String) As Boolean
+        Dim c = forma.Controls.Find(nome, True).Single()
+        Dim r = c.Bounds
+        Dim pai = c.Parent
+        Do While pai IsNot forma
+            r.Offset(pai.Left, pai.Top)
+            pai = pai.Parent
+        Loop
+        For x = Math.Max(0, r.Left + 1) To Math.Min(etiqueta.Width, r.Right - 1) - 1
+            For y = Math.Max(0, r.Top + 1) To Math.Min(etiqueta.Height, r.Bottom - 1) - 1
+                If etiqueta.GetPixel(x, y).GetBrightness < 0.5 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
     <Fact>
     Public Sub InventorySsccIsCreatedLoadedAndItsLabelPrinted()
         Sessao.Inicia()
+        SeedLocais("M7", "0321", "0411")
+        Sql(Class_RstGlobais.conexao.Replace(Class_RstGlobais.BdRst, Class_RstGlobais.BDados),
+            "INSERT INTO Tbl_Gce_Artigos (strCodigo, strDescricao, bitInactivo) VALUES ('MVMP7', 'Tinta MV7', 0)")
         Dim pasta = Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")
         Dim etiquetas = IO.Directory.GetFiles(pasta).Length
         Dim f = Abre(New FormManutencaoStock)
         Clica(f, "btnCriarSSCC_Click")
         Campo(Of Object)(f, "glueArtigos").EditValue = "MVMP7"
         Escreve(f, "txtLote", "mvl71")
-        Escreve(f, "txtArmazem", "A1")
-        Escreve(f, "txtEstante", "03")
-        Escreve(f, "txtPosicaoNivel", "2")
+        Clica(f, "btnArmazem_Click", Function(d) Escolhe(d, "btnConfirmar", "M7", "03", "2", "1"))
+        Assert.Equal({"M7", "03", "21"}, {"txtArmazem", "txtEstante", "txtPosicaoNivel"}.Select(Function(n) Campo(Of Control)(f, n).Text))
         Campo(Of Object)(f, "txtQtdSSCC").EditValue = 7
         Campo(Of DateTimePicker)(f, "dtpValidade").Value = Date.Today.AddDays(60)
         Assert.Empty(Clica(f, "btnConfirmarNovoSSCC_Click"))
@@ -344,7 +385,109 @@ Public Class MovimentosTests
         Assert.Equal(etiquetas + 1, IO.Directory.GetFiles(pasta).Length)
         Assert.Equal(7.0, Qtd(sscc))
         Assert.Equal(3, Class_RstSSCC.GetEstado(sscc))
+        Assert.Equal("M70321", Class_RstSSCC.GetLocalizacao(sscc))
+        ' Every field of the stock label form that the job fills is on the printed label, where the form has it.
+        Dim png = IO.Directory.GetFiles(pasta).OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
+        Using etiqueta As New Bitmap(png), forma As New FormEtiqueta1
+            For Each nome In {"LabelRstArmazem", "LabelRstDataSSCC", "BarcodeProfessional1", "LabelRstCodBarSSCC", "LabelRstCodArtigo", "LabelRstLote", "LabelRstDescritivo"}
+                Assert.True(Impresso(etiqueta, forma, nome), nome & " is not on the printed label")
+            Next
+        End Using
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PickerCancelLeavesTheLocationFieldsAsTheyWere()
+        Sessao.Inicia()
+        SeedLocais("M6", "0111", "0221")
+        Dim f = Abre(New FormManutencaoStock)
+        Clica(f, "btnCriarSSCC_Click")
+        Escreve(f, "txtArmazem", "M6")
+        Escreve(f, "txtEstante", "01")
+        Escreve(f, "txtPosicaoNivel", "11")
+        Clica(f, "btnArmazem_Click", Function(d) Escolhe(d, "btnCancelar", "M6", "02", "2", "1"))
+        Assert.Equal({"M6", "01", "11"}, {"txtArmazem", "txtEstante", "txtPosicaoNivel"}.Select(Function(n) Campo(Of Control)(f, n).Text))
+        f.Close()
+    End Sub
+
+    ''' <summary>A stock pallet as stock maintenance creates it, in warehouse armazem at location local.</summary>
+    Private Shared Function Palete(artigo As String, lote As String, qtd As Decimal, armazem As String, local As String) As String
+        Dim id As Integer = 0
+        Dim sscc As String = String.Empty
+        Dim erro As String = String.Empty
+        Call New Class_RstSSCC().NovoSSCC(id, sscc, artigo, "Artigo MV", "", "", Date.Now, "", "", lote, qtd, qtd, qtd, 0, Date.Now, "Inventário", False,
+                                          armazem, "", "", local, 3, False, False, erro, Nothing, Nothing, Nothing)
+        Assert.Equal("", erro)
+        Return sscc
+    End Function
+
+    ''' <summary>The first three columns of each row of a grid of the screen, as "a|b|c".</summary>
+    Private Shared Function Tiles(ecra As Object, grelha As String) As List(Of String)
+        Dim dt = CType(Campo(Of Object)(ecra, grelha).DataSource, DataTable)
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Take(3).Select(Function(v) CStr(v)))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub StockQueryShowsTheQuantitiesAndPlacesThatChangesSplitsAndShippingWrite()
+        Sessao.Inicia()
+        SeedLocais("M8", "0181", "0182")
+        Dim origem = Palete("MVST1", "MVL81", 100, "M8", "M80181")
+        Dim expedida = Palete("MVST1", "MVL81", 70, "M8", "M80182")
+        Dim f = Abre(New FormManutencaoStock)
+        Campo(Of Object)(f, "txtSSCC").EditValue = origem
+        Tecla(f, "txtSSCC_KeyDown")
+        Clica(f, "btnEntradaStock_Click")
+        Campo(Of Object)(f, "txtQtdCorreta").EditValue = 120
+        Assert.Empty(Clica(f, "btnConfirmarAcerto_Click"))
+        Clica(f, "btnDividirSSCC_Click")
+        Campo(Of Object)(f, "txtQtdDividir").EditValue = 30
+        Assert.Empty(Clica(f, "btnConfirmarDivisao_Click"))
+        Dim parte = Campo(Of Control)(f, "txtSSCC").Text
+        f.Close()
+        ' Closing an expedition takes its SSCCs out of stock so.
+        Dim erro As String = String.Empty
+        Call New obj_RstMovSSCC().AtualizaQTDExpedida(expedida, 0, "Expedição MV", erro)
+        Assert.Equal("", erro)
+
+        Dim c = Abre(New FormConsultaStock)
+        Campo(Of Object)(c, "txtSSCC").EditValue = parte
+        Assert.Empty(Tecla(c, "txtSSCC_KeyDown"))
+        Assert.Equal({"30", "30", "M80181"}, {"lblStockTotalSSCC", "lblStockDisponivelSSCC", "lblLocalizacao_Val"}.Select(Function(n) Campo(Of Control)(c, n).Text))
+        Assert.Equal({"120", "120"}, {"lblStockTotalArtigo", "lblStockDisponivelArtigo"}.Select(Function(n) Campo(Of Control)(c, n).Text))
+        Assert.Equal({"M8|120|120"}, Tiles(c, "gcArmazens"))
+        Assert.Equal({"M80181|120|120"}, Tiles(c, "gcLocalizacoes"))
+        Assert.Equal({origem & "|MVST1|MVL81", parte & "|MVST1|MVL81"}, Tiles(c, "gcSSCC").OrderBy(Function(x) x))
+        Campo(Of Object)(c, "txtSSCC").EditValue = origem
+        Assert.Empty(Tecla(c, "txtSSCC_KeyDown"))
+        Assert.Equal({"90", "90", "M80181"}, {"lblStockTotalSSCC", "lblStockDisponivelSSCC", "lblLocalizacao_Val"}.Select(Function(n) Campo(Of Control)(c, n).Text))
+        Campo(Of Object)(c, "txtSSCC").EditValue = expedida
+        Assert.Empty(Tecla(c, "txtSSCC_KeyDown"))
+        Assert.Equal({"0", "0"}, {"lblStockTotalSSCC", "lblStockDisponivelSSCC"}.Select(Function(n) Campo(Of Control)(c, n).Text))
+        c.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SsccOfALotWithNoExpiryIsFoundInTheStockQuery()
+        Sessao.Inicia()
+        SeedLocais("M9", "0191")
+        Dim sscc = Palete("MVST2", "MVL91", 40, "M9", "M90191")
+        Dim c = Abre(New FormConsultaStock)
+        Campo(Of Object)(c, "txtSSCC").EditValue = sscc
+        Assert.Empty(Tecla(c, "txtSSCC_KeyDown"))
+        Assert.Equal({"40", "MVL91", "M90191"}, {"lblStockTotalSSCC", "lblLote", "lblLocalizacao_Val"}.Select(Function(n) Campo(Of Control)(c, n).Text))
+        Assert.Equal({sscc & "|MVST2|MVL91"}, Tiles(c, "gcSSCC"))
+        c.Close()
+
+        ' The stock label on screen shows no expiry, and a date asked for keeps the value it had.
+        Dim f = Abre(New FormManutencaoStock)
+        Campo(Of Object)(f, "txtSSCC").EditValue = sscc
+        Tecla(f, "txtSSCC_KeyDown")
+        Assert.Equal("MVL91", Campo(Of Control)(f, "LabelRstLote").Text)
+        Assert.Equal("", Campo(Of Control)(f, "LabelRstDataValidade").Text)
+        f.Close()
+        Dim validade = Date.Today
+        Call New obj_RstMovLotes().ProcuraValidade("MVST2", "MVL91", validade)
+        Assert.Equal(Date.Today, validade)
     End Sub
 
 End Class
