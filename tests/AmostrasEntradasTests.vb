@@ -264,6 +264,7 @@ Public Class AmostrasEntradasTests
         Assert.True(CBool(cab("bitAmostra")))
         Assert.True(IO.File.Exists(Class_RstGlobais.getImageLocation(codigo)))
         Assert.False(Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(codigo).IsNew)
+        Assert.Equal("FLOR AE REF. CLI.: REFAE11", Linha("SELECT strDescricao FROM View_ERP_Artigos WHERE strCodigo = @c", "@c", codigo)(0))
         f.Close()
 
         Dim a = AbreVersao(9211, codigo)

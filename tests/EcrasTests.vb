@@ -305,9 +305,6 @@ Public Class EcrasTests
         enc.AlteraQuantidade(1, 100)
         enc.AlteraArmazem(1, "A1")
         app.Movimentos.MovEncomendasFor.Update(enc)
-        Sql(Erp, "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, dtmDataRequisicao, dtmDataVencimento, bitAnulado) " &
-                 "VALUES (@s, 'ENCFO', @e, @n, @str, 93106, @d, @d, 0)",
-            "@s", enc.Cabecalho.CodSeccao, "@e", enc.Cabecalho.CodExercicio, "@n", enc.Cabecalho.Numero, "@str", enc.Cabecalho.NumeroStr, "@d", Today)
 
         Dim f = Abre(New FormRst2EntradaForn)
         Try

@@ -40,6 +40,25 @@ Public Class ErpTests
         Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0))
     End Function
 
+    ''' <summary>The ERP company catalog, where the ERP keeps what its API saves and the program's SQL reads it.</summary>
+    Private Shared ReadOnly Property Erp As String
+        Get
+            Return "Data Source=" & Class_RstGlobais.Server & ";Initial Catalog=" & Class_RstGlobais.BDados &
+                ";User ID=" & Class_RstGlobais.usersql & ";Password=" & Class_RstGlobais.Pass
+        End Get
+    End Property
+
+    Private Shared Function LinhaErp(sql As String, ParamArray pares() As Object) As DataRow
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(sql, Erp)
+            For i = 0 To pares.Length - 1 Step 2
+                da.SelectCommand.Parameters.AddWithValue(CStr(pares(i)), pares(i + 1))
+            Next
+            da.Fill(dt)
+        End Using
+        Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0))
+    End Function
+
     Private Shared Sub Executa(ligacao As String, sql As String, ParamArray pares() As Object)
         Using cn As New SqlConnection(ligacao), cmd As New SqlCommand(sql, cn)
             For i = 0 To pares.Length - 1 Step 2
@@ -67,10 +86,11 @@ Public Class ErpTests
 #Region "Supplier goods receipt"
 
     ''' <summary>
-    ''' Supplier, article with lots, warehouse and an ENCFO order of 100 at 2.5 in the ERP; the order is typed on
-    ''' the receipt screen, its line picked, and one SSCC of 40 received and labelled. Returns the open screen.
+    ''' Supplier, article with lots and warehouse in the ERP, and an ENCFO order of 100 at 2.5 in its catalog as the
+    ''' ERP holds it; the supplier is typed on the receipt screen, the order picked from its list, its line picked,
+    ''' and one SSCC of 40 received and labelled. Returns the open screen.
     ''' </summary>
-    Private Shared Function RecebeSSCC(app As EtiAplicacao, artigo As String, numDoc As String, ByRef encomenda As String) As FormRst2EntradaForn
+    Private Shared Function RecebeSSCC(app As EtiAplicacao, artigo As String, numDoc As String, numero As Integer) As FormRst2EntradaForn
         Dim forn = app.Tabelas.Fornecedores.Find(9151)
         forn.Nome = "Fornecedor ERP" : forn.Descricao = forn.Nome
         If forn.IsNew Then Grava(app.Tabelas.Fornecedores, forn)
@@ -81,24 +101,22 @@ Public Class ErpTests
         art.Codigo = artigo : art.Descricao = "Tinta base " & artigo : art.Lotes = True
         Grava(app.Tabelas.Artigos, art)
 
-        Dim enc = app.Movimentos.MovEncomendasFor.GetNew("ENCFO", Class_RstGlobais.secçao)
-        enc.AlteraEntidade(2, 9151)
-        enc.AlteraArtigo(1, artigo)
-        enc.AlteraArmazem(1, "ERM1")
-        enc.AlteraQuantidade(1, 100)
-        enc.AlteraPrecoUnitario(1, 2.5)
-        app.Movimentos.MovEncomendasFor.Update(enc)
-        Assert.Equal("", enc.EtiErrorDescription)
-        encomenda = enc.Cabecalho.NumeroStr
+        Dim chave() As Object = {"@s", Class_RstGlobais.secçao, "@e", Class_RstGlobais.Exercicio, "@n", numero}
+        Executa(Erp, "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, bitAnulado) " &
+                "VALUES (@s, 'ENCFO', @e, @n, @str, 9151, 0)", chave.Concat({"@str", "ENCFO " & numero}).ToArray())
+        Executa(Erp, "INSERT INTO Mov_Encomenda_Lin (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, intNumLinha, strCodArtigo, strDescArtigo, strCodArmazem, fltQuantidade, fltQuantidadeSatisfeita, fltPrecoUnitario) " &
+                "VALUES (@s, 'ENCFO', @e, @n, 1, @a, 'Tinta base', 'ERM1', 100, 0, 2.5)", chave.Concat({"@a", artigo}).ToArray())
 
         Dim f As New FormRst2EntradaForn
         f.Show()
-        Dim numEnc As String = encomenda
         Dim textos = Dialogos.Corre(
             Sub()
-                Ctl(f, "TextBoxRstNumEnc").Text = numEnc
-                Chama(f, "TextBoxRstNumEnc_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+                Ctl(f, "TextBoxRstFornecedor").Text = "9151"
+                Chama(f, "TextBoxRstFornecedor_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+                Dim ordem As Control = CType(Ctl(f, "FlowLayoutPanelEncomendas"), Control).Controls.Cast(Of Control).Single(Function(b) CStr(b.Tag) = CStr(numero))
+                Chama(f, "respondebotoesEncomenda", ordem, EventArgs.Empty)
                 Dim botao As Control = CType(Ctl(f, "FlowLayoutPanelRstLinhasEncomenda"), Control).Controls(0)
+                Assert.Contains("100 de 100", botao.Text)
                 Chama(f, "respondebotoes", botao, EventArgs.Empty)
                 Ctl(f, "TextBoxRstLoteForn").Text = "L" & artigo
                 Ctl(f, "DateTimePickerRstDataValidade").Value = Date.Today.AddDays(60)
@@ -122,8 +140,7 @@ Public Class ErpTests
     <Fact>
     Public Sub ReceiptIsPostedAsPurchaseDocumentAndMarkedIntegrated()
         Dim app = Inicia()
-        Dim encomenda As String = ""
-        Dim f = RecebeSSCC(app, "ERA1", "ER-GR1", encomenda)
+        Dim f = RecebeSSCC(app, "ERA1", "ER-GR1", 91511)
         Dim idCab = CInt(Ctl(f, "LabelRstIdCab").Text)
         Assert.NotEqual(0, idCab)
 
@@ -142,9 +159,12 @@ Public Class ErpTests
         Assert.Equal("LERA1", gef.Lines(1).Lote)
         Assert.Equal(40.0, gef.Lines(1).Quantidade)
         Assert.Equal(2.5, gef.Lines(1).PrecoUnitario)
-        Dim enc = app.Movimentos.MovEncomendasFor.FindFormat("ENCFO", encomenda, Class_RstGlobais.secçao)
-        Assert.Equal(40.0, enc.Lines(1).QuantidadeSatisf)
-        Assert.Equal(60.0, enc.Lines(1).QuantidadePend)
+        ' The order's received and open quantities and the receipt, in the ERP catalog.
+        Dim lin = LinhaErp("SELECT fltQuantidadeSatisfeita, fltQuantidade - fltQuantidadeSatisfeita AS fltAberta FROM Mov_Encomenda_Lin WHERE strAbrevTpDoc = 'ENCFO' AND intNumero = 91511")
+        Assert.Equal(40.0, CDbl(lin("fltQuantidadeSatisfeita")))
+        Assert.Equal(60.0, CDbl(lin("fltAberta")))
+        Assert.Equal(40.0, CDbl(LinhaErp("SELECT l.fltQuantidade FROM Mov_Compra_Cab c JOIN Mov_Compra_Lin l ON l.strAbrevTpDoc = c.strAbrevTpDoc AND l.strCodExercicio = c.strCodExercicio " &
+                                         "AND l.strCodSeccao = c.strCodSeccao AND l.intNumero = c.intNumero WHERE c.strAbrevTpDoc = 'GEF' AND c.strNumExterno = 'ER-GR1' AND l.strCodArtigo = 'ERA1'")(0)))
 
         Assert.True(CBool(Linha("select bitIntegrado from M07_MovimentosEntrada_Lin where intIdMovimentoCab=@c", "@c", idCab)(0)))
         Assert.True(CBool(Linha("select bitIntegradoEti from M06_MovimentosEntrada_Cab where intId=@c", "@c", idCab)(0)))
@@ -153,8 +173,7 @@ Public Class ErpTests
     <Fact>
     Public Sub ReceiptTheErpRefusesIsReportedAndStaysNotIntegrated()
         Dim app = Inicia()
-        Dim encomenda As String = ""
-        Dim f = RecebeSSCC(app, "ERA2", "ER-GR2", encomenda)
+        Dim f = RecebeSSCC(app, "ERA2", "ER-GR2", 91512)
         Dim idCab = CInt(Ctl(f, "LabelRstIdCab").Text)
         ' The article is gone from the ERP before the receipt is posted.
         Dim art = app.Tabelas.Artigos.Find("ERA2")
@@ -166,6 +185,7 @@ Public Class ErpTests
         f.Close()
         Assert.Contains(textos, Function(t) t.Contains("Erro no documento de recepção") AndAlso t.Contains("ERA2"))
         Assert.True(app.Movimentos.MovCompras.FindNumExterno("GEF", "ER-GR2", Class_RstGlobais.secçao).IsNew)
+        Assert.Equal(0.0, CDbl(LinhaErp("SELECT fltQuantidadeSatisfeita FROM Mov_Encomenda_Lin WHERE strAbrevTpDoc = 'ENCFO' AND intNumero = 91512")(0)))
         Assert.False(CBool(Linha("select bitIntegrado from M07_MovimentosEntrada_Lin where intIdMovimentoCab=@c", "@c", idCab)(0)))
         Assert.False(CBool(Linha("select bitIntegradoEti from M06_MovimentosEntrada_Cab where intId=@c", "@c", idCab)(0)))
     End Sub
@@ -231,23 +251,19 @@ Public Class ErpTests
 #Region "Pieces"
 
     ''' <summary>
-    ''' Drawing ERD1 (price 5) as a piece with the front of the PEÇAS grid in sizes S and M of grid ERTAM: the ERP
-    ''' gets reference ERD1 and articles ERD1.01.S and ERD1.01.M, and its catalog their grid links and the
-    ''' reference's configuration.
+    ''' Drawing ERD1 (price 5) as a piece with the front of the PEÇAS grid in sizes S and M of grid ERTAM, both grids
+    ''' in the ERP catalog as the ERP holds them: the ERP gets reference ERD1 and articles ERD1.01.S and ERD1.01.M,
+    ''' its catalog their grid links and the reference's configuration, and the app the piece's size rows.
     ''' </summary>
     <Fact>
     Public Sub PieceMakesErpReferenceAndArticlesPerSize()
         Dim app = Inicia()
-        Dim pecas = app.Tabelas.Grelhas.Find("PEÇAS")
-        If pecas.IsNew Then
-            pecas.Descricao = "PEÇAS" : pecas.CodGrelha(0) = "01" : pecas.DescricaoLinhaGrelha(0) = "FRENTE"
-            Grava(app.Tabelas.Grelhas, pecas)
-        End If
-        Dim tam = app.Tabelas.Grelhas.GetNew()
-        tam.Codigo = "ERTAM" : tam.Descricao = "TAMANHO ER"
-        tam.CodGrelha(0) = "S" : tam.DescricaoLinhaGrelha(0) = "Pequeno"
-        tam.CodGrelha(1) = "M" : tam.DescricaoLinhaGrelha(1) = "Medio"
-        Grava(app.Tabelas.Grelhas, tam)
+        Executa(Erp, "INSERT INTO Tbl_Gce_Grelhas (strCodigo, strDescricao) SELECT 'PEÇAS', 'PEÇAS' WHERE NOT EXISTS (SELECT 1 FROM Tbl_Gce_Grelhas WHERE strCodigo = 'PEÇAS')")
+        Executa(Erp, "INSERT INTO Tbl_Gce_GrelhasLinhas (strCodGrelha, strCodigo, strDescricao, intOrdem) SELECT 'PEÇAS', '01', 'FRENTE', 0 " &
+                "WHERE NOT EXISTS (SELECT 1 FROM Tbl_Gce_GrelhasLinhas WHERE strCodGrelha = 'PEÇAS')")
+        Executa(Erp, "INSERT INTO Tbl_Gce_Grelhas (strCodigo, strDescricao, intTipo) VALUES ('ERTAM', 'TAMANHO ER', 1)")
+        Executa(Erp, "INSERT INTO Tbl_Gce_GrelhasLinhas (strCodGrelha, strCodigo, strDescricao, intOrdem) VALUES ('ERTAM', 'S', 'Pequeno', 0)")
+        Executa(Erp, "INSERT INTO Tbl_Gce_GrelhasLinhas (strCodGrelha, strCodigo, strDescricao, intOrdem) VALUES ('ERTAM', 'M', 'Medio', 1)")
         Dim desenho = app.Tabelas.Artigos.GetNew()
         desenho.Codigo = "ERD1" : desenho.Descricao = "Desenho ERD1"
         desenho.PrecosVenda.GetNewPriceLine(1).Preco = 5
@@ -257,6 +273,7 @@ Public Class ErpTests
         Dim textos = Dialogos.Corre(
             Sub()
                 f.Show()
+                Assert.Contains("ERTAM", CType(Ctl(f, "ComboBoxTpTamanhos"), ComboBox).Items.Cast(Of String)())
                 Ctl(f, "ComboBoxTpTamanhos").SelectedItem = "ERTAM"
                 Ctl(f, "ComboBoxCodDesenho").Text = "ERD1"
                 Ctl(f, "LabelRstCodDesenho").Text = "ERD1"
@@ -283,17 +300,18 @@ Public Class ErpTests
         Assert.Equal(5.0, art.Preco(0))
         Assert.False(app.Tabelas.Artigos.Find("ERD1.01.S").IsNew)
 
-        Dim erp As String = "Data Source=" & Class_RstGlobais.Server & ";Initial Catalog=" & Class_RstGlobais.BDados &
-            ";User ID=" & Class_RstGlobais.usersql & ";Password=" & Class_RstGlobais.Pass
         Dim dt As New DataTable
-        Using da As New SqlDataAdapter("select strCodArtigo, strCodGrelhaHorLin, strCodGrelhaVerLin from Tbl_Gce_ArtigosReferencias where strCodReferencia='ERD1' order by strCodArtigo", erp)
+        Using da As New SqlDataAdapter("select strCodArtigo, strCodGrelhaHorLin, strCodGrelhaVerLin from Tbl_Gce_ArtigosReferencias where strCodReferencia='ERD1' order by strCodArtigo", Erp)
             da.Fill(dt)
         End Using
         Assert.Equal({"ERD1.01.M|01|M", "ERD1.01.S|01|S"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
-        Using cn As New SqlConnection(erp), cmd As New SqlCommand("select count(*) from Tbl_Gce_ReferenciasConfiguracao where strCodReferencia='ERD1'", cn)
+        Using cn As New SqlConnection(Erp), cmd As New SqlCommand("select count(*) from Tbl_Gce_ReferenciasConfiguracao where strCodReferencia='ERD1'", cn)
             cn.Open()
             Assert.Equal(58, CInt(cmd.ExecuteScalar()))
         End Using
+        ' The articles are where the program's SQL looks them up, and the app has the piece's sizes.
+        Assert.Equal("ESTAMPA - FRENTE - PEQUENO", Linha("SELECT strDescricao FROM View_ERP_Artigos WHERE strCodigo = 'ERD1.01.S'")(0))
+        Assert.Equal(2, CInt(Linha("SELECT COUNT(*) FROM T99_0204_SubArtTam WHERE StrCodArtigo = 'ERART' AND StrCodSubArtigo IN ('ERP1.01.S', 'ERP1.01.M')")(0)))
     End Sub
 
 #End Region

@@ -246,10 +246,6 @@ Public Class MovimentosTests
         enc.AlteraArmazem(1, "A1")
         app.Movimentos.MovEncomendasFor.Update(enc)
         Assert.Equal("", enc.EtiErrorDescription)
-        Sql(Class_RstGlobais.conexao.Replace(Class_RstGlobais.BdRst, Class_RstGlobais.BDados),
-            "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, dtmDataRequisicao, dtmDataVencimento, bitAnulado) " &
-            "VALUES (@Seccao, 'ENCFO', @Ex, @Num, @Str, 9101, GETDATE(), GETDATE(), 0)",
-            "@Seccao", enc.Cabecalho.CodSeccao, "@Ex", enc.Cabecalho.CodExercicio, "@Num", enc.Cabecalho.Numero, "@Str", enc.Cabecalho.NumeroStr)
         Dim etiquetas = IO.Directory.GetFiles(Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")).Length
 
         Dim f = Abre(New FormRst2EntradaForn)

@@ -1,9 +1,10 @@
 ' Stands in for the ERP API's documents (Eticadata.ERP: EtiAplicacao.Movimentos.*): purchase documents (MovCompra),
 ' customer and supplier orders (MovEncomenda), production orders (MovProducao) and stock documents (MovStock).
 ' GetNew numbers a document at once in the open fiscal year and the section given; its lines count from 1 and a
-' line is added when an index past the end is used. Update validates and stores a copy, or reports in
-' EtiErrorCode/EtiErrorDescription/EtiErrorLine why it could not; Find, FindFormat and FindNumExterno hand out
-' copies of what was stored, or a new document flagged IsNew.
+' line is added when an index past the end is used. Update validates and writes the document to its header and
+' line tables in the company database (Mov_Compra_*, Mov_Encomenda_*, Mov_Producao_*, Mov_Stock_*; db/ERPBDados.sql),
+' or reports in EtiErrorCode/EtiErrorDescription/EtiErrorLine why it could not; Find, FindFormat and FindNumExterno
+' read what was written there, or hand out a new document flagged IsNew.
 Imports System.Data
 
 Namespace Eticadata.ERP
@@ -33,10 +34,13 @@ Namespace Eticadata.ERP
         Public Property LocalCarga As String = ""
         Public Property LocalDescarga As String = ""
         Public Property ArmazemOrigem As String = ""
+        ''' <summary>The number as text that the company database holds for a document read from it.</summary>
+        Friend NumeroGravado As String = ""
 
-        ''' <summary>Type, year and number, e.g. "GEF 2024/15".</summary>
+        ''' <summary>Type, year and number, e.g. "GEF 2024/15", or the number text the company database holds.</summary>
         Public ReadOnly Property NumeroStr As String
             Get
+                If NumeroGravado <> "" Then Return NumeroGravado
                 Return AbrevTpDoc & " " & CodExercicio & "/" & Numero
             End Get
         End Property
@@ -60,11 +64,49 @@ Namespace Eticadata.ERP
             End Get
         End Property
 
-        Friend Function Copia(doc As MovimentoERP) As MovCabecalho
-            Dim c As MovCabecalho = CType(MemberwiseClone(), MovCabecalho)
-            c.Doc = doc
-            Return c
-        End Function
+        Friend Sub Le(r As DataRow)
+            Numero = Inteiro(r, "intNumero")
+            NumeroGravado = Txt(r, "strNumero")
+            CodEntidade = Inteiro(r, "intCodEntidade")
+            NumExterno = Txt(r, "strNumExterno")
+            NumRequisicao = Txt(r, "strNumRequisicao")
+            CodCondPag = Txt(r, "strCodCondPag")
+            CodMoeda = Txt(r, "strAbrevMoeda")
+            Obs = Txt(r, "strObs")
+            Data = Dat(r, "dtmData", Date.Today)
+            DataLancamento = Dat(r, "dtmDataLancamento", Date.Today)
+            DescontoCab = Num(r, "fltDescontoCab")
+            DescontoFin = Num(r, "fltDescontoFin")
+            _total = Num(r, "fltTotal")
+            HoraCarga = Txt(r, "strHoraCarga")
+            MeioExpedicao = Txt(r, "strMeioExpedicao")
+            Viatura = Txt(r, "strViatura")
+            SaftDocNO = Inteiro(r, "intSaftDocNO")
+            LocalCarga = Txt(r, "strLocalCarga")
+            LocalDescarga = Txt(r, "strLocalDescarga")
+            ArmazemOrigem = Txt(r, "strArmazemOrigem")
+        End Sub
+
+        Friend Sub Escreve(v As Dictionary(Of String, Object))
+            v("intCodEntidade") = CodEntidade
+            v("strNumExterno") = NumExterno
+            v("strNumRequisicao") = NumRequisicao
+            v("strCodCondPag") = CodCondPag
+            v("strAbrevMoeda") = CodMoeda
+            v("strObs") = Obs
+            v("dtmData") = Data
+            v("dtmDataLancamento") = DataLancamento
+            v("fltDescontoCab") = DescontoCab
+            v("fltDescontoFin") = DescontoFin
+            v("fltTotal") = _total
+            v("strHoraCarga") = HoraCarga
+            v("strMeioExpedicao") = MeioExpedicao
+            v("strViatura") = Viatura
+            v("intSaftDocNO") = SaftDocNO
+            v("strLocalCarga") = LocalCarga
+            v("strLocalDescarga") = LocalDescarga
+            v("strArmazemOrigem") = ArmazemOrigem
+        End Sub
     End Class
 
     ''' <summary>A document line. TipoLinha 0 is a text line; an item line (5) carries article, warehouse, lot,
@@ -101,9 +143,46 @@ Namespace Eticadata.ERP
             Quantidade = qtd
         End Sub
 
-        Friend Overridable Function Copia() As MovLinha
-            Return CType(MemberwiseClone(), MovLinha)
-        End Function
+        ''' <summary>The line from its row (the warehouse's description joined as strDescArmazem).</summary>
+        Friend Overridable Sub Le(r As DataRow)
+            TipoLinha = Inteiro(r, "intTipoLinha", 5)
+            CodArtigo = Txt(r, "strCodArtigo")
+            DescArtigo = Txt(r, "strDescArtigo")
+            CodArmazem = Txt(r, "strCodArmazem")
+            DescArmazem = Txt(r, "strDescArmazem")
+            Lote = Txt(r, "strLote")
+            Quantidade = Num(r, "fltQuantidade")
+            PrecoUnitario = Num(r, "fltPrecoUnitario")
+            Desconto1 = Num(r, "fltDesconto1")
+            Desconto2 = Num(r, "fltDesconto2")
+            Desconto3 = Num(r, "fltDesconto3")
+            CodTaxaIva = Txt(r, "strCodTaxaIva")
+            TaxaIva = Num(r, "fltTaxaIva")
+            MotivoIsencaoIVA = Txt(r, "strMotivoIsencaoIVA")
+            MotivoIsencaoIVACodOfi = Txt(r, "strMotivoIsencaoIVACodOfi")
+            IntegrAnulPend = Bool(r, "bitIntegrAnulPend")
+            _custoTotal = Num(r, "fltCustoTotal")
+        End Sub
+
+        Friend Overridable Sub Escreve(v As Dictionary(Of String, Object))
+            v("intNumLinha") = NumLinha
+            v("intTipoLinha") = TipoLinha
+            v("strCodArtigo") = CodArtigo
+            v("strDescArtigo") = DescArtigo
+            v("strCodArmazem") = CodArmazem
+            v("strLote") = Lote
+            v("fltQuantidade") = Quantidade
+            v("fltPrecoUnitario") = PrecoUnitario
+            v("fltDesconto1") = Desconto1
+            v("fltDesconto2") = Desconto2
+            v("fltDesconto3") = Desconto3
+            v("strCodTaxaIva") = CodTaxaIva
+            v("fltTaxaIva") = TaxaIva
+            v("strMotivoIsencaoIVA") = MotivoIsencaoIVA
+            v("strMotivoIsencaoIVACodOfi") = MotivoIsencaoIVACodOfi
+            v("bitIntegrAnulPend") = IntegrAnulPend
+            v("fltCustoTotal") = _custoTotal
+        End Sub
     End Class
 
     Public Class MovEncomendaLin
@@ -120,6 +199,18 @@ Namespace Eticadata.ERP
         Friend Overrides Sub MudaQuantidade(qtd As Double)
             MyBase.MudaQuantidade(qtd)
             QuantidadePend = qtd - QuantidadeSatisf
+        End Sub
+
+        ''' <summary>The company database keeps the received quantity; the open one is what remains of the ordered.</summary>
+        Friend Overrides Sub Le(r As DataRow)
+            MyBase.Le(r)
+            QuantidadeSatisf = Num(r, "fltQuantidadeSatisfeita")
+            QuantidadePend = Quantidade - QuantidadeSatisf
+        End Sub
+
+        Friend Overrides Sub Escreve(v As Dictionary(Of String, Object))
+            MyBase.Escreve(v)
+            v("fltQuantidadeSatisfeita") = QuantidadeSatisf
         End Sub
     End Class
 
@@ -138,12 +229,6 @@ Namespace Eticadata.ERP
                 If c.Fator.HasValue AndAlso c.TipoCalculo <> CalculoComp.Sem_Calculo Then c.Qtd = c.Fator.Value * qtd
             Next
         End Sub
-
-        Friend Overrides Function Copia() As MovLinha
-            Dim c As MovProducaoLin = CType(MyBase.Copia(), MovProducaoLin)
-            c._Composition = Composition.Copia()
-            Return c
-        End Function
     End Class
 
     ''' <summary>A production line's components, from 1; an index past the end adds entries up to it.</summary>
@@ -173,10 +258,6 @@ Namespace Eticadata.ERP
         Friend Function Todas() As List(Of MovProducaoComp)
             Return _lista
         End Function
-
-        Friend Function Copia() As ComposicaoLinha
-            Return New ComposicaoLinha With {._lista = _lista.Select(Function(c) CType(c.Copia(), MovProducaoComp)).ToList()}
-        End Function
     End Class
 
     Public Class MovProducaoComp
@@ -187,10 +268,6 @@ Namespace Eticadata.ERP
         Public Property CodigoArmazem As String = ""
         Public Property TipoCalculo As CalculoComp
         Public Property Qtd As Double
-
-        Friend Function Copia() As Object
-            Return MemberwiseClone()
-        End Function
     End Class
 
     ''' <summary>A document's lines, from 1; an index past the end adds lines up to it.</summary>
@@ -228,10 +305,6 @@ Namespace Eticadata.ERP
         Friend Function Todas() As List(Of T)
             Return _lista
         End Function
-
-        Friend Function Copia() As LinhasDoc(Of T)
-            Return New LinhasDoc(Of T) With {._lista = _lista.Select(Function(l) CType(l.Copia(), T)).ToList()}
-        End Function
     End Class
 
     Public MustInherit Class MovimentoERP
@@ -252,7 +325,6 @@ Namespace Eticadata.ERP
         ''' <summary>Line i (from 1), added when missing.</summary>
         Friend MustOverride Function LinhaN(i As Integer) As MovLinha
         Friend MustOverride Function LinhasTodas() As IEnumerable(Of MovLinha)
-        Protected MustOverride Sub CopiaLinhas()
 
         Public ReadOnly Property CountLin As Integer
             Get
@@ -369,19 +441,14 @@ Namespace Eticadata.ERP
             Return True
         End Function
 
-        ''' <summary>Whether a line of the document moves this item.</summary>
-        Friend Overridable Function UsaArtigo(codigo As String) As Boolean
-            Return LinhasTodas().Any(Function(l) String.Equals(l.CodArtigo, codigo, StringComparison.OrdinalIgnoreCase))
-        End Function
+        ' Header columns of one kind of document besides the common ones.
+        Friend Overridable Sub LeCab(r As DataRow)
+        End Sub
 
-        Friend Function Copia() As MovimentoERP
-            Dim c As MovimentoERP = CType(MemberwiseClone(), MovimentoERP)
-            c._Cabecalho = Cabecalho.Copia(c)
-            c.CopiaLinhas()
-            Return c
-        End Function
+        Friend Overridable Sub EscreveCab(v As Dictionary(Of String, Object))
+        End Sub
 
-        ''' <summary>The document holds nothing outside memory.</summary>
+        ''' <summary>The document holds no connection: it is read and written whole by its collection.</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
@@ -414,10 +481,6 @@ Namespace Eticadata.ERP
         Friend Overrides Function LinhasTodas() As IEnumerable(Of MovLinha)
             Return Lines.Todas()
         End Function
-
-        Protected Overrides Sub CopiaLinhas()
-            _Lines = Lines.Copia()
-        End Sub
     End Class
 
     Public Class MovCompra
@@ -474,34 +537,54 @@ Namespace Eticadata.ERP
             Next
         End Sub
 
-        Friend Overrides Function UsaArtigo(codigo As String) As Boolean
-            Return MyBase.UsaArtigo(codigo) OrElse Lines.Todas().Any(Function(l) l.Composition.Todas().Any(
-                Function(c) String.Equals(c.CodigoArtigo, codigo, StringComparison.OrdinalIgnoreCase)))
-        End Function
+        ''' <summary>The order's work sheet, operator and cancelled state; bitAnulado is the common column.</summary>
+        Friend Overrides Sub LeCab(r As DataRow)
+            AbrevTpDocFolhaObra = Txt(r, "strAbrevTpDocFolhaObra")
+            CodSeccaoFolhaObra = Txt(r, "strCodSeccaoFolhaObra")
+            CodExercicioFolhaObra = Txt(r, "strCodExercicioFolhaObra")
+            Operador = Txt(r, "strOperador")
+            Anulada = Bool(r, "bitAnulado")
+        End Sub
+
+        Friend Overrides Sub EscreveCab(v As Dictionary(Of String, Object))
+            v("strAbrevTpDocFolhaObra") = AbrevTpDocFolhaObra
+            v("strCodSeccaoFolhaObra") = CodSeccaoFolhaObra
+            v("strCodExercicioFolhaObra") = CodExercicioFolhaObra
+            v("strOperador") = Operador
+            v("bitAnulado") = Anulada
+        End Sub
     End Class
 
     ''' <summary>Not used beyond being named: the documents are saved without settlements.</summary>
     Public Class MovLiquidacao
     End Class
 
-    ''' <summary>The saved documents of one kind, by type, year, section and number.</summary>
+    ''' <summary>The saved documents of one kind, by type, year, section and number: a header row in the kind's _Cab
+    ''' table, its lines in the _Lin table (and a production line's components in Mov_Producao_Comp).</summary>
     Public Class DocumentosBD(Of TDoc As {MovimentoERP, New})
         Private ReadOnly App As EtiAplicacao
         Private ReadOnly TipoEntidade As Integer
-        Private ReadOnly Docs As New Dictionary(Of String, TDoc)(StringComparer.OrdinalIgnoreCase)
+        Private ReadOnly Cab As String
+        Private ReadOnly Lin As String
+        Private ReadOnly Comp As String
         Private ReadOnly Ultimos As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
 
-        Friend Sub New(app As EtiAplicacao, tipoEntidade As Integer)
+        Private Const Onde As String = "strAbrevTpDoc = @t AND strCodExercicio = @e AND strCodSeccao = @s AND intNumero = @n"
+
+        Friend Sub New(app As EtiAplicacao, tipoEntidade As Integer, tabelas As String)
             Me.App = app
             Me.TipoEntidade = tipoEntidade
+            Cab = tabelas & "_Cab"
+            Lin = tabelas & "_Lin"
+            If GetType(TDoc) Is GetType(MovProducao) Then Comp = tabelas & "_Comp"
         End Sub
 
         Private Shared Function Serie(tipoDoc As String, exercicio As String, seccao As String) As String
             Return tipoDoc & vbTab & exercicio & vbTab & seccao
         End Function
 
-        Private Shared Function Chave(c As MovCabecalho) As String
-            Return Serie(c.AbrevTpDoc, c.CodExercicio, c.CodSeccao) & vbTab & c.Numero
+        Private Shared Function Pares(tipoDoc As String, exercicio As String, seccao As String, numero As Integer) As Object()
+            Return {"@t", tipoDoc, "@e", exercicio, "@s", seccao, "@n", numero}
         End Function
 
         Private Function Novo(tipoDoc As String, exercicio As String, seccao As String) As TDoc
@@ -514,93 +597,175 @@ Namespace Eticadata.ERP
             Return d
         End Function
 
-        Private Function ProximoNumero(c As MovCabecalho) As Integer
+        ''' <summary>The number after the highest one saved or handed out in the document's series.</summary>
+        Private Function ProximoNumero(bd As TrabalhoBD, c As MovCabecalho) As Integer
             Dim s As String = Serie(c.AbrevTpDoc, c.CodExercicio, c.CodSeccao)
+            Dim maior As Object = bd.Valor("SELECT MAX(intNumero) FROM [" & Cab & "] WHERE strAbrevTpDoc = @t AND strCodExercicio = @e AND strCodSeccao = @s",
+                                           "@t", c.AbrevTpDoc, "@e", c.CodExercicio, "@s", c.CodSeccao)
             Dim ultimo As Integer = 0
             Ultimos.TryGetValue(s, ultimo)
-            Ultimos(s) = ultimo + 1
-            Return ultimo + 1
+            Ultimos(s) = Math.Max(ultimo, If(IsDBNull(maior), 0, CInt(maior))) + 1
+            Return Ultimos(s)
         End Function
 
-        Private Function CopiaDe(d As TDoc) As TDoc
-            Return CType(d.Copia(), TDoc)
+        ''' <summary>The document whose header is this row, with its lines.</summary>
+        Private Function Carrega(bd As TrabalhoBD, r As DataRow) As TDoc
+            Dim d As TDoc = Novo(Txt(r, "strAbrevTpDoc"), Txt(r, "strCodExercicio"), Txt(r, "strCodSeccao"))
+            d.Cabecalho.Le(r)
+            d.LeCab(r)
+            Dim chave() As Object = Pares(d.Cabecalho.AbrevTpDoc, d.Cabecalho.CodExercicio, d.Cabecalho.CodSeccao, d.Cabecalho.Numero)
+            For Each l As DataRow In bd.Tabela("SELECT l.*, a.strDescricao AS strDescArmazem FROM [" & Lin & "] l LEFT JOIN Tbl_Gce_Armazens a ON a.strCodigo = l.strCodArmazem " &
+                                               "WHERE l.strAbrevTpDoc = @t AND l.strCodExercicio = @e AND l.strCodSeccao = @s AND l.intNumero = @n ORDER BY l.intNumLinha", chave).Rows
+                d.LinhaN(Inteiro(l, "intNumLinha")).Le(l)
+            Next
+            If Comp IsNot Nothing Then
+                For Each c As DataRow In bd.Tabela("SELECT * FROM [" & Comp & "] WHERE " & Onde & " ORDER BY intNumLinha, intNumComp", chave).Rows
+                    Dim composicao As ComposicaoLinha = CType(d.LinhaN(Inteiro(c, "intNumLinha")), MovProducaoLin).Composition
+                    Dim e As MovProducaoComp = composicao(composicao.Count + 1)
+                    e.CodigoArtigo = Txt(c, "strCodArtigo")
+                    e.CodigoLote = Txt(c, "strLote")
+                    e.CodigoArmazem = Txt(c, "strCodArmazem")
+                    e.TipoCalculo = CType(Inteiro(c, "intTpCalculo"), CalculoComp)
+                    e.Qtd = Num(c, "fltQuantidade")
+                    If Not Nulo(c, "fltFator") Then e.Fator = Num(c, "fltFator")
+                Next
+            End If
+            d.IsNew = False
+            Return d
         End Function
 
         ''' <summary>A new document of this type in the open year and the section given (the open one when none),
         ''' already numbered.</summary>
         Public Function GetNew(tipoDoc As String, Optional seccao As String = Nothing) As TDoc
-            SyncLock Docs
+            SyncLock Ultimos
                 Dim d As TDoc = Novo(tipoDoc, App.ActiveExercicio.Codigo, seccao)
-                d.Cabecalho.Numero = ProximoNumero(d.Cabecalho)
+                Using bd As New TrabalhoBD(App)
+                    d.Cabecalho.Numero = ProximoNumero(bd, d.Cabecalho)
+                End Using
                 Return d
             End SyncLock
         End Function
 
         Public Function Find(tipoDoc As String, exercicio As String, numero As Integer, seccao As String) As TDoc
-            SyncLock Docs
-                Dim d As TDoc = Nothing
-                If Docs.TryGetValue(Serie(tipoDoc, exercicio, seccao) & vbTab & numero, d) Then Return CopiaDe(d)
-            End SyncLock
-            Return Novo(tipoDoc, exercicio, seccao)
+            Return Procura(tipoDoc, exercicio, seccao, Onde, Pares(tipoDoc, exercicio, seccao, numero))
         End Function
 
-        ''' <summary>The document of the type and section whose NumeroStr is the text, or, for a bare number, the
+        ''' <summary>The document of the type and section whose number text is the text, or, for a bare number, the
         ''' one with that number in the open year.</summary>
         Public Function FindFormat(tipoDoc As String, numero As String, seccao As String) As TDoc
             Dim texto As String = If(numero, "").Trim()
-            Return Procura(tipoDoc, seccao, Function(c) String.Equals(c.NumeroStr, texto, StringComparison.OrdinalIgnoreCase) OrElse
-                (IsNumeric(texto) AndAlso c.CodExercicio = App.ActiveExercicio.Codigo AndAlso c.Numero = Val(texto)))
+            Dim exercicio As String = App.ActiveExercicio.Codigo
+            If IsNumeric(texto) Then Return Procura(tipoDoc, exercicio, seccao, Onde, Pares(tipoDoc, exercicio, seccao, CInt(Val(texto))))
+            Return Procura(tipoDoc, exercicio, seccao, "strAbrevTpDoc = @t AND strCodSeccao = @s AND strNumero = @x",
+                           {"@t", tipoDoc, "@s", seccao, "@x", texto})
         End Function
 
         ''' <summary>The document of the type, section and open year that carries this external number.</summary>
         Public Function FindNumExterno(tipoDoc As String, numExterno As String, seccao As String) As TDoc
-            Return Procura(tipoDoc, seccao, Function(c) c.CodExercicio = App.ActiveExercicio.Codigo AndAlso
-                Not String.IsNullOrEmpty(numExterno) AndAlso String.Equals(c.NumExterno, numExterno, StringComparison.OrdinalIgnoreCase))
+            Dim exercicio As String = App.ActiveExercicio.Codigo
+            If String.IsNullOrEmpty(numExterno) Then Return Novo(tipoDoc, exercicio, seccao)
+            Return Procura(tipoDoc, exercicio, seccao, "strAbrevTpDoc = @t AND strCodExercicio = @e AND strCodSeccao = @s AND strNumExterno = @x",
+                           {"@t", tipoDoc, "@e", exercicio, "@s", seccao, "@x", numExterno})
         End Function
 
-        Private Function Procura(tipoDoc As String, seccao As String, criterio As Func(Of MovCabecalho, Boolean)) As TDoc
-            SyncLock Docs
-                For Each d In Docs.Values
-                    Dim c As MovCabecalho = d.Cabecalho
-                    If String.Equals(c.AbrevTpDoc, tipoDoc, StringComparison.OrdinalIgnoreCase) AndAlso
-                       String.Equals(c.CodSeccao, seccao, StringComparison.OrdinalIgnoreCase) AndAlso criterio(c) Then Return CopiaDe(d)
-                Next
-            End SyncLock
-            Return Novo(tipoDoc, App.ActiveExercicio.Codigo, seccao)
+        ''' <summary>The first document the condition picks, or a new one of the type, year and section.</summary>
+        Private Function Procura(tipoDoc As String, exercicio As String, seccao As String, condicao As String, pares() As Object) As TDoc
+            Using bd As New TrabalhoBD(App)
+                Dim dt As DataTable = bd.Tabela("SELECT * FROM [" & Cab & "] WHERE " & condicao & " ORDER BY intId", pares)
+                If dt.Rows.Count > 0 Then Return Carrega(bd, dt.Rows(0))
+            End Using
+            Return Novo(tipoDoc, exercicio, seccao)
         End Function
 
-        ''' <summary>Validates and stores the document; a document without a (free) number gets the next one.</summary>
+        ''' <summary>Validates and writes the document, header and lines; a document without a (free) number gets the
+        ''' next one.</summary>
         Public Sub Update(doc As TDoc, Optional opcao2 As Boolean = False, Optional opcao3 As Boolean = False,
                           Optional opcao4 As Integer = 0, Optional opcao5 As String = "")
             If Not doc.Validate() Then Return
-            SyncLock Docs
-                Dim c As MovCabecalho = doc.Cabecalho
-                ' A new document whose year or section changed after GetNew may land on a number already saved there.
-                If c.Numero = 0 OrElse (doc.IsNew AndAlso Docs.ContainsKey(Chave(c))) Then c.Numero = ProximoNumero(c)
-                Dim s As String = Serie(c.AbrevTpDoc, c.CodExercicio, c.CodSeccao)
-                Dim ultimo As Integer = 0
-                Ultimos.TryGetValue(s, ultimo)
-                Ultimos(s) = Math.Max(ultimo, c.Numero)
+            SyncLock Ultimos
+                Using bd As New TrabalhoBD(App, True)
+                    Dim c As MovCabecalho = doc.Cabecalho
+                    Dim existe As Boolean = c.Numero <> 0 AndAlso
+                        CInt(bd.Valor("SELECT COUNT(*) FROM [" & Cab & "] WHERE " & Onde, Pares(c.AbrevTpDoc, c.CodExercicio, c.CodSeccao, c.Numero))) > 0
+                    ' A new document whose year or section changed after GetNew may land on a number already saved there.
+                    If c.Numero = 0 OrElse (doc.IsNew AndAlso existe) Then
+                        c.Numero = ProximoNumero(bd, c)
+                        existe = False
+                    End If
+                    Dim chave() As Object = Pares(c.AbrevTpDoc, c.CodExercicio, c.CodSeccao, c.Numero)
+                    Dim valores As New Dictionary(Of String, Object)
+                    c.Escreve(valores)
+                    doc.EscreveCab(valores)
+                    If existe Then
+                        bd.Altera(Cab, valores, Onde, chave)
+                        Apaga(bd, chave, False)
+                    Else
+                        PoeChave(valores, c)
+                        valores("strNumero") = c.NumeroStr
+                        bd.Insere(Cab, valores)
+                    End If
+                    For Each l As MovLinha In doc.LinhasTodas()
+                        valores = New Dictionary(Of String, Object)
+                        PoeChave(valores, c)
+                        l.Escreve(valores)
+                        bd.Insere(Lin, valores)
+                        If Comp Is Nothing Then Continue For
+                        Dim k As Integer = 0
+                        For Each e As MovProducaoComp In CType(l, MovProducaoLin).Composition.Todas()
+                            k += 1
+                            valores = New Dictionary(Of String, Object)
+                            PoeChave(valores, c)
+                            valores("intNumLinha") = l.NumLinha
+                            valores("intNumComp") = k
+                            valores("strCodArtigo") = e.CodigoArtigo
+                            valores("strLote") = e.CodigoLote
+                            valores("strCodArmazem") = e.CodigoArmazem
+                            valores("intTpCalculo") = CInt(e.TipoCalculo)
+                            valores("fltQuantidade") = e.Qtd
+                            valores("fltFator") = If(e.Fator.HasValue, CObj(e.Fator.Value), DBNull.Value)
+                            bd.Insere(Comp, valores)
+                        Next
+                    Next
+                    bd.Confirma()
+                End Using
                 doc.IsNew = False
-                Docs(Chave(c)) = CopiaDe(doc)
             End SyncLock
         End Sub
 
+        Private Shared Sub PoeChave(valores As Dictionary(Of String, Object), c As MovCabecalho)
+            valores("strCodSeccao") = c.CodSeccao
+            valores("strAbrevTpDoc") = c.AbrevTpDoc
+            valores("strCodExercicio") = c.CodExercicio
+            valores("intNumero") = c.Numero
+        End Sub
+
+        ''' <summary>Deletes the document's lines (and components), and its header when asked; returns the headers
+        ''' deleted.</summary>
+        Private Function Apaga(bd As TrabalhoBD, chave() As Object, cabecalho As Boolean) As Integer
+            If Comp IsNot Nothing Then bd.Executa("DELETE FROM [" & Comp & "] WHERE " & Onde, chave)
+            bd.Executa("DELETE FROM [" & Lin & "] WHERE " & Onde, chave)
+            If cabecalho Then Return bd.Executa("DELETE FROM [" & Cab & "] WHERE " & Onde, chave)
+            Return 0
+        End Function
+
         ''' <summary>Deletes a saved document; erro says why it could not, or is left empty.</summary>
         Public Sub Delete(exercicio As String, seccao As String, tipoDoc As String, numero As Integer, ByRef erro As String)
-            SyncLock Docs
-                If Docs.Remove(Serie(tipoDoc, exercicio, seccao) & vbTab & numero) Then
+            Using bd As New TrabalhoBD(App, True)
+                If Apaga(bd, Pares(tipoDoc, exercicio, seccao, numero), True) > 0 Then
+                    bd.Confirma()
                     erro = ""
                 Else
                     erro = "O documento " & tipoDoc & " " & exercicio & "/" & numero & " da secção " & seccao & " não existe."
                 End If
-            End SyncLock
+            End Using
         End Sub
 
+        ''' <summary>Whether a line (or a production line's component) of a saved document moves this item.</summary>
         Friend Function UsaArtigo(codigo As String) As Boolean
-            SyncLock Docs
-                Return Docs.Values.Any(Function(d) d.UsaArtigo(codigo))
-            End SyncLock
+            Using bd As New TrabalhoBD(App)
+                If CInt(bd.Valor("SELECT COUNT(*) FROM [" & Lin & "] WHERE strCodArtigo = @a", "@a", codigo)) > 0 Then Return True
+                Return Comp IsNot Nothing AndAlso CInt(bd.Valor("SELECT COUNT(*) FROM [" & Comp & "] WHERE strCodArtigo = @a", "@a", codigo)) > 0
+            End Using
         End Function
     End Class
 
