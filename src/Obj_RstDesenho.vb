@@ -33,8 +33,9 @@ Public Class Obj_RstDesenho
 #Region "Design and versions"
 
     ''' <summary>
-    ''' Creates the design header and its first version, so that the new sample can be evaluated
-    ''' straight away.
+    ''' Creates the design header, open and not deleted, and its first version, so that the new
+    ''' sample can be evaluated straight away. A sample's first version has the letter A (A1).
+    ''' The new design is the principal of its percentage variants (StrDesenhoPai), itself included.
     ''' </summary>
     Public Sub NovoDesenhoCab(codCliente As String, codDesenho As String, refCliente As String, descricao As String, obs As String, user As String,
                               modoRececao As String, localizacao As String, targetIdades As String, responsavelCliente As String, idRegraQualidade As Integer,
@@ -43,29 +44,32 @@ Public Class Obj_RstDesenho
                        MovSql.ExecOn(conn, trans,
                            "INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrCodDesenhoCliente, StrDescricaoDesenho, StrObs, StrUserRegisto, DtmDataRegisto, " &
                            "StrModoRececao, StrLocalizacaoEstampado, StrTargetIdades, StrResponsavelCli, IntIdRegraQualidade, bitAmostra, StrImagem, FltPercentagem, " &
-                           "StrCodCaderno, StrCodMarca) VALUES (@Cliente, @Desenho, @RefCliente, @Descricao, @Obs, @User, GETDATE(), @Modo, @Local, @Idades, @Resp, @Regra, " &
-                           "@Amostra, @Imagem, @Perc, @Caderno, @Marca)",
+                           "StrCodCaderno, StrCodMarca, BitEliminado, BitFechado, StrDesenhoPai) VALUES (@Cliente, @Desenho, @RefCliente, @Descricao, @Obs, @User, GETDATE(), @Modo, @Local, @Idades, " &
+                           "@Resp, @Regra, @Amostra, @Imagem, @Perc, @Caderno, @Marca, 0, 0, @Desenho)",
                            "@Cliente", If(codCliente, ""), "@Desenho", If(codDesenho, ""), "@RefCliente", If(refCliente, ""), "@Descricao", If(descricao, ""),
                            "@Obs", If(obs, ""), "@User", If(user, ""), "@Modo", If(modoRececao, ""), "@Local", If(localizacao, ""), "@Idades", If(targetIdades, ""),
                            "@Resp", If(responsavelCliente, ""), "@Regra", idRegraQualidade, "@Amostra", amostra, "@Imagem", If(imagem, ""),
                            "@Perc", MovSql.Num(percentagem), "@Caderno", If(cadernoEncargos, ""), "@Marca", If(marca, ""))
                        Dim id = MovSql.Int(MovSql.ScalarOn(conn, trans, "SELECT MAX(IntIdDesenho) FROM T030_DesenhosCab WHERE StrCodDesenho = @Desenho", "@Desenho", If(codDesenho, "")))
-                       MovSql.ExecOn(conn, trans, "INSERT INTO T031_DesenhosVersoes (IntIdDesenho, IntNumVersao, StrDescritivoVersao, StrObsVersao, StrUserRegisto, DtmDataRegisto) " &
-                                     "VALUES (@Id, 1, @Descricao, @Obs, @User, GETDATE())", "@Id", id, "@Descricao", If(descricao, ""), "@Obs", If(obs, ""), "@User", If(user, ""))
+                       MovSql.ExecOn(conn, trans, "INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, StrObsVersao, StrUserRegisto, DtmDataRegisto) " &
+                                     "VALUES (@Id, @Tipo, 1, @Descricao, @Obs, @User, GETDATE())", "@Id", id, "@Tipo", If(amostra, "A", Nothing),
+                                     "@Descricao", If(descricao, ""), "@Obs", If(obs, ""), "@User", If(user, ""))
                    End Sub)
     End Sub
 
     ''' <summary>
     ''' New version numVersao + 1 of design idDesenho, built on version idVersaoBase: the live
-    ''' layers of the base are copied into it (BitVersaoDuplicada).
+    ''' layers of the base are copied into it (BitVersaoDuplicada). It takes the letter of its
+    ''' type of change (T038_TiposAlteracoes.ChrTipo).
     ''' </summary>
     Public Sub NovaVersaoDesenho(idVersaoBase As Object, numVersao As Integer, idDesenho As Integer, idTipoAlteracao As Integer, obs As String, descritivo As String,
                                  user As String, altura As Double, largura As Double, razao As String, ByRef ok As String)
         Grava(ok, Sub(conn, trans)
+                      Dim letra = MovSql.ScalarOn(conn, trans, "SELECT ChrTipo FROM T038_TiposAlteracoes WHERE IntId = @Tipo", "@Tipo", idTipoAlteracao)
                       MovSql.ExecOn(conn, trans,
-                          "INSERT INTO T031_DesenhosVersoes (IntIdDesenho, IntNumVersao, IntIdTipoAlteracao, StrObsVersao, StrDescritivoVersao, FltAltura, FltLargura, " &
-                          "StrRazao, IntIdVersaoBase, StrUserRegisto, DtmDataRegisto) VALUES (@Des, @Num, @Tipo, @Obs, @Descritivo, @Alt, @Larg, @Razao, @Base, @User, GETDATE())",
-                          "@Des", idDesenho, "@Num", numVersao + 1, "@Tipo", idTipoAlteracao, "@Obs", If(obs, ""), "@Descritivo", If(descritivo, ""),
+                          "INSERT INTO T031_DesenhosVersoes (IntIdDesenho, IntNumVersao, IntIdTipoAlteracao, ChrTipo, StrObsVersao, StrDescritivoVersao, FltAltura, FltLargura, " &
+                          "StrRazao, IntIdVersaoBase, StrUserRegisto, DtmDataRegisto) VALUES (@Des, @Num, @Tipo, @Letra, @Obs, @Descritivo, @Alt, @Larg, @Razao, @Base, @User, GETDATE())",
+                          "@Des", idDesenho, "@Num", numVersao + 1, "@Tipo", idTipoAlteracao, "@Letra", letra, "@Obs", If(obs, ""), "@Descritivo", If(descritivo, ""),
                           "@Alt", altura, "@Larg", largura, "@Razao", If(razao, ""), "@Base", MovSql.Int(idVersaoBase), "@User", If(user, ""))
                       Dim nova = MovSql.Int(MovSql.ScalarOn(conn, trans, "SELECT MAX(IntIdVersao) FROM T031_DesenhosVersoes WHERE IntIdDesenho = @Des", "@Des", idDesenho))
                       MovSql.ExecOn(conn, trans,

@@ -264,9 +264,11 @@ Public Class AmostrasEntradasTests
         Assert.True(CBool(cab("bitAmostra")))
         Assert.True(IO.File.Exists(Class_RstGlobais.getImageLocation(codigo)))
         Assert.False(Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(codigo).IsNew)
+        Assert.Equal({codigo}, Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosCliente").Controls.Cast(Of Control).Select(Function(t) CStr(t.Tag)))
         f.Close()
 
         Dim a = AbreVersao(9211, codigo)
+        Assert.Equal("A1 - FLOR AE REF. CLI.: REFAE11", Campo(Of Control)(a, "FlowLayoutPanelVersoes").Controls(0).Text)
         Assert.Empty(Chama(a, "Button6_Click", Nothing))
         Assert.Empty(Chama(a, "CrystalClearButton1_Click", Nothing))
         Dim v = Linha("SELECT IntNumVersao, BitVersaoFinalizada, BitVersaoAprovada, StrUserAprovada FROM T031_DesenhosVersoes WHERE IntIdDesenho = @d", "@d", cab("IntIdDesenho"))
@@ -295,6 +297,31 @@ Public Class AmostrasEntradasTests
         Assert.Contains("não está finalizada", Assert.Single(Chama(f, "CrystalClearButton1_Click", Nothing)))
         Assert.True(IsDBNull(Linha("SELECT v.BitVersaoAprovada FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)(0)))
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewVersionTakesTheLetterOfItsTypeOfChangeAndTheNextNumber()
+        Sessao.Inicia()
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9214.00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9214, 'Cliente AE14', 0)")
+        Rst("INSERT INTO T038_TiposAlteracoes (ChrTipo, StrDescricao) VALUES ('R', 'Reajuste AE14')")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9214", codigo, "REFAE14", "Lua AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Dim outro = codigo.Replace("00001", "00002")
+        Call New Obj_RstDesenho().NovoDesenhoCab("9214", outro, "REFAE14B", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, outro, 100, "", "", erro)
+        Dim a = AbreVersao(9214, codigo)
+        Assert.Empty(Chama(a, "Button5_Click", Nothing))
+        Escreve(a, "TextBoxRstAlt", "30")
+        Escreve(a, "TextBoxRstLarg", "20")
+        Campo(Of ComboBox)(a, "ComboBoxRstTpAlteracao").SelectedItem = "Reajuste AE14"
+        Escreve(a, "ComboBoxRstRazao", "Cor")
+        Escreve(a, "TextBoxRstDescritivo", "mais azul")
+        Assert.Empty(Chama(a, "ButtonRstAddVersao_Click", Nothing))
+
+        Assert.Empty(Seleciona(a, "ComboBoxRstCodDesenho", outro))
+        Assert.Empty(Seleciona(a, "ComboBoxRstCodDesenho", codigo))
+        Assert.Equal({"A1 - Lua AE", "R2 - mais azul"}, Campo(Of Control)(a, "FlowLayoutPanelVersoes").Controls.Cast(Of Control).Select(Function(b) b.Text))
+        a.Close()
     End Sub
 
 #End Region
