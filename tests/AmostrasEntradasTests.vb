@@ -299,6 +299,31 @@ Public Class AmostrasEntradasTests
         f.Close()
     End Sub
 
+    ''' <summary>51 drawings of a client: the first page shows 50 and "Mostrar mais" adds the last, among the samples and among the open drawings.</summary>
+    <Fact>
+    Public Sub ShowMoreAddsTheDrawingsAfterTheFirstFifty()
+        Sessao.Inicia()
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9213, 'Cliente AE13', 0)")
+        Dim ano = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2)
+        For i = 1 To 51
+            Dim erro As String = Nothing
+            Call New Obj_RstDesenho().NovoDesenhoCab("9213", ano & ".9213." & i.ToString("00000"), "REF" & i, "Desenho AE" & i, "", "admin", "", "Costas", "+ 3", "", 0, True, "", 100, "", "", erro)
+            Assert.Equal("", erro)
+        Next
+        Dim f = Abre(New FormRst2EntradaAmostras)
+        Dim tiles = Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosCliente")
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9213"))
+        Assert.Equal(50, tiles.Controls.Count)
+        Assert.Empty(Chama(f, "Button11_Click", Nothing))
+        Assert.Equal(ano & ".9213.00001", CStr(tiles.Controls(50).Tag))
+
+        Assert.Empty(Chama(f, "Button4_Click", Nothing))
+        Assert.Equal(50, tiles.Controls.Count)
+        Assert.Empty(Chama(f, "Button11_Click", Nothing))
+        Assert.Equal(51, tiles.Controls.Count)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub NewVersionTakesTheLetterOfItsTypeOfChangeAndTheNextNumber()
         Sessao.Inicia()

@@ -113,7 +113,10 @@ Public Module SqlFunctions
         Dim baseType As String = Nothing
         Dim args = TypeArgs(t, baseType)
         Dim d As Double
-        Select Case ColumnInfo.Family(baseType)
+        Dim fam = ColumnInfo.Family(baseType)
+        ' blank text is 0 as an integer, bit or float
+        If TypeOf v Is String AndAlso CStr(v).Trim() = "" AndAlso (fam = "int" OrElse fam = "bit" OrElse fam = "float") Then v = 0L
+        Select Case fam
             Case "bit"
                 If Not ToDouble(v, d) Then Throw New SqlServerError(245, 16, $"Conversion failed when converting the value '{Str(v)}' to data type bit.")
                 Return If(d <> 0, 1L, 0L)

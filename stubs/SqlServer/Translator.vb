@@ -1,6 +1,6 @@
 ' Stand-in for SQL Server: rewrites one T-SQL statement (as tokens) into SQLite's dialect:
 ' brackets, dbo. and three-part names, INFORMATION_SCHEMA.TABLES/VIEWS, TOP, GETDATE(), string +, 'True'/'False' for bits,
-' INSERT/DELETE without INTO/FROM, CAST/CONVERT, ISNULL, LEFT/RIGHT, DATEADD/DATEDIFF parts.
+' INSERT/DELETE without INTO/FROM, CAST/CONVERT, ISNULL, LEFT/RIGHT, DATEADD/DATEDIFF parts, text compared with a number.
 Imports System.Text
 
 Public Class SelectItem
@@ -42,6 +42,7 @@ Public Class Translator
         r.Items = SelectItems(t, 0)
         MarkConcat(t)
         BitLiterals(t, r)
+        CompareConversions(t)
         TopToLimit(t)
         InsertDelete(t)
         Functions(t)
@@ -507,6 +508,114 @@ Public Class Translator
             End If
         Next
     End Sub
+
+    Private Shared ReadOnly CompareOps As String() = {"=", "<>", "!=", "<", ">", "<=", ">=", "!<", "!>"}
+    Private Shared ReadOnly NotOperand As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+        "AND", "OR", "NOT", "WHERE", "ON", "WHEN", "THEN", "ELSE", "END", "CASE", "IS", "NULL", "LIKE", "IN", "BETWEEN", "SELECT", "FROM",
+        "JOIN", "AS", "ORDER", "GROUP", "BY", "HAVING", "UNION", "EXCEPT", "INTERSECT", "SET", "VALUES", "ESCAPE", "EXISTS", "DISTINCT",
+        "TOP", "ASC", "DESC", "INNER", "LEFT", "RIGHT", "OUTER", "CROSS", "FULL", "ALL", "ANY", "SOME", "IF", "WHILE", "RETURN", "INTO",
+        "UPDATE", "DELETE", "INSERT"}
+
+    ''' <summary>True when the token at j is part of an operand: a value, a column, a function name or an arithmetic sign.</summary>
+    Private Shared Function InOperand(t As List(Of Token), j As Integer) As Boolean
+        Dim x = t(j)
+        Select Case x.Kind
+            Case TokKind.Num, TokKind.Str, TokKind.Var, TokKind.Bin, TokKind.Raw, TokKind.QIdent : Return True
+            Case TokKind.Ident
+                Return Not NotOperand.Contains(x.Text) OrElse (x.IsWord("LEFT", "RIGHT") AndAlso j + 1 < t.Count AndAlso t(j + 1).IsOp("("))
+            Case Else
+                Return x.IsOp(".") OrElse x.IsOp("+") OrElse x.IsOp("-") OrElse x.IsOp("*") OrElse x.IsOp("/") OrElse x.IsOp("%") OrElse x.IsOp("||")
+        End Select
+    End Function
+
+    ''' <summary>The declared type of an operand, or Nothing when it can't be told.</summary>
+    Private Function OperandDecl(e As List(Of Token)) As String
+        If e.Count = 1 Then
+            Select Case e(0).Kind
+                Case TokKind.Num : Return If(e(0).Text.IndexOfAny({"."c, "e"c, "E"c}) >= 0, "FLOAT", "INT")
+                Case TokKind.Str : Return "NVARCHAR"
+                Case TokKind.Var
+                    Dim v As Object = Nothing
+                    If _vars Is Nothing OrElse Not _vars.TryGetValue(e(0).Text, v) Then Return Nothing
+                    If TypeOf v Is String Then Return "NVARCHAR"
+                    If TypeOf v Is Long OrElse TypeOf v Is Integer Then Return "INT"
+                    If TypeOf v Is Double OrElse TypeOf v Is Decimal Then Return "FLOAT"
+                    Return Nothing
+            End Select
+        End If
+        Return Hint(e)
+    End Function
+
+    ''' <summary>
+    ''' A comparison of text with a number compares numbers, as SQL Server does by its data type precedence:
+    ''' the text side is converted to the number's type (an error when it is not a number).
+    ''' </summary>
+    Private Sub CompareConversions(t As List(Of Token))
+        Dim k = 0
+        While k < t.Count
+            If t(k).Kind <> TokKind.Op OrElse Array.IndexOf(CompareOps, t(k).Text) < 0 Then k += 1 : Continue While
+            Dim s = k - 1
+            While s >= 0
+                If t(s).IsOp(")") Then
+                    s = MatchOpen(t, s) - 1
+                    If s >= 0 AndAlso t(s).Kind = TokKind.Ident AndAlso InOperand(t, s) Then s -= 1
+                ElseIf t(s).IsWord("END") Then
+                    Dim d = 0
+                    While s >= 0
+                        If t(s).IsWord("END") Then d += 1
+                        If t(s).IsWord("CASE") Then d -= 1
+                        s -= 1
+                        If d = 0 Then Exit While
+                    End While
+                ElseIf InOperand(t, s) Then
+                    s -= 1
+                Else
+                    Exit While
+                End If
+            End While
+            s += 1
+            ' SET col = value and SELECT alias = expr assign, they don't compare
+            If t(k).IsOp("=") AndAlso (s = 0 OrElse t(s - 1).IsOp(",") OrElse t(s - 1).IsWord("SET", "SELECT", "DISTINCT")) Then k += 1 : Continue While
+            Dim e = k + 1
+            While e < t.Count
+                If t(e).IsOp("(") Then
+                    e = MatchClose(t, e) + 1
+                ElseIf t(e).IsWord("CASE") Then
+                    Dim d = 0
+                    While e < t.Count
+                        If t(e).IsWord("CASE") Then d += 1
+                        If t(e).IsWord("END") Then d -= 1
+                        e += 1
+                        If d = 0 Then Exit While
+                    End While
+                ElseIf InOperand(t, e) Then
+                    e += 1
+                Else
+                    Exit While
+                End If
+            End While
+            If s >= k OrElse e <= k + 1 Then k += 1 : Continue While
+            Dim left = OperandDecl(t.GetRange(s, k - s)), right = OperandDecl(t.GetRange(k + 1, e - k - 1))
+            Dim lf = ColumnInfo.Family(left), rf = ColumnInfo.Family(right)
+            Dim numeric = Function(f As String) f = "int" OrElse f = "float" OrElse f = "decimal" OrElse f = "bit"
+            If lf = "text" AndAlso numeric(rf) Then
+                k += WrapCast(t, s, k, right)
+            ElseIf rf = "text" AndAlso numeric(lf) Then
+                WrapCast(t, k + 1, e, left)
+            End If
+            k += 1
+        End While
+    End Sub
+
+    ''' <summary>Wraps t(from..toExcl-1) in a conversion to typ; returns the number of tokens added.</summary>
+    Private Shared Function WrapCast(t As List(Of Token), from As Integer, toExcl As Integer, typ As String) As Integer
+        t.Insert(toExcl, New Token(TokKind.Op, ")"))
+        t.Insert(toExcl, New Token(TokKind.Str, typ.ToUpperInvariant()))
+        t.Insert(toExcl, New Token(TokKind.Op, ","))
+        t.Insert(from, New Token(TokKind.Op, "("))
+        t.Insert(from, New Token(TokKind.Ident, "tsql_cast"))
+        Return 5
+    End Function
 
     Private Shared Sub TopToLimit(t As List(Of Token))
         For s = t.Count - 1 To 0 Step -1
