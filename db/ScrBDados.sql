@@ -1549,16 +1549,16 @@ CREATE TABLE [dbo].[Tbl_Jogador_Tamanho] (
 GO
 
 CREATE TABLE [dbo].[Tbl_LocalizacaoQuadros] (
-    [BitAmostras] bit DEFAULT 0,
-    [bitEliminado] bit DEFAULT 0,
-    [BitProducao] bit DEFAULT 0,
-    [dtmData] datetime,
     [IntId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [dtmData] datetime,
     [strCliente] nvarchar(255),
     [strCodCliente] nvarchar(255),
     [strCodDesenho] nvarchar(255),
+    [strNumQuadros] nvarchar(255),
     [strNumEstante] nvarchar(255),
-    [strNumQuadros] nvarchar(255)
+    [BitProducao] bit DEFAULT 0,
+    [BitAmostras] bit DEFAULT 0,
+    [bitEliminado] bit DEFAULT 0
 )
 GO
 
@@ -2355,7 +2355,7 @@ GO
 
 CREATE VIEW [dbo].[View_ListaProcessos] AS
 SELECT p.IntIdProcesso, p.IntIdVersao, p.IntNumOrdem, p.StrCamada, p.IntIdTpQuadro, tq.StrCodTpQuadro, tq.StrDescTpQuadro,
-       q.FltAlturaQuadro, q.FltLarguraQuadro, q.StrObsQuadro, p.StrUserCamada, p.IntIdFormula, p.BitVersaoDuplicada,
+       p.FltAlturaQuadro, p.FltLarguraQuadro, p.StrObsQuadro, p.StrUserCamada, p.IntIdFormula, p.BitVersaoDuplicada,
        p.StrUserAlteracaoQuadro, p.BitCamadaDuplicadaGravura, p.StrAngulo, p.IntNumLinhas, p.IntQtdRecladas, p.StrNumEti,
        r.StrCodTpRegua, d.StrObs AS StrObsDesenho, v.StrObsVersao, f.StrSSCC, f.StrCodArtigo AS strArtigoCodigo
 FROM T032_DesenhosProcesso p
@@ -2364,8 +2364,6 @@ LEFT JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho
 LEFT JOIN T033_TiposQuadros tq ON tq.IntIdTpQuadro = p.IntIdTpQuadro
 LEFT JOIN T037_TiposRegua r ON r.IntTpRegua = p.IntTpRegua
 LEFT JOIN T034_TintasFormulas f ON f.IntIdFormula = p.IntIdFormula
-LEFT JOIN T033_DesenhosQuadros q ON q.IntId = (SELECT MAX(q2.IntId) FROM T033_DesenhosQuadros q2
-     WHERE q2.IntIdProcesso = p.IntIdProcesso AND ISNULL(q2.BitEliminado, 0) = 0)
 GO
 
 CREATE VIEW [dbo].[View_ListaCodigoFormula] AS

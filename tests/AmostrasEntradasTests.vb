@@ -349,6 +349,38 @@ Public Class AmostrasEntradasTests
         a.Close()
     End Sub
 
+    ''' <summary>Atribuir Quadros: a layer's frame type and size are saved and come back when the layer is opened again.</summary>
+    <Fact>
+    Public Sub LayerFrameSizeIsSavedAndShownAgain()
+        Sessao.Inicia()
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9215.00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9215, 'Cliente AE15', 0)")
+        Rst("INSERT INTO T033_TiposQuadros (StrCodTpQuadro, StrDescTpQuadro, intNumeroLinhas, intAngulo, BitEliminado) VALUES ('AE15', 'Quadro AE15', 43, 22, 0)")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9215", codigo, "REFAE15", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrUserCamada) SELECT v.IntIdVersao, 'AZUL AE', 1, 'admin' " &
+            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)
+        Dim f = Abre(New FormRst3QuadroCamada)
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9215"))
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
+        Dim abreCamada = Sub()
+                             Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelRstVersoes").Controls.OfType(Of Button).Single(), Function(d) DialogResult.No)
+                             Chama(f, "RespondeBotoesCamadas", Campo(Of Control)(f, "FlowLayoutPanelRstCamadas").Controls.OfType(Of Button).Single())
+                         End Sub
+        abreCamada()
+        Dim tipo = Campo(Of ComboBox)(f, "ComboBoxRstTipoQuadro")
+        tipo.SelectedIndex = Enumerable.Range(0, tipo.Items.Count).First(Function(i) CStr(tipo.Items(i).Text).EndsWith("AE15-Quadro AE15"))
+        Escreve(f, "TextBoxRstAltura", "45,5")
+        Escreve(f, "TextBoxRstLargura", "60")
+        Escreve(f, "TextBoxRstObservacoes", "quadro AE15")
+        Assert.Empty(Chama(f, "Button2_Click", Nothing))
+
+        abreCamada()
+        Assert.Equal({"45,5", "60", "quadro AE15"}, {Texto(f, "TextBoxRstAltura"), Texto(f, "TextBoxRstLargura"), Texto(f, "TextBoxRstObservacoes")})
+        Assert.EndsWith("AE15-Quadro AE15", tipo.Text)
+        f.Close()
+    End Sub
+
 #End Region
 
 End Class

@@ -56,14 +56,14 @@ Public Class DevExpressEcrasTests
     End Sub
 
     ''' <summary>A left click on the first cell of a row of a grid.</summary>
-    Private Shared Sub ClicaLinha(v As ColumnView, linha As Integer)
+    Private Shared Sub ClicaLinha(v As ColumnView, linha As Integer, Optional cliques As Integer = 1)
         Dim grelha = v.ViewControl.Controls.OfType(Of DataGridView).Single()
-        Dim r = grelha.GetCellDisplayRectangle(0, linha, False)
-        Clica(grelha, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
+        Dim r = grelha.GetCellDisplayRectangle(grelha.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, linha, False)
+        Clica(grelha, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2), cliques)
     End Sub
 
-    Private Shared Sub Clica(c As Control, p As Point)
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0)
+    Private Shared Sub Clica(c As Control, p As Point, Optional cliques As Integer = 1)
+        Dim e As New MouseEventArgs(MouseButtons.Left, cliques, p.X, p.Y, 0)
         For Each nome In {"OnMouseDown", "OnMouseUp"}
             GetType(Control).GetMethod(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
         Next
@@ -235,6 +235,47 @@ Public Class DevExpressEcrasTests
         Finally
             f.Close()
             IO.Directory.Delete(pasta, True)
+        End Try
+    End Sub
+
+    ''' <summary>Answers the location dialog as a user fills it (client 9611, drawing DEL-D1, 4 frames, the shelf) and then presses the button, which closes it; other dialogs get Yes.</summary>
+    Private Shared Function Localizacao(estante As String, botao As String) As Func(Of Form, DialogResult)
+        Return Function(d)
+                   If TypeOf d IsNot FormLocalizacaoQuadrosItemFocus Then Return DialogResult.Yes
+                   Dim codigo = CType(Controlo(d, "cbCodCliente"), ComboBox)
+                   codigo.SelectedItem = codigo.Items.Cast(Of Object).First(Function(x) x.ToString = "9611")
+                   Controlo(d, "txtCodDesenho").Text = "DEL-D1"
+                   Controlo(d, "txtNumQuadros").Text = "4"
+                   Controlo(d, "txtNumEstante").Text = estante
+                   Dim b = CType(Controlo(d, botao), Button)
+                   d.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
+                   Return DialogResult.None
+               End Function
+    End Function
+
+    ''' <summary>Localização Quadros: a location is added, shown under its captions, edited (double click) and deleted.</summary>
+    <Fact>
+    Public Sub FrameLocationIsAddedShownEditedAndDeleted()
+        Sessao.Inicia()
+        Sql("INSERT INTO Emp_CYDARO.dbo.Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9611, 'Cliente DEL', 0)")
+        Dim f = Abre(New FormLocalizacaoQuadros)
+        Try
+            Dim grelha = Vista(f, "gcDados")
+            Assert.Contains("Registo adicionado com sucesso", String.Join("|", Dialogos.Corre(Sub() CType(Controlo(f, "btnNovoRegisto"), Button).PerformClick(), Localizacao("B12", "btnGuardar"))))
+            Dim linha = grelha.LocateByValue("strCodDesenho", "DEL-D1")
+            Assert.Equal({"Data", "Nome Cliente", "Código Cliente", "Código Desenho", "Número Quadros", "Número Estante"},
+                         {"dtmData", "strCliente", "strCodCliente", "strCodDesenho", "strNumQuadros", "strNumEstante"}.Select(Function(c) grelha.Columns(c).Caption))
+            Assert.Equal({"Cliente DEL", "9611", "4", "B12"}, {"strCliente", "strCodCliente", "strNumQuadros", "strNumEstante"}.Select(Function(c) CStr(grelha.GetRowCellValue(linha, c))))
+
+            Assert.Contains("Registo alterado com sucesso", String.Join("|", Dialogos.Corre(Sub() ClicaLinha(grelha, linha, 2), Localizacao("C7", "btnGuardar"))))
+            linha = grelha.LocateByValue("strCodDesenho", "DEL-D1")
+            Assert.Equal("C7", grelha.GetRowCellValue(linha, "strNumEstante"))
+
+            Assert.Contains("Registo eliminado com sucesso", String.Join("|", Dialogos.Corre(Sub() ClicaLinha(grelha, linha, 2), Localizacao("C7", "btnEliminar"))))
+            Assert.DoesNotContain("DEL-D1", Coluna(grelha, "strCodDesenho"))
+            Assert.True(CBool(Valor("SELECT bitEliminado FROM Tbl_LocalizacaoQuadros WHERE strCodDesenho = 'DEL-D1'")))
+        Finally
+            f.Close()
         End Try
     End Sub
 
