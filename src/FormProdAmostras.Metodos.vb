@@ -133,7 +133,7 @@ Partial Public Class FormProdAmostras
 #Region "Desenhos"
 
     ''' <summary>
-    ''' The client's drawings that have no parent, LoadSize at a time; verMais adds the next batch
+    ''' The client's principal drawings (no parent, or their own code as parent), LoadSize at a time; verMais adds the next batch
     ''' to the ones shown instead of starting again. The year chosen in ComboBoxAno narrows them
     ''' to drawings of that year.
     ''' </summary>
@@ -148,7 +148,7 @@ Partial Public Class FormProdAmostras
         If ComboBoxCodCliente.Text = "" Then Exit Sub
 
         Dim query As String = "SELECT StrCodDesenho, StrDescricaoDesenho FROM View_ListaDesenhosAtivos WHERE StrCodCliente = @Cliente " &
-                              "AND ISNULL(StrDesenhoPai, '') = '' "
+                              "AND (ISNULL(StrDesenhoPai, '') = '' OR StrDesenhoPai = StrCodDesenho) "
         If ComboBoxAno.Text <> "" Then query &= "AND IntIdDesenho IN (SELECT IntIdDesenho FROM T030_DesenhosCab WHERE YEAR(DtmDataRegisto) = @Ano) "
         query &= "ORDER BY StrCodDesenho DESC"
 

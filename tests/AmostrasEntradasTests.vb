@@ -265,9 +265,11 @@ Public Class AmostrasEntradasTests
         Assert.True(IO.File.Exists(Class_RstGlobais.getImageLocation(codigo)))
         Assert.False(Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(codigo).IsNew)
         Assert.Equal("FLOR AE REF. CLI.: REFAE11", Linha("SELECT strDescricao FROM View_ERP_Artigos WHERE strCodigo = @c", "@c", codigo)(0))
+        Assert.Equal({codigo}, Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosCliente").Controls.Cast(Of Control).Select(Function(t) CStr(t.Tag)))
         f.Close()
 
         Dim a = AbreVersao(9211, codigo)
+        Assert.Equal("A1 - FLOR AE REF. CLI.: REFAE11", Campo(Of Control)(a, "FlowLayoutPanelVersoes").Controls(0).Text)
         Assert.Empty(Chama(a, "Button6_Click", Nothing))
         Assert.Empty(Chama(a, "CrystalClearButton1_Click", Nothing))
         Dim v = Linha("SELECT IntNumVersao, BitVersaoFinalizada, BitVersaoAprovada, StrUserAprovada FROM T031_DesenhosVersoes WHERE IntIdDesenho = @d", "@d", cab("IntIdDesenho"))
@@ -295,6 +297,88 @@ Public Class AmostrasEntradasTests
         Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelVersoes").Controls.OfType(Of Button).Single())
         Assert.Contains("não está finalizada", Assert.Single(Chama(f, "CrystalClearButton1_Click", Nothing)))
         Assert.True(IsDBNull(Linha("SELECT v.BitVersaoAprovada FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)(0)))
+        f.Close()
+    End Sub
+
+    ''' <summary>51 drawings of a client: the first page shows 50 and "Mostrar mais" adds the last, among the samples and among the open drawings.</summary>
+    <Fact>
+    Public Sub ShowMoreAddsTheDrawingsAfterTheFirstFifty()
+        Sessao.Inicia()
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9213, 'Cliente AE13', 0)")
+        Dim ano = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2)
+        For i = 1 To 51
+            Dim erro As String = Nothing
+            Call New Obj_RstDesenho().NovoDesenhoCab("9213", ano & ".9213." & i.ToString("00000"), "REF" & i, "Desenho AE" & i, "", "admin", "", "Costas", "+ 3", "", 0, True, "", 100, "", "", erro)
+            Assert.Equal("", erro)
+        Next
+        Dim f = Abre(New FormRst2EntradaAmostras)
+        Dim tiles = Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosCliente")
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9213"))
+        Assert.Equal(50, tiles.Controls.Count)
+        Assert.Empty(Chama(f, "Button11_Click", Nothing))
+        Assert.Equal(ano & ".9213.00001", CStr(tiles.Controls(50).Tag))
+
+        Assert.Empty(Chama(f, "Button4_Click", Nothing))
+        Assert.Equal(50, tiles.Controls.Count)
+        Assert.Empty(Chama(f, "Button11_Click", Nothing))
+        Assert.Equal(51, tiles.Controls.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewVersionTakesTheLetterOfItsTypeOfChangeAndTheNextNumber()
+        Sessao.Inicia()
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9214.00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9214, 'Cliente AE14', 0)")
+        Rst("INSERT INTO T038_TiposAlteracoes (ChrTipo, StrDescricao) VALUES ('R', 'Reajuste AE14')")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9214", codigo, "REFAE14", "Lua AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Dim outro = codigo.Replace("00001", "00002")
+        Call New Obj_RstDesenho().NovoDesenhoCab("9214", outro, "REFAE14B", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, outro, 100, "", "", erro)
+        Dim a = AbreVersao(9214, codigo)
+        Assert.Empty(Chama(a, "Button5_Click", Nothing))
+        Escreve(a, "TextBoxRstAlt", "30")
+        Escreve(a, "TextBoxRstLarg", "20")
+        Campo(Of ComboBox)(a, "ComboBoxRstTpAlteracao").SelectedItem = "Reajuste AE14"
+        Escreve(a, "ComboBoxRstRazao", "Cor")
+        Escreve(a, "TextBoxRstDescritivo", "mais azul")
+        Assert.Empty(Chama(a, "ButtonRstAddVersao_Click", Nothing))
+
+        Assert.Empty(Seleciona(a, "ComboBoxRstCodDesenho", outro))
+        Assert.Empty(Seleciona(a, "ComboBoxRstCodDesenho", codigo))
+        Assert.Equal({"A1 - Lua AE", "R2 - mais azul"}, Campo(Of Control)(a, "FlowLayoutPanelVersoes").Controls.Cast(Of Control).Select(Function(b) b.Text))
+        a.Close()
+    End Sub
+
+    ''' <summary>Atribuir Quadros: a layer's frame type and size are saved and come back when the layer is opened again.</summary>
+    <Fact>
+    Public Sub LayerFrameSizeIsSavedAndShownAgain()
+        Sessao.Inicia()
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9215.00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9215, 'Cliente AE15', 0)")
+        Rst("INSERT INTO T033_TiposQuadros (StrCodTpQuadro, StrDescTpQuadro, intNumeroLinhas, intAngulo, BitEliminado) VALUES ('AE15', 'Quadro AE15', 43, 22, 0)")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9215", codigo, "REFAE15", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrUserCamada) SELECT v.IntIdVersao, 'AZUL AE', 1, 'admin' " &
+            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)
+        Dim f = Abre(New FormRst3QuadroCamada)
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9215"))
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
+        Dim abreCamada = Sub()
+                             Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelRstVersoes").Controls.OfType(Of Button).Single(), Function(d) DialogResult.No)
+                             Chama(f, "RespondeBotoesCamadas", Campo(Of Control)(f, "FlowLayoutPanelRstCamadas").Controls.OfType(Of Button).Single())
+                         End Sub
+        abreCamada()
+        Dim tipo = Campo(Of ComboBox)(f, "ComboBoxRstTipoQuadro")
+        tipo.SelectedIndex = Enumerable.Range(0, tipo.Items.Count).First(Function(i) CStr(tipo.Items(i).Text).EndsWith("AE15-Quadro AE15"))
+        Escreve(f, "TextBoxRstAltura", "45,5")
+        Escreve(f, "TextBoxRstLargura", "60")
+        Escreve(f, "TextBoxRstObservacoes", "quadro AE15")
+        Assert.Empty(Chama(f, "Button2_Click", Nothing))
+
+        abreCamada()
+        Assert.Equal({"45,5", "60", "quadro AE15"}, {Texto(f, "TextBoxRstAltura"), Texto(f, "TextBoxRstLargura"), Texto(f, "TextBoxRstObservacoes")})
+        Assert.EndsWith("AE15-Quadro AE15", tipo.Text)
         f.Close()
     End Sub
 
