@@ -130,6 +130,117 @@ Public Class MovimentosTests
         saida.Close()
     End Sub
 
+#Region "SSCC numbers and the oven exit"
+
+    ''' <summary>An SSCC of article MVART made by the program, with its code from the settings' prefix.</summary>
+    Private Shared Function NovoSscc(lote As String, qtd As Double) As String
+        Dim id As Integer, sscc As String = "", msg As String = ""
+        Call New obj_RstMovSSCC().NovoSSCC(id, sscc, "MVART", "Artigo MV", "", "", "", "", lote, qtd, qtd, qtd, 0, "admi", "Teste", False, "A1", "", "", "", msg, 0, 0, False)
+        Assert.Equal("", msg)
+        Return sscc
+    End Function
+
+    ''' <summary>
+    ''' An SSCC of 40 (batch MVLnn) printing on machine MVMnn, which is prepared for this year's drawing
+    ''' E..MV.nn of target age "+ 3"; returns its code.
+    ''' </summary>
+    Private Shared Function SsccEmProducao(n As Integer) As String
+        Dim maquina = "MVM" & n, desenho = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".MV." & n, msg As String = ""
+        Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, intTipoMaquina) VALUES (@m, 'Máquina MV', 1)", "@m", maquina)
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrTargetIdades, BitEliminado) VALUES ('1', @d, '+ 3', 0)", "@d", desenho)
+        Dim producao As New Obj_RstMovProducao
+        producao.InicioPreparacao(maquina, desenho, "admi", msg)
+        Dim sscc = NovoSscc("MVL" & n, 40)
+        producao.InicioProducaoSSCC(maquina, desenho, sscc, "admi", "Estampagem", 0, msg)
+        Assert.Equal("", msg)
+        Return sscc
+    End Function
+
+    ''' <summary>The oven exit for machine MVMnn and operator admi, with codigo read into its SSCC box.</summary>
+    Private Shared Function AbreSaida(n As Integer, codigo As String) As Form2EstufaSaida
+        Dim f = Abre(New Form2EstufaSaida)
+        Escreve(f, "TextBoxMaq1", "MVM" & n)
+        Escreve(f, "TextBoxUser1", "admi")
+        Escreve(f, "TextBoxSSCC", codigo)
+        Assert.Empty(Tecla(f, "TextBoxSSCC_KeyDown"))
+        Return f
+    End Function
+
+    ''' <summary>What the operator types for an SSCC: its digits after the 8-digit prefix, without leading zeros.</summary>
+    Private Shared Function Curto(sscc As String) As String
+        Return sscc.Substring(8).TrimStart("0"c)
+    End Function
+
+    <Fact>
+    Public Sub LabelMaintenanceFindsAnSsccByItsShortNumberAndCorrectsItsQuantity()
+        Sessao.Inicia()
+        Dim sscc = NovoSscc("MVL80", 40)
+        Dim f = Abre(New Form3CorrigirSSCC)
+        Escreve(f, "TextBoxSSCC", Curto(sscc))
+        Assert.Empty(Tecla(f, "TextBoxSSCC_KeyDown"))
+        Assert.Equal(sscc, Campo(Of Control)(f, "LabelSSCC").Text)
+        Assert.Equal("40", Campo(Of Control)(f, "TextBoxQTDAtual").Text)
+
+        Chama(f, "TextBoxQTDAtual_MouseClick", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        Clica(f, "Button3_Click")
+        Clica(f, "Button5_Click")
+        Clica(f, "ButtonOK_Click")
+        Assert.Contains(Clica(f, "Button12_Click"), Function(t) t.Contains("Alterou quantidade com sucesso"))
+        Assert.Equal(35.0, Qtd(sscc))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ShortNumberFindsTheSsccAtTheOvenEntryAndExit()
+        Sessao.Inicia()
+        Dim sscc = SsccEmProducao(81)
+        Dim entrada = Abre(New Form2EstampagemSaida)
+        Escreve(entrada, "TextBoxMaq1", "MVM81")
+        Escreve(entrada, "TextBoxUser1", "admi")
+        Escreve(entrada, "TextBoxSSCC", Curto(sscc))
+        Assert.Empty(Tecla(entrada, "TextBoxSSCC_KeyDown"))
+        Assert.Equal(sscc, Campo(Of Control)(entrada, "TextBoxSSCC").Text)
+        Assert.False(IsDBNull(Linha("SELECT dtmEntradaEstufa FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)(0)))
+        entrada.Close()
+
+        Dim saida = AbreSaida(81, Curto(sscc))
+        Assert.Equal(sscc, Campo(Of Control)(saida, "TextBoxSSCC").Text)
+        Assert.Equal("MVART", Campo(Of Control)(saida, "LabelCodArtigo").Text)
+        Assert.Equal("40", Campo(Of Control)(saida, "TextBoxQtd").Text)
+        saida.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnknownNumbersAndAnEmptyQuantityAreRefused()
+        Sessao.Inicia()
+        Dim sscc = SsccEmProducao(84)
+        Dim f = AbreSaida(84, sscc)
+        Escreve(f, "ButtonCarroOk1", "7")
+        Escreve(f, "TextBoxQtd", "")
+        Assert.Contains("insira a quantidade", Assert.Single(Clica(f, "ButtonCarroOk1_Click")))
+        Assert.True(IsDBNull(Linha("SELECT dtmFimProducao FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)(0)))
+        f.Close()
+
+        f = AbreSaida(84, "99999")
+        Assert.Equal("Lote sem inicio de Produção na Estampagem.", Campo(Of Control)(f, "LabelInfoResult").Text)
+        Assert.Equal("", Campo(Of Control)(f, "LabelCodArtigo").Text)
+        f.Close()
+
+        Dim controlo = Abre(New FormRst3QuantidadeRecuperada)
+        Escreve(controlo, "TextBoxSSCC", "99999")
+        Assert.Contains("SSCC inválido", Assert.Single(Tecla(controlo, "TextBoxSSCC_KeyDown")))
+        controlo.Close()
+
+        Dim etiquetas = Abre(New Form3CorrigirSSCC)
+        Escreve(etiquetas, "TextBoxSSCC", "99999")
+        Assert.Empty(Tecla(etiquetas, "TextBoxSSCC_KeyDown"))
+        Assert.False(Campo(Of Control)(etiquetas, "Panel1").Enabled)
+        Assert.Equal("", Campo(Of Control)(etiquetas, "TextBoxQTDAtual").Text)
+        etiquetas.Close()
+    End Sub
+
+#End Region
+
     Private Shared Sub SeedSscc(sscc As String, lote As String, qtd As Double)
         Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQuantidadeInicial, fltQuantidadeRecepcionada, fltQtdActual, strCodArmazem, bitEliminado) " &
             "VALUES (@s, 'MVART', 'Artigo MV', @l, @q, @q, @q, 'A1', 0)", "@s", sscc, "@l", lote, "@q", qtd)
