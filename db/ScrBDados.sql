@@ -2483,10 +2483,11 @@ GO
 CREATE VIEW [dbo].[View_ListaSSCCEmProducao] AS
 SELECT s.strIA_00_SSCC AS sscc, s.strArtigoCodigo AS ArtigoCodigo, s.strArtigoDescricao AS ArtigoDescricao, m.StrCodDesenho AS CodDesenho,
        m.StrCodMaquina AS CodMaquina, s.dtmInicioProducao, s.fltQtdActual, s.strIA_10_Lote AS Lote, s.[StrPeça] AS Peca,
-       CAST(s.fltQuantidadeInicial AS int) AS QtdInicial, s.StrTamanho AS Tamanho
+       CAST(s.fltQuantidadeInicial AS int) AS QtdInicial, s.StrTamanho AS Tamanho, d.StrTargetIdades
 FROM M01_SSCC_Cab s
 JOIN M03_MovimentosProducao mp ON mp.StrSSCC = s.strIA_00_SSCC
 JOIN M04_MovimentosMaquina m ON m.IntId = mp.intIdMovimentoMaq
+LEFT JOIN T030_DesenhosCab d ON d.StrCodDesenho = m.StrCodDesenho
 WHERE s.dtmFimProducao IS NULL AND ISNULL(s.bitEliminado, 0) = 0
 GO
 

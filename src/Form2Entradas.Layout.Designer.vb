@@ -1805,6 +1805,7 @@ Partial Class Form2Entradas
         'TextBoxPesoBase
         '
         Me.TextBoxPesoBase.Name = "TextBoxPesoBase"
+        Me.TextBoxPesoBase.Text = "0"
         Me.TextBoxPesoBase.Size = New System.Drawing.Size(180, 22)
         PainelEcra.Controls.Add(Me.TextBoxPesoBase)
         '

@@ -130,7 +130,7 @@ Partial Public Class FormRst2EntradaForn
                 TextBoxRstNumEnc.Text = strNumEnc
                 LabelRstNumEntrada.Text = iNumDoc
                 TextBoxRstNumDoc.Text = numDocExterno
-                DateTimePickerRstEntrega.Text = dData
+                DateTimePickerRstEntrega.Value = dData
                 LabelRstDataEntrega.Text = dData
                 TextBoxRstMatricula.Text = matriculaCarregamento
                 ComboBoxRstTiposDocumento.Text = strTipoDoc
@@ -164,7 +164,7 @@ Partial Public Class FormRst2EntradaForn
 
                     TextBoxRstNumEnc.Text = strNumEnc
                     TextBoxRstNumDoc.Text = numDocExterno
-                    DateTimePickerRstEntrega.Text = dData
+                    DateTimePickerRstEntrega.Value = dData
                     LabelRstDataEntrega.Text = dData
                     TextBoxRstMatricula.Text = matriculaCarregamento
                     ComboBoxRstTiposDocumento.Text = strTipoDoc

@@ -198,7 +198,7 @@ Partial Public Class FormRst2EntradaForn
             TextBoxRstNumEnc.Text = numencomenda
             LabelRstNumEntrada.Text = numentrada
             TextBoxRstNumDoc.Text = numdoc
-            DateTimePickerRstEntrega.Text = dataentrada
+            DateTimePickerRstEntrega.Value = dataentrada
             LabelRstDataEntrega.Text = dataentrada
             TextBoxRstMatricula.Text = matricula
             ComboBoxRstTiposDocumento.Text = tipodocumento
@@ -226,7 +226,7 @@ Partial Public Class FormRst2EntradaForn
                 Obj_RstMovFornecedorCab.procuraEntrada(idcab, idtipodocumento, numentrada, tipodocumento, numdoc, 0, dataentrada, matricula, Departamento, eliminado)
                 TextBoxRstNumEnc.Text = numencomenda
                 TextBoxRstNumDoc.Text = numdoc
-                DateTimePickerRstEntrega.Text = dataentrada
+                DateTimePickerRstEntrega.Value = dataentrada
                 LabelRstDataEntrega.Text = dataentrada
                 TextBoxRstMatricula.Text = matricula
                 ComboBoxRstTiposDocumento.Text = tipodocumento

@@ -223,6 +223,7 @@ Partial Class FormRst2EntradaForn
         'TextBoxRstDepartamento
         '
         Me.TextBoxRstDepartamento.Name = "TextBoxRstDepartamento"
+        Me.TextBoxRstDepartamento.Tag = "0"
         Me.TextBoxRstDepartamento.Size = New System.Drawing.Size(180, 22)
         '
         'Panel2

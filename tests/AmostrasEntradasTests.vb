@@ -191,6 +191,38 @@ Public Class AmostrasEntradasTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub TrolleyIsWeighedFromItsBaseAndItsSsccKeepsTheWeight()
+        Sessao.Inicia()
+        SeedEncomenda(3)
+        Rst("UPDATE T01_Artigos SET strTipo = 'AEPES' WHERE StrCodigo = 'AEART3'")
+        Rst("INSERT INTO T19_TiposProducao (strCodigo, bitNecessitaPesagem) VALUES ('AEPES', 1)")
+        Dim f = AbreRececao(3)
+        Dim balanca = Application.OpenForms.OfType(Of FormRst0Principal).First
+        Assert.Empty(Escolhe(f, "FlowLayoutPanelTamanhos", "M", "RespondeBotoesTamanhos"))
+        Assert.Equal("1", Texto(f, "LabelNecessarioPesagem"))
+        Try
+            ' The loaded trolley is on the scale; "Carro" shows its weight from the base, not yet taken.
+            balanca.LeTrama("ST,GS,+0120.500kg")
+            Assert.Empty(Chama(f, "btnCarro_Click", Nothing))
+            Assert.Empty(Chama(f, "TimerBalanca_Tick", Nothing))
+            Assert.Contains(Chama(f, "Button12_Click", Nothing), Function(t) t.Contains("Peso inválido"))
+
+            ' "Peso Base" takes the reading; the pieces taken off the trolley are the drop from it.
+            Assert.Empty(Chama(f, "LabelPesoBase_Click", Nothing))
+            balanca.LeTrama("ST,GS,+0080.500kg")
+            Assert.Empty(Chama(f, "TimerBalanca_Tick", Nothing))
+            Assert.Equal(FormatNumber(40, 4), Texto(f, "TextBoxPeso"))
+            Assert.Empty(Chama(f, "Button12_Click", Nothing))
+            Dim sscc = CStr(Campo(Of DataGridView)(f, "DataGridView2").Rows(0).Cells("SSCC").Value)
+            Assert.Equal(40.0, CDbl(Linha("SELECT fltPeso FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)(0)))
+            Assert.Equal(FormatNumber(80.5, 4), Texto(f, "TextBoxPesoBase"))
+        Finally
+            balanca.LeTrama("ST,GS,+0000.000kg")
+            f.Close()
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Sample drawings"

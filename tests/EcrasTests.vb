@@ -341,6 +341,78 @@ Public Class EcrasTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' On the open receipt screen, receives 10 of article ECMP7 for a new order of supplier fornecedor, brought on
+    ''' plate matricula, and prints its label; returns the order's number.
+    ''' </summary>
+    Private Shared Function Receciona(f As Form, fornecedor As Integer, matricula As String) As String
+        Dim app = Class_RstGlobais.myEtiApp
+        app.Tabelas.Fornecedores.Update(New Eticadata.ERP.Fornecedor With {.Codigo = CStr(fornecedor), .Nome = "Fornecedor " & fornecedor})
+        Dim enc = app.Movimentos.MovEncomendasFor.GetNew("ENCFO", Class_RstGlobais.secçao)
+        enc.AlteraEntidade(2, fornecedor)
+        enc.AlteraArtigo(1, "ECMP7")
+        enc.AlteraQuantidade(1, 100)
+        enc.AlteraArmazem(1, "A1")
+        app.Movimentos.MovEncomendasFor.Update(enc)
+        Sql(Erp, "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, dtmDataRequisicao, dtmDataVencimento, bitAnulado) " &
+                 "VALUES (@s, 'ENCFO', @e, @n, @str, @f, @d, @d, 0)",
+            "@s", enc.Cabecalho.CodSeccao, "@e", enc.Cabecalho.CodExercicio, "@n", enc.Cabecalho.Numero, "@str", enc.Cabecalho.NumeroStr, "@f", fornecedor, "@d", Today)
+        Ctl(f, "TextBoxRstNumEnc").Text = enc.Cabecalho.NumeroStr
+        Assert.Empty(Enter(f, "TextBoxRstNumEnc_KeyDown"))
+        Assert.Empty(Dialogos.Corre(Sub() Chama(f, "respondebotoes", Botao(Ctl(f, "FlowLayoutPanelRstLinhasEncomenda"), 1), EventArgs.Empty)))
+        Ctl(f, "ComboBoxRstTiposDocumento").Text = "GR"
+        Ctl(f, "TextBoxRstNumDoc").Text = "ECGR" & fornecedor
+        Ctl(f, "TextBoxRstMatricula").Text = matricula
+        Ctl(f, "TextBoxRstLoteForn").Text = "ecl" & fornecedor
+        Campo(Of DateTimePicker)(f, "DateTimePickerRstDataValidade").Value = Today.AddDays(30)
+        Ctl(f, "TextBoxRstQtdSSCC").Text = "10"
+        Assert.Empty(Clica(f, "Button3_Click"))
+        Campo(Of Timer)(f, "TimerEtiquetasMultiplas").Enabled = False
+        Assert.Empty(Clica(f, "TimerEtiquetasMultiplas_Tick"))
+        Return enc.Cabecalho.NumeroStr
+    End Function
+
+    <Fact>
+    Public Sub ReceiptIsReopenedWithItsSupplierPlateLinesAndSsccAndPostedWithItsSupplier()
+        Sessao.Inicia()
+        LigaErp()
+        Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(New Eticadata.ERP.Artigo With {.Codigo = "ECMP7", .Descricao = "Tinta EC7"})
+        Dim f = Abre(New FormRst2EntradaForn)
+        Dim primeira = Receciona(f, 93114, "EC-14-01")
+        Dim segunda = Receciona(f, 93115, "EC-15-02")
+        f.Close()
+
+        f = Abre(New FormRst2EntradaForn)
+        Try
+            Dim mostra = Sub(fornecedor As Integer, matricula As String, encomenda As String)
+                             Assert.Equal("Fornecedor " & fornecedor, Ctl(f, "LabelRstNomeFornecedor").Text)
+                             Assert.Equal(CStr(fornecedor), Ctl(f, "LabelRstNumFornecedor").Text)
+                             Assert.Equal(matricula, Ctl(f, "TextBoxRstMatricula").Text)
+                             Assert.Equal(encomenda, Ctl(f, "TextBoxRstNumEnc").Text)
+                             Assert.Equal(Today, Campo(Of DateTimePicker)(f, "DateTimePickerRstEntrega").Value.Date)
+                             Assert.Single(Ctl(f, "FlowLayoutPanelRstLinhasEncomenda").Controls)
+                             Dim sscc = CStr(Rst("SELECT strSSCC FROM M07_MovimentosEntrada_Lin WHERE strLoteFornecedor = @l", "@l", "ECL" & fornecedor).Rows(0)(0))
+                             Assert.Equal(sscc, Assert.Single(Ctl(f, "FlowLayoutPanelRstSSCCRececionados").Controls.Cast(Of Control)).Text)
+                         End Sub
+            ' "< Anterior" first shows the last receipt, then the one before; "Seguinte >" goes forward again.
+            Assert.Empty(Clica(f, "Button1_Click"))
+            mostra(93115, "EC-15-02", segunda)
+            Assert.Empty(Clica(f, "Button1_Click"))
+            mostra(93114, "EC-14-01", primeira)
+            Assert.Empty(Clica(f, "Button2_Click"))
+            mostra(93115, "EC-15-02", segunda)
+            Assert.Empty(Clica(f, "Button1_Click"))
+            Dim entrada = CInt(Ctl(f, "LabelRstNumEntrada").Text)
+
+            ' Posted with its checklist: the checklist keeps the receipt's supplier.
+            Clica(f, "Button7_Click", Function(d) DialogResult.Yes)
+            Assert.Contains(Clica(f, "Button11_Click"), Function(t) t.Contains("Documento inserido com sucesso"))
+            Assert.Equal(1, Rst("SELECT * FROM T11_ControlFornecedores WHERE intCodFornecedor = 93114 AND intCodEntrada = @e", "@e", entrada).Rows.Count)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Planning"

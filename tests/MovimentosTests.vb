@@ -211,6 +211,64 @@ Public Class MovimentosTests
     End Sub
 
     <Fact>
+    Public Sub NonConformReasonsGivenAtTheOvenExitReachQuantityControl()
+        Sessao.Inicia()
+        Rst("INSERT INTO Tbl_MotivosQuebra (strCodMotivo, strDescricaoMotivo, bitExterno, bitNaoEstampado) VALUES ('MV1', 'MV mancha', 0, 0)")
+        Rst("INSERT INTO Tbl_MotivosQuebra (strCodMotivo, strDescricaoMotivo, bitExterno, bitNaoEstampado) VALUES ('MV2', 'MV borrão', 0, 0)")
+        Dim sscc = SsccEmProducao(82)
+        Dim f = AbreSaida(82, sscc)
+        Escreve(f, "ButtonCarroNC", "8")
+
+        ' A touch on the non-conform quantity opens the reasons dialog; two reasons get 3 and 2 pieces, as
+        ' the keypad of each reason leaves them.
+        Dim motivos = Function(d As Form) As DialogResult
+                          Dim grelha = Campo(Of DataGridView)(d, "DataGridViewMotivos")
+                          For Each r As DataGridViewRow In grelha.Rows
+                              If CStr(r.Cells("Motivo").Value) = "MV mancha" Then r.Cells("Qtd").Value = 3
+                              If CStr(r.Cells("Motivo").Value) = "MV borrão" Then r.Cells("Qtd").Value = 2
+                          Next
+                          Chama(d, "Soma")
+                          Campo(Of Button)(d, "ButtonOK").PerformClick()
+                          Return DialogResult.OK
+                      End Function
+        Dim caixa = Campo(Of Control)(f, "TextBoxQtdNC")
+        Dim textos = Dialogos.Corre(Sub() GetType(Control).GetMethod("OnMouseClick", Membros).Invoke(caixa, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), motivos)
+        Assert.StartsWith("Quantidade Não Conforme", Assert.Single(textos))
+        Assert.Equal("5", caixa.Text)
+        Assert.Equal("35", Campo(Of Control)(f, "TextBoxQtd").Text)
+        Assert.Equal(5.0, CDbl(Linha("SELECT fltQtdNaoConforme FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)(0)))
+        f.Close()
+
+        Dim controlo = Abre(New FormRst3QuantidadeRecuperada)
+        Escreve(controlo, "TextBoxSSCC", sscc)
+        Assert.Empty(Tecla(controlo, "TextBoxSSCC_KeyDown"))
+        Dim linhas = Campo(Of DataGridView)(controlo, "DataGridViewMotivos").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Motivo").Value & "=" & r.Cells("QtdNaoConf").Value)
+        Assert.Equal({"MV mancha=3", "MV borrão=2"}, linhas.OrderByDescending(Function(x) x).ToArray)
+        Assert.Equal("5", Campo(Of Control)(controlo, "TextBoxQtdNConf").Text)
+        controlo.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FastnessTestIsSavedWithTheDrawingsTargetAge()
+        Sessao.Inicia()
+        Dim sscc = SsccEmProducao(83)
+        Dim f = AbreSaida(83, sscc)
+        Assert.Equal("+ 3", Campo(Of Control)(f, "LabelRstIdade").Text)
+        Assert.Empty(Clica(f, "Button11_Click"))
+        Assert.Equal("+ 3", Campo(Of Control)(f, "LabelIdade").Text)
+        Clica(f, "Button3_Click")
+        Clica(f, "Button13_Click")
+        Campo(Of NumericUpDown)(f, "NumericUpDownFriccao").Value = 4
+        Assert.Empty(Clica(f, "Button7_Click"))
+        Dim r = Linha("SELECT c.StrTargetIdade, c.StrCodArtigo, l.StrModo, l.FltFriccao FROM M09_Solidez_Cab c JOIN M09_Solidez_Lin l ON l.IntIdSolidez = c.IntId WHERE c.StrCodMaq = 'MVM83'")
+        Assert.Equal("+ 3", r("StrTargetIdade"))
+        Assert.Equal("MVART", r("StrCodArtigo"))
+        Assert.Equal("Humido", r("StrModo"))
+        Assert.Equal(4.0, CDbl(r("FltFriccao")))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub UnknownNumbersAndAnEmptyQuantityAreRefused()
         Sessao.Inicia()
         Dim sscc = SsccEmProducao(84)
