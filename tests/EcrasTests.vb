@@ -392,9 +392,6 @@ Public Class EcrasTests
         enc.AlteraQuantidade(1, 100)
         enc.AlteraArmazem(1, "A1")
         app.Movimentos.MovEncomendasFor.Update(enc)
-        Sql(Erp, "INSERT INTO Mov_Encomenda_Cab (strCodSeccao, strAbrevTpDoc, strCodExercicio, intNumero, strNumero, intCodEntidade, dtmDataRequisicao, dtmDataVencimento, bitAnulado) " &
-                 "VALUES (@s, 'ENCFO', @e, @n, @str, @f, @d, @d, 0)",
-            "@s", enc.Cabecalho.CodSeccao, "@e", enc.Cabecalho.CodExercicio, "@n", enc.Cabecalho.Numero, "@str", enc.Cabecalho.NumeroStr, "@f", fornecedor, "@d", Today)
         Ctl(f, "TextBoxRstNumEnc").Text = enc.Cabecalho.NumeroStr
         Assert.Empty(Enter(f, "TextBoxRstNumEnc_KeyDown"))
         Assert.Empty(Dialogos.Corre(Sub() Chama(f, "respondebotoes", Botao(Ctl(f, "FlowLayoutPanelRstLinhasEncomenda"), 1), EventArgs.Empty)))
