@@ -534,6 +534,7 @@ Partial Public Class FormRst3CozinhaCores
             Sqlconection.Close()
         End Try
 
+        ButtonImprimeTeste.Enabled = True
     End Sub
 
     ''' <summary>

@@ -551,6 +551,7 @@ Partial Class FormRst3CozinhaCores
         'DataGridViewFormula
         '
         Me.DataGridViewFormula.Name = "DataGridViewFormula"
+        Me.DataGridViewFormula.AllowUserToAddRows = False
         Me.DataGridViewFormula.Size = New System.Drawing.Size(640, 260)
         PainelEcra.Controls.Add(Me.DataGridViewFormula)
         '
@@ -610,21 +611,21 @@ Partial Class FormRst3CozinhaCores
         'LabelTotalBalanca
         '
         Me.LabelTotalBalanca.Name = "LabelTotalBalanca"
-        Me.LabelTotalBalanca.Text = "Total Balanca"
+        Me.LabelTotalBalanca.Text = "0"
         Me.LabelTotalBalanca.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelTotalBalanca)
         '
         'LabelUltimaAdicao
         '
         Me.LabelUltimaAdicao.Name = "LabelUltimaAdicao"
-        Me.LabelUltimaAdicao.Text = "Ultima Adicao"
+        Me.LabelUltimaAdicao.Text = "0"
         Me.LabelUltimaAdicao.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelUltimaAdicao)
         '
         'LabelRstPesoBalde
         '
         Me.LabelRstPesoBalde.Name = "LabelRstPesoBalde"
-        Me.LabelRstPesoBalde.Text = "Rst Peso Balde"
+        Me.LabelRstPesoBalde.Text = "0"
         Me.LabelRstPesoBalde.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelRstPesoBalde)
         '
@@ -765,21 +766,21 @@ Partial Class FormRst3CozinhaCores
         'LabelTotalBalancaProd
         '
         Me.LabelTotalBalancaProd.Name = "LabelTotalBalancaProd"
-        Me.LabelTotalBalancaProd.Text = "Total Balanca Prod"
+        Me.LabelTotalBalancaProd.Text = "0"
         Me.LabelTotalBalancaProd.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelTotalBalancaProd)
         '
         'LabelUltimaAdicaoProd
         '
         Me.LabelUltimaAdicaoProd.Name = "LabelUltimaAdicaoProd"
-        Me.LabelUltimaAdicaoProd.Text = "Ultima Adicao Prod"
+        Me.LabelUltimaAdicaoProd.Text = "0"
         Me.LabelUltimaAdicaoProd.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelUltimaAdicaoProd)
         '
         'LabelPesoBaldeProd
         '
         Me.LabelPesoBaldeProd.Name = "LabelPesoBaldeProd"
-        Me.LabelPesoBaldeProd.Text = "Peso Balde Prod"
+        Me.LabelPesoBaldeProd.Text = "0"
         Me.LabelPesoBaldeProd.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelPesoBaldeProd)
         '
@@ -966,6 +967,7 @@ Partial Class FormRst3CozinhaCores
         'DataGridViewProdInterna
         '
         Me.DataGridViewProdInterna.Name = "DataGridViewProdInterna"
+        Me.DataGridViewProdInterna.AllowUserToAddRows = False
         Me.DataGridViewProdInterna.Size = New System.Drawing.Size(640, 260)
         PainelEcra.Controls.Add(Me.DataGridViewProdInterna)
         '
@@ -1019,7 +1021,7 @@ Partial Class FormRst3CozinhaCores
         'LabelSSCCProd
         '
         Me.LabelSSCCProd.Name = "LabelSSCCProd"
-        Me.LabelSSCCProd.Text = "SSCCProd"
+        Me.LabelSSCCProd.Text = ""
         Me.LabelSSCCProd.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelSSCCProd)
         '
@@ -1181,67 +1183,67 @@ Partial Class FormRst3CozinhaCores
         '
         Me.Art.HeaderText = "Art"
         Me.Art.Name = "Art"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Art)
+        Me.DataGridViewFormula.Columns.Add(Me.Art)
         '
         'Descricao
         '
         Me.Descricao.HeaderText = "Descricao"
         Me.Descricao.Name = "Descricao"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Descricao)
+        Me.DataGridViewFormula.Columns.Add(Me.Descricao)
         '
         'Quantidade
         '
         Me.Quantidade.HeaderText = "Quantidade"
         Me.Quantidade.Name = "Quantidade"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Quantidade)
+        Me.DataGridViewFormula.Columns.Add(Me.Quantidade)
         '
         'QtdFalta
         '
         Me.QtdFalta.HeaderText = "Qtd Falta"
         Me.QtdFalta.Name = "QtdFalta"
-        Me.DataGridViewProdInterna.Columns.Add(Me.QtdFalta)
+        Me.DataGridViewFormula.Columns.Add(Me.QtdFalta)
         '
         'Percentagem
         '
         Me.Percentagem.HeaderText = "Percentagem"
         Me.Percentagem.Name = "Percentagem"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Percentagem)
+        Me.DataGridViewFormula.Columns.Add(Me.Percentagem)
         '
         'Obs
         '
         Me.Obs.HeaderText = "Obs"
         Me.Obs.Name = "Obs"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Obs)
+        Me.DataGridViewFormula.Columns.Add(Me.Obs)
         '
         'Artigo
         '
         Me.Artigo.HeaderText = "Artigo"
         Me.Artigo.Name = "Artigo"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Artigo)
+        Me.DataGridViewConsumos.Columns.Add(Me.Artigo)
         '
         'Desc
         '
         Me.Desc.HeaderText = "Desc"
         Me.Desc.Name = "Desc"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Desc)
+        Me.DataGridViewConsumos.Columns.Add(Me.Desc)
         '
         'SSCC
         '
         Me.SSCC.HeaderText = "SSCC"
         Me.SSCC.Name = "SSCC"
-        Me.DataGridViewProdInterna.Columns.Add(Me.SSCC)
+        Me.DataGridViewConsumos.Columns.Add(Me.SSCC)
         '
         'Qtd
         '
         Me.Qtd.HeaderText = "Qtd"
         Me.Qtd.Name = "Qtd"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Qtd)
+        Me.DataGridViewConsumos.Columns.Add(Me.Qtd)
         '
         'Lote
         '
         Me.Lote.HeaderText = "Lote"
         Me.Lote.Name = "Lote"
-        Me.DataGridViewProdInterna.Columns.Add(Me.Lote)
+        Me.DataGridViewConsumos.Columns.Add(Me.Lote)
         '
         'GroupBox12
         '
@@ -1478,7 +1480,7 @@ Partial Class FormRst3CozinhaCores
         'LabelSSCCTeste
         '
         Me.LabelSSCCTeste.Name = "LabelSSCCTeste"
-        Me.LabelSSCCTeste.Text = "SSCCTeste"
+        Me.LabelSSCCTeste.Text = ""
         Me.LabelSSCCTeste.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelSSCCTeste)
         '
@@ -1539,21 +1541,21 @@ Partial Class FormRst3CozinhaCores
         'LabelTotalBalancaTeste
         '
         Me.LabelTotalBalancaTeste.Name = "LabelTotalBalancaTeste"
-        Me.LabelTotalBalancaTeste.Text = "Total Balanca Teste"
+        Me.LabelTotalBalancaTeste.Text = "0"
         Me.LabelTotalBalancaTeste.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelTotalBalancaTeste)
         '
         'LabelUltimaAdicaoTeste
         '
         Me.LabelUltimaAdicaoTeste.Name = "LabelUltimaAdicaoTeste"
-        Me.LabelUltimaAdicaoTeste.Text = "Ultima Adicao Teste"
+        Me.LabelUltimaAdicaoTeste.Text = "0"
         Me.LabelUltimaAdicaoTeste.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelUltimaAdicaoTeste)
         '
         'LabelPesoBaldeTeste
         '
         Me.LabelPesoBaldeTeste.Name = "LabelPesoBaldeTeste"
-        Me.LabelPesoBaldeTeste.Text = "Peso Balde Teste"
+        Me.LabelPesoBaldeTeste.Text = "0"
         Me.LabelPesoBaldeTeste.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelPesoBaldeTeste)
         '
@@ -1664,6 +1666,7 @@ Partial Class FormRst3CozinhaCores
         'DataGridViewTeste
         '
         Me.DataGridViewTeste.Name = "DataGridViewTeste"
+        Me.DataGridViewTeste.AllowUserToAddRows = False
         Me.DataGridViewTeste.Size = New System.Drawing.Size(640, 260)
         PainelEcra.Controls.Add(Me.DataGridViewTeste)
         '
@@ -1682,26 +1685,26 @@ Partial Class FormRst3CozinhaCores
         '
         'DataGridViewTextBoxColumn1
         '
-        Me.DataGridViewTextBoxColumn1.HeaderText = "Data Grid View Text Box Column 1"
-        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Artigo"
+        Me.DataGridViewTextBoxColumn1.Name = "Artigo"
         Me.DataGridViewTeste.Columns.Add(Me.DataGridViewTextBoxColumn1)
         '
         'DataGridViewTextBoxColumn2
         '
-        Me.DataGridViewTextBoxColumn2.HeaderText = "Data Grid View Text Box Column 2"
-        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.DataGridViewTextBoxColumn2.HeaderText = "SSCC"
+        Me.DataGridViewTextBoxColumn2.Name = "SSCC"
         Me.DataGridViewTeste.Columns.Add(Me.DataGridViewTextBoxColumn2)
         '
         'DataGridViewTextBoxColumn3
         '
-        Me.DataGridViewTextBoxColumn3.HeaderText = "Data Grid View Text Box Column 3"
-        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        Me.DataGridViewTextBoxColumn3.HeaderText = "Quantidade"
+        Me.DataGridViewTextBoxColumn3.Name = "Quantidade"
         Me.DataGridViewTeste.Columns.Add(Me.DataGridViewTextBoxColumn3)
         '
         'DataGridViewTextBoxColumn4
         '
-        Me.DataGridViewTextBoxColumn4.HeaderText = "Data Grid View Text Box Column 4"
-        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.DataGridViewTextBoxColumn4.HeaderText = "Lote"
+        Me.DataGridViewTextBoxColumn4.Name = "Lote"
         Me.DataGridViewTeste.Columns.Add(Me.DataGridViewTextBoxColumn4)
         '
         'CheckBoxTodosDesenhos
@@ -1942,7 +1945,7 @@ Partial Class FormRst3CozinhaCores
         '
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TabControl1.TabPages.AddRange({Me.TabPage1, Me.TabPage2, Me.TabPage3, Me.TabPage4, Me.TabPage9, Me.TabPage11})
+        Me.TabControl1.TabPages.AddRange({Me.TabPage1, Me.TabPage2, Me.TabPage3, Me.TabPage4, Me.TabPage9, Me.TabPage11, Me.TabPage12})
         '
         'TabPage1
         '
@@ -2201,6 +2204,7 @@ Partial Class FormRst3CozinhaCores
         'DataGridViewConsumos
         '
         Me.DataGridViewConsumos.Name = "DataGridViewConsumos"
+        Me.DataGridViewConsumos.AllowUserToAddRows = False
         Me.DataGridViewConsumos.Size = New System.Drawing.Size(640, 260)
         PainelEcra.Controls.Add(Me.DataGridViewConsumos)
         '
@@ -2262,7 +2266,7 @@ Partial Class FormRst3CozinhaCores
         '
         Me.LoteProd.HeaderText = "Lote Prod"
         Me.LoteProd.Name = "LoteProd"
-        Me.DataGridViewConsumos.Columns.Add(Me.LoteProd)
+        Me.DataGridViewProdInterna.Columns.Add(Me.LoteProd)
         '
         'ButtonImprimeProd
         '
@@ -2390,7 +2394,7 @@ Partial Class FormRst3CozinhaCores
         'LabelQtdPlaneada
         '
         Me.LabelQtdPlaneada.Name = "LabelQtdPlaneada"
-        Me.LabelQtdPlaneada.Text = "Qtd Planeada"
+        Me.LabelQtdPlaneada.Text = "0"
         Me.LabelQtdPlaneada.AutoSize = True
         PainelEcra.Controls.Add(Me.LabelQtdPlaneada)
         '

@@ -371,10 +371,16 @@ Public Class Obj_RstDesenho
         Altera(err, "Fórmula não encontrada.", "UPDATE T034_TintasFormulas SET StrWebCode = @Cor WHERE IntIdFormula = @Id", "@Cor", If(webColor, ""), "@Id", MovSql.Int(idFormula))
     End Sub
 
-    ''' <summary>ERP production document of the formula's bucket.</summary>
+    ''' <summary>ERP production document of the formula's bucket, kept on the formula and on the layers that use it.</summary>
     Public Sub AdicionaDocEti(idFormula As Object, sscc As String, ByRef documento As String, ByRef err As String)
-        Altera(err, "Fórmula não encontrada.", "UPDATE T034_TintasFormulas SET StrDocEti = @Doc WHERE IntIdFormula = @Id AND StrSSCC = @SSCC",
-               "@Doc", If(documento, ""), "@Id", MovSql.Int(idFormula), "@SSCC", If(sscc, ""))
+        Dim doc As String = If(documento, "")
+        Grava(err, Sub(conn, trans)
+                       If MovSql.ExecOn(conn, trans, "UPDATE T034_TintasFormulas SET StrDocEti = @Doc WHERE IntIdFormula = @Id AND StrSSCC = @SSCC",
+                                        "@Doc", doc, "@Id", MovSql.Int(idFormula), "@SSCC", If(sscc, "")) = 0 Then
+                           Throw New InvalidOperationException("Fórmula não encontrada.")
+                       End If
+                       MovSql.ExecOn(conn, trans, "UPDATE T032_DesenhosProcesso SET StrNumEti = @Doc WHERE IntIdFormula = @Id", "@Doc", doc, "@Id", MovSql.Int(idFormula))
+                   End Sub)
     End Sub
 
     ''' <summary>ERP document that put the bucket into stock.</summary>
