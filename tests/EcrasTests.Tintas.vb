@@ -1,0 +1,350 @@
+Imports Eticadata.ERP
+
+''' <summary>
+''' The ink kitchen (Criar Fórmulas) and the ink control at the machines (Controlo de Tintas em Produção), run as
+''' the main window opens them: a layer's formula, the sample, paste and test buckets weighed on the scale and
+''' posted to the ERP with their labels, and the buckets' leftovers, split and label at the machines. Codes start
+''' with "TK" (numeric codes with 941).
+''' </summary>
+Partial Public Class EcrasTests
+
+#Region "Ink kitchen"
+
+    ''' <summary>
+    ''' The ink screens take characters 8 to 17 of an SSCC as its header id (Converte_SSCC_String_Para_ID,
+    ''' Class_RstControloTintas.InsereConsumo) and make a bucket's SSCC from a typed number as "3560000" and 11
+    ''' digits: they work with the company number 0000, which these tests use while they make buckets.
+    ''' </summary>
+    Private Shared Sub ComEmpresa0000(trabalho As Action)
+        Dim empresa = Class_RstGlobais.CodRegCodipor
+        Class_RstGlobais.CodRegCodipor = "0000"
+        Try
+            trabalho()
+        Finally
+            Class_RstGlobais.CodRegCodipor = empresa
+        End Try
+    End Sub
+
+    ''' <summary>A weight read by the scale, as the kitchen's timer shows it.</summary>
+    Private Shared Sub Pesa(f As Form, kg As Double)
+        Principal.LeTrama(String.Format(Globalization.CultureInfo.InvariantCulture, "ST,GS,+{0:0000.000}kg", kg))
+        Chama(f, "TimerBalanca_Tick", Nothing, EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Linhas(grelha As Control, ParamArray colunas() As String) As String()
+        Return CType(grelha, DataGridView).Rows.Cast(Of DataGridViewRow).
+            Select(Function(r) String.Join(";", colunas.Select(Function(c) CStr(r.Cells(c).Value)))).ToArray
+    End Function
+
+    Private Shared Function Etiquetas() As Integer
+        Return IO.Directory.GetFiles(Environment.GetEnvironmentVariable("LABEL_SPOOL_DIR")).Length
+    End Function
+
+    ''' <summary>The labels printed since there were antes, once the label form has printed itself.</summary>
+    Private Shared Function Impressas(antes As Integer) As Integer
+        For i = 1 To 100
+            If Etiquetas() > antes Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Return Etiquetas() - antes
+    End Function
+
+    ''' <summary>A component bucket of artigo in warehouse A1 (the kitchen's stock), its lot valid for 200 days.</summary>
+    Private Shared Sub Componente(sscc As String, artigo As String, lote As String, kg As Double)
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQtdActual, fltPeso, strCodArmazem, dtmDataTransArm, bitEliminado, [StrPeça]) " &
+            "VALUES (@s, @a, @d, @l, @q, 0.3, 'A1', @t, 0, '')", "@s", sscc, "@a", artigo, "@d", "Componente " & artigo, "@l", lote, "@q", kg, "@t", Now.AddDays(-1))
+        Rst("INSERT INTO Mov_Lotes (strLote, StrCodArtigo, dtmDataValidadeMin, dtmDataValidadeMax) VALUES (@l, @a, @v, @v)", "@l", lote, "@a", artigo, "@v", Today.AddDays(200))
+    End Sub
+
+    ''' <summary>The kitchen's warehouse A1 listed as a production warehouse, and the articles known to the ERP.</summary>
+    Private Shared Sub Cozinha(ParamArray artigos() As String)
+        LigaErp()
+        Sql(Erp, "UPDATE Tbl_Gce_Armazens SET CA_TPROD = 1 WHERE strCodigo = 'A1'")
+        For Each codigo In artigos
+            If Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(codigo).IsNew Then
+                Dim art = Class_RstGlobais.myEtiApp.Tabelas.Artigos.GetNew()
+                art.Codigo = codigo : art.Descricao = "Artigo " & codigo
+                Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(art)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A layer whose formula is already made shows the formula's components: the share of each in the formula's
+    ''' bucket, and for an ordered drawing the quantity of each for the planned kilos.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenLayerWithAFormulaShowsItsComponentsForThePlannedQuantity()
+        Sessao.Inicia()
+        Cliente(94121, "TK Cliente Fórmulas")
+        Dim desenho As String = Class_RstGlobais.ScrCharEmp & (Now.Year Mod 100).ToString("00") & "94121"
+        Const balde As String = "356000000009412105"
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado) VALUES ('94121', @d, 'TK desenho', 1, 0, 0)", "@d", desenho)
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoEncomendada) SELECT IntIdDesenho, 'A', 1, 'TK v1', 1 FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", desenho)
+        Rst("INSERT INTO T034_TintasFormulas (StrCodArtigo, StrSSCC, StrCamada, BitEliminado) VALUES ('T2694121.1', @s, 'AZUL', 0)", "@s", balde)
+        Dim formula = Rst("SELECT IntIdFormula FROM T034_TintasFormulas WHERE StrSSCC = @s", "@s", balde).Rows(0)(0)
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, IntNumOrdem, StrCamada, IntIdFormula) SELECT v.IntIdVersao, 1, 'AZUL', @f FROM T031_DesenhosVersoes v " &
+            "JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @d", "@f", formula, "@d", desenho)
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, fltQtdActual, fltPeso, strCodArmazem, bitEliminado) VALUES (@s, 'T2694121.1', 4, 0.5, 'COR01', 0)", "@s", balde)
+        Rst("INSERT INTO M02_SSCC_Lin (strM2003SSCCCab, strM2004SSCCOrigem, strM2004CodArtigo, strM2004Lote, fltM2004Quantidade) VALUES (@s, 'TKC1', 'TK.01.0001', 'TKL1', 3), (@s, 'TKC2', 'TK.02.0001', 'TKL2', 1)", "@s", balde)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            ' The client has no sample: its drawings list says so.
+            Assert.Single(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelClientes"), "94121"), Button).PerformClick()))
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesDesenhoProd", Botao(Ctl(f, "FlowLayoutPanelDesenhosAprv"), desenho), EventArgs.Empty)))
+            Dim camada = CType(Ctl(f, "FlowLayoutPanelCamadas").Controls(0), Button)
+            Assert.Equal("AZUL", camada.Text)
+            Assert.Empty(Dialogos.Corre(Sub() camada.PerformClick()))
+            Assert.Equal(CStr(formula), Ctl(f, "LabelFormula").Text)
+            Assert.Equal({"TK.01.0001;0,7500", "TK.02.0001;0,2500"}, Linhas(Ctl(f, "DataGridViewFormula"), "Art", "Percentagem").OrderBy(Function(x) x))
+
+            Ctl(f, "TextBoxQtdPlaneada").Text = "8"
+            Assert.Empty(Clica(f, "ButtonValidaQtdPlaneada_Click"))
+            Assert.Equal({"TK.01.0001;6,0000", "TK.02.0001;2,0000"}, Linhas(Ctl(f, "DataGridViewFormula"), "Art", "Quantidade").OrderBy(Function(x) x))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A sample's layer gets its ink: the empty bucket and each component are weighed on the scale, the formula is
+    ''' saved to the ERP as a production of the new ink article, the bucket goes to the ink warehouse with its label,
+    ''' and the layer then shows the formula, its components and the ERP document.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenSampleBucketIsWeighedSavedToTheErpAndLabelled()
+        Sessao.Inicia()
+        Cozinha("TK.01.0002", "TK.02.0002")
+        Cliente(94122, "TK Cliente Amostras")
+        Dim ano = (Now.Year Mod 100).ToString("00")
+        Dim amostra As String = Class_RstGlobais.ScrCharEmp & ano & "94122", variante As String = Class_RstGlobais.ScrCharEmp & ano & "94123"
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado) VALUES ('94122', @d, 'TK amostra', 1, 1, 0)", "@d", amostra)
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado, StrDesenhoPai, FltPercentagem) VALUES ('94122', @d, 'TK 100%', 1, 1, 0, @p, 100)",
+            "@d", variante, "@p", amostra)
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoAprovada) SELECT IntIdDesenho, 'A', 1, 'TK v1', 1 FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", amostra)
+        Rst("INSERT INTO T000_CoresPantone (StrCodigoPantone, StrRGB, StrWebCode) VALUES ('TK 2728 C', '(000,071,187)', '#0047BB')")
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, IntNumOrdem, StrCamada, StrPantone) SELECT v.IntIdVersao, 1, 'AZUL', 'TK 2728 C' FROM T031_DesenhosVersoes v " &
+            "JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @d", "@d", amostra)
+        Componente("TKC0002", "TK.01.0002", "TKL3", 5)
+        Componente("TKC0003", "TK.02.0002", "TKL4", 5)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Assert.Empty(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelClientes"), "94122"), Button).PerformClick()))
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesAmostra", Botao(Ctl(f, "FlowLayoutPanelAmostras"), amostra), EventArgs.Empty)))
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesAmostraPercentagem", Botao(Ctl(f, "FlowLayoutDesenhosPercentagem"), variante), EventArgs.Empty)))
+            Assert.Empty(Dialogos.Corre(Sub() CType(Ctl(f, "FlowLayoutPanelVersoes").Controls(0), Button).PerformClick()))
+            Dim camada = CType(Ctl(f, "FlowLayoutPanelCamadas").Controls(0), Button)
+            Assert.Empty(Dialogos.Corre(Sub() camada.PerformClick()))
+
+            Dim antes = 0
+            ComEmpresa0000(
+                Sub()
+                    Pesa(f, 0.45)
+                    Assert.Empty(Clica(f, "ButtonBalde_Click"))
+                    Assert.Equal("0,4500", Ctl(f, "LabelRstPesoBalde").Text)
+                    Ctl(f, "TextBoxCodArtigo").Text = "TK.01.0002"
+                    Pesa(f, 1.65)
+                    Assert.Empty(Clica(f, "ButtonAdicionar_Click"))
+                    Ctl(f, "TextBoxCodArtigo").Text = "TK.02.0002"
+                    Pesa(f, 2.45)
+                    Assert.Empty(Clica(f, "ButtonAdicionar_Click"))
+                    Assert.Equal({"TK.01.0002;1,2;TKC0002", "TK.02.0002;0,8;TKC0003"}, Linhas(Ctl(f, "DataGridViewConsumos"), "Artigo", "Qtd", "SSCC").OrderBy(Function(x) x))
+
+                    antes = Etiquetas()
+                    Assert.Empty(Clica(f, "ButtonGrava_Click"))
+                End Sub)
+            Dim sscc = Ctl(f, "LabelSSCC").Text
+            Dim documento = Ctl(f, "LabelDocEti").Text
+            Assert.Equal(1, Impressas(antes))
+            Assert.Equal("COR01", Rst("SELECT strCodArmazem FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc).Rows(0)(0))
+            Dim producao = Class_RstGlobais.myEtiApp.Movimentos.MovProducoes.FindFormat("PROD", documento, Class_RstGlobais.secçao)
+            Assert.False(producao.IsNew)
+            Assert.Equal(Ctl(f, "LabelArtigo").Text, producao.Lines(1).CodArtigo)
+            Assert.Equal(2.0, producao.Lines(1).Quantidade, 3)
+            Assert.Equal(2, producao.Lines(1).Composition.Count)
+
+            Assert.Empty(Dialogos.Corre(Sub() CType(Ctl(f, "FlowLayoutPanelCamadas").Controls(0), Button).PerformClick()))
+            Assert.Equal(documento, Ctl(f, "LabelDocEti").Text)
+            Assert.Equal({"TK.01.0002;0,6000", "TK.02.0002;0,4000"}, Linhas(Ctl(f, "DataGridViewFormula"), "Art", "Percentagem").OrderBy(Function(x) x))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A paste (Produção tab) is made by an operator: its components weighed into a new bucket, posted to the ERP as a
+    ''' production of the paste article, and its label printed. The ERP takes the operator's login as its number.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenPasteBucketIsWeighedPostedToTheErpAndLabelled()
+        Sql(Class_RstGlobais.conexaolog, "INSERT INTO USR_RST2_T1001Utilizadores (IntT1001IdPerfil, StrT1001Login, StrT1001Password, StrT1001Utilizador, Bln1001Formulas) " &
+            "SELECT 1, '94124', '94124', 'TK operador', 1 WHERE NOT EXISTS (SELECT 1 FROM USR_RST2_T1001Utilizadores WHERE StrT1001Login = '94124')")
+        Sessao.Inicia("94124", "94124")
+        Cozinha("MP.02.9972", "TK.01.0005")
+        Sql(Erp, "INSERT INTO Tbl_Gce_Artigos (strCodigo, strDescricao, bitInactivo) SELECT 'MP.02.9972', 'Quadro 1', 0 WHERE NOT EXISTS (SELECT 1 FROM Tbl_Gce_Artigos WHERE strCodigo = 'MP.02.9972')")
+        Componente("TKC0005", "TK.01.0005", "TKL5", 4)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Campo(Of TabControl)(f, "TabControl1").SelectedTab = Campo(Of TabPage)(f, "TabPage9")
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "TabPage9_Enter", Nothing, EventArgs.Empty)))
+            Assert.Empty(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelArtigos"), "MP.02.9972"), Button).PerformClick()))
+            Dim antes = 0
+            ComEmpresa0000(
+                Sub()
+                    Pesa(f, 0.6)
+                    Assert.Empty(Clica(f, "ButtonBaldeProd_Click"))
+                    Ctl(f, "TextBoxCodArtigoProd").Text = "TK.01.0005"
+                    Pesa(f, 2.1)
+                    Assert.Empty(Clica(f, "ButtonAdicionarProd_Click"))
+                    Assert.Equal({"TK.01.0005;TKC0005;1,5;TKL5"}, Linhas(Ctl(f, "DataGridViewProdInterna"), "ArtigoProd", "SSCCProd", "QtdProd", "LoteProd"))
+                    antes = Etiquetas()
+                    Dim textos = Clica(f, "ButtonGravaProd_Click")
+                    Assert.Single(textos)
+                    Assert.Contains("Produção Nº: PROD", textos(0))
+                End Sub)
+            Assert.Equal(1, Impressas(antes))
+            Assert.True(Ctl(f, "ButtonImprimeProd").Enabled)
+            Dim sscc = Ctl(f, "LabelSSCCProd").Text
+            Assert.Equal("MP.02.9972", Rst("SELECT strArtigoCodigo FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc).Rows(0)(0))
+        Finally
+            f.Close()
+            Sessao.Inicia()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A test bucket (Testes tab) is weighed, posted to the ERP (components out, the test in and written off) and
+    ''' then its label printed.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenTestBucketIsWeighedPostedAndLabelled()
+        Sessao.Inicia()
+        Cozinha("TESTE", "TK.01.0006")
+        Componente("TKC0006", "TK.01.0006", "TKL6", 4)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Campo(Of TabControl)(f, "TabControl1").SelectedTab = Campo(Of TabPage)(f, "TabPage12")
+            Chama(f, "TabPage12_Enter", Nothing, EventArgs.Empty)
+            Assert.False(Ctl(f, "ButtonImprimeTeste").Enabled)
+            ComEmpresa0000(
+                Sub()
+                    Pesa(f, 0.4)
+                    Assert.Empty(Clica(f, "ButtonBaldeTeste_Click"))
+                    Ctl(f, "TextBoxCodArtigoTeste").Text = "TK.01.0006"
+                    Pesa(f, 0.7)
+                    Assert.Empty(Clica(f, "ButtonAdicionarTeste_Click"))
+                    Assert.Equal({"TK.01.0006;TKC0006;0,3;TKL6"}, Linhas(Ctl(f, "DataGridViewTeste"), "Artigo", "SSCC", "Quantidade", "Lote"))
+                    Assert.Empty(Clica(f, "ButtonGravaTeste_Click"))
+                End Sub)
+            Assert.True(Ctl(f, "ButtonImprimeTeste").Enabled)
+            Dim antes = Etiquetas()
+            Assert.Empty(Clica(f, "ButtonImprimeTeste_Click"))
+            Assert.Equal(1, Impressas(antes))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Ink control at the machines"
+
+    ''' <summary>
+    ''' Answers the screen's SSCC input boxes in turn with the codes given, and its other dialogs with OK (a machine
+    ''' whose drawing has no image says so when it is focused).
+    ''' </summary>
+    Private Shared Function Le(ParamArray codigos() As String) As Func(Of Form, DialogResult)
+        Dim n As Integer = 0
+        Return Function(d)
+                   Dim campo = d.Controls.Cast(Of Control).FirstOrDefault(Function(c) c.GetType.Name = "TextEdit")
+                   If campo IsNot Nothing Then
+                       campo.Text = codigos(n)
+                       n += 1
+                   End If
+                   Return DialogResult.OK
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' A bucket back from the machine (10 kg, 0,5 kg empty, weighing 8 kg) takes the leftovers of another bucket
+    ''' (2 kg): it keeps what it weighs, the other is emptied, and the movements of both are booked.
+    ''' </summary>
+    <Fact>
+    Public Sub InkControlTakesLeftoversOfAnotherBucket()
+        Sessao.Inicia()
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, fltQtdActual, fltPeso, strCodArmazem, bitEliminado) VALUES " &
+            "('356000000009412507', 'T2694125.1', 10, 0.5, 'COR01', 0), ('356000000009412602', 'T2694125.1', 2, 0.4, 'COR01', 0)")
+        Dim f As Form = Nothing
+        Try
+            Dialogos.Corre(Sub()
+                               f = Abre(New FormControloTintasProd)
+                               CType(Ctl(f, "BtnScanSSCC"), Button).PerformClick()
+                               Assert.Equal("356000000009412507", Ctl(f, "lblSSCC").Text)
+                               Pesa(f, 8)
+                               CType(Ctl(f, "BtnTransferirSobras"), Button).PerformClick()
+                           End Sub, Le("356000000009412507", "356000000009412602"))
+            Assert.Equal(7.5, CDbl(Rst("SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = '356000000009412507'").Rows(0)(0)), 3)
+            Assert.Equal(0.0, CDbl(Rst("SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = '356000000009412602'").Rows(0)(0)))
+            Assert.Equal({"941250;6", "941260;7", "941260;8"}, Rst("SELECT intIdSSCC_Cab, intIdTipoConsumo FROM M03_TintasProducao_Consumos WHERE intIdSSCC_Cab IN (941250, 941260)").
+                Rows.Cast(Of DataRow).Select(Function(r) r(0) & ";" & r(1)).OrderBy(Function(x) x))
+            Assert.Equal("", Ctl(f, "lblSSCC").Text)
+        Finally
+            f?.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Part of a bucket is poured into a new bucket on the scale: its empty weight taken, the paint weighed, the new
+    ''' bucket made with the paint taken off the old one, and labelled.
+    ''' </summary>
+    <Fact>
+    Public Sub InkControlSplitsABucketIntoANewOneAndLabelsIt()
+        Sessao.Inicia()
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQtdActual, fltPeso, strCodArmazem, bitEliminado) " &
+            "VALUES ('356000000009412701', 'T2694127.1', 'TK tinta', 'TKL7', 6, 0.5, 'COR01', 0)")
+        Dim f As Form = Nothing
+        Dim antes = Etiquetas()
+        Try
+            Dim textos = Dialogos.Corre(Sub()
+                                            f = Abre(New FormControloTintasProd)
+                                            CType(Ctl(f, "btnDividir"), Button).PerformClick()
+                                            Pesa(f, 0.4)
+                                            CType(Ctl(f, "btnBalde"), Button).PerformClick()
+                                            Pesa(f, 2.9)
+                                            CType(Ctl(f, "btnConfirm"), Button).PerformClick()
+                                        End Sub, Le("356000000009412701"))
+            Assert.Single(textos.Where(Function(t) t.Contains("modo de divisão")))
+            Assert.Equal(1, Impressas(antes))
+            Dim novo = Rst("SELECT strArtigoCodigo, strIA_10_Lote, fltQtdActual, fltPeso FROM M01_SSCC_Cab WHERE strObs LIKE '%356000000009412701%'").Rows(0)
+            Assert.Equal("T2694127.1", novo("strArtigoCodigo"))
+            Assert.Equal("TKL7", novo("strIA_10_Lote"))
+            Assert.Equal(2.5, CDbl(novo("fltQtdActual")), 3)
+            Assert.Equal(0.4, CDbl(novo("fltPeso")), 3)
+            Assert.Equal(3.5, CDbl(Rst("SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = '356000000009412701'").Rows(0)(0)), 3)
+        Finally
+            f?.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InkControlPrintsAScannedBucketsLabel()
+        Sessao.Inicia()
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, fltQtdActual, fltPeso, strCodArmazem, bitEliminado) VALUES ('356000000009412800', 'T2694128.1', 3, 0.5, 'COR01', 0)")
+        Dim f As Form = Nothing
+        Dim antes = Etiquetas()
+        Try
+            Dialogos.Corre(Sub()
+                               f = Abre(New FormControloTintasProd)
+                               CType(Ctl(f, "BtnScanSSCC"), Button).PerformClick()
+                               CType(Ctl(f, "BtnImprimir"), Button).PerformClick()
+                           End Sub, Le("356000000009412800"))
+            Assert.Equal(1, Impressas(antes))
+        Finally
+            f?.Close()
+        End Try
+    End Sub
+
+#End Region
+
+End Class
