@@ -10,21 +10,6 @@ Partial Public Class EcrasTests
 
 #Region "Ink kitchen"
 
-    ''' <summary>
-    ''' The ink screens take characters 8 to 17 of an SSCC as its header id (Converte_SSCC_String_Para_ID,
-    ''' Class_RstControloTintas.InsereConsumo) and make a bucket's SSCC from a typed number as "3560000" and 11
-    ''' digits: they work with the company number 0000, which these tests use while they make buckets.
-    ''' </summary>
-    Private Shared Sub ComEmpresa0000(trabalho As Action)
-        Dim empresa = Class_RstGlobais.CodRegCodipor
-        Class_RstGlobais.CodRegCodipor = "0000"
-        Try
-            trabalho()
-        Finally
-            Class_RstGlobais.CodRegCodipor = empresa
-        End Try
-    End Sub
-
     ''' <summary>A weight read by the scale, as the kitchen's timer shows it.</summary>
     Private Shared Sub Pesa(f As Form, kg As Double)
         Principal.LeTrama(String.Format(Globalization.CultureInfo.InvariantCulture, "ST,GS,+{0:0000.000}kg", kg))
@@ -138,22 +123,19 @@ Partial Public Class EcrasTests
             Assert.Empty(Dialogos.Corre(Sub() camada.PerformClick()))
 
             Dim antes = 0
-            ComEmpresa0000(
-                Sub()
-                    Pesa(f, 0.45)
-                    Assert.Empty(Clica(f, "ButtonBalde_Click"))
-                    Assert.Equal("0,4500", Ctl(f, "LabelRstPesoBalde").Text)
-                    Ctl(f, "TextBoxCodArtigo").Text = "TK.01.0002"
-                    Pesa(f, 1.65)
-                    Assert.Empty(Clica(f, "ButtonAdicionar_Click"))
-                    Ctl(f, "TextBoxCodArtigo").Text = "TK.02.0002"
-                    Pesa(f, 2.45)
-                    Assert.Empty(Clica(f, "ButtonAdicionar_Click"))
-                    Assert.Equal({"TK.01.0002;1,2;TKC0002", "TK.02.0002;0,8;TKC0003"}, Linhas(Ctl(f, "DataGridViewConsumos"), "Artigo", "Qtd", "SSCC").OrderBy(Function(x) x))
+            Pesa(f, 0.45)
+            Assert.Empty(Clica(f, "ButtonBalde_Click"))
+            Assert.Equal("0,4500", Ctl(f, "LabelRstPesoBalde").Text)
+            Ctl(f, "TextBoxCodArtigo").Text = "TK.01.0002"
+            Pesa(f, 1.65)
+            Assert.Empty(Clica(f, "ButtonAdicionar_Click"))
+            Ctl(f, "TextBoxCodArtigo").Text = "TK.02.0002"
+            Pesa(f, 2.45)
+            Assert.Empty(Clica(f, "ButtonAdicionar_Click"))
+            Assert.Equal({"TK.01.0002;1,2;TKC0002", "TK.02.0002;0,8;TKC0003"}, Linhas(Ctl(f, "DataGridViewConsumos"), "Artigo", "Qtd", "SSCC").OrderBy(Function(x) x))
 
-                    antes = Etiquetas()
-                    Assert.Empty(Clica(f, "ButtonGrava_Click"))
-                End Sub)
+            antes = Etiquetas()
+            Assert.Empty(Clica(f, "ButtonGrava_Click"))
             Dim sscc = Ctl(f, "LabelSSCC").Text
             Dim documento = Ctl(f, "LabelDocEti").Text
             Assert.Equal(1, Impressas(antes))
@@ -190,19 +172,16 @@ Partial Public Class EcrasTests
             Assert.Empty(Dialogos.Corre(Sub() Chama(f, "TabPage9_Enter", Nothing, EventArgs.Empty)))
             Assert.Empty(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelArtigos"), "MP.02.9972"), Button).PerformClick()))
             Dim antes = 0
-            ComEmpresa0000(
-                Sub()
-                    Pesa(f, 0.6)
-                    Assert.Empty(Clica(f, "ButtonBaldeProd_Click"))
-                    Ctl(f, "TextBoxCodArtigoProd").Text = "TK.01.0005"
-                    Pesa(f, 2.1)
-                    Assert.Empty(Clica(f, "ButtonAdicionarProd_Click"))
-                    Assert.Equal({"TK.01.0005;TKC0005;1,5;TKL5"}, Linhas(Ctl(f, "DataGridViewProdInterna"), "ArtigoProd", "SSCCProd", "QtdProd", "LoteProd"))
-                    antes = Etiquetas()
-                    Dim textos = Clica(f, "ButtonGravaProd_Click")
-                    Assert.Single(textos)
-                    Assert.Contains("Produção Nº: PROD", textos(0))
-                End Sub)
+            Pesa(f, 0.6)
+            Assert.Empty(Clica(f, "ButtonBaldeProd_Click"))
+            Ctl(f, "TextBoxCodArtigoProd").Text = "TK.01.0005"
+            Pesa(f, 2.1)
+            Assert.Empty(Clica(f, "ButtonAdicionarProd_Click"))
+            Assert.Equal({"TK.01.0005;TKC0005;1,5;TKL5"}, Linhas(Ctl(f, "DataGridViewProdInterna"), "ArtigoProd", "SSCCProd", "QtdProd", "LoteProd"))
+            antes = Etiquetas()
+            Dim textos = Clica(f, "ButtonGravaProd_Click")
+            Assert.Single(textos)
+            Assert.Contains("Produção Nº: PROD", textos(0))
             Assert.Equal(1, Impressas(antes))
             Assert.True(Ctl(f, "ButtonImprimeProd").Enabled)
             Dim sscc = Ctl(f, "LabelSSCCProd").Text
@@ -227,16 +206,13 @@ Partial Public Class EcrasTests
             Campo(Of TabControl)(f, "TabControl1").SelectedTab = Campo(Of TabPage)(f, "TabPage12")
             Chama(f, "TabPage12_Enter", Nothing, EventArgs.Empty)
             Assert.False(Ctl(f, "ButtonImprimeTeste").Enabled)
-            ComEmpresa0000(
-                Sub()
-                    Pesa(f, 0.4)
-                    Assert.Empty(Clica(f, "ButtonBaldeTeste_Click"))
-                    Ctl(f, "TextBoxCodArtigoTeste").Text = "TK.01.0006"
-                    Pesa(f, 0.7)
-                    Assert.Empty(Clica(f, "ButtonAdicionarTeste_Click"))
-                    Assert.Equal({"TK.01.0006;TKC0006;0,3;TKL6"}, Linhas(Ctl(f, "DataGridViewTeste"), "Artigo", "SSCC", "Quantidade", "Lote"))
-                    Assert.Empty(Clica(f, "ButtonGravaTeste_Click"))
-                End Sub)
+            Pesa(f, 0.4)
+            Assert.Empty(Clica(f, "ButtonBaldeTeste_Click"))
+            Ctl(f, "TextBoxCodArtigoTeste").Text = "TK.01.0006"
+            Pesa(f, 0.7)
+            Assert.Empty(Clica(f, "ButtonAdicionarTeste_Click"))
+            Assert.Equal({"TK.01.0006;TKC0006;0,3;TKL6"}, Linhas(Ctl(f, "DataGridViewTeste"), "Artigo", "SSCC", "Quantidade", "Lote"))
+            Assert.Empty(Clica(f, "ButtonGravaTeste_Click"))
             Assert.True(Ctl(f, "ButtonImprimeTeste").Enabled)
             Dim antes = Etiquetas()
             Assert.Empty(Clica(f, "ButtonImprimeTeste_Click"))
