@@ -1,6 +1,7 @@
 ' Stand-in for SQL Server: the DDL of the schema scripts (CREATE TABLE with IDENTITY, keys,
 ' UNIQUE, DEFAULT and SQL Server types; CREATE VIEW; CREATE PROCEDURE kept as T-SQL; CREATE
-' INDEX; ALTER TABLE ADD; DROP) made into SQLite objects, keeping the declared types.
+' INDEX; ALTER TABLE ADD; DROP) made into SQLite objects, keeping the declared types; a view that reads one table
+' takes UPDATEs, as in SQL Server.
 Imports Microsoft.Data.Sqlite
 
 Friend Class Ddl
@@ -355,10 +356,12 @@ Friend Class Ddl
             Exec($"DROP VIEW IF EXISTS {Q(name)}")
             Exec($"DELETE FROM __tsql_views WHERE name = '{name.Replace("'", "''")}'")
         End If
+        Dim own = True
         Try
             S.Exec($"CREATE VIEW {Q(name)}{colList} AS {sel}")
         Catch ex As SqliteException When ex.Message.Contains("cannot reference objects in database")
             ' a view over another catalog lives in each session's temp schema
+            own = False
             Dim sql = $"CREATE TEMP VIEW {Q(name)}{colList} AS {sel}"
             Exec(sql)
             Using cmd = S.Conn.CreateCommand()
@@ -369,6 +372,7 @@ Friend Class Ddl
         Catch ex As SqliteException
             Throw DbSession.MapError(ex, sel)
         End Try
+        If own Then UpdateThrough(name, body)
         ' keep the types of the view's columns, expressions included, for the results read through it
         Dim cols = S.Describe(tr)
         If cols Is Nothing Then Return
@@ -385,6 +389,70 @@ Friend Class Ddl
                 cmd.ExecuteNonQuery()
             Next
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' SQL Server lets an UPDATE of a view that reads one table (no join, grouping, DISTINCT, TOP or UNION) change the
+    ''' table's rows under it. A SQLite view can't be changed, so an INSTEAD OF UPDATE trigger does it: each view column
+    ''' that shows a table column as it is sets that column, in the row whose key the view shows, or else in the rows
+    ''' whose shown columns hold the old values and that the view's condition picks.
+    ''' </summary>
+    Private Sub UpdateThrough(view As String, body As List(Of Token))
+        If body.Count < 4 OrElse Not body(0).IsWord("SELECT") OrElse body(1).IsWord("DISTINCT", "TOP") Then Return
+        Dim from = -1, where = body.Count, depth = 0
+        For j = 1 To body.Count - 1
+            If body(j).IsOp("(") Then depth += 1
+            If body(j).IsOp(")") Then depth -= 1
+            If depth <> 0 Then Continue For
+            If body(j).IsWord("JOIN", "APPLY", "GROUP", "HAVING", "UNION", "EXCEPT", "INTERSECT") Then Return
+            If body(j).IsWord("FROM") AndAlso from < 0 Then from = j
+            If body(j).IsWord("WHERE") AndAlso where = body.Count Then where = j
+        Next
+        If from < 0 OrElse from + 1 >= where OrElse Not body(from + 1).IsName Then Return
+        Dim k = from + 1
+        Dim table = ReadName(body, k)
+        Dim nick = table
+        If k < where AndAlso body(k).IsWord("AS") Then k += 1
+        If k < where AndAlso body(k).IsName Then nick = body(k).Text : k += 1
+        If k <> where Then Return
+        Dim key As String = Nothing
+        Using cmd = S.Conn.CreateCommand()
+            cmd.CommandText = "SELECT name FROM pragma_table_info(@t) WHERE pk > 0"
+            cmd.Parameters.AddWithValue("@t", table)
+            Using r = cmd.ExecuteReader()
+                If r.Read() Then key = r.GetString(0)
+                If r.Read() Then key = Nothing
+            End Using
+        End Using
+        Dim sets As New List(Of String), olds As New List(Of String)
+        Dim byKey As String = Nothing
+        Dim stmt As SQLitePCL.sqlite3_stmt = Nothing
+        If SQLitePCL.raw.sqlite3_prepare_v2(S.Conn.Handle, $"SELECT * FROM {Q(view)}", stmt) <> 0 OrElse stmt Is Nothing Then Return
+        Using stmt
+            For i = 0 To SQLitePCL.raw.sqlite3_column_count(stmt) - 1
+                Dim shown = SQLitePCL.raw.sqlite3_column_name(stmt, i).utf8_to_string()
+                Dim col = SQLitePCL.raw.sqlite3_column_origin_name(stmt, i).utf8_to_string()
+                If String.IsNullOrEmpty(col) OrElse Not table.Equals(SQLitePCL.raw.sqlite3_column_table_name(stmt, i).utf8_to_string(), StringComparison.OrdinalIgnoreCase) Then Continue For
+                sets.Add($"{Q(col)} = NEW.{Q(shown)}")
+                olds.Add($"{Q(col)} IS OLD.{Q(shown)}")
+                If col.Equals(key, StringComparison.OrdinalIgnoreCase) Then byKey = $"{Q(col)} = OLD.{Q(shown)}"
+            Next
+        End Using
+        If sets.Count = 0 Then Return
+        Dim match = byKey
+        If match Is Nothing Then
+            match = String.Join(" AND ", olds)
+            If where < body.Count Then
+                ' the condition's names as the trigger's UPDATE has them: not qualified by the table or its alias
+                Dim cond = body.GetRange(where + 1, body.Count - where - 1)
+                For j = cond.Count - 3 To 0 Step -1
+                    If cond(j).IsName AndAlso cond(j + 1).IsOp(".") AndAlso (cond(j).Text.Equals(nick, StringComparison.OrdinalIgnoreCase) OrElse
+                        cond(j).Text.Equals(table, StringComparison.OrdinalIgnoreCase)) Then cond.RemoveRange(j, 2)
+                Next
+                match &= " AND (" & Expr(cond) & ")"
+            End If
+        End If
+        Exec($"CREATE TRIGGER {Q(view & "__update")} INSTEAD OF UPDATE ON {Q(view)} BEGIN UPDATE {Q(table)} SET {String.Join(", ", sets)} WHERE {match}; END")
     End Sub
 
     Private Sub CreateProc(t As List(Of Token))

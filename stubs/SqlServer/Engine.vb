@@ -153,7 +153,10 @@ Public Class DbSession
             Next
             Try
                 If Not IsQuery(tr.Kind) Then
+                    Dim before = SQLitePCL.raw.sqlite3_total_changes(Conn.Handle)
                     Dim n = cmd.ExecuteNonQuery()
+                    ' rows changed through a view are its INSTEAD OF trigger's, which SQLite leaves out of the count
+                    If n = 0 Then n = SQLitePCL.raw.sqlite3_total_changes(Conn.Handle) - before
                     Dim cc As UShort = If(tr.Kind = "INSERT", &HC3US, If(tr.Kind = "DELETE", &HC4US, If(tr.Kind = "UPDATE", &HC5US, 0US)))
                     Return New Outcome With {.Count = Math.Max(n, 0), .CurCmd = cc}
                 End If
