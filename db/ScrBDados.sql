@@ -2327,7 +2327,7 @@ GO
 CREATE VIEW [dbo].[View_ListaDesenhosAtivos] AS
 SELECT d.IntIdDesenho, d.StrCodDesenho, d.StrCodCliente, d.StrDescricaoDesenho, d.StrObs, d.BitFechado, d.bitAmostra,
        d.FltPercentagem, d.StrDesenhoPai, d.StrCodCaderno,
-       ISNULL((SELECT MAX(p.IntIdDesenho) FROM T030_DesenhosCab p WHERE p.StrCodDesenho = d.StrDesenhoPai), 0) AS IntDesenhoOrigem
+       ISNULL((SELECT MAX(p.IntIdDesenho) FROM T030_DesenhosCab p WHERE p.StrCodDesenho = d.StrDesenhoPai AND p.StrCodDesenho <> d.StrCodDesenho), 0) AS IntDesenhoOrigem
 FROM T030_DesenhosCab d
 WHERE ISNULL(d.BitEliminado, 0) = 0
 GO
@@ -2480,7 +2480,7 @@ SELECT s.strIA_00_SSCC, s.strCodArmazem, s.strArtigoCodigo, s.strArtigoDescricao
        s.dtmDataTransArm, a.CA_Validade
 FROM M01_SSCC_Cab s
 LEFT JOIN Emp_CYDARO.dbo.Tbl_Gce_Artigos a ON a.strCodigo = s.strArtigoCodigo
-WHERE ISNULL(s.bitEliminado, 0) = 0 AND s.fltQtdActual > 0 AND s.dtmDataTransArm IS NOT NULL
+WHERE ISNULL(s.bitEliminado, 0) = 0 AND s.fltQtdActual > 0
 GO
 
 CREATE VIEW [dbo].[View_ConferenciaSSCCvsCliente] AS

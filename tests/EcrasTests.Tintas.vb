@@ -35,23 +35,20 @@ Partial Public Class EcrasTests
         Return Etiquetas() - antes
     End Function
 
-    ''' <summary>A component bucket of artigo in warehouse A1 (the kitchen's stock), its lot valid for 200 days.</summary>
+    ''' <summary>A component bucket of artigo received into warehouse A1 (the kitchen's stock), its lot valid for 200 days.</summary>
     Private Shared Sub Componente(sscc As String, artigo As String, lote As String, kg As Double)
-        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQtdActual, fltPeso, strCodArmazem, dtmDataTransArm, bitEliminado, [StrPeça]) " &
-            "VALUES (@s, @a, @d, @l, @q, 0.3, 'A1', @t, 0, '')", "@s", sscc, "@a", artigo, "@d", "Componente " & artigo, "@l", lote, "@q", kg, "@t", Now.AddDays(-1))
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQtdActual, fltPeso, strCodArmazem, bitEliminado, [StrPeça]) " &
+            "VALUES (@s, @a, @d, @l, @q, 0, 'A1', 0, '')", "@s", sscc, "@a", artigo, "@d", "Componente " & artigo, "@l", lote, "@q", kg)
         Rst("INSERT INTO Mov_Lotes (strLote, StrCodArtigo, dtmDataValidadeMin, dtmDataValidadeMax) VALUES (@l, @a, @v, @v)", "@l", lote, "@a", artigo, "@v", Today.AddDays(200))
     End Sub
 
-    ''' <summary>The kitchen's warehouse A1 listed as a production warehouse, and the articles known to the ERP.</summary>
+    ''' <summary>The kitchen's warehouse A1 listed as a production warehouse, and the articles in the ERP's catalog.</summary>
     Private Shared Sub Cozinha(ParamArray artigos() As String)
         LigaErp()
         Sql(Erp, "UPDATE Tbl_Gce_Armazens SET CA_TPROD = 1 WHERE strCodigo = 'A1'")
         For Each codigo In artigos
-            If Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(codigo).IsNew Then
-                Dim art = Class_RstGlobais.myEtiApp.Tabelas.Artigos.GetNew()
-                art.Codigo = codigo : art.Descricao = "Artigo " & codigo
-                Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(art)
-            End If
+            Sql(Erp, "INSERT INTO Tbl_Gce_Artigos (strCodigo, strDescricao, bitInactivo) SELECT @c, @d, 0 WHERE NOT EXISTS (SELECT 1 FROM Tbl_Gce_Artigos WHERE strCodigo = @c)",
+                "@c", codigo, "@d", "Artigo " & codigo)
         Next
     End Sub
 
@@ -65,7 +62,7 @@ Partial Public Class EcrasTests
         Cliente(94121, "TK Cliente Fórmulas")
         Dim desenho As String = Class_RstGlobais.ScrCharEmp & (Now.Year Mod 100).ToString("00") & "94121"
         Const balde As String = "356000000009412105"
-        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado) VALUES ('94121', @d, 'TK desenho', 1, 0, 0)", "@d", desenho)
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado, StrDesenhoPai) VALUES ('94121', @d, 'TK desenho', 1, 0, 0, @d)", "@d", desenho)
         Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoEncomendada) SELECT IntIdDesenho, 'A', 1, 'TK v1', 1 FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", desenho)
         Rst("INSERT INTO T034_TintasFormulas (StrCodArtigo, StrSSCC, StrCamada, BitEliminado) VALUES ('T2694121.1', @s, 'AZUL', 0)", "@s", balde)
         Dim formula = Rst("SELECT IntIdFormula FROM T034_TintasFormulas WHERE StrSSCC = @s", "@s", balde).Rows(0)(0)
@@ -104,7 +101,7 @@ Partial Public Class EcrasTests
         Cliente(94122, "TK Cliente Amostras")
         Dim ano = (Now.Year Mod 100).ToString("00")
         Dim amostra As String = Class_RstGlobais.ScrCharEmp & ano & "94122", variante As String = Class_RstGlobais.ScrCharEmp & ano & "94123"
-        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado) VALUES ('94122', @d, 'TK amostra', 1, 1, 0)", "@d", amostra)
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado, StrDesenhoPai, FltPercentagem) VALUES ('94122', @d, 'TK amostra', 1, 1, 0, @d, 100)", "@d", amostra)
         Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado, StrDesenhoPai, FltPercentagem) VALUES ('94122', @d, 'TK 100%', 1, 1, 0, @p, 100)",
             "@d", variante, "@p", amostra)
         Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoAprovada) SELECT IntIdDesenho, 'A', 1, 'TK v1', 1 FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", amostra)
@@ -164,7 +161,6 @@ Partial Public Class EcrasTests
             "SELECT 1, '94124', '94124', 'TK operador', 1 WHERE NOT EXISTS (SELECT 1 FROM USR_RST2_T1001Utilizadores WHERE StrT1001Login = '94124')")
         Sessao.Inicia("94124", "94124")
         Cozinha("MP.02.9972", "TK.01.0005")
-        Sql(Erp, "INSERT INTO Tbl_Gce_Artigos (strCodigo, strDescricao, bitInactivo) SELECT 'MP.02.9972', 'Quadro 1', 0 WHERE NOT EXISTS (SELECT 1 FROM Tbl_Gce_Artigos WHERE strCodigo = 'MP.02.9972')")
         Componente("TKC0005", "TK.01.0005", "TKL5", 4)
         Dim f = Abre(New FormRst3CozinhaCores)
         Try
