@@ -100,7 +100,8 @@ CREATE TABLE [dbo].[M02_SSCC_Lin] (
     [dtmM2004DataRegisto] datetime,
     [strM2004UserEliminado] nvarchar(255),
     [dtmM2004DataAlteracao] datetime,
-    [bitM2004Integrado] bit
+    [bitM2004Integrado] bit,
+    [strM2004DocumentoSAP] nvarchar(255)
 )
 GO
 
@@ -1721,18 +1722,16 @@ CREATE TABLE [dbo].[Tbl_TintasFormulas_Tolerancias] (
 )
 GO
 
-CREATE TABLE [dbo].[USR_Rst2_M2003_SSCC_Cab] (
-    [bitM2003Eliminado] bit DEFAULT 0,
-    [dtmM2004DataAlteracao] datetime,
-    [StrM2003DocumentoSAP] nvarchar(255),
-    [strM2003IA_00_SSCC] nvarchar(255)
-)
+-- The SSCC header and lines under their older table and column names, by which the test bucket's write-off updates them
+CREATE VIEW [dbo].[USR_Rst2_M2003_SSCC_Cab] AS
+SELECT intIdCabSSCC AS intM2003IdCabSSCC, strIA_00_SSCC AS strM2003IA_00_SSCC, bitEliminado AS bitM2003Eliminado,
+       dtmDataAlteracao AS dtmM2004DataAlteracao, StrDocumentoERP AS StrM2003DocumentoSAP
+FROM M01_SSCC_Cab
 GO
 
-CREATE TABLE [dbo].[USR_Rst2_M2004_SSCC_Lin] (
-    [strM2003SSCCCab] nvarchar(255),
-    [strM2004DocumentoSAP] nvarchar(255)
-)
+CREATE VIEW [dbo].[USR_Rst2_M2004_SSCC_Lin] AS
+SELECT intM2004IdLinSSCC, strM2003SSCCCab, strM2004DocumentoSAP
+FROM M02_SSCC_Lin
 GO
 
 -- Views over the ERP company catalog (Emp_CYDARO)

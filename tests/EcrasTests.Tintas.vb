@@ -218,6 +218,31 @@ Partial Public Class EcrasTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The test bucket written off in the ERP is written off in BeTrace: its SSCC is marked deleted and keeps the number
+    ''' of the ERP receipt that took it into stock.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenTestBucketWrittenOffInTheErpIsDeletedInBeTrace()
+        Sessao.Inicia()
+        Cozinha("TESTE", "TK.01.0010")
+        Const balde As String = "356000000009413005"
+        Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, fltQtdActual, fltPeso, strCodArmazem, bitEliminado) VALUES (@s, 'TESTE', 0.3, 0.4, 'A1', 0)", "@s", balde)
+        Rst("INSERT INTO M02_SSCC_Lin (strM2003SSCCCab, strM2004SSCCOrigem, strM2004CodArtigo, strM2004Lote, fltM2004Quantidade, strM2004User) VALUES (@s, 'TKC0010', 'TK.01.0010', 'TKL10', 0.3, @u)",
+            "@s", balde, "@u", Class_RstGlobais.GlobalUtilizador)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Ctl(f, "LabelSSCCTeste").Text = balde
+            Assert.Empty(Clica(f, "ButtonGravaTeste_Click"))
+            Dim cab = Rst("SELECT bitEliminado, StrDocumentoERP FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", balde).Rows(0)
+            Assert.True(CBool(cab("bitEliminado")))
+            Dim entrada = Class_RstGlobais.myEtiApp.Movimentos.MovStocks.Find("ENT_S", Class_RstGlobais.Exercicio, CInt(cab("StrDocumentoERP")), Class_RstGlobais.secçao)
+            Assert.Equal("TESTE", entrada.Lines(1).CodArtigo)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Ink control at the machines"

@@ -213,8 +213,6 @@ Public Class ErpTests
                 "@s", sscc, "@a", "ERT1", "@q", 3.0)
         Executa(Class_RstGlobais.conexao, "INSERT INTO M02_SSCC_Lin (strM2003SSCCCab, strM2004SSCCOrigem, strM2004CodArtigo, strM2004Lote, fltM2004Quantidade, strM2004User) " &
                 "VALUES (@s, 'ERCOMP0001', 'ERC1', 'LERC1', 3, @u)", "@s", sscc, "@u", Class_RstGlobais.GlobalUtilizador)
-        Executa(Class_RstGlobais.conexao, "INSERT INTO USR_Rst2_M2003_SSCC_Cab (strM2003IA_00_SSCC) VALUES (@s)", "@s", sscc)
-        Executa(Class_RstGlobais.conexao, "INSERT INTO USR_Rst2_M2004_SSCC_Lin (strM2003SSCCCab) VALUES (@s)", "@s", sscc)
 
         Dim f As New FormRst3CozinhaCores
         Dim textos = Dialogos.Corre(
