@@ -140,4 +140,23 @@ Partial Public Class Class_RstGlobais
         End Try
     End Function
 
+    ''' <summary>
+    ''' Rows of query on the catalog of ligacao; p holds parameter names and values in turn. A
+    ''' failure shows erro with the reason and gives an empty table.
+    ''' </summary>
+    Public Shared Function Tabela(ligacao As String, erro As String, query As String, ParamArray p() As Object) As DataTable
+        Dim dt As New DataTable
+        Try
+            Using da As New SqlClient.SqlDataAdapter(query, ligacao)
+                For i As Integer = 0 To p.Length - 2 Step 2
+                    da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
+                Next
+                da.Fill(dt)
+            End Using
+        Catch ex As Exception
+            MsgBox(erro & vbCrLf & "Erro: " & ex.Message, MsgBoxStyle.Critical, "Be-Trace")
+        End Try
+        Return dt
+    End Function
+
 End Class

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Profiles (USR_RST2_T1003Perfis, system catalog) and the menus each may use. On opening,
 ''' Class_RstMenus.AtualizaMenus registers the main window's menu items in USR_Rst2_T1004Menus; they
@@ -103,18 +101,7 @@ Public Class FormRst1Perfis
     ''' Rows of query on the system catalog; p holds parameter names and values in turn.
     ''' </summary>
     Private Shared Function Tabela(query As String, ParamArray p() As Object) As DataTable
-        Dim dt As New DataTable
-        Try
-            Using da As New SqlDataAdapter(query, Class_RstGlobais.conexaolog)
-                For i As Integer = 0 To p.Length - 2 Step 2
-                    da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
-                Next
-                da.Fill(dt)
-            End Using
-        Catch ex As Exception
-            MsgBox("Erro ao carregar perfis!" & vbCrLf & "Erro: " & ex.Message, MsgBoxStyle.Critical, "Be-Trace")
-        End Try
-        Return dt
+        Return Class_RstGlobais.Tabela(Class_RstGlobais.conexaolog, "Erro ao carregar perfis!", query, p)
     End Function
 
 End Class

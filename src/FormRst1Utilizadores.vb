@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' User administration (USR_RST2_T1001Utilizadores, system catalog). Picking a user in the list
 ''' has Class_RstUtilizador.editar fill the fields, which it does on the default instance, so
@@ -116,18 +114,7 @@ Public Class FormRst1Utilizadores
     ''' Rows of query on the system catalog; p holds parameter names and values in turn.
     ''' </summary>
     Private Shared Function Tabela(query As String, ParamArray p() As Object) As DataTable
-        Dim dt As New DataTable
-        Try
-            Using da As New SqlDataAdapter(query, Class_RstGlobais.conexaolog)
-                For i As Integer = 0 To p.Length - 2 Step 2
-                    da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
-                Next
-                da.Fill(dt)
-            End Using
-        Catch ex As Exception
-            MsgBox("Erro ao carregar utilizadores!" & vbCrLf & "Erro: " & ex.Message, MsgBoxStyle.Critical, "Be-Trace")
-        End Try
-        Return dt
+        Return Class_RstGlobais.Tabela(Class_RstGlobais.conexaolog, "Erro ao carregar utilizadores!", query, p)
     End Function
 
 End Class

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The article register (T01_Artigos) of one client, the client chosen from View_ListaClientes.
 ''' Gravar changes the article (Obj_Artigos.Actualiza) when its code is one of the client's listed
@@ -119,18 +117,7 @@ Public Class FormRst3Artigos
     ''' Rows of query on the program's catalog; p holds parameter names and values in turn.
     ''' </summary>
     Private Shared Function Tabela(query As String, ParamArray p() As Object) As DataTable
-        Dim dt As New DataTable
-        Try
-            Using da As New SqlDataAdapter(query, Class_RstGlobais.conexao)
-                For i As Integer = 0 To p.Length - 2 Step 2
-                    da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
-                Next
-                da.Fill(dt)
-            End Using
-        Catch ex As Exception
-            MsgBox("Erro ao carregar artigos!" & vbCrLf & "Erro: " & ex.Message, MsgBoxStyle.Critical, "Be-Trace")
-        End Try
-        Return dt
+        Return Class_RstGlobais.Tabela(Class_RstGlobais.conexao, "Erro ao carregar artigos!", query, p)
     End Function
 
 End Class

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The designs of a customer and the versions of each: the design image and, per version,
 ''' whether it is approved, ordered and finalised. The selected version can be finalised, made
@@ -101,18 +99,7 @@ Public Class FormRst3DesenhoVersoes
     ''' Rows of query on the app catalog; p holds parameter names and values in turn.
     ''' </summary>
     Private Shared Function Tabela(query As String, ParamArray p() As Object) As DataTable
-        Dim dt As New DataTable
-        Try
-            Using da As New SqlDataAdapter(query, Class_RstGlobais.conexao)
-                For i As Integer = 0 To p.Length - 2 Step 2
-                    da.SelectCommand.Parameters.AddWithValue(CStr(p(i)), p(i + 1))
-                Next
-                da.Fill(dt)
-            End Using
-        Catch ex As Exception
-            MsgBox("Erro ao carregar desenhos!" & vbCrLf & "Erro: " & ex.Message, MsgBoxStyle.Critical, "Be-Trace")
-        End Try
-        Return dt
+        Return Class_RstGlobais.Tabela(Class_RstGlobais.conexao, "Erro ao carregar desenhos!", query, p)
     End Function
 
 End Class
