@@ -2400,7 +2400,7 @@ GO
 
 CREATE VIEW [dbo].[View_ListaBaldes_CarregaDados] AS
 SELECT f.StrSSCC, d.StrCodCliente, c.strNome, d.IntIdDesenho, d.StrCodDesenho, d.StrDescricaoDesenho, v.IntIdVersao,
-       v.StrCodVersao, v.StrObsVersao, p.IntIdProcesso, p.StrCamada, f.IntIdFormula
+       v.ChrTipo + CAST(v.IntNumVersao AS nvarchar(10)) AS StrCodVersao, v.StrObsVersao, p.IntIdProcesso, p.StrCamada, f.IntIdFormula
 FROM T034_TintasFormulas f
 JOIN T032_DesenhosProcesso p ON p.IntIdFormula = f.IntIdFormula
 JOIN T031_DesenhosVersoes v ON v.IntIdVersao = p.IntIdVersao

@@ -457,7 +457,35 @@ Partial Public Class FormRst3CozinhaCores
     Private Sub ButtonCarregaBaldesAbertos_Click(sender As Object, e As EventArgs) Handles ButtonCarregaBaldesAbertos.Click
         CarregaBaldesEmAberto()
     End Sub
+    ''' <summary>
+    ''' One button per open bucket, its SSCC in Tag: a formula's bucket out of COR01, where saving sends it and from
+    ''' which "Editar Fórmula" takes it back to the kitchen.
+    ''' </summary>
     Private Sub CarregaBaldesEmAberto()
+        FlowLayoutPanelBaldesEmAberto.Controls.Clear()
+        Dim con As New SqlClient.SqlConnection(conexao)
+        Try
+            con.Open()
+            Dim cmd As New SqlClient.SqlCommand("SELECT b.[StrSSCC], MIN(b.[StrCodDesenho]) AS StrCodDesenho, MIN(b.[StrCamada]) AS StrCamada " &
+                                      "FROM [View_ListaBaldes_CarregaDados] b JOIN [M01_SSCC_Cab] s ON s.[strIA_00_SSCC] = b.[StrSSCC] " &
+                                      "WHERE ISNULL(s.[bitEliminado], 0) = 0 AND s.[strCodArmazem] <> @Armazem GROUP BY b.[StrSSCC] ORDER BY b.[StrSSCC]", con)
+            cmd.Parameters.AddWithValue("@Armazem", "COR01")
+            Dim reader As SqlClient.SqlDataReader = cmd.ExecuteReader()
+            While reader.Read
+                Dim btn As New Button()
+                btn.Tag = CStr(reader("StrSSCC"))
+                btn.Text = btn.Tag & vbCrLf & reader("StrCodDesenho") & " - " & reader("StrCamada")
+                btn.Width = 150
+                btn.Height = 70
+                FlowLayoutPanelBaldesEmAberto.Controls.Add(btn)
+                AddHandler btn.Click, AddressOf RespondeBotoesBaldesEmAbertos
+            End While
+            reader.Close()
+        Catch ex As Exception
+            MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+        Finally
+            con.Close()
+        End Try
     End Sub
 
 #End Region

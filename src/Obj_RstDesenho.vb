@@ -233,7 +233,7 @@ Public Class Obj_RstDesenho
 
     ''' <summary>
     ''' New ink formula for a layer. Its bucket is created first (article codArtigo, batch lote
-    ''' with expiry validade) unless idSSCC already names one; idSSCC and sscc receive the bucket,
+    ''' with expiry validade) unless idSSCC and sscc already name one (a layer with no bucket shown has none); idSSCC and sscc receive the bucket,
     ''' idFormula the formula.
     ''' </summary>
     Public Sub NovaFormulaCab(ByRef idFormula As Object, camada As String, obs As String, obs2 As String, user As String, ByRef idSSCC As Object, ByRef sscc As Object,
@@ -242,7 +242,7 @@ Public Class Obj_RstDesenho
         Try
             Dim id As Integer = MovSql.Int(idSSCC)
             Dim codigo As String = MovSql.Str(sscc)
-            If id = 0 Then
+            If id = 0 OrElse codigo = "" Then
                 Call New obj_RstMovSSCC().NovoSSCC(id, codigo, codArtigo, descArtigo, "", "", "", "", UCase(lote), 0, 0, 0, pesoBalde, user, "Tintas", False,
                                                    armazem, "", "", "", err, 0, 0, False)
                 If err <> "" Then Return

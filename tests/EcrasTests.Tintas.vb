@@ -42,6 +42,14 @@ Partial Public Class EcrasTests
         Rst("INSERT INTO Mov_Lotes (strLote, StrCodArtigo, dtmDataValidadeMin, dtmDataValidadeMax) VALUES (@l, @a, @v, @v)", "@l", lote, "@a", artigo, "@v", Today.AddDays(200))
     End Sub
 
+    ''' <summary>The client's sample, its drawing at 100% and the sample's version picked, as the screen shows them.</summary>
+    Private Shared Sub EscolheAmostra(f As Form, cliente As String, amostra As String, variante As String)
+        Assert.Empty(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelClientes"), cliente), Button).PerformClick()))
+        Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesAmostra", Botao(Ctl(f, "FlowLayoutPanelAmostras"), amostra), EventArgs.Empty)))
+        Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesAmostraPercentagem", Botao(Ctl(f, "FlowLayoutDesenhosPercentagem"), variante), EventArgs.Empty)))
+        Assert.Empty(Dialogos.Corre(Sub() CType(Ctl(f, "FlowLayoutPanelVersoes").Controls(0), Button).PerformClick()))
+    End Sub
+
     ''' <summary>The kitchen's warehouse A1 listed as a production warehouse, and the articles in the ERP's catalog.</summary>
     Private Shared Sub Cozinha(ParamArray artigos() As String)
         LigaErp()
@@ -112,10 +120,7 @@ Partial Public Class EcrasTests
         Componente("TKC0003", "TK.02.0002", "TKL4", 5)
         Dim f = Abre(New FormRst3CozinhaCores)
         Try
-            Assert.Empty(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelClientes"), "94122"), Button).PerformClick()))
-            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesAmostra", Botao(Ctl(f, "FlowLayoutPanelAmostras"), amostra), EventArgs.Empty)))
-            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesAmostraPercentagem", Botao(Ctl(f, "FlowLayoutDesenhosPercentagem"), variante), EventArgs.Empty)))
-            Assert.Empty(Dialogos.Corre(Sub() CType(Ctl(f, "FlowLayoutPanelVersoes").Controls(0), Button).PerformClick()))
+            EscolheAmostra(f, "94122", amostra, variante)
             Dim camada = CType(Ctl(f, "FlowLayoutPanelCamadas").Controls(0), Button)
             Assert.Empty(Dialogos.Corre(Sub() camada.PerformClick()))
 
@@ -241,6 +246,74 @@ Partial Public Class EcrasTests
         Finally
             f.Close()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A saved sample bucket reopened with "Editar Fórmula" is listed in "Baldes em Aberto", also once the screen is
+    ''' opened again, and a saved one is not; picked from the list it is loaded and weighed on, and saved again it leaves
+    ''' the list.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenReopenedBucketIsListedOpenUntilSavedAgain()
+        Sessao.Inicia()
+        Cozinha("TK.01.0026")
+        Componente("TKC0026", "TK.01.0026", "TKL26", 4)
+        Cliente(94126, "TK Cliente Baldes")
+        Dim ano = (Now.Year Mod 100).ToString("00")
+        Dim desenho As String = Class_RstGlobais.ScrCharEmp & ano & "94126", variante As String = Class_RstGlobais.ScrCharEmp & ano & "94127"
+        Const balde As String = "356000000009412604", guardado As String = "356000000009412611"
+        For Each d In {desenho, variante}
+            Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, BitFechado, bitAmostra, BitEliminado, StrDesenhoPai, FltPercentagem) VALUES ('94126', @d, 1, 1, 0, @p, 100)", "@d", d, "@p", desenho)
+        Next
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, BitVersaoAprovada) SELECT IntIdDesenho, 'A', 1, 1 FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", desenho)
+        Rst("INSERT INTO T000_CoresPantone (StrCodigoPantone, StrRGB, StrWebCode) VALUES ('TK 485 C', '(218,041,028)', '#DA291C')")
+        Rst("INSERT INTO Mov_Lotes (strLote, StrCodArtigo, dtmDataValidadeMin, dtmDataValidadeMax) VALUES ('TKL26', 'T2694126.1', @v, @v)", "@v", Today.AddDays(30))
+        For Each b In {balde, guardado}
+            Rst("INSERT INTO T034_TintasFormulas (StrCodArtigo, StrDescricao, StrSSCC, StrCamada, BitEliminado) VALUES ('T2694126.1', 'TK tinta', @s, @s, 0)", "@s", b)
+            Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, IntNumOrdem, StrCamada, StrPantone, IntIdFormula) SELECT v.IntIdVersao, 1, @s, 'TK 485 C', f.IntIdFormula FROM T031_DesenhosVersoes v " &
+                "JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho, T034_TintasFormulas f WHERE d.StrCodDesenho = @d AND f.StrSSCC = @s", "@s", b, "@d", desenho)
+            Rst("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strArtigoDescricao, strIA_10_Lote, fltQtdActual, fltPeso, strCodArmazem, bitEliminado) VALUES (@s, 'T2694126.1', 'TK tinta', 'TKL26', 2, 0.5, 'COR01', 0)", "@s", b)
+        Next
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            EscolheAmostra(f, "94126", desenho, variante)
+            Assert.Empty(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelCamadas"), Rst("SELECT IntIdProcesso FROM T032_DesenhosProcesso WHERE StrCamada = @s", "@s", balde).Rows(0)(0)), Button).PerformClick()))
+            Assert.Single(Clica(f, "ButtonEditarFormula_Click", Function(d) DialogResult.Yes))
+            Assert.Empty(Clica(f, "ButtonCarregaBaldesAbertos_Click"))
+            Assert.NotNull(Botao(Ctl(f, "FlowLayoutPanelBaldesEmAberto"), balde))
+        Finally
+            f.Close()
+        End Try
+        f = Abre(New FormRst3CozinhaCores)
+        Try
+            Assert.Null(Botao(Ctl(f, "FlowLayoutPanelBaldesEmAberto"), guardado))
+            Assert.Empty(Clica(f, "ButtonAtivaBalanca_Click"))
+            Pesa(f, 2.5)
+            Dialogos.Corre(Sub() Chama(f, "RespondeBotoesBaldesEmAbertos", Botao(Ctl(f, "FlowLayoutPanelBaldesEmAberto"), balde), EventArgs.Empty))
+            Assert.Equal({"94126", desenho, "A1", balde, balde, "2,0000"}, {"LabelCodCliente", "LabelCodDesenho", "LabelVersao", "LabelCamada", "LabelSSCC", "LabelTotalBalanca"}.Select(Function(n) Ctl(f, n).Text))
+            Ctl(f, "TextBoxCodArtigo").Text = "TK.01.0026"
+            Pesa(f, 3)
+            Assert.Empty(Clica(f, "ButtonAdicionar_Click"))
+            Assert.Empty(Clica(f, "ButtonGrava_Click"))
+            Assert.Null(Botao(Ctl(f, "FlowLayoutPanelBaldesEmAberto"), balde))
+            Assert.Equal("COR01", Rst("SELECT strCodArmazem FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", balde).Rows(0)(0))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The screen keeps the id of the last bucket when another layer, with no bucket, is picked: that layer's formula
+    ''' still gets a bucket of its own.
+    ''' </summary>
+    <Fact>
+    Public Sub InkFormulaOfALayerWithNoBucketShownGetsItsOwnBucket()
+        Sessao.Inicia()
+        Dim idFormula As Object = 0, idBalde As Object = 999999, balde As Object = "", erro = ""
+        Call New Obj_RstDesenho().NovaFormulaCab(idFormula, "VERDE", "", "", "admin", idBalde, balde, "T2694129.1", "TK tinta", 0, 0.4, "TKL29", Today.ToString("yyMMdd"), "A1", erro)
+        Assert.Equal("", erro)
+        Assert.Equal(balde, Rst("SELECT StrSSCC FROM T034_TintasFormulas WHERE IntIdFormula = @f", "@f", idFormula).Rows(0)(0))
+        Assert.Equal({CStr(idBalde), "A1"}, Rst("SELECT intIdCabSSCC, strCodArmazem FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", balde).Rows(0).ItemArray.Select(Function(x) CStr(x)))
     End Sub
 
 #End Region
