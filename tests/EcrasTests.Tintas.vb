@@ -16,6 +16,15 @@ Partial Public Class EcrasTests
         Chama(f, "TimerBalanca_Tick", Nothing, EventArgs.Empty)
     End Sub
 
+    ''' <summary>In the tab whose controls end in aba, the empty bucket weighed (tara) and then artigo added up to bruto on the scale.</summary>
+    Private Shared Sub PesaBaldeEComponente(f As Form, aba As String, tara As Double, artigo As String, bruto As Double)
+        Pesa(f, tara)
+        Assert.Empty(Clica(f, "ButtonBalde" & aba & "_Click"))
+        Ctl(f, "TextBoxCodArtigo" & aba).Text = artigo
+        Pesa(f, bruto)
+        Assert.Empty(Clica(f, "ButtonAdicionar" & aba & "_Click"))
+    End Sub
+
     Private Shared Function Linhas(grelha As Control, ParamArray colunas() As String) As String()
         Return CType(grelha, DataGridView).Rows.Cast(Of DataGridViewRow).
             Select(Function(r) String.Join(";", colunas.Select(Function(c) CStr(r.Cells(c).Value)))).ToArray
@@ -173,11 +182,7 @@ Partial Public Class EcrasTests
             Assert.Empty(Dialogos.Corre(Sub() Chama(f, "TabPage9_Enter", Nothing, EventArgs.Empty)))
             Assert.Empty(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelArtigos"), "MP.02.9972"), Button).PerformClick()))
             Dim antes = 0
-            Pesa(f, 0.6)
-            Assert.Empty(Clica(f, "ButtonBaldeProd_Click"))
-            Ctl(f, "TextBoxCodArtigoProd").Text = "TK.01.0005"
-            Pesa(f, 2.1)
-            Assert.Empty(Clica(f, "ButtonAdicionarProd_Click"))
+            PesaBaldeEComponente(f, "Prod", 0.6, "TK.01.0005", 2.1)
             Assert.Equal({"TK.01.0005;TKC0005;1,5;TKL5"}, Linhas(Ctl(f, "DataGridViewProdInterna"), "ArtigoProd", "SSCCProd", "QtdProd", "LoteProd"))
             antes = Etiquetas()
             Dim textos = Clica(f, "ButtonGravaProd_Click")
@@ -207,11 +212,7 @@ Partial Public Class EcrasTests
             Campo(Of TabControl)(f, "TabControl1").SelectedTab = Campo(Of TabPage)(f, "TabPage12")
             Chama(f, "TabPage12_Enter", Nothing, EventArgs.Empty)
             Assert.False(Ctl(f, "ButtonImprimeTeste").Enabled)
-            Pesa(f, 0.4)
-            Assert.Empty(Clica(f, "ButtonBaldeTeste_Click"))
-            Ctl(f, "TextBoxCodArtigoTeste").Text = "TK.01.0006"
-            Pesa(f, 0.7)
-            Assert.Empty(Clica(f, "ButtonAdicionarTeste_Click"))
+            PesaBaldeEComponente(f, "Teste", 0.4, "TK.01.0006", 0.7)
             Assert.Equal({"TK.01.0006;TKC0006;0,3;TKL6"}, Linhas(Ctl(f, "DataGridViewTeste"), "Artigo", "SSCC", "Quantidade", "Lote"))
             Assert.Empty(Clica(f, "ButtonGravaTeste_Click"))
             Assert.True(Ctl(f, "ButtonImprimeTeste").Enabled)
