@@ -204,12 +204,12 @@ Public Class Class_CmpArtigos
             & "@strCodFornecedor, " _
             & "@strReferenciaFornecedor, " _
             & "@strDescricao, " _
-            & "@intCodIVA, '" _
-            & Me.IVA.valorTaxa & "', " _
+            & "@intCodIVA, " _
+            & Class_RstGlobais.DoubleToQuery(Me.IVA.valorTaxa) & ", " _
             & "@strCodTipoUnidade, " _
             & "@strCodFamilia, " _
-            & "@strCategoria, '" _
-            & Me.precoCompra & "', " _
+            & "@strCategoria, " _
+            & Class_RstGlobais.DoubleToQuery(Me.precoCompra) & ", " _
             & If(Me.controlaLotes, 1, 0) & ", " _
             & If(Me.controlaSeries, 1, 0) & ", " _
             & If(Me.novo, 1, 0) _
