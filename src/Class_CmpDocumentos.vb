@@ -178,8 +178,8 @@ Public Class Class_CmpDocumentos
                 & "@strExercicio, " _
                 & "@strSeccao, '" _
                 & Me.dataLancamento.ToString("yyyy-MM-dd") & "', '" _
-                & Me.descontoCabecalho & "', '" _
-                & Me.descontoFinanceiro & "', " _
+                & Me.descontoCabecalho.ToString(System.Globalization.CultureInfo.InvariantCulture) & "', '" _
+                & Me.descontoFinanceiro.ToString(System.Globalization.CultureInfo.InvariantCulture) & "', " _
                 & "@strGuidPerfil, '" _
                 & Me.guidDocumento & "')"
             myCmd.Parameters.AddWithValue("@strUserRegisto", If(Class_RstGlobais.GlobalUtilizador, String.Empty))
