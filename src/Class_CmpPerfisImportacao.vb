@@ -100,8 +100,8 @@ Public Class Class_CmpPerfisImportacao
             Dim gui As New System.Guid
             gui = Guid.NewGuid
 
-            ' The GUID is stored on the object before the insert runs, so the object keeps it even
-            ' if the insert fails, and a later call takes the update branch.
+            ' The GUID is stored on the object before the insert runs; it is cleared again if the
+            ' insert fails, so a later call takes the insert branch again.
             GuidPerfil = gui.ToString()
 
             strSql = "INSERT INTO Tbl_Perfis_Cab (strCodFornecedor, strGuidPerfil, strNomePerfil, dtmDataRegisto, strUserRegisto) VALUES (@codFornecedor," &
@@ -128,6 +128,7 @@ Public Class Class_CmpPerfisImportacao
         Catch ex As Exception
             Log("ERRO: " & ex.Message + Chr(10) + "FONTE:" + ex.Source + Chr(10) + "DETALHE:" + ex.StackTrace, "GRAVA PERFIL")
             MsgBox("Erro: " & ex.Message & Chr(10) & "Fonte:" & ex.Source & Chr(10) & "Detalhe:" & ex.StackTrace)
+            If strSql.StartsWith("INSERT") Then GuidPerfil = String.Empty
             Return False
         Finally
             SQLConn.Close()
