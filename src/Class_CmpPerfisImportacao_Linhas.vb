@@ -142,11 +142,11 @@ Public Class Class_CmpPerfisImportacao_Linhas
 
     ''' <summary>
     ''' Id 0 inserts a new line; any other Id updates the row with that intId. The column check runs
-    ''' only for inserts, so an update writes Ordem without it.
+    ''' for inserts and for updates that move the line to a different Ordem.
     ''' </summary>
     Public Function GravaLinha() As Boolean
         'verificar antes de gravar se a coluna ja não foi atribuida anteriormente...
-        If Id = 0 Then
+        If Id = 0 OrElse Not GetLinhasPerfil(GuidPerfil).Exists(Function(l) l.Id = Id AndAlso l.Ordem = Ordem) Then
 
             Dim campoAtribuido As String = String.Empty
             'VALIDA SE A ORDEM JA ESTA ATRIBUIDA
