@@ -133,6 +133,7 @@ Public Class Class_Erp_Armazem
             reader.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             sqlConnection.Close()
             reader = Nothing
