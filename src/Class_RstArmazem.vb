@@ -383,6 +383,8 @@ Public Class Class_RstArmazem
         ' loaded one.
         If isNew() = True Then '' New
             res = insert()
+        ElseIf message <> String.Empty Then
+            Return res
         Else '' Edit
             ' The code already exists but this object was never loaded (id 0, not set by Find or
             ' getdata). Saving is refused instead of overwriting the row that owns the code.
@@ -405,9 +407,8 @@ Public Class Class_RstArmazem
         End If
 
         ' Reloads by _codigo so id and the audit fields match the stored row, e.g. the id assigned
-        ' by the insert. If the save failed and no row has this code, the fields keep their
-        ' current values.
-        getdata()
+        ' by the insert. If the save failed, the fields keep their current values.
+        If res = True Then getdata()
 
         Return res
 
@@ -511,7 +512,7 @@ Public Class Class_RstArmazem
             res = oCmd.ExecuteScalar
 
         Catch ex As Exception
-            res = Nothing
+            res = False
             message = ex.Message
         Finally
             oCon.Close()
