@@ -14,9 +14,9 @@ Public Class Class_RstConfecao
             Return command.ExecuteScalar()
 
         Catch ex As Exception
-            ' Every exception, including a failed connection, ends here, so callers cannot tell a
-            ' database error from a shipment with no workshop code.
-            Return Nothing
+            ' Every exception, including a failed connection, is passed on to the caller, so a
+            ' database error is not mistaken for a shipment with no workshop code.
+            Throw
         Finally
             ' Runs even after the Return above, so the connection is closed on every path.
             conn.Close()
