@@ -172,7 +172,7 @@ Public Class Class_RstControloTintas
 
             '' Verifica se existe informação
             If Not reader.HasRows Then
-                Return False
+                Return "0"
             End If
 
             reader.Read()
@@ -228,7 +228,7 @@ Public Class Class_RstControloTintas
                 idMovimento = 0
             End Try
             Try
-                maquina = CInt(reader("Maquina"))
+                maquina = reader("Maquina").ToString()
             Catch ex As Exception
                 maquina = String.Empty
             End Try
