@@ -169,7 +169,7 @@ Public Class Class_RstDocumentoRececao
             sqlConn.Open()
             sqlComm.Connection = sqlConn
 
-            sqlComm.CommandText = "SELECT TOP 1 intIdDocumento FROM Mov_Recessao_Confecao_Cab WHERE intIdDocumento = @NumOf"
+            sqlComm.CommandText = "SELECT TOP 1 intIdDocumento FROM Mov_Recessao_Confecao_Cab WHERE strNumDocumento = @NumOf"
             sqlComm.Parameters.Add("@NumOf", SqlDbType.NVarChar).Value = numOf
 
             ' When no row matches, ExecuteScalar returns Nothing and CInt(Nothing) is 0, which the
@@ -184,7 +184,7 @@ Public Class Class_RstDocumentoRececao
             ' Nothing.
             If Id > 1 Then
                 Try
-                    sqlComm.CommandText = "SELECT TOP 1 intIdDocumento FROM Mov_Recessao_Confecao_Cab WHERE intIdDocumento = '" & CInt(Id - 1) & "'"
+                    sqlComm.CommandText = "SELECT TOP 1 strNumDocumento FROM Mov_Recessao_Confecao_Cab WHERE intIdDocumento = '" & CInt(Id - 1) & "'"
 
                     getAnterior = CStr(sqlComm.ExecuteScalar())
                 Catch ex As Exception
@@ -240,6 +240,9 @@ Public Class Class_RstDocumentoRececao
                 End Try
 
             Else
+                sqlConn.Close()
+                sqlComm = Nothing
+                sqlConn = Nothing
                 getSeguinte = Nothing
             End If
 
@@ -413,7 +416,7 @@ Public Class Class_RstDocumentoRececao
 
         Try
             sqlComm.CommandText = "UPDATE Mov_Recessao_Confecao_Cab SET " &
-                                  "dtmDataRegisto = @DataRegisto, " &
+                                  "dtmDataRececao = @DataRegisto, " &
                                   "strNumDocumento = @Numero, " &
                                   "strMatricula = @Matricula, " &
                                   "strTipoDoc = @TipoDocumento, " &
@@ -529,6 +532,7 @@ Public Class Class_RstDocumentoRececao
                 ' Nothing, and it is empty when the query fails.
                 Try
                     Dim obj As New linha
+                    obj.NumDocumento = rst("strNumDocumento")
                     obj.SSCC = rst("strSSCC")
                     obj.ArmazemOrigem = rst("strArmazemOrigem")
                     obj.LocalizacaoDestino = rst("strLocalizacaoDestino")
@@ -1102,8 +1106,9 @@ Public Class Class_RstDocumentoRececao
         End Function
 
         ''' <summary>
-        ''' Loads into this object the first row found for _NumDocumento. There is no ORDER BY, so
-        ''' with several lines the row loaded is whichever one the server returns first.
+        ''' Loads into this object the first row found for _NumDocumento, _SSCC and _SSCCRececionado.
+        ''' There is no ORDER BY, so with several matching rows the row loaded is whichever one the
+        ''' server returns first.
         ''' </summary>
         Private Sub getdata(Optional ByVal conn As SqlConnection = Nothing, Optional ByVal trans As SqlTransaction = Nothing)
             Dim v_NumDoc As String = _NumDocumento
@@ -1121,8 +1126,10 @@ Public Class Class_RstDocumentoRececao
                 sqlComm.CommandText = "SELECT [strNumDocumento],[strSSCC],[strArmazemOrigem],[strLocalizacaoDestino], [strCodArmazemDestino]," &
                                       "[strCodEstanteDestino],[strPosicaoDestino],[strCodArtigo],[strDescArtigo],[strNumeroExpedicao], [fltQtdExpedida]," &
                                       "[fltQtdRececionada], [strCodJogador] " &
-                                      " FROM [dbo].[Mov_Recessao_Confecao_Lin] WHERE strNumDocumento = @NumDoc "
+                                      " FROM [dbo].[Mov_Recessao_Confecao_Lin] WHERE strNumDocumento = @NumDoc AND strSSCC = @SSCC AND strSSCCRececionado = @SSCCRececionado "
                 sqlComm.Parameters.Add("@NumDoc", SqlDbType.VarChar).Value = v_NumDoc
+                sqlComm.Parameters.Add("@SSCC", SqlDbType.VarChar).Value = _SSCC
+                sqlComm.Parameters.Add("@SSCCRececionado", SqlDbType.VarChar).Value = _SSCCRececionado
                 rstLinhas = sqlComm.ExecuteReader()
                 rstLinhas.Read()
 
