@@ -234,9 +234,9 @@ Public Class Class_RstEncomendasLight
     End Function
 
     ''' <summary>
-    ''' Returns True when no row has this Exercicio, TipoDoc and Numero. Seccao is not part of this
-    ''' check, although GetNewNumber counts per Seccao, so a number already used in another section
-    ''' counts as existing. If the query fails, rr stays False and the order is treated as new.
+    ''' Returns True when no row has this Exercicio, Seccao, TipoDoc and Numero, matching the per
+    ''' Seccao numbering of GetNewNumber. If the query fails, the error is shown and the order is
+    ''' treated as existing.
     ''' </summary>
     Private Function IsNew(Optional conn As SqlConnection = Nothing, Optional trans As SqlTransaction = Nothing) As Boolean
         Dim rr As Boolean = False
@@ -246,13 +246,15 @@ Public Class Class_RstEncomendasLight
         rConnection.Open()
         rComm.Connection = rConnection
         Try
-            rComm.CommandText = "SELECT CASE WHEN EXISTS(SELECT * FROM Tbl_EncomendasLight WHERE strExercicio = @Exercicio AND strTipoDoc = @TipoDoc AND intNumero = @Numero) THEN 1 ELSE 0 END"
+            rComm.CommandText = "SELECT CASE WHEN EXISTS(SELECT * FROM Tbl_EncomendasLight WHERE strExercicio = @Exercicio AND strSeccao = @Seccao AND strTipoDoc = @TipoDoc AND intNumero = @Numero) THEN 1 ELSE 0 END"
             rComm.Parameters.Add("@Exercicio", SqlDbType.VarChar).Value = Exercicio
+            rComm.Parameters.Add("@Seccao", SqlDbType.VarChar).Value = Seccao
             rComm.Parameters.Add("@TipoDoc", SqlDbType.VarChar).Value = TipoDoc
             rComm.Parameters.Add("@Numero", SqlDbType.Int).Value = Numero
             rr = CBool(rComm.ExecuteScalar())
         Catch er As Exception
-            rr = False
+            MsgBox(er.Message & vbNewLine & er.StackTrace)
+            rr = True
         Finally
             rConnection.Close()
             rComm = Nothing
@@ -304,7 +306,8 @@ Public Class Class_RstEncomendasLight
     ''' <summary>
     ''' Returns the highest Numero for this TipoDoc, Seccao and Exercicio plus one. With numbers 1
     ''' to 7 stored, the result is 8. With no rows, ExecuteScalar returns Nothing, CInt gives 0, and
-    ''' the result is 1.
+    ''' the result is 1. If the connection fails, the error is shown and 0 is returned, which the
+    ''' order screen treats as no number.
     ''' </summary>
     Public Shared Function GetNewNumber(tipodoc As String, seccao As String, exercicio As String) As Integer
         Dim r As Integer = Nothing
@@ -324,6 +327,7 @@ Public Class Class_RstEncomendasLight
                 r = 1
             End Try
         Catch ex As Exception
+            MsgBox(ex.Message & vbNewLine & ex.StackTrace)
         Finally
             rcn.Close()
             rcm = Nothing
@@ -529,8 +533,8 @@ Public Class Class_RstEncomendasLight
     End Function
 
     ''' <summary>
-    ''' Only the PDF name is stored. Errors here are swallowed without a message, and only the
-    ''' returned False shows them, which the Shared wrapper discards.
+    ''' Only the PDF name is stored. Errors here show the message box and return False, which the
+    ''' Shared wrapper discards.
     ''' </summary>
     Private Function updatePath()
         Dim rr As Boolean = True
@@ -547,6 +551,7 @@ Public Class Class_RstEncomendasLight
             rComm.Parameters.Add("@Exercicio", SqlDbType.VarChar).Value = Exercicio
             rComm.ExecuteNonQuery()
         Catch ex As Exception
+            MsgBox(ex.Message & vbNewLine & ex.StackTrace)
             rr = False
         Finally
             rConnection.Close()
