@@ -355,9 +355,8 @@ Public Class Class_RstEquipa
             cmd.Parameters.Add("@Genero", SqlDbType.VarChar).Value = _Genero
             cmd.Parameters.Add("@Escalao", SqlDbType.VarChar).Value = _Escalao
             cmd.Parameters.Add("@Epoca", SqlDbType.VarChar).Value = _Epoca
-            ' The user recorded as the editor is whatever _UserAlteracao holds, while insert takes
-            ' the global user.
-            cmd.Parameters.Add("@User", SqlDbType.VarChar).Value = _UserAlteracao
+            ' The user recorded as the editor is the global user, as in insert.
+            cmd.Parameters.Add("@User", SqlDbType.VarChar).Value = BETRACEDLL.Class_RstGlobais.GlobalUtilizador
             ' execute
             afected_rows = cmd.ExecuteNonQuery()
 
