@@ -391,15 +391,21 @@ Public Class Class_RstEquipamento
             _Alternativo = If(IsDBNull(reader("bitAlternativo")), False, reader("bitAlternativo"))
 
             Try
-                ' item(0) and item(1) depend on Modelo.getView returning strCodFamilia and
-                ' bitGuardaRedes as its first two columns. Reordering that SELECT breaks this
-                ' load.
+                ' item(0) to item(6) depend on Modelo.getView returning strCodFamilia,
+                ' bitGuardaRedes, strCodModelo, bitInativo, strGrelhaCor, strCodigoCor and
+                ' strDescricaoCor in that order. Reordering that SELECT breaks this load.
+                _Modelos = New List(Of Modelo)
                 For Each item In Modelo.getView(_Codigo).Rows
                     ' Each model has its own Try, so a row that fails to load is skipped and the
                     ' rest still load. Each Modelo query opens its own connection while this
                     ' reader is still open.
                     Try
                         Dim modelo As Modelo = New Modelo(_Codigo, item(0), item(1))
+                        modelo.CodModelo = If(IsDBNull(item(2)), String.Empty, item(2))
+                        modelo.Inativo = If(IsDBNull(item(3)), False, item(3))
+                        modelo.Grelha_Cor = If(IsDBNull(item(4)), String.Empty, item(4))
+                        modelo.Cor = If(IsDBNull(item(5)), String.Empty, item(5))
+                        modelo.Cor_Descricao = If(IsDBNull(item(6)), String.Empty, item(6))
                         _Modelos.Add(modelo)
                     Catch ex As Exception
 
@@ -564,21 +570,21 @@ Public Class Class_RstEquipamento
             cn.Open()
             cmd.Connection = cn
             cmd.CommandText =
-                " SELECT TOP 1 REPLACE(strCodigo, @Abrev, '')" +
+                " SELECT ISNULL(MAX(CASE WHEN REPLACE(strCodigo, @Abrev, '') NOT LIKE '%[^0-9]%' AND REPLACE(strCodigo, @Abrev, '') <> '' THEN CAST(REPLACE(strCodigo, @Abrev, '') AS INT) END), 0) " +
                 "FROM Tbl_Equipamento " +
-                "WHERE strCodigo LIKE @Condicao " +
-                "ORDER BY strCodigo DESC"
+                "WHERE strCodigo LIKE @Condicao "
             cmd.Parameters.Add("@Abrev", SqlDbType.NVarChar).Value = abreviatura + "-"
             ' LIKE uses the prefix without the dash. Any code that starts with the abbreviation is
             ' a candidate, including codes from a longer abbreviation with the same start.
             cmd.Parameters.Add("@Condicao", SqlDbType.NVarChar).Value = abreviatura + "%"
 
-            ' The scalar is the highest code in string order, with "abreviatura-" removed.
-            ' Example: if that row is "EQ-7", cod is 7 and the result is "EQ-8". With no matching
-            ' row the scalar is Nothing, which converts to 0, giving "EQ-1".
+            ' The scalar is the highest numeric suffix among codes "abreviatura-<digits>".
+            ' Example: if the highest is "EQ-7", cod is 7 and the result is "EQ-8". With no matching
+            ' row the scalar is 0, giving "EQ-1".
             cod = cmd.ExecuteScalar
 
         Catch ex As Exception
+            Return String.Empty
 
         Finally
             cn.Close()
@@ -586,8 +592,8 @@ Public Class Class_RstEquipamento
             cn = Nothing
         End Try
 
-        ' If the query or the conversion throws, cod stays 0 and the result is still
-        ' "abreviatura-1".
+        ' If the query or the conversion throws, the result is an empty string, which
+        ' gravar rejects.
         Return abreviatura + "-" + CStr(cod + 1)
     End Function
 
@@ -848,8 +854,8 @@ Public Class Class_RstEquipamento
             Try
                 cn.Open()
                 cmd.Connection = cn
-                ' This existence key has five columns and includes model and colour. getdata and
-                ' update match on only three: equipment, family and goalkeeper flag. So a new
+                ' This existence key has five columns and includes model and colour, as update
+                ' does. getdata matches on only three: equipment, family and goalkeeper flag. So a new
                 ' model or colour for an existing family and flag is inserted as another row, not
                 ' updated.
                 cmd.CommandText = "SELECT CASE WHEN EXISTS (SELECT TOP 1 * FROM Tbl_Equipamento_Familia WHERE strCodEquipamento = @CodEquipamento AND strCodFamilia = @CodFamilia AND bitGuardaRedes = @GR AND strCodModelo = @CodModelo AND strCodigoCor = @CodCor) THEN CAST(0 AS BIT) ELSE CAST(1 AS BIT) END"
@@ -931,7 +937,7 @@ Public Class Class_RstEquipamento
                 cmd.CommandText =
                 "UPDATE Tbl_Equipamento_Familia " +
                 "SET strCodModelo = @CodModelo, bitInativo = @Inativo, strGrelhaCor = @GrelhaCor, strCodigoCor = @Cor, strDescricaoCor = @CorDescricao, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User " +
-                "WHERE strCodEquipamento = @CodEquipamento AND strCodFamilia = @CodFamilia AND bitGuardaRedes = @GR AND NOT (strCodModelo = @CodModelo AND bitInativo = @Inativo AND strGrelhaCor = @GrelhaCor AND strCodigoCor = @Cor)"
+                "WHERE strCodEquipamento = @CodEquipamento AND strCodFamilia = @CodFamilia AND bitGuardaRedes = @GR AND strCodModelo = @CodModelo AND strCodigoCor = @Cor"
                 cmd.Parameters.Add("@CodEquipamento", SqlDbType.VarChar).Value = _CodEquipamento
                 cmd.Parameters.Add("@CodFamilia", SqlDbType.VarChar).Value = _CodFamilia
                 cmd.Parameters.Add("@GR", SqlDbType.Bit).Value = _GuardaRedes
