@@ -77,9 +77,9 @@ Public Class Class_RstEscalao
         Else
             gravar = update()
         End If
-        ' Runs after either branch whatever its result, so on success the properties end up
+        ' Runs only after a successful save, so the properties end up
         ' holding the values as stored in the table.
-        getdata()
+        If gravar = True Then getdata()
 
     End Function
     ''' <summary>
@@ -88,7 +88,7 @@ Public Class Class_RstEscalao
     ''' </summary>
     Private Function validate_save() As Boolean
         If (String.IsNullOrWhiteSpace(_Codigo)) Then
-            message = Mensagens.msg_save_error
+            message = Mensagens.msg_invalid_codigo
             Return False
         End If
         If (String.IsNullOrWhiteSpace(_Descricao)) Then
@@ -115,9 +115,9 @@ Public Class Class_RstEscalao
             isNew = cmd.ExecuteScalar
 
         Catch ex As Exception
-            ' Any failure of the existence check counts as not new, so gravar takes the update
-            ' path instead of inserting.
-            isNew = False
+            ' Any failure of the existence check counts as new, so gravar takes the insert
+            ' path, which reports an error if the row already exists.
+            isNew = True
         Finally
             ligaBase.Close() : cmd = Nothing : ligaBase = Nothing
         End Try
