@@ -312,8 +312,8 @@ Public Class Class_RstExpedicao
 
     ''' <summary>
     ''' Saves the header in three steps. It validates, then inserts or updates depending on whether
-    ''' strNumero already exists, then reloads the object from the database. The reload makes
-    ''' server-set values such as dtmDataRegisto (GETDATE()) visible on the object. With no
+    ''' strNumero already exists, then reloads the object from the database after a successful save.
+    ''' The reload makes server-set values such as dtmDataRegisto (GETDATE()) visible on the object. With no
     ''' conn/trans each step uses its own connection, so the steps do not run as one unit.
     ''' </summary>
     Public Function gravar(Optional ByVal conn As SqlClient.SqlConnection = Nothing, _
@@ -340,10 +340,9 @@ Public Class Class_RstExpedicao
         End If
 
         ' get data
-        getdata(conn, trans)
+        If result Then getdata(conn, trans)
 
-        ' result is the insert/update outcome only; the reload before it never changes it, but may
-        ' overwrite message.
+        ' result is the insert/update outcome only; a failed save keeps its own message.
         Return result
     End Function
 
@@ -504,7 +503,7 @@ Public Class Class_RstExpedicao
             "strUserAlteracao = @User " +
             "WHERE strNumero = @Numero "
             com.Parameters.Add("@Numero", SqlDbType.NVarChar).Value = _Numero
-            com.Parameters.Add("@DataExpedicao", SqlDbType.NVarChar).Value = _DataExpedicao
+            com.Parameters.Add("@DataExpedicao", SqlDbType.DateTime).Value = _DataExpedicao
             com.Parameters.Add("@NumOf", SqlDbType.NVarChar).Value = _NumeroOf
             com.Parameters.Add("@CodConfecao", SqlDbType.NVarChar).Value = _CodConfecao
             com.Parameters.Add("@DescConfecao", SqlDbType.NVarChar).Value = _DescConfecao
@@ -611,7 +610,7 @@ Public Class Class_RstExpedicao
         Try
             conn.Open()
             com.Connection = conn
-            com.CommandText = "SELECT strNumExpedicao, strSSCC, strCodArtigo, strCodJogador, strNomeJogador, strTamanho, fltQtd, dtmDataExpedicao, bitEliminado, strCodConfecao, strDescConfecao, dtmDataRegisto, dtmDataAlteracao FROM Mov_OrdemProducao_Lin WHERE strNumExpedicao = @NumExpedicao"
+            com.CommandText = "SELECT strNumExpedicao, strSSCC, strCodArtigo, strCodJogador, strNomeJogador, strTamanho, fltQtd, dtmDataExpedicao, bitEliminado, strCodConfecao, strDescConfecao, dtmDataRegisto, dtmDataAlteracao FROM Mov_Expedicao_Lin WHERE strNumExpedicao = @NumExpedicao"
             com.Parameters.Add("@NumExpedicao", SqlDbType.NVarChar).Value = Me._Numero
             dr = com.ExecuteReader
 
@@ -621,18 +620,18 @@ Public Class Class_RstExpedicao
 
                     artigo.SSCC = dr.Item("strSSCC")
                     artigo.CodArtigo = dr.Item("strCodArtigo")
-                    artigo.CodJogador = dr.Item("strDescArtigo")
-                    artigo.NomeJogador = dr.Item("strCodEquipamento")
-                    artigo.Tamanho = dr.Item("strDescEquipamento")
-                    artigo.Qtd = dr.Item("strCodJogador")
-                    artigo.DataExpedicao = dr.Item("strNomeJogador")
-                    artigo.Eliminado = dr.Item("fltQtd")
-                    artigo.CodConfecao = dr.Item("fltQtdProduzida")
-                    artigo.DescConfecao = dr.Item("strCodModelo")
+                    artigo.CodJogador = dr.Item("strCodJogador")
+                    artigo.NomeJogador = dr.Item("strNomeJogador")
+                    artigo.Tamanho = dr.Item("strTamanho")
+                    artigo.Qtd = dr.Item("fltQtd")
+                    artigo.DataExpedicao = dr.Item("dtmDataExpedicao")
+                    artigo.Eliminado = dr.Item("bitEliminado")
+                    artigo.CodConfecao = dr.Item("strCodConfecao")
+                    artigo.DescConfecao = dr.Item("strDescConfecao")
                     artigo.NumExpedicao = dr.Item("strNumExpedicao")
 
                     artigo.DataRegisto = dr.Item("dtmDataRegisto")
-                    artigo.DataAlteracao = If(dr.Item("dtmDataAlteracao") Is Nothing, String.Empty, dr.Item("dtmDataAlteracao"))
+                    artigo.DataAlteracao = If(IsDBNull(dr.Item("dtmDataAlteracao")), Nothing, dr.Item("dtmDataAlteracao"))
 
                     result.Add(artigo)
 
@@ -674,6 +673,10 @@ Public Class Class_RstExpedicao
             n = com.ExecuteScalar()
 
         Catch ex As Exception
+        Finally
+            conn.Close()
+            com = Nothing
+            conn = Nothing
         End Try
         Return n
     End Function
@@ -849,7 +852,7 @@ Public Class Class_RstExpedicao
             conn.Open()
 
             com.Connection = conn
-            com.CommandText = "SELECT TOP 1 strNumero FROM Mov_Expedicao_Cab"
+            com.CommandText = "SELECT TOP 1 strNumero FROM Mov_Expedicao_Cab ORDER BY intId ASC"
             codigo = com.ExecuteScalar
 
         Catch ex As Exception
@@ -959,6 +962,9 @@ Public Class Class_RstExpedicao
 
             Else
                 codigo = Nothing
+                conn.Close()
+                com = Nothing
+                conn = Nothing
             End If
         End Try
 
@@ -971,7 +977,7 @@ Public Class Class_RstExpedicao
     ''' </summary>
     Public Shared Function getTamanhos(numExp As String, equipa As String, equipamento As String, modelo As String, cor As String, gr As Boolean) As DataTable
         getTamanhos = New DataTable
-        Dim sql As String = "SELECT DISTINCT Tamanho AS [col_tamanho],CodArtigo AS [col_artigo] FROM View_Expedicao_Confecao_Detalhado WHERE CodExpedicao = @NumExp AND CodEquipa = @Equipa AND CodEquipamento = @Equipamento AND CodModelo = @Modelo AND GR = @GR ORDER BY Tamanho"
+        Dim sql As String = "SELECT DISTINCT Tamanho AS [col_tamanho],CodArtigo AS [col_artigo] FROM View_Expedicao_Confecao_Detalhado WHERE CodExpedicao = @NumExp AND CodEquipa = @Equipa AND CodEquipamento = @Equipamento AND CodModelo = @Modelo AND strDescCor = @Cor AND GR = @GR ORDER BY Tamanho"
         Try
             Dim da As SqlClient.SqlDataAdapter
             da = New SqlClient.SqlDataAdapter(sql, BETRACEDLL.Class_RstGlobais.conexao)
@@ -979,6 +985,7 @@ Public Class Class_RstExpedicao
             da.SelectCommand.Parameters.Add("@Equipa", SqlDbType.NVarChar).Value = If(equipa, String.Empty)
             da.SelectCommand.Parameters.Add("@Equipamento", SqlDbType.NVarChar).Value = If(equipamento, String.Empty)
             da.SelectCommand.Parameters.Add("@Modelo", SqlDbType.NVarChar).Value = If(modelo, String.Empty)
+            da.SelectCommand.Parameters.Add("@Cor", SqlDbType.NVarChar).Value = If(cor, String.Empty)
             da.SelectCommand.Parameters.Add("@GR", SqlDbType.NVarChar).Value = CStr(gr)
             getTamanhos.Locale = System.Globalization.CultureInfo.InvariantCulture
             da.Fill(getTamanhos)
@@ -1406,7 +1413,7 @@ Public Class Class_RstExpedicao
         End Function
 
         ''' <summary>
-        ''' Same flow as the header save: validate, insert or update by SSCC, then reload. After an
+        ''' Same flow as the header save: validate, insert or update by SSCC, then reload if saved. After an
         ''' insert the pallet's warehouse in Mov_SSCC_Cab is also changed.
         ''' </summary>
         Public Function gravar(Optional ByVal conn As SqlClient.SqlConnection = Nothing, _
@@ -1432,7 +1439,7 @@ Public Class Class_RstExpedicao
             End If
 
             ' get data
-            getdata(conn, trans)
+            If result Then getdata(conn, trans)
 
             Return result
         End Function
@@ -1570,9 +1577,11 @@ Public Class Class_RstExpedicao
                 conn_local = Nothing
             End Try
 
-            ' The pallet's warehouse is set to _CodArmazem after the line insert, on a separate
-            ' connection opened by updateSSCCArmazemExpedicao.
-            result = updateSSCCArmazemExpedicao()
+            ' The pallet's warehouse is set to _CodArmazem only after a successful line insert, on a
+            ' separate connection opened by updateSSCCArmazemExpedicao.
+            If result Then
+                result = updateSSCCArmazemExpedicao()
+            End If
 
             Return result
         End Function
@@ -1648,7 +1657,7 @@ Public Class Class_RstExpedicao
                 "dtmDataAlteracao = GETDATE(), " +
                 "strUserAlteracao = @User " +
                 "WHERE strIA_00_SSCC = @SSCC "
-                com.Parameters.Add("@QtdActual", SqlDbType.NVarChar).Value = _QtdRececionada
+                com.Parameters.Add("@QtdActual", SqlDbType.Float).Value = _QtdRececionada
                 com.Parameters.Add("@Localizacao", SqlDbType.NVarChar).Value = _Localizacao
                 com.Parameters.Add("@CodArmazem", SqlDbType.NVarChar).Value = _CodArmazem
                 com.Parameters.Add("@SSCC", SqlDbType.NVarChar).Value = _SSCC
@@ -1798,7 +1807,7 @@ Public Class Class_RstExpedicao
             End If
 
             Try
-                com.CommandText = "SELECT strNumExpedicao, strSSCC, strCodArtigo, strCodJogador, strNomeJogador, strTamanho, fltQtd, dtmDataExpedicao, dtmDataRegisto, strUserRegisto, dtmDataAlteracao, strUserAlteracao, bitEliminado, strCodConfecao, strDescConfecao FROM Mov_OrdemProducao_Lin WHERE strNumOfCab = @Codigo "
+                com.CommandText = "SELECT strNumExpedicao, strSSCC, strCodArtigo, strCodJogador, strNomeJogador, strTamanho, fltQtd, dtmDataExpedicao, dtmDataRegisto, strUserRegisto, dtmDataAlteracao, strUserAlteracao, bitEliminado, strCodConfecao, strDescConfecao FROM Mov_Expedicao_Lin WHERE strSSCC = @Codigo "
                 com.Parameters.Add("@Codigo", SqlDbType.VarChar).Value = codigo_modelo
                 dr = com.ExecuteReader
                 dr.Read()
