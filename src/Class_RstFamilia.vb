@@ -165,16 +165,15 @@ Public Class Class_RstFamilia
         End If
 
         ' Reloads the row so the dates and users written by the database appear in the properties.
-        ' This runs even when the save failed.
-        getdata()
+        ' This runs only when the save succeeded.
+        If result Then getdata()
         Return result
 
     End Function
 
     Private Function validate_save() As Boolean
 
-        ' A blank code reports msg_save_error, not msg_invalid_codigo.
-        If String.IsNullOrWhiteSpace(_Codigo) Then message = Mensagens.msg_save_error : Return False
+        If String.IsNullOrWhiteSpace(_Codigo) Then message = Mensagens.msg_invalid_codigo : Return False
         If String.IsNullOrWhiteSpace(_Descricao) Then message = Mensagens.msg_invalid_descricao : Return False
         If String.IsNullOrWhiteSpace(_Grelha) Then message = Mensagens.msg_invalid_grelha : Return False
 
@@ -198,9 +197,9 @@ Public Class Class_RstFamilia
             cmd.Parameters.Add("@Codigo", SqlDbType.VarChar).Value = _Codigo
             result = cmd.ExecuteScalar
         Catch ex As Exception
-            ' A failed existence check counts as "not new", so gravar takes the update path
-            ' instead of inserting.
-            result = False
+            ' A failed existence check counts as new, so gravar takes the insert path, which
+            ' reports an error if the row already exists.
+            result = True
         Finally
             cnn.Close()
             cmd = Nothing
