@@ -147,13 +147,13 @@ Public Class Class_RstFolhaProducao
                 gravar = update(conn, trans)
             End If
 
-            getdata(conn, trans)
+            If gravar Then getdata(conn, trans)
 
         End Function
 
         Private Function validate_save() As Boolean
 
-            If String.IsNullOrWhiteSpace(_Qtd) Then
+            If _Qtd = 0 Then
                 message = Mensagens.msg_save_error_qtd
                 Return False
             End If
@@ -235,12 +235,15 @@ Public Class Class_RstFolhaProducao
 
             Try
 
-                oCmd.CommandText = "SELECT strCodArtigo, strDescArtigo, strCodEquipamento, strDescEquipamento, strCodJogador, strNomeJogador, strNumJogador, fltQtd, fltQtdProduzida, strCodModelo, strNumOfCab, strHashCab, dtmDataRegisto, strUserRegisto, dtmDataAlteracao, strUserAlteracao, strHashLin FROM Mov_OrdemProducao_Lin WHERE strNumOfCab = @Codigo "
+                oCmd.CommandText = "SELECT strCodArtigo, strDescArtigo, strCodEquipamento, strDescEquipamento, strCodJogador, strNomeJogador, strNumJogador, fltQtd, fltQtdProduzida, strCodModelo, strNumOfCab, strHashCab, dtmDataRegisto, strUserRegisto, dtmDataAlteracao, strUserAlteracao, strHashLin FROM Mov_OrdemProducao_Lin WHERE strNumOfCab = @Codigo And strCodArtigo = @CodArtigo And strCodJogador = @CodJogador And strCodTamanho = @CodTamanho And strCodCor = @CodCor "
                 oCmd.Parameters.Add("@Codigo", SqlDbType.VarChar).Value = cod
+                oCmd.Parameters.Add("@CodArtigo", SqlDbType.VarChar).Value = If(String.IsNullOrWhiteSpace(_CodArtigo), "", _CodArtigo)
+                oCmd.Parameters.Add("@CodJogador", SqlDbType.VarChar).Value = _CodJogador
+                oCmd.Parameters.Add("@CodTamanho", SqlDbType.VarChar).Value = _CodTamanho
+                oCmd.Parameters.Add("@CodCor", SqlDbType.VarChar).Value = _CodCor
                 oRead = oCmd.ExecuteReader
-                ' Only one row is read, and the query filters on the order number alone. On an
-                ' order with several lines, the fields come from whichever row the server returns
-                ' first.
+                ' Only one row is read: the line of this order with the same article, player,
+                ' size and colour.
                 oRead.Read()
 
                 ' When no row matches, the properties keep their current values and no message is
@@ -392,9 +395,11 @@ Public Class Class_RstFolhaProducao
             Try
                 ' Size and colour are not in the SET list, so an update keeps the values written
                 ' at insert. dtmDataAlteracao takes the server time.
-                cmd.CommandText = "UPDATE Mov_OrdemProducao_Lin SET strDescArtigo = @DescArtigo, strCodEquipamento = @CodEquipamento, strDescEquipamento = @DescEquipamento, strCodJogador = @CodJogador, strNomeJogador = @NomeJogador, strNumJogador = @NumJogador, fltQtd = @intQtd, fltQtdProduzida = @QtdProduzida, strCodModelo = @CodModelo, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User, bitEliminado = @Eliminado WHERE strCodArtigo = @CodArtigo And strNumOfCab = @NumCab And strHashCab = @HashCab "
+                cmd.CommandText = "UPDATE Mov_OrdemProducao_Lin SET strDescArtigo = @DescArtigo, strCodEquipamento = @CodEquipamento, strDescEquipamento = @DescEquipamento, strCodJogador = @CodJogador, strNomeJogador = @NomeJogador, strNumJogador = @NumJogador, fltQtd = @intQtd, fltQtdProduzida = @QtdProduzida, strCodModelo = @CodModelo, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User, bitEliminado = @Eliminado WHERE strCodArtigo = @CodArtigo And strNumOfCab = @NumCab And strHashCab = @HashCab And strCodJogador = @CodJogador And strCodTamanho = @CodTamanho And strCodCor = @CodCor "
 
                 cmd.Parameters.Add("@CodArtigo", SqlDbType.NVarChar).Value = _CodArtigo
+                cmd.Parameters.Add("@CodTamanho", SqlDbType.NVarChar).Value = _CodTamanho
+                cmd.Parameters.Add("@CodCor", SqlDbType.NVarChar).Value = _CodCor
                 cmd.Parameters.Add("@DescArtigo", SqlDbType.NVarChar).Value = _DescArtigo
                 cmd.Parameters.Add("@CodEquipamento", SqlDbType.NVarChar).Value = _CodEquipamento
                 cmd.Parameters.Add("@DescEquipamento", SqlDbType.NVarChar).Value = _DescEquipamento
@@ -549,7 +554,7 @@ Public Class Class_RstFolhaProducao
                 gravar = update(conn, trans)
             End If
 
-            getdata(conn, trans)
+            If gravar Then getdata(conn, trans)
 
         End Function
 
@@ -864,6 +869,8 @@ Public Class Class_RstFolhaProducao
 
         Catch ex As Exception
 
+        Finally
+            conn.Close()
         End Try
 
     End Function
@@ -1270,9 +1277,9 @@ Public Class Class_RstFolhaProducao
             gravar = update(conn, trans)
         End If
 
-        ' This reload runs even when the save failed. It refreshes the header fields and
+        ' This reload runs only after a successful save. It refreshes the header fields and
         ' LstArtigos from the table.
-        getdata(conn, trans)
+        If gravar Then getdata(conn, trans)
 
     End Function
 
@@ -1417,13 +1424,14 @@ Public Class Class_RstFolhaProducao
         End If
 
         Try
-            cmd.CommandText = "UPDATE Mov_OrdemProducao_Cab SET bitCompleto = 1" &
-                              "WHERE strNumOf = @NumOf And strCodArtigo = @CodArtigo And strCodSeccao = @CodSeccao, strCodJogador = @CodJogador "
+            cmd.CommandText = "UPDATE Mov_OrdemProducao_Cab SET intNumCabEnc = @NumCabEnc, strHashCabEnc = @HashCabEnc, strCodCliente = @CodCliente, strNomeCliente = @NomeCliente, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User " &
+                              "WHERE strNumero = @NumOf "
 
             cmd.Parameters.Add("@NumOf", SqlDbType.NVarChar).Value = _NumOF
-            cmd.Parameters.Add("@CodArtigo", SqlDbType.NVarChar).Value = _CodCliente
-            cmd.Parameters.Add("@CodSeccao", SqlDbType.NVarChar).Value = _NomeCliente
-            cmd.Parameters.Add("@CodJogador", SqlDbType.Bit).Value = False
+            cmd.Parameters.Add("@NumCabEnc", SqlDbType.NVarChar).Value = If(String.IsNullOrWhiteSpace(_CodEncomenda), "", _CodEncomenda)
+            cmd.Parameters.Add("@HashCabEnc", SqlDbType.NVarChar).Value = If(String.IsNullOrWhiteSpace(_HashEncomenda), "", _HashEncomenda)
+            cmd.Parameters.Add("@CodCliente", SqlDbType.NVarChar).Value = If(String.IsNullOrWhiteSpace(_CodCliente), "", _CodCliente)
+            cmd.Parameters.Add("@NomeCliente", SqlDbType.NVarChar).Value = If(String.IsNullOrWhiteSpace(_NomeCliente), "", _NomeCliente)
             cmd.Parameters.Add("@User", SqlDbType.NVarChar).Value = GlobalUtilizador
 
             afected_rows = cmd.ExecuteNonQuery()
@@ -1681,9 +1689,12 @@ Public Class Class_RstFolhaProducao
             Dim oRead As SqlDataReader = oCmd.ExecuteReader()
             oRead.Read()
             getOFbySSCC = CStr(oRead("numOf"))
+            oRead.Close()
 
         Catch ex As Exception
 
+        Finally
+            oConn.Close()
         End Try
 
     End Function
@@ -1698,7 +1709,7 @@ Public Class Class_RstFolhaProducao
         ' returned, newest first.
         If Not String.IsNullOrWhiteSpace(seccao) Or Not String.IsNullOrWhiteSpace(exercicio) Or Not String.IsNullOrWhiteSpace(tipoDoc) Or Not String.IsNullOrWhiteSpace(numero) Then
 
-            strSQL = "SELECT strNumero AS [col_numero], intNumCabEnc AS [col_num_encomenda], strNomeCliente AS [col_nome_cliente], dtmDataRegisto AS [col_data] FROM View_Ordem_Producao_Para_Filtrar WHERE " & If(String.IsNullOrWhiteSpace(seccao), "", "strSeccao = @Seccao") & " " & If(String.IsNullOrWhiteSpace(exercicio), "", "AND strExercicio = @Exercicio") & " " & If(String.IsNullOrWhiteSpace(tipoDoc), "", "AND strTipoDoc = @TipoDoc") & " " & If(String.IsNullOrWhiteSpace(numero), "", "AND intNumero = @Numero") & " ORDER BY dtmDataRegisto DESC"
+            strSQL = "SELECT strNumero AS [col_numero], intNumCabEnc AS [col_num_encomenda], strNomeCliente AS [col_nome_cliente], dtmDataRegisto AS [col_data] FROM View_Ordem_Producao_Para_Filtrar WHERE 1 = 1 " & If(String.IsNullOrWhiteSpace(seccao), "", "AND strSeccao = @Seccao") & " " & If(String.IsNullOrWhiteSpace(exercicio), "", "AND strExercicio = @Exercicio") & " " & If(String.IsNullOrWhiteSpace(tipoDoc), "", "AND strTipoDoc = @TipoDoc") & " " & If(String.IsNullOrWhiteSpace(numero), "", "AND intNumero = @Numero") & " ORDER BY dtmDataRegisto DESC"
 
         Else
 
@@ -1736,7 +1747,8 @@ Public Class Class_RstFolhaProducao
             cmd.Parameters.Add("@NumEnc", SqlDbType.VarChar).Value = numEnc
             cmd.Parameters.Add("@HashEnc", SqlDbType.VarChar).Value = hashEnc
 
-            getOrdemProducao = cmd.ExecuteScalar()
+            getOrdemProducao = New DataTable
+            getOrdemProducao.Load(cmd.ExecuteReader())
 
         Catch ex As Exception
             getOrdemProducao = Nothing
