@@ -104,15 +104,21 @@ Public Class Class_RstGenero
         ' Validation failure leaves afected_rows at 0 and touches no database.
         If Not validate_save() Then Return _res
 
-        Dim temp = isNew(conn, trans)
+        Dim temp As Boolean
+        Try
+            temp = isNew(conn, trans)
+        Catch ex As Exception
+            ' isNew has set message; nothing is saved.
+            Return _res
+        End Try
         If temp = True Then
             _res = insert(conn, trans)
         Else
             _res = update(conn, trans)
         End If
         ' Re-reads the record so the server-set dates and users show up in the properties after
-        ' saving.
-        getdata(conn, trans)
+        ' a successful save; a failed one keeps its message and the edited values.
+        If _res Then getdata(conn, trans)
 
         Return _res
 
@@ -135,8 +141,8 @@ Public Class Class_RstGenero
     End Function
 
     ''' <summary>
-    ''' The query answers 1 (True) when no row has this code, meaning "new". On any error this
-    ''' returns False, so gravar attempts an update.
+    ''' The query answers 1 (True) when no row has this code, meaning "new". On any error message
+    ''' is set and the error is rethrown, so gravar saves nothing.
     ''' </summary>
     Private Function isNew(Optional conn As SqlConnection = Nothing, Optional trans As SqlTransaction = Nothing) As Boolean
 
@@ -161,6 +167,8 @@ Public Class Class_RstGenero
 
         Catch ex As Exception
             res = False
+            message = Mensagens.msg_save_error & vbNewLine & "ERROR: " & ex.Message
+            Throw
         Finally
             tmpConn.Close()
             cmdTmp = Nothing
@@ -263,7 +271,7 @@ Public Class Class_RstGenero
     End Function
 
     ''' <summary>
-    ''' Fills the fields from the row whose code equals _Codigo. Eliminado is not loaded here.
+    ''' Fills the fields from the row whose code equals _Codigo.
     ''' </summary>
     Private Sub getdata(Optional conn As SqlConnection = Nothing, Optional trans As SqlTransaction = Nothing)
 
@@ -290,6 +298,7 @@ Public Class Class_RstGenero
 
             _Codigo = rstTmp.Item("strCodigo")
             _Descricao = rstTmp.Item("strDescricao")
+            _Eliminado = rstTmp.Item("bitEliminado")
 
             ' If a column is NULL the assignment throws and the empty catch skips the rest of the
             ' block. Any value assigned before the failure stays.
@@ -311,6 +320,7 @@ Public Class Class_RstGenero
         Catch ex As Exception
             message = "Código não válido." & vbNewLine & "Nenhum género encontrada com o código: " & CodGen
         Finally
+            If rstTmp IsNot Nothing Then rstTmp.Close()
             tmpConn.Close()
             rstTmp = Nothing
             cmdTmp = Nothing
