@@ -257,6 +257,7 @@ Public Class Class_RstGlobais
                 sender.Text = formulario.TextBox1.Text
                 If sendEnter Then SendKeys.Send("{ENTER}")
             End If
+            formulario.Dispose()
             formulario = Nothing
         End If
     End Sub
@@ -292,7 +293,9 @@ Public Class Class_RstGlobais
 
             ' Always a new Bitmap, even when the size is unchanged. If the file cannot be loaded,
             ' the function returns Nothing.
-            result = New Bitmap(result, newSize)
+            Dim original As Image = result
+            result = New Bitmap(original, newSize)
+            original.Dispose()
         Catch ex As Exception
 
         End Try
@@ -338,7 +341,9 @@ Public Class Class_RstGlobais
     Public Shared Function getImageFromFile(path As String) As Image
         Dim result As Image = Nothing
         Using fs As New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            result = Image.FromStream(fs)
+            Using img As Image = Image.FromStream(fs)
+                result = New Bitmap(img)
+            End Using
         End Using
         Return result
     End Function
