@@ -85,9 +85,11 @@ Public Class Class_RstJogador
         End If
 
         ' Reloads from the database even after a failed save, so property edits that did not reach
-        ' the table are replaced by stored values. This does not run when validate_save rejects
-        ' the record.
+        ' the table are replaced by stored values; a failed save keeps its own message. This does
+        ' not run when validate_save rejects the record.
+        Dim gravar_message As String = message
         getdata()
+        If Not gravar Then message = gravar_message
 
         Return gravar
 
@@ -96,7 +98,7 @@ Public Class Class_RstJogador
     Private Function validate_save() As Boolean
 
         If String.IsNullOrWhiteSpace(Me._Codigo) Then
-            message = Mensagens.msg_save_error
+            message = Mensagens.msg_invalid_codigo
             Return False
         End If
 
@@ -105,8 +107,8 @@ Public Class Class_RstJogador
     End Function
 
     ''' <summary>
-    ''' Returns True only when no matching row exists. Any exception returns False, so gravar falls
-    ''' through to update. codEquipa only decides whether the team filter is added, and the value
+    ''' Returns True when no matching row exists. Any exception also returns True, so gravar tries
+    ''' the insert, which reports an error if the row exists. codEquipa only decides whether the team filter is added, and the value
     ''' bound is the CodEquipa property.
     ''' </summary>
     Private Function isNew(Optional ByVal codEquipa As String = "") As Boolean
@@ -133,7 +135,7 @@ Public Class Class_RstJogador
             isNew = CBool(cmd.ExecuteScalar)
 
         Catch ex As Exception
-            isNew = False
+            isNew = True
         Finally
             conn.Close()
             cmd = Nothing
@@ -297,6 +299,7 @@ Public Class Class_RstJogador
             ' Sizes are loaded one family at a time. A family whose load throws is skipped
             ' silently, and the rest still load.
             Try
+                _Tamanhos.Clear()
                 Dim dt As DataTable = tamanho.getview(_Codigo)
                 For Each row In dt.Rows
                     Try
@@ -421,6 +424,8 @@ Public Class Class_RstJogador
 
         Catch ex As SqlException
             MsgBox(ex.Message)
+        Finally
+            conn.Close()
         End Try
 
         getCodigo = getCodigo + 1
@@ -531,7 +536,7 @@ Public Class Class_RstJogador
                 isNew = CBool(cmd.ExecuteScalar)
 
             Catch ex As Exception
-                isNew = False
+                isNew = True
             Finally
                 conn.Close()
                 cmd = Nothing
