@@ -50,7 +50,8 @@ Public Class Class_RstEstante
 
     ''' <summary>
     ''' By default only rows with bitEliminado = 0 are returned. Pass True to include the deleted
-    ''' ones. The returned list is never Nothing and holds the rows read before any error.
+    ''' ones. The returned list is never Nothing and holds the rows read before any error, which is
+    ''' shown in a message box.
     ''' </summary>
     Public Shared Function GetLista(Optional ByVal mostrarEliminados As Boolean = False) As List(Of Class_RstEstante)
         Dim result As New List(Of Class_RstEstante)
@@ -82,6 +83,7 @@ Public Class Class_RstEstante
 
             SQLdr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             ' Runs whether or not Open or the read succeeded.
             SQLConnect.Close()

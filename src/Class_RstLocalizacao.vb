@@ -163,7 +163,8 @@ Public Class Class_RstLocalizacao
     ''' <summary>
     ''' A Nothing, empty or whitespace codArmazem lists all warehouses. With mostrarEliminados True,
     ''' rows with bitEliminado 0 or 1 are returned. A NULL bitEliminado fails both comparisons, so
-    ''' those rows are never returned. The list is never Nothing.
+    ''' those rows are never returned. The list is never Nothing. An error is shown in a message
+    ''' box, and the rows read before it are returned.
     ''' </summary>
     Public Shared Function GetLista(ByVal codArmazem As String, ByVal mostrarEliminados As Boolean) As List(Of Class_RstLocalizacao)
         Dim lista As New List(Of Class_RstLocalizacao)
@@ -199,6 +200,7 @@ Public Class Class_RstLocalizacao
 
             SQLdr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             ' Runs whether or not Open or ExecuteReader succeeded.
             SQLConnect.Close()
