@@ -110,7 +110,8 @@ Public Class Class_RstLote
     ''' <summary>
     ''' Builds one entry per distinct row of Mov_Lotes and returns an empty list when there are
     ''' none. Only Lote, Artigo, ValidadeMin and ValidadeMax are filled, so Id and NumFichaTecnica
-    ''' stay 0 and the user fields stay empty.
+    ''' stay 0 and the user fields stay empty. A batch with no expiry or item keeps the empty value.
+    ''' A database error is shown in a message box, and the rows read before it are returned.
     ''' </summary>
     Public Shared Function GetLista() As List(Of Class_RstLote)
 
@@ -130,14 +131,15 @@ Public Class Class_RstLote
             Do While dr.Read
                 rst = New Class_RstLote
                 rst.Lote = CStr(dr("strLote"))
-                rst.Artigo = CStr(dr("StrCodArtigo"))
-                rst.ValidadeMin = CDate(dr("dtmDataValidadeMin"))
-                rst.ValidadeMax = CDate(dr("dtmDataValidadeMax"))
+                rst.Artigo = dr("StrCodArtigo").ToString()
+                If Not IsDBNull(dr("dtmDataValidadeMin")) Then rst.ValidadeMin = CDate(dr("dtmDataValidadeMin"))
+                If Not IsDBNull(dr("dtmDataValidadeMax")) Then rst.ValidadeMax = CDate(dr("dtmDataValidadeMax"))
                 lista.Add(rst)
             Loop
             dr.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             ' Runs on every path, so the connection is closed even when reading stops early.
             Ligacao.Close()
