@@ -185,6 +185,7 @@ Public Class Class_RstMenus
         Dim intA As Integer
         ' Example: File (Open, Save), then Help gives File=1, Open=2, Save=3, Help=4.
         Dim intNumReg As Integer = 1
+        Dim cx As SqlConnection = Nothing
 
 
         Try
@@ -195,7 +196,7 @@ Public Class Class_RstMenus
 
                 ' This connection and command are created once per top-level item. The deeper
                 ' levels reuse them, reopening and closing for each row.
-                Dim cx As New SqlConnection
+                cx = New SqlConnection
                 Dim comando As New SqlCommand
                 cx.ConnectionString = conexaolog
                 cx.Open()
@@ -240,9 +241,9 @@ Public Class Class_RstMenus
 
                         intNumReg = intNumReg + 1
 
-                        ' A separator here fails the cast. The Catch then reports it, leaves the
-                        ' rows already inserted and skips all the rest.
-                        MenuPrincipal1 = MenuPrincipal.DropDownItems.Item(intS)
+                        ' A separator here is not a ToolStripMenuItem, so it gives Nothing and
+                        ' has no children to walk.
+                        MenuPrincipal1 = TryCast(MenuPrincipal.DropDownItems.Item(intS), System.Windows.Forms.ToolStripMenuItem)
                         If MenuPrincipal1 IsNot Nothing Then
                             Dim intS1 As Integer = 0
                             For intS1 = 0 To MenuPrincipal1.DropDownItems.Count - 1
@@ -260,7 +261,7 @@ Public Class Class_RstMenus
 
                                 intNumReg = intNumReg + 1
 
-                                MenuPrincipal2 = MenuPrincipal1.DropDownItems.Item(intS1)
+                                MenuPrincipal2 = TryCast(MenuPrincipal1.DropDownItems.Item(intS1), System.Windows.Forms.ToolStripMenuItem)
                                 If MenuPrincipal2 IsNot Nothing Then
                                     Dim intS2 As Integer = 0
                                     For intS2 = 0 To MenuPrincipal2.DropDownItems.Count - 1
@@ -278,8 +279,8 @@ Public Class Class_RstMenus
 
                                         intNumReg = intNumReg + 1
 
-                                        MenuPrincipal3 = MenuPrincipal2.DropDownItems.Item(intS2)
-                                        If MenuPrincipal2 IsNot Nothing Then
+                                        MenuPrincipal3 = TryCast(MenuPrincipal2.DropDownItems.Item(intS2), System.Windows.Forms.ToolStripMenuItem)
+                                        If MenuPrincipal3 IsNot Nothing Then
                                             Dim intS22 As Integer = 0
                                             For intS22 = 0 To MenuPrincipal3.DropDownItems.Count - 1
                                                 str1 = "INSERT [USR_Rst2_T1004Menus]([IntT1004Id],[StrT1004Nome],[StrT1004NomePai],[IntT1004Nivel],[StrT1004Texto]) VALUES (" & intNumReg & ", @Nome, @NomePai, " & 4 & ",@Texto)"
@@ -308,6 +309,8 @@ Public Class Class_RstMenus
             MsgBox("Erro: " & ex.Message & vbLf &
                 "Fonte:" & ex.Source & vbLf _
                   & "Detalhe:" & ex.StackTrace)
+        Finally
+            If cx IsNot Nothing Then cx.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -338,9 +341,9 @@ Public Class Class_RstMenus
     ''' fill them first. Nothing here checks for an existing row with the same profile and menu.
     ''' </summary>
     Public Sub InserirAcessos()
+        Dim cx As New SqlConnection
         Try
             Dim str1 As String
-            Dim cx As New SqlConnection
             Dim comando As New SqlCommand
             cx.ConnectionString = conexaolog
             cx.Open()
@@ -362,6 +365,8 @@ Public Class Class_RstMenus
             MsgBox("Erro: " & ex.Message & vbLf &
                 "Fonte:" & ex.Source & vbLf _
                   & "Detalhe:" & ex.StackTrace)
+        Finally
+            cx.Dispose()
         End Try
     End Sub
     ''' <summary>
