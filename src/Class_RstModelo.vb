@@ -227,8 +227,8 @@ Public Class Class_RstModelo
         ' Nothing touches the database until every required field passes.
         If Not Me.validate_save() Then Exit Function
 
-        ' If the existence check itself fails, isNew returns False, so the row goes through
-        ' update.
+        ' If the existence check itself fails, isNew returns True, so the row goes through
+        ' insert, which reports an error if it already exists.
         If Me.isNew = True Then
             gravar = Me.insert()
         Else
@@ -245,9 +245,9 @@ Public Class Class_RstModelo
         End If
 
 
-        ' Reloads from the database, so LstSeccoes and the audit fields match the stored rows
-        ' after a save.
-        getdata()
+        ' Reloads from the database after a successful save, so LstSeccoes and the audit fields
+        ' match the stored rows.
+        If gravar = True Then getdata()
         Return gravar
 
     End Function
@@ -258,10 +258,10 @@ Public Class Class_RstModelo
     ''' </summary>
     Private Function validate_save() As Boolean
 
-        ' Rules are checked in order and only the first failure is reported. A blank Codigo
-        ' reports msg_save_error. Descritivo and CaminhoImagem are optional.
+        ' Rules are checked in order and only the first failure is reported. Descritivo and
+        ' CaminhoImagem are optional.
         If String.IsNullOrWhiteSpace(Me.Codigo) Then
-            Me.message = Mensagens.msg_save_error
+            Me.message = Mensagens.msg_invalid_codigo
             Return False
         End If
 
@@ -280,7 +280,8 @@ Public Class Class_RstModelo
             Return False
         End If
 
-        If Me.CodIva < 1 Then
+        Dim codIvaNum As Integer
+        If Not Integer.TryParse(Me.CodIva, codIvaNum) OrElse codIvaNum < 1 Then
             Me.message = Mensagens.msg_invalid_iva
             Return False
         End If
@@ -299,6 +300,17 @@ Public Class Class_RstModelo
 
     End Function
 
+
+    ''' <summary>
+    ''' Caminho da imagem relativo a Class_RstAnexos.path_modelos, tal como é guardado na BD.
+    ''' </summary>
+    Private Function caminhoImagemRelativo() As String
+        Dim pasta As String = Class_RstAnexos.path_modelos
+        If Not String.IsNullOrEmpty(Me.CaminhoImagem) AndAlso Not String.IsNullOrEmpty(pasta) AndAlso Me.CaminhoImagem.StartsWith(pasta) Then
+            Return Me.CaminhoImagem.Substring(pasta.Length)
+        End If
+        Return Me.CaminhoImagem
+    End Function
 
     ''' <summary>
     ''' Verifica se o modelo ainda não existe na BD.
@@ -322,7 +334,7 @@ Public Class Class_RstModelo
             Return CBool(comm.ExecuteScalar())
 
         Catch ex As Exception
-            isNew = False
+            isNew = True
 
         Finally
             conn.Close()
@@ -352,13 +364,13 @@ Public Class Class_RstModelo
             comm.Parameters.Add("@Descricao", SqlDbType.VarChar).Value = Me.Descricao
             comm.Parameters.Add("@Descritivo", SqlDbType.VarChar).Value = Me.Descritivo
             comm.Parameters.Add("@CodFamilia", SqlDbType.VarChar).Value = Me.CodFamilia
-            comm.Parameters.Add("@Img", SqlDbType.VarChar).Value = Me.CaminhoImagem
+            comm.Parameters.Add("@Img", SqlDbType.VarChar).Value = caminhoImagemRelativo()
             comm.Parameters.Add("@Inativo", SqlDbType.Bit).Value = Me.Inativo
             ' validate_save already rejects a blank GrelhaCor, so through gravar this always sends
             ' the property value.
             comm.Parameters.Add("@GrelhaCor", SqlDbType.VarChar).Value = If(Not String.IsNullOrWhiteSpace(Me.GrelhaCor), Me.GrelhaCor, DBNull.Value)
             comm.Parameters.Add("@IVA", SqlDbType.Int).Value = Me.CodIva
-            comm.Parameters.Add("@TipoArtigo", SqlDbType.Int).Value = Me.TipoArtigo
+            comm.Parameters.Add("@TipoArtigo", SqlDbType.VarChar).Value = Me.TipoArtigo
             comm.Parameters.Add("@Unidade", SqlDbType.VarChar).Value = Me.Unidade
             comm.Parameters.Add("@User", SqlDbType.VarChar).Value = Class_RstGlobais.GlobalUtilizador
 
@@ -451,11 +463,11 @@ Public Class Class_RstModelo
             comm.Parameters.Add("@Descricao", SqlDbType.VarChar).Value = Me.Descricao
             comm.Parameters.Add("@Descritivo", SqlDbType.VarChar).Value = Me.Descritivo
             comm.Parameters.Add("@CodFamilia", SqlDbType.VarChar).Value = Me.CodFamilia
-            comm.Parameters.Add("@Img", SqlDbType.VarChar).Value = Me.CaminhoImagem
+            comm.Parameters.Add("@Img", SqlDbType.VarChar).Value = caminhoImagemRelativo()
             comm.Parameters.Add("@Inativo", SqlDbType.Bit).Value = Me.Inativo
             comm.Parameters.Add("@GrelhaCor", SqlDbType.VarChar).Value = If(Not String.IsNullOrWhiteSpace(Me.GrelhaCor), Me.GrelhaCor, DBNull.Value)
             comm.Parameters.Add("@IVA", SqlDbType.Int).Value = Me.CodIva
-            comm.Parameters.Add("@TipoArtigo", SqlDbType.Int).Value = Me.TipoArtigo
+            comm.Parameters.Add("@TipoArtigo", SqlDbType.VarChar).Value = Me.TipoArtigo
             comm.Parameters.Add("@Unidade", SqlDbType.VarChar).Value = Me.Unidade
             ' Unlike insert, the user written is the UserAlteracao property, which getdata fills
             ' from the previous edit. A caller wanting the current user recorded must set it
