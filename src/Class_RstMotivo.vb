@@ -39,8 +39,8 @@ Public Class Class_RstMotivo
 	End Structure
 
 	''' <summary>
-	''' Inserts when no row has this Codigo, otherwise updates. Then it reloads the row either way,
-	''' whatever the save returned. When conn and trans are given, every step runs on them, so the
+	''' Inserts when no row has this Codigo, otherwise updates. Then it reloads the row if the
+	''' save succeeded. When conn and trans are given, every step runs on them, so the
 	''' caller's transaction sees the new row.
 	''' </summary>
 	Public Function gravar(Optional conn As SqlConnection = Nothing, Optional trans As SqlTransaction = Nothing) As Boolean
@@ -56,28 +56,28 @@ Public Class Class_RstMotivo
 			out_value = update(conn, trans)
 		End If
 
-		' This reload reads back the GETDATE() audit values set by the database. If no row is
-		' found, message is overwritten with the not-found text.
-		getdata(conn, trans)
+		' This reload reads back the GETDATE() audit values set by the database; a failed save
+		' keeps its own message.
+		If out_value Then getdata(conn, trans)
 
 		Return out_value
 
 	End Function
 
 	''' <summary>
-	''' This sets message for an empty code, an empty description, or neither use flag set. A later
-	''' check overwrites an earlier one, so only the last failing check is reported.
+	''' This sets message and returns False for an empty code, an empty description, or neither use
+	''' flag set. A later check overwrites an earlier one, so only the last failing check is reported.
 	''' </summary>
 	Private Function validate_save() As Boolean
 		If String.IsNullOrWhiteSpace(_Codigo) Then message = Mensagens.msg_save_error_cod
 		If String.IsNullOrWhiteSpace(_Descricao) Then message = Mensagens.msg_save_error_desc
 		If Not _Interrupcao And Not _Quebra Then message = Mensagens.msg_save_error_select
-		Return True
+		Return Not (String.IsNullOrWhiteSpace(_Codigo) OrElse String.IsNullOrWhiteSpace(_Descricao) OrElse (Not _Interrupcao And Not _Quebra))
 	End Function
 
 	''' <summary>
-	''' The query returns True only when no row has this code. Any error returns False, so gravar
-	''' goes on to update.
+	''' The query returns True only when no row has this code. Any error also returns True, so gravar
+	''' goes on to insert, which reports an error if the row exists.
 	''' </summary>
 	Private Function isNew(Optional conn As SqlConnection = Nothing, Optional trans As SqlTransaction = Nothing) As Boolean
 		Dim out_value As Boolean = True
@@ -98,7 +98,7 @@ Public Class Class_RstMotivo
 			out_value = Command.ExecuteScalar()
 
 		Catch ex As Exception
-			out_value = False
+			out_value = True
 		Finally
 			ConnLocal.Close()
 			Command = Nothing
@@ -249,6 +249,7 @@ Public Class Class_RstMotivo
 			message = "Código não válido." & vbCrLf &
 					  "Nenhuma Ordem de Fabrico encontrada com o código: " & cod
 		Finally
+			If reader IsNot Nothing Then reader.Close()
 			ConnLocal.Close()
 			reader = Nothing
 			Command = Nothing
