@@ -35,6 +35,7 @@ Public Class Class_RstMotivoQuebra
 			End While
 			reader.Close()
 		Catch ex As Exception
+			Throw
 		Finally
 			ConnLocal.Close()
 			reader = Nothing
