@@ -919,7 +919,7 @@ Public Class Class_RstOrdem
                 "   WHERE strMaquina = @Maquina AND dtmDataInicio <= @Data AND dtmDataFim > @Data" &
                 ") THEN CAST(1 AS BIT) ELSE CAST(0 AS BIT) END"
             sql_cmd.Parameters.Add("@Maquina", SqlDbType.NVarChar).Value = maquina
-            sql_cmd.Parameters.Add("@Data", SqlDbType.Date).Value = data
+            sql_cmd.Parameters.Add("@Data", SqlDbType.DateTime).Value = data
             ret = sql_cmd.ExecuteScalar()
         Catch ex As Exception
         Finally
@@ -931,7 +931,7 @@ Public Class Class_RstOrdem
         Return ret
     End Function
     ''' <summary>
-    ''' The time part is dropped here too. Every order on the machine starting at or after 00:00 of
+    ''' The time part is dropped here. Every order on the machine starting at or after 00:00 of
     ''' that day counts, including one that starts earlier that day than data's own time.
     ''' </summary>
     Public Shared Function ExistemOrdensAPartirDe(maquina As String, data As Date) As Boolean
