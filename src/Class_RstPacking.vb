@@ -206,34 +206,42 @@ Public Class Class_RstPacking
 
         If String.IsNullOrWhiteSpace(_IdDocumento) Then
             message = Mensagens.msg_save_error_cod
+            Return False
         End If
 
         If String.IsNullOrWhiteSpace(_CodCliente) Then
             message = Mensagens.msg_save_error_cliente
+            Return False
         End If
 
         If String.IsNullOrWhiteSpace(_NomeCliente) Then
             message = Mensagens.msg_save_error_cliente
+            Return False
         End If
 
         If String.IsNullOrWhiteSpace(_ERPNumeroEncomenda) Then
             message = Mensagens.msg_save_error_erp
+            Return False
         End If
 
         If String.IsNullOrWhiteSpace(_CodEquipa) Then
             message = Mensagens.msg_save_error_equipa
+            Return False
         End If
 
         If String.IsNullOrWhiteSpace(_NomeEquipa) Then
             message = Mensagens.msg_save_error_equipa
+            Return False
         End If
 
         If String.IsNullOrWhiteSpace(_CodEquipamento) Then
             message = Mensagens.msg_save_error_equipamento
+            Return False
         End If
 
         If String.IsNullOrWhiteSpace(_NomeEquipamento) Then
             message = Mensagens.msg_save_error_equipamento
+            Return False
         End If
 
         Return True
@@ -504,6 +512,7 @@ Public Class Class_RstPacking
             message = "Código não válido." & vbCrLf & _
                 "Nenhuma Ordem de Fabrico encontrada com o código: " & aux_id
         Finally
+            If dr IsNot Nothing Then dr.Close()
             scn.Close()
             dr = Nothing
             cmd = Nothing
@@ -1040,49 +1049,61 @@ Public Class Class_RstPacking
 
             If String.IsNullOrWhiteSpace(_CodJogador) Then
                 message = Mensagens.msg_save_error_jogador
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_NomeJogador) Then
                 message = Mensagens.msg_save_error_jogador
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_CodFamilia) Then
                 message = Mensagens.msg_save_error_familia
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_DescFamilia) Then
                 message = Mensagens.msg_save_error_familia
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_CodModelo) Then
                 message = Mensagens.msg_save_error_modelo
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_NomeModelo) Then
                 message = Mensagens.msg_save_error_modelo
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_CodTamanho) Then
                 message = Mensagens.msg_save_error_tamanho
+                Return False
             End If
             If String.IsNullOrWhiteSpace(_DescTamanho) Then
                 message = Mensagens.msg_save_error_tamanho
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_SSCCMisto) Then
                 message = Mensagens.msg_save_error_ssccMisto
+                Return False
             End If
 
             If _QtdSSCCMisto = 0 Then
                 message = Mensagens.msg_save_error_qtd_misto
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_SSCCOrigem) Then
                 message = Mensagens.msg_save_error_ssccOrigem
+                Return False
             End If
 
             If String.IsNullOrWhiteSpace(_IdDocumentoCab) Then
                 message = Mensagens.msg_save_error_cod
+                Return False
             End If
 
             Return True
@@ -1212,7 +1233,7 @@ Public Class Class_RstPacking
 
 
         ''' <summary>
-        ''' Reloads the line by SSCCMisto alone. Any failure is caught and only sets message.
+        ''' Reloads the line by its SSCCMisto and SSCCOrigem pair. Any failure is caught and only sets message.
         ''' </summary>
         Private Sub getdata(Optional ByVal conn As SqlConnection = Nothing, Optional ByVal trans As SqlTransaction = Nothing)
 
@@ -1246,13 +1267,14 @@ Public Class Class_RstPacking
                         ",[intQtdSSCCMisto] " & _
                         ",[strSSCCOrigem] " & _
                         ",[intIdDocumentoCab] " & _
-                        ",[fltQtdSSCCOrigemAplicada]) " & _
+                        ",[fltQtdSSCCOrigemAplicada] " & _
                         "From [dbo].[Mov_Packing_Lin] " & _
-                        "Where strSSCCMisto = @SSCCMisto "
+                        "Where strSSCCMisto = @SSCCMisto AND strSSCCOrigem = @SSCCOrigem "
 
                 cmd.CommandText = strSql
 
                 cmd.Parameters.Add("@SSCCMisto", SqlDbType.VarChar).Value = aux_id
+                cmd.Parameters.Add("@SSCCOrigem", SqlDbType.VarChar).Value = _SSCCOrigem
 
                 dr = cmd.ExecuteReader()
                 dr.Read()
@@ -1264,7 +1286,7 @@ Public Class Class_RstPacking
                 _CodModelo = dr("strCodModelo")
                 _NomeModelo = dr("strNomeModelo")
                 _CodTamanho = dr("strCodTamanho")
-                _DescFamilia = dr("strDescTamanho")
+                _DescTamanho = dr("strDescTamanho")
                 _SSCCMisto = dr("strSSCCMisto")
                 _QtdSSCCMisto = dr("intQtdSSCCMisto")
                 _SSCCOrigem = dr("strSSCCOrigem")
@@ -1277,6 +1299,7 @@ Public Class Class_RstPacking
                 message = "Código não válido." & vbCrLf & _
                     "Nenhuma Ordem de Fabrico encontrada com o código: " & aux_id
             Finally
+                If dr IsNot Nothing Then dr.Close()
                 scn.Close()
                 dr = Nothing
                 cmd = Nothing
