@@ -45,9 +45,9 @@ Public Class Class_RstPerfil
     ''' not used here.
     ''' </summary>
     Public Sub Novo()
+        Dim cx As New SqlConnection
         Try
             Dim str1 As String
-            Dim cx As New SqlConnection
             Dim comando As New SqlCommand
             cx.ConnectionString = conexaolog
             cx.Open()
@@ -68,6 +68,8 @@ Public Class Class_RstPerfil
             MsgBox("Erro: " & ex.Message & vbLf &
                 "Fonte:" & ex.Source & vbLf _
                   & "Detalhe:" & ex.StackTrace)
+        Finally
+            cx.Close()
         End Try
     End Sub
     ''' <summary>
@@ -75,9 +77,9 @@ Public Class Class_RstPerfil
     ''' Class_RstMenus.RemoveAcesso deletes them.
     ''' </summary>
     Public Sub Remove()
+        Dim cx As New SqlConnection
         Try
             Dim str1 As String
-            Dim cx As New SqlConnection
             Dim comando As New SqlCommand
             cx.ConnectionString = conexaolog
             cx.Open()
@@ -90,6 +92,8 @@ Public Class Class_RstPerfil
             MsgBox("Erro: " & ex.Message & vbLf &
                 "Fonte:" & ex.Source & vbLf _
                   & "Detalhe:" & ex.StackTrace)
+        Finally
+            cx.Close()
         End Try
     End Sub
     ''' <summary>
@@ -97,9 +101,9 @@ Public Class Class_RstPerfil
     ''' raises no error.
     ''' </summary>
     Public Sub Alterar()
+        Dim cx As New SqlConnection
         Try
             Dim str1 As String
-            Dim cx As New SqlConnection
             Dim comando As New SqlCommand
             cx.ConnectionString = conexaolog
             cx.Open()
@@ -116,6 +120,8 @@ Public Class Class_RstPerfil
             MsgBox("Erro: " & ex.Message & vbLf &
                 "Fonte:" & ex.Source & vbLf _
                   & "Detalhe:" & ex.StackTrace)
+        Finally
+            cx.Close()
         End Try
     End Sub
 
