@@ -240,9 +240,8 @@ Public Class Class_RstProducao
             result = updateProducaoSeccao()
         End If
 
-        ' The reload runs even when the save failed. A failed reload replaces message with the
-        ' not-found text.
-        If Not apenasLinhasExistentes Then
+        ' The reload runs only when the save succeeded, so a save error message is kept.
+        If Not apenasLinhasExistentes AndAlso result Then
             getdata()
         End If
         Return result
@@ -646,7 +645,7 @@ Public Class Class_RstProducao
             Else
                 result = update()
             End If
-            getdata()
+            If result Then getdata()
             Return result
         End Function
 
@@ -793,10 +792,10 @@ Public Class Class_RstProducao
             Try
                 cn.Open()
                 cmd.Connection = cn
-                ' The lookup filters by secção only and reads the first row returned. That row may
-                ' belong to another OF or to an earlier interruption of the same secção.
-                cmd.CommandText = "SELECT strCodMotivo, strDescMotivo, strCodOf, strHashOF, strCodSeccao, strDescSeccao, dtmDataRegisto, strUserRegisto, dtmDataAlteracao, strUserAlteracao FROM Tbl_Seccao_Interrupcoes WHERE strCodSeccao = @Codigo "
+                ' The lookup filters by OF and secção and reads the most recently registered row.
+                cmd.CommandText = "SELECT strCodMotivo, strDescMotivo, strCodOf, strHashOF, strCodSeccao, strDescSeccao, dtmDataRegisto, strUserRegisto, dtmDataAlteracao, strUserAlteracao FROM Tbl_Seccao_Interrupcoes WHERE strCodSeccao = @Codigo AND strCodOf = @CodOf ORDER BY dtmDataRegisto DESC"
                 cmd.Parameters.Add("@Codigo", SqlDbType.NVarChar).Value = _CodSeccao
+                cmd.Parameters.Add("@CodOf", SqlDbType.NVarChar).Value = _CodOf
                 dr = cmd.ExecuteReader
                 dr.Read()
 
@@ -1041,7 +1040,7 @@ Public Class Class_RstProducao
             Dim new_data = isNew()
             If new_data Then
                 result = insert()
-                getdata()
+                If result Then getdata()
             End If
             Return result
         End Function
@@ -1168,10 +1167,12 @@ Public Class Class_RstProducao
             End If
 
             Try
-                ' The lookup omits strCodModelo and strDescricaoQuebras. When several breakages
-                ' differ only in those columns, the first row the server returns fills the fields.
+                ' The lookup uses the same columns as isNew, including strCodModelo and
+                ' strDescricaoQuebras.
                 ' strCodModelo is not read back, so _CodModelo keeps its value.
-                cmd.CommandText = "SELECT strCodSeccao, strDescSeccao, fltQtdConforme, fltQtdNaoConforme, strCodMotivo, strDescMotivo, strCodOF, strCodArtigo, strDescArtigo, dtmDataRegisto, strUserRegisto, strDescricaoQuebras FROM Tbl_Seccao_Quebras WHERE strCodSeccao = @CodSeccao AND strCodMotivo = @CodMotivo AND strCodArtigo = @CodArtigo AND strCodOF = @CodOF "
+                cmd.CommandText = "SELECT strCodSeccao, strDescSeccao, fltQtdConforme, fltQtdNaoConforme, strCodMotivo, strDescMotivo, strCodOF, strCodArtigo, strDescArtigo, dtmDataRegisto, strUserRegisto, strDescricaoQuebras FROM Tbl_Seccao_Quebras WHERE strCodSeccao = @CodSeccao AND strCodMotivo = @CodMotivo AND strCodArtigo = @CodArtigo AND strCodOF = @CodOF AND strCodModelo = @CodModelo AND strDescricaoQuebras = @DescQuebra "
+                cmd.Parameters.Add("@CodModelo", SqlDbType.VarChar).Value = _CodModelo
+                cmd.Parameters.Add("@DescQuebra", SqlDbType.VarChar).Value = _DescricaoQuebra
                 cmd.Parameters.Add("@CodSeccao", SqlDbType.VarChar).Value = _CodSeccao
                 cmd.Parameters.Add("@CodMotivo", SqlDbType.VarChar).Value = _CodMotivo
                 cmd.Parameters.Add("@CodArtigo", SqlDbType.VarChar).Value = _CodArtigo
