@@ -264,7 +264,7 @@ Public Class Class_RstRolo
     Private Sub getdata(Optional conn As SqlConnection = Nothing, Optional trans As SqlTransaction = Nothing)
         Dim connLocal As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim cmd As New SqlCommand
-        Dim reader As SqlDataReader
+        Dim reader As SqlDataReader = Nothing
         Dim dtblDetalleRolos As New DataTable
         connLocal.Open()
         cmd.Connection = If(conn, connLocal)
@@ -295,6 +295,7 @@ Public Class Class_RstRolo
         Catch ex As Exception
             message = Mensagens.msg_invalid_codigo & vbNewLine & "Nenhum rolo encontrado com o id: " & _IdRolo & ",número o.f.:" & _NumOf & "e hash de lin."
         Finally
+            If reader IsNot Nothing Then reader.Close()
             connLocal.Close()
             reader = Nothing
             cmd = Nothing
