@@ -105,7 +105,7 @@ Public Class Class_RstSSCC
             ' it.
             reader.Close()
         Catch ex As Exception
-
+            Throw
         Finally
             conn.Close()
             reader = Nothing
@@ -142,7 +142,7 @@ Public Class Class_RstSSCC
 
             has_sscc = cmd.ExecuteScalar
         Catch ex As Exception
-
+            Throw
         Finally
             conn.Close()
             cmd = Nothing
