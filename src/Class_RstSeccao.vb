@@ -32,11 +32,14 @@ Public Class Class_RstSeccao
 
         ' Reset first, so a save that fails reports 0 rows instead of the previous count.
         afected_rows = 0
+        message = String.Empty
         If Not validate_save() Then Return bRet
 
         ' ** Operação INSERT ou UPDATE 
-        If isNew(conn, trans) Then
-            ' isNew returns False on any query error, so a failed check goes on to the update
+        Dim bNovo As Boolean = isNew(conn, trans)
+        If Not String.IsNullOrEmpty(message) Then Return bRet
+        If bNovo Then
+            ' isNew sets message on any query error, and the save then stops before either
             ' path.
             bRet = insert(conn, trans)
         Else
@@ -46,7 +49,9 @@ Public Class Class_RstSeccao
         ' **
         ' ** Obtem detalhe da secção da base de dados
         ' **
+        Dim strMsg As String = message
         getdata(conn, trans)
+        If Not bRet Then message = strMsg
 
         Return bRet
     End Function
@@ -62,7 +67,7 @@ Public Class Class_RstSeccao
             message = Mensagens.msg_save_error_select
         End If
 
-        Return True
+        Return Not (String.IsNullOrWhiteSpace(_Codigo) OrElse String.IsNullOrWhiteSpace(_Descricao) OrElse (Not _Producao And Not _Externo))
     End Function
 
     ''' <summary>
@@ -90,6 +95,8 @@ Public Class Class_RstSeccao
             bRet = CBool(cmd.ExecuteScalar())
         Catch ex As Exception
             bRet = False
+            message = Mensagens.msg_save_error & ControlChars.NewLine &
+                        "ERROR: " & ex.Message
         Finally
             con.Close()
             cmd = Nothing
@@ -214,7 +221,7 @@ Public Class Class_RstSeccao
         Dim strCod As String = _Codigo
         Dim con As New SqlConnection(Class_RstGlobais.conexao)
         Dim cmd As New SqlCommand()
-        Dim myReader As SqlDataReader
+        Dim myReader As SqlDataReader = Nothing
         Dim myTable As New DataTable()
 
         con.Open()
@@ -260,6 +267,7 @@ Public Class Class_RstSeccao
             message = "Código não válido." & ControlChars.NewLine &
                       "Nenhuma Ordem de Fabrico encontrada com o código: " & strCod
         Finally
+            If myReader IsNot Nothing Then myReader.Close()
             con.Close()
             myReader = Nothing
             cmd = Nothing
