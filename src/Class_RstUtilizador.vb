@@ -183,9 +183,9 @@ Public Class Class_RstUtilizador
         Me.LstDepartamentos = LstDepartamentos
     End Sub
     Public Sub Novo()
+        Dim cnn As SqlConnection = Nothing
         Try
             Dim MySqlCmd As String
-            Dim cnn As SqlConnection
             Dim cmd As SqlCommand
 
             cnn = New SqlConnection
@@ -231,12 +231,14 @@ Public Class Class_RstUtilizador
 
         Catch Ex As Exception
             MsgBox("Erro: " + Ex.Message + vbLf + "Fonte:" + Ex.Source + vbLf + "Detalhe:" + Ex.StackTrace)
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
     End Sub
     Public Sub Remove()
+        Dim cnn As SqlConnection = Nothing
         Try
             Dim MySqlCmd As String
-            Dim cnn As SqlConnection
             Dim cmd As SqlCommand
 
             cnn = New SqlConnection
@@ -253,12 +255,14 @@ Public Class Class_RstUtilizador
             cnn.Close()
         Catch Ex As Exception
             MsgBox("Erro: " + Ex.Message + vbLf + "Fonte:" + Ex.Source + vbLf + "Detalhe:" + Ex.StackTrace)
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
     End Sub
     Public Sub Altera()
+        Dim cnn As SqlConnection = Nothing
         Try
             Dim MySqlCmd As String
-            Dim cnn As SqlConnection
             Dim cmd As SqlCommand
 
             cnn = New SqlConnection
@@ -298,12 +302,14 @@ Public Class Class_RstUtilizador
             cnn.Close()
         Catch Ex As Exception
             MsgBox("Erro: " + Ex.Message + vbLf + "Fonte:" + Ex.Source + vbLf + "Detalhe:" + Ex.StackTrace)
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
     End Sub
     Public Sub AlteraPassword()
+        Dim cnn As SqlConnection = Nothing
         Try
             Dim MySqlCmd As String
-            Dim cnn As SqlConnection
             Dim cmd As SqlCommand
 
             cnn = New SqlConnection
@@ -322,6 +328,8 @@ Public Class Class_RstUtilizador
 
         Catch Ex As Exception
             MsgBox("Erro: " + Ex.Message + vbLf + "Fonte:" + Ex.Source + vbLf + "Detalhe:" + Ex.StackTrace)
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
     End Sub
     Public Function PasswordActual() As String
@@ -346,6 +354,8 @@ Public Class Class_RstUtilizador
         Catch Ex As Exception
             MsgBox("Erro: " + Ex.Message + vbLf + "Fonte:" + Ex.Source + vbLf + "Detalhe:" + Ex.StackTrace)
         End Try
+        dr.Close()
+        cn.Close()
         Return strpassword
     End Function
     Public Sub editar()
@@ -444,7 +454,7 @@ Public Class Class_RstUtilizador
                 FormRst1Utilizadores.GroupBox1.Visible = True
             End If
         Catch ex2 As System.InvalidOperationException
-            If Not ex2.Message = "Tentativa de leitura inválida quando não estão presentes dados." Then
+            If dr.HasRows Then
                 MsgBox("Erro: " + ex2.Message + vbLf + "Fonte:" + ex2.Source + vbLf + "Detalhe:" + ex2.StackTrace)
             End If
 
@@ -474,11 +484,13 @@ Public Class Class_RstUtilizador
         dr = cm.ExecuteReader
         dr.Read()
 
-        If dr("bitt1000in") Then
+        If dr.HasRows AndAlso CBool(dr("bitt1000in")) Then
             bln = True
         Else
             bln = False
         End If
+        dr.Close()
+        cn.Close()
         Return bln
     End Function
 
