@@ -71,7 +71,7 @@ Partial Public Class FormArtigos
         ' Model columns with blank values show "---" instead of an empty cell. Only the display
         ' changes, and the underlying value stays empty.
         If (e.Column.FieldName.StartsWith("Modelo_")) Then
-            If (String.IsNullOrWhiteSpace(e.Value)) Then
+            If (IsDBNull(e.Value) OrElse String.IsNullOrWhiteSpace(e.Value)) Then
                 e.DisplayText = "---"
             End If
         End If
