@@ -13,9 +13,10 @@ Partial Public Class FormCmpImportCompras
 
             Dim vlDesc As Decimal = 0
 
-            ' Dots become commas, so under a comma-decimal culture either separator parses the
-            ' same: "12.5" and "12,5" both show 12,50.
-            Dim str1 As String = txtDescontoDoc.Text.Replace(".", ",")
+            ' Without a comma, dots become commas, so under a comma-decimal culture either separator parses the
+            ' same: "12.5" and "12,5" both show 12,50. With a comma, dots are group separators and are dropped.
+            Dim str1 As String = txtDescontoDoc.Text
+            If str1.Contains(",") Then str1 = str1.Replace(".", "") Else str1 = str1.Replace(".", ",")
 
             vlDesc = CDec(CDbl(str1))
 
@@ -36,7 +37,8 @@ Partial Public Class FormCmpImportCompras
             Dim vlDesc As Decimal = 0
 
             ' Same separator rule as the document discount.
-            Dim str1 As String = txtDescontoFinanceiro.Text.Replace(".", ",")
+            Dim str1 As String = txtDescontoFinanceiro.Text
+            If str1.Contains(",") Then str1 = str1.Replace(".", "") Else str1 = str1.Replace(".", ",")
 
             vlDesc = CDec(CDbl(str1))
 
