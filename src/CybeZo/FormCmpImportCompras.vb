@@ -219,6 +219,7 @@ Partial Public Class FormCmpImportCompras
             rd.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         Finally
             cnn.Close()
@@ -268,6 +269,7 @@ Partial Public Class FormCmpImportCompras
         file_medida = -1
         file_desconto1 = -1
         file_desconto2 = -1
+        file_desconto3 = -1
         file_total = -1
         file_PVP = -1
         pnlArtigos.Enabled = False
@@ -361,6 +363,11 @@ Partial Public Class FormCmpImportCompras
             If col.HeaderText = "Desconto 2" Then file_desconto2 = col.Index
             If col.HeaderText = "Desconto 3" Then file_desconto3 = col.Index
         Next
+
+        If file_barcode = -1 Then
+            MsgBox("Coluna Código Barras não encontrada. Impossivel validar artigos.")
+            Exit Sub
+        End If
 
         Dim artigosNotFound, artigosMedidaFound As List(Of String)
         artigosNotFound = New List(Of String)
@@ -489,6 +496,7 @@ Partial Public Class FormCmpImportCompras
             rd.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         Finally
             cnn.Close()
