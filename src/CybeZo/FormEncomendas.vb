@@ -517,6 +517,7 @@ Partial Public Class FormEncomendas
                     gc_gvResumoJogador.Columns("Quantidade").Caption = "Quantidade"
                     gc_gvResumoJogador.Columns("Quantidade").VisibleIndex = 8
 
+                    gc_gvResumoJogador.Columns("Quantidade").Summary.Clear()
                     gc_gvResumoJogador.Columns("Quantidade").Summary.Add(DevExpress.Data.SummaryItemType.Sum, "Quantidade", "Total={0}")
 
                     gc_gvResumoJogador.Columns("DataRegisto").Visible = False
@@ -576,7 +577,7 @@ Partial Public Class FormEncomendas
         ' The key may match no row, in which case _row is Nothing.
         Dim _row As DataRowView = DirectCast(ddl.Properties.GetRowByKeyValue(e.NewValue), DataRowView)
 
-        If _row("col_inativo") Then
+        If _row IsNot Nothing AndAlso _row("col_inativo") Then
             Call MsgBox("Não é possível selecionar valor inativo.", vbExclamation, "CYBEZO")
             e.Cancel = True
             Return
@@ -592,7 +593,7 @@ Partial Public Class FormEncomendas
 
         ' The state lookup marks inactive rows in a column named Inativo, while the customer
         ' lookup uses col_inativo.
-        If _row("Inativo") Then
+        If _row IsNot Nothing AndAlso _row("Inativo") Then
             Call MsgBox("Não é possível selecionar valor inativo.", vbExclamation, "CYBEZO")
             e.Cancel = True
             Return
@@ -610,6 +611,7 @@ Partial Public Class FormEncomendas
         If currentEditor Is Nothing Then Return
         If currentEditor.EditValue Is Nothing Then Return
 
+        RemoveHandler currentEditor.MouseUp, New MouseEventHandler(AddressOf gcLinhas_Editor_MouseUp)
         AddHandler currentEditor.MouseUp, New MouseEventHandler(AddressOf gcLinhas_Editor_MouseUp)
         currentEditor.SelectAll()
 
