@@ -11,8 +11,8 @@ Partial Public Class Form2Entradas
         ComboBoxNomeCliente.Items.Clear()
         FlowLayoutPanelClientes.Controls.Clear()
 
+        Dim conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
         Try
-            Dim conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             Dim strcodcliente As String = String.Empty
             Dim strnomecliente As String = String.Empty
 
@@ -56,6 +56,8 @@ Partial Public Class Form2Entradas
             dr.Close()
         Catch ex As Exception
 
+        Finally
+            conn.Close()
         End Try
 
     End Sub
@@ -118,8 +120,8 @@ Partial Public Class Form2Entradas
         DataGridViewDesenhosTamanhos.Columns("Altura").Width = 50
 
 
+        Dim conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
         Try
-            Dim conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
 
             conn.Open()
 
@@ -136,10 +138,15 @@ Partial Public Class Form2Entradas
             cmd.Parameters.AddWithValue("@peca", TextBoxCodPeca.Text)
             Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
 
-            ' The read variables live outside the loop. A column that fails to read, for example a
-            ' NULL that cannot be converted, keeps the value from the previous row, or the initial
-            ' empty or 0 value on the first row.
+            ' The read variables are reset at the start of each row. A column that fails to read,
+            ' for example a NULL that cannot be converted, is shown as an empty or 0 value.
             While dr.Read
+
+                strtam = String.Empty
+                strdsg = String.Empty
+                strdesc = String.Empty
+                largura = 0
+                altura = 0
 
                 'lista os tamanhos
                 Try
@@ -166,7 +173,7 @@ Partial Public Class Form2Entradas
                 'lista largura
                 Try
                     ' Largura and Altura are read as Double. A NULL width or height fails
-                    ' conversion and keeps the prior row's number.
+                    ' conversion and stays 0.
                     largura = dr.Item("FltLargura")
                 Catch ex As Exception
 
@@ -191,6 +198,8 @@ Partial Public Class Form2Entradas
             conn.Close()
             dr.Close()
         Catch ex As Exception
+        Finally
+            conn.Close()
         End Try
 
     End Sub
@@ -298,10 +307,10 @@ Partial Public Class Form2Entradas
             Do
                 While leitorQuery.Read
                     Try
-                        ' A failed read here leaves the previous article code in place, so the
-                        ' button repeats it.
+                        ' A row whose article code cannot be read gets no button.
                         strart = leitorQuery.Item("StrCodArtigo")
                     Catch ex As Exception
+                        Continue While
                     End Try
                     Try
                         strdesc = leitorQuery.Item("StrDescricao")
@@ -361,10 +370,10 @@ Partial Public Class Form2Entradas
             Do
                 While leitorQueryPecas.Read
                     Try
-                        ' A failed read here leaves the previous piece code in place, and it then
-                        ' goes into the tag.
+                        ' A row whose piece code cannot be read gets no button.
                         strcodpeca = leitorQueryPecas.Item("CodPeca")
                     Catch ex As Exception
+                        Continue While
                     End Try
 
                     Try

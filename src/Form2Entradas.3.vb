@@ -102,19 +102,17 @@ Partial Public Class Form2Entradas
             Do
                 While RSCab.Read
 
-                    ' The tamanho and sub-article variables live outside the loop. A value that
-                    ' fails to convert therefore keeps the previous row's value, or the empty
-                    ' string on the first row.
+                    ' A row whose size or sub-article cannot be read as text gets no button.
                     Try
                         Subartigo_Designacao = CStr(RSCab("StrCodTamanho"))
                     Catch ex As Exception
-
+                        Continue While
                     End Try
 
                     Try
                         SubArtigo = CStr(RSCab("StrCodSubArtigo"))
                     Catch ex As Exception
-
+                        Continue While
                     End Try
                     Try
                         PesoReferencia = CDec(RSCab("FltPesoReferencia"))
@@ -218,6 +216,8 @@ Partial Public Class Form2Entradas
             con.Close()
         Catch ex As Exception
 
+        Finally
+            con.Close()
         End Try
 
 
@@ -347,8 +347,8 @@ Partial Public Class Form2Entradas
 
     Private Sub CarregaClienteNome()
 
+        Dim con As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
         Try
-            Dim con As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             Dim var As String = Me.ComboBoxCodCliente.Text
             Dim varCliente As String = String.Empty
             con.Open()
@@ -371,6 +371,8 @@ Partial Public Class Form2Entradas
             rs.Close()
         Catch ex As Exception
 
+        Finally
+            con.Close()
         End Try
     End Sub
 
@@ -412,6 +414,8 @@ Partial Public Class Form2Entradas
 
         Catch ex As Exception
 
+        Finally
+            con.Close()
         End Try
         ' Both loaders read order, article and piece from the form's controls, so these must be
         ' set first.
