@@ -39,6 +39,7 @@ Partial Public Class Form2Entradas
 
         Dim myObjectSSCC As New obj_RstMovSSCC
         Dim erro As String = String.Empty
+        Dim recebido As Boolean = False
         Try
 
             Dim S_Tamanho As TagTamanho = LabelTamanho.Tag  ' Extrai dados da Tag associada ao tamanho (Cod. Peça (grelha); Cod. Tamanho)
@@ -97,6 +98,7 @@ Partial Public Class Form2Entradas
                         Return
                     Else
                         'Caso haja sucesso:
+                        recebido = True
 
                         'Isto existe para dar apenas um valor de output no formulario
                         LimpaEtiqueta()
@@ -134,7 +136,7 @@ Partial Public Class Form2Entradas
 
         ' For trolley weighing, the base is read again from the scale after each receipt, so the
         ' next weight is measured from the current load.
-        If LabelNecessarioPesagem.Text = "1" Then
+        If LabelNecessarioPesagem.Text = "1" AndAlso recebido Then
             If TextBoxPeso.Tag = TipoPesagem.Carro Then
                 Dim pesoBase = FormRst0Principal.PesoBalanca
                 TextBoxPesoBase.Text = FormatNumber(pesoBase, 4)
@@ -263,7 +265,7 @@ Partial Public Class Form2Entradas
         FormRst9EtiquetaCydaro.LabelLote.Text = TextBoxLote.Text
 
 
-        FormRst9EtiquetaCydaro.LabelPecaCodigo.Text = S_Tamanho.CodTamanho
+        FormRst9EtiquetaCydaro.LabelPecaCodigo.Text = S_Tamanho.CodPeca
 
         ' The description is built as "FUNDO colour - piece type - size". Parts that could not be
         ' read leave gaps.
@@ -295,9 +297,9 @@ Partial Public Class Form2Entradas
     Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
 
         Dim o As Integer
-        o = MessageBox.Show("Reimpressão etiquetas?", "Seleccionou a opção de Reimpressão de Etiquetas." & vbNewLine & _
+        o = MessageBox.Show("Seleccionou a opção de Reimpressão de Etiquetas." & vbNewLine & _
                             " Esta Opção não insere qualquer tipo de Stock ou movimento de Armazem." & vbNewLine & _
-                            " Deseja mesmo Reimprimir a Etiqueta Seleccionada?", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+                            " Deseja mesmo Reimprimir a Etiqueta Seleccionada?", "Reimpressão etiquetas?", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         ' Reprinting only fills and shows the label. The date is today's, not the date of the
         ' original receipt.
         If o = vbYes AndAlso DataGridView2.CurrentRow IsNot Nothing Then
@@ -388,7 +390,11 @@ Partial Public Class Form2Entradas
                                           "Data: " & Date.Now)
 
                 ' The row stays in the grid and is coloured to show that its code was deleted.
-                DataGridView2.CurrentRow.DefaultCellStyle.BackColor = Color.OrangeRed
+                If strerror = "" Then
+                    DataGridView2.CurrentRow.DefaultCellStyle.BackColor = Color.OrangeRed
+                Else
+                    MsgBox(strerror)
+                End If
             End If
         End If
     End Sub
