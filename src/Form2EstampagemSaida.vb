@@ -633,12 +633,13 @@ Public Class Form2EstampagemSaida
                 Catch ex As Exception
                 End Try
 
-                ' User codes longer than 4 characters are rejected. This leaves
-                ' utilizadorMaquinaCodigo empty, which Button2 refuses.
+                ' User codes longer than 4 characters are rejected and the load stops before the
+                ' oven entry. utilizadorMaquinaCodigo is left empty, which Button2 refuses.
                 If TextBoxUser1.Text.Length > 4 Then
                     utilizadorMaquinaCodigo = ""
                     TextBoxUser1.Text = ""
                     MsgBox("Utilizador inválido. Por favor selecione um utilizador correto.", , "Be-Trace")
+                    Exit Sub
                 Else
                     utilizadorMaquinaCodigo = TextBoxUser1.Text
                 End If
@@ -664,19 +665,22 @@ Public Class Form2EstampagemSaida
                     utilizadorMaquinaCodigo = ""
                     TextBoxUser2.Text = ""
                     MsgBox("Utilizador inválido. Por favor selecione um utilizador correto.", , "Be-Trace")
+                    Exit Sub
                 Else
                     utilizadorMaquinaCodigo = TextBoxUser2.Text
                 End If
             Else
                 ' The lot belongs to neither selected machine, so nothing is loaded and no oven
-                ' entry is made.
+                ' entry is made. Its code is dropped, so Button2 cannot enter it either.
                 MsgBox("O Lote nao corresponde a Maquina de Estampar seleccionada.")
+                SSCC = ""
                 Exit Sub
             End If
 
             Try
                 Lote = m_declaracaoSQL("Lote")
             Catch ex As Exception
+                Lote = ""
             End Try
 
             ' A current quantity of zero means none has been recorded yet, so the initial quantity
@@ -685,11 +689,13 @@ Public Class Form2EstampagemSaida
                 Try
                     QtdInicial = m_declaracaoSQL("QtdInicial")
                 Catch ex As Exception
+                    QtdInicial = 0
                 End Try
             Else
                 Try
                     QtdInicial = m_declaracaoSQL("fltQtdActual")
                 Catch ex As Exception
+                    QtdInicial = 0
                 End Try
             End If
 
@@ -697,6 +703,7 @@ Public Class Form2EstampagemSaida
                 Tamanho = m_declaracaoSQL("Tamanho")
 
             Catch ex As Exception
+                Tamanho = ""
             End Try
 
             m_declaracaoSQL.Close()
@@ -711,6 +718,8 @@ Public Class Form2EstampagemSaida
             MsgBox("Nao foi possivel carregar o SSCC!")
             Lote = ""
             Tamanho = ""
+        Finally
+            m_conexaoBD.Close()
         End Try
     End Sub
 
@@ -790,7 +799,7 @@ Public Class Form2EstampagemSaida
         End If
         ' The typed quantity only has to be non-zero. The quantity saved comes from
         ' VerificaQtdRececionada.
-        If TextBoxQtd.Text = 0 Then
+        If TextBoxQtd.Text = "" OrElse TextBoxQtd.Text = 0 Then
             MsgBox("Por favor, insira a quantidade.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
