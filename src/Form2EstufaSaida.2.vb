@@ -4,7 +4,8 @@ Partial Public Class Form2EstufaSaida
     Private Sub ButtonCarroNC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCarroNC.Click
 
 
-        Dim QtdEstamp As Integer = CInt(Me.TextBoxQTDEstampada.Text)
+        Dim QtdEstamp As Integer = 0
+        Integer.TryParse(Me.TextBoxQTDEstampada.Text, QtdEstamp)
 
         ' A trolley button showing "0" means no trolley has been chosen. Any other text is passed
         ' through CInt as the trolley number.
