@@ -104,6 +104,8 @@ Partial Public Class Form2EstufaSaida
             conn.Close()
         Catch ex As Exception
 
+        Finally
+            conn.Close()
         End Try
 
     End Sub
@@ -147,7 +149,7 @@ Partial Public Class Form2EstufaSaida
                             QtdLimpas = form21QtdNaoConf.qtdNaoConf_Estampada
                         End If
                     Else
-                        QtdLimpas = Math.Abs(qtdNaoConfEstampada - form21QtdNaoConf.qtdNaoConf_Estampada)
+                        QtdLimpas = form21QtdNaoConf.qtdNaoConf_Estampada - qtdNaoConfEstampada
                     End If
                 Catch ex As Exception
                     'erro estampada
@@ -540,8 +542,8 @@ Partial Public Class Form2EstufaSaida
 
             readerCmd.Close()
 
-            ' Plain print hides all six test panels. Fluorescent "+3" shows four and fluorescent
-            ' "-3" shows six. Any other age text leaves the panels as they were.
+            ' Plain print hides all six test panels. Fluorescent "+ 3" shows four and fluorescent
+            ' "- 3" shows six. Any other age text leaves the panels as they were.
             If LabelEstampado.Text = "Estampado" Then
                 Panel12.Visible = False
                 Panel13.Visible = False
@@ -549,14 +551,14 @@ Partial Public Class Form2EstufaSaida
                 Panel15.Visible = False
                 Panel17.Visible = False
                 Panel18.Visible = False
-            ElseIf LabelEstampado.Text = "Estampado Florescente" And LabelIdade.Text = "+3" Then
+            ElseIf LabelEstampado.Text = "Estampado Florescente" And LabelIdade.Text = "+ 3" Then
                 Panel12.Visible = True
                 Panel13.Visible = True
                 Panel14.Visible = False
                 Panel15.Visible = True
                 Panel17.Visible = True
                 Panel18.Visible = False
-            ElseIf LabelEstampado.Text = "Estampado Florescente" And LabelIdade.Text = "-3" Then
+            ElseIf LabelEstampado.Text = "Estampado Florescente" And LabelIdade.Text = "- 3" Then
                 Panel12.Visible = True
                 Panel13.Visible = True
                 Panel14.Visible = True
