@@ -403,8 +403,8 @@ Partial Public Class Form2EstufaSaida
     End Sub
     ''' <summary>
     ''' Sums the nonconformity quantity for the SSCC over rows with bitNaoEstampado = 0. With no
-    ''' matching rows, SUM gives NULL and CInt fails. Any failure, including a connection error, is
-    ''' swallowed and returns 0.
+    ''' matching rows, SUM gives NULL and 0 is returned. Any failure, including a connection error,
+    ''' shows a message box and returns 0.
     ''' </summary>
     Private Function getQtdNC_Estampada() As Integer
         Dim Conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
@@ -422,12 +422,12 @@ Partial Public Class Form2EstufaSaida
 
             Rstreader.Read()
 
-            Qtd = CInt(Rstreader("qtd"))
+            If Not IsDBNull(Rstreader("qtd")) Then Qtd = CInt(Rstreader("qtd"))
 
             Rstreader.Close()
 
         Catch ex As Exception
-
+            MsgBox("Erro: " + ex.Message + vbLf + "Fonte:" + ex.Source + vbLf + "Detalhe:" + ex.StackTrace)
         Finally
             Conn.Close()
             cmd = Nothing
@@ -437,7 +437,8 @@ Partial Public Class Form2EstufaSaida
         Return Qtd
     End Function
     ''' <summary>
-    ''' Same rules as getQtdNC_Estampada, but the rows are filtered on bitExterno = 0.
+    ''' Same query as getQtdNC_Estampada, but the rows are filtered on bitExterno = 0. Any failure
+    ''' is swallowed and returns 0.
     ''' </summary>
     Private Function getQtdNC_Interna() As Integer
         Dim Conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
