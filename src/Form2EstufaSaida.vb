@@ -186,6 +186,7 @@ Partial Public Class Form2EstufaSaida
                 End If
             Else
                 MsgBox("O Lote nao corresponde a Maquina de Estampar seleccionada.")
+                SSCC = ""
                 Exit Sub
             End If
 
@@ -193,7 +194,7 @@ Partial Public Class Form2EstufaSaida
             Try
                 Lote = rstSSCC!Lote
             Catch
-
+                Lote = ""
             End Try
 
             Try
@@ -201,19 +202,19 @@ Partial Public Class Form2EstufaSaida
                 ' until the operator edits them.
                 QuantidadeEstampada = rstSSCC!fltQtdActual
             Catch
-
+                QuantidadeEstampada = 0
             End Try
 
             Try
                 QtdAtual = rstSSCC!fltQtdActual
             Catch
-
+                QtdAtual = 0
             End Try
 
             Try
                 Tamanho = rstSSCC!Tamanho
             Catch
-
+                Tamanho = ""
             End Try
 
             Try
@@ -227,6 +228,8 @@ Partial Public Class Form2EstufaSaida
             conSQL.Close()
         Catch
             MsgBox("Nao foi possivel carregar o SSCC!")
+        Finally
+            conSQL.Close()
         End Try
 
     End Sub
@@ -279,11 +282,11 @@ Partial Public Class Form2EstufaSaida
         TextBoxQtdNC.Text = "0"
     End Sub
     Private Sub LimpaInfoDireita()
-        LabelCodArtigo2.Text = CodArtigo2
-        LabelDescArtigo2.Text = DescArtigo2
-        LabelPeca2.Text = Peca2
-        LabelCodDesenho2.Text = CodDesenho2
-        LabelRstIdade2.Text = TargetIdade2
+        LabelCodArtigo2.Text = ""
+        LabelDescArtigo2.Text = ""
+        LabelPeca2.Text = ""
+        LabelCodDesenho2.Text = ""
+        LabelRstIdade2.Text = ""
         PictureBox2.Image = PictureBox2.InitialImage
         TextBoxSSCC.Text = ""
         LabelLote.Text = ""
