@@ -469,10 +469,9 @@ Public Class Form3CorrigirSSCC
 
                 Try
                     TextBoxQTDNConf.Text = readerSSCC.Item("fltQtdNaoConforme")
-                    ' This counter is decremented instead of being reset. It only cancels the
-                    ' increment from the assignment just above, so earlier TextChanged events,
-                    ' such as the clearing in LimpaCampos, still count.
-                    ControloNConf -= 1
+                    ' This counter is reset after the assignment just above, so earlier
+                    ' TextChanged events, such as the clearing in LimpaCampos, do not count.
+                    ControloNConf = -1
                 Catch ex As Exception
 
                 End Try
@@ -574,9 +573,10 @@ Public Class Form3CorrigirSSCC
     End Sub
 
     Private Sub TextBoxQTDNConf_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxQTDNConf.MouseClick
-        If LabelSSCC.Text <> "" Then
+        If LabelSSCC.Text <> "" AndAlso TextBoxQTDAtual.Text <> "" Then
             ' CInt needs numeric text in both boxes. The load handlers disable this box when the
-            ' stamped quantity is empty.
+            ' stamped quantity is empty, and a click does nothing while the current quantity is
+            ' empty.
             Dim frmQtdNConf As New FormRst3QuantidadeNaoConf(LabelSSCC.Text, CInt(TextBoxQTDAtual.Text), CInt(TextBoxQTDEstampada.Text))
             frmQtdNConf.TextBoxCarro.Text = ComboBoxCarros.Text
             ' These are read before ShowDialog, so they hold the values from before the edit. The
@@ -637,9 +637,13 @@ Public Class Form3CorrigirSSCC
 
                 Dim err As String = String.Empty
 
-                ' ComboBoxCarros.Text must convert to an integer here. This call is not inside a
-                ' Try, so a non-numeric cart throws out of the handler.
-                Obj_RstMov.ActualizaQtdNaoConforme(LabelSSCC.Text, NewQtdNaoConf, CInt(ComboBoxCarros.Text), Class_RstGlobais.GlobalUtilizador, False, "Saida Estufa", err)
+                ' ComboBoxCarros.Text must convert to an integer here. A non-numeric cart is
+                ' reported through err below.
+                Try
+                    Obj_RstMov.ActualizaQtdNaoConforme(LabelSSCC.Text, NewQtdNaoConf, CInt(ComboBoxCarros.Text), Class_RstGlobais.GlobalUtilizador, False, "Saida Estufa", err)
+                Catch ex As Exception
+                    err = ex.Message
+                End Try
 
                 If err <> "" Then
                     MsgBox(err)
@@ -987,7 +991,11 @@ Public Class Form3CorrigirSSCC
 
         ' Partida is written on every save. It never adds to SaveAlerta, so changing only the
         ' partida sends no alert.
+        err = ""
         newRegister.AtualizaPartida(LabelSSCC.Text, TextBoxPartida.Text, err)
+        If err <> "" Then
+            MsgBox(err)
+        End If
 
         If SaveAlerta <> "ALERTA : SSCC " & LabelSSCC.Text & " Editado: " & vbCrLf Then
             Dim msgError As String = String.Empty
@@ -1108,8 +1116,8 @@ Public Class Form3CorrigirSSCC
 
         Dim err As String = ""
 
-        ' The code to delete is rebuilt from the text currently in TextBoxSSCC, not from
-        ' LabelSSCC. Editing the box after a load changes which SSCC is deleted.
+        ' The code to delete is rebuilt from the text currently in TextBoxSSCC and must match the
+        ' loaded LabelSSCC, so editing the box after a load does not change which SSCC is deleted.
         Dim sscc As String = TextBoxSSCC.Text
         Dim Len = sscc.Length
         For i As Integer = 1 To 10 - Len
@@ -1117,6 +1125,10 @@ Public Class Form3CorrigirSSCC
         Next
 
         sscc = "3" & Class_RstGlobais.CodPaisEAN & Class_RstGlobais.CodRegCodipor & sscc
+        If sscc <> LabelSSCC.Text Then
+            MsgBox("Carregue o SSCC antes de eliminar.", vbInformation, "BE TRACE")
+            Exit Sub
+        End If
 
         If MsgBox("Deseja mesmo eliminar o SSCC: " & sscc, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
@@ -1169,9 +1181,10 @@ Public Class Form3CorrigirSSCC
     End Sub
 
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
-        ' Pending edits are saved first. reimprimeEtiqueta reads the on-screen fields, so it
-        ' prints whatever state the save leaves them in.
+        ' Pending edits are saved first. reimprimeEtiqueta reads the on-screen fields, so the
+        ' row is reloaded after the save before printing.
         Button12_Click(Button12, e)
+        CarregaSSCC(LabelSSCC.Text)
         reimprimeEtiqueta()
     End Sub
 
