@@ -51,9 +51,9 @@ Public Class FormArmazens
     Private col_desc_armazem As String = String.Empty
 
     ''' <summary>
-    ''' Set by MouseDown and read by BeforeLeaveRow. It starts False.
+    ''' Set by MouseDown and read by BeforeLeaveRow. It starts True, and MouseUp sets it back.
     ''' </summary>
-    Private podeMudarSelecao As Boolean = False
+    Private podeMudarSelecao As Boolean = True
 
 #End Region
 
@@ -152,17 +152,17 @@ Public Class FormArmazens
         GridView1.Columns("col_codigo_ERP").Caption = "Código ERP"
         GridView1.Columns("col_data_registo").Caption = "Data Registo"
         GridView1.Columns("col_data_registo").DisplayFormat.FormatType = FormatType.DateTime
-        GridView1.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns("col_user_registo").Caption = "User Registo"
         GridView1.Columns("col_data_alteracao").Caption = "Data Alteração"
         GridView1.Columns("col_data_alteracao").DisplayFormat.FormatType = FormatType.DateTime
-        GridView1.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns("col_user_alteracao").Caption = "User Alteração"
         GridView1.Columns("col_eliminado").Caption = "Eliminado"
         GridView1.Columns("col_user_eliminado").Caption = "User Eliminado"
         GridView1.Columns("col_data_eliminado").Caption = "Data Eliminado"
         GridView1.Columns("col_data_eliminado").DisplayFormat.FormatType = FormatType.DateTime
-        GridView1.Columns("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
 
         GridView1.BestFitColumns()
         GridView1.RefreshData()
@@ -526,10 +526,12 @@ Public Class FormArmazens
             podeMudarSelecao = False
         End If
     End Sub
+    Private Sub GridView1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles GridView1.MouseUp
+        podeMudarSelecao = True
+    End Sub
     Private Sub GridView1_BeforeLeaveRow(ByVal sender As Object, ByVal e As RowAllowEventArgs) Handles GridView1.BeforeLeaveRow
-        ' Focus can only leave the current row when the last mouse press landed on a row cell. A
-        ' press on a header, the filter row or empty space pins the current row until the next
-        ' click on a row cell.
+        ' During a mouse press, focus can only leave the current row when the press landed on a
+        ' row cell. A press on a header, the filter row or empty space keeps the current row.
         e.Allow = podeMudarSelecao
     End Sub
     Private Sub glueCodigoERP_QueryPopUp(ByVal sender As Object, ByVal e As CancelEventArgs) Handles glueCodigoERP.QueryPopUp

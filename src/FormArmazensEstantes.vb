@@ -49,17 +49,17 @@ Public Class FormArmazensEstantes
         GridView1.Columns("col_descricao").Caption = "Descrição"
         GridView1.Columns("col_data_registo").Caption = "Data Registo"
         GridView1.Columns("col_data_registo").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        GridView1.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns("col_user_registo").Caption = "User Registo"
         GridView1.Columns("col_data_alteracao").Caption = "Data Alteração"
         GridView1.Columns("col_data_alteracao").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        GridView1.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns("col_user_alteracao").Caption = "User Alteração"
         GridView1.Columns("col_eliminado").Caption = "Eliminado"
         GridView1.Columns("col_user_eliminado").Caption = "User Eliminado"
         GridView1.Columns("col_data_eliminado").Caption = "Data Eliminado"
         GridView1.Columns("col_data_eliminado").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        GridView1.Columns("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
 
         GridView1.BestFitColumns()
         GridView1.RefreshData()
@@ -260,17 +260,19 @@ Public Class FormArmazensEstantes
     End Sub
     Private Sub GridView1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles GridView1.MouseDown
         Dim hi As GridHitInfo = GridView1.CalcHitInfo(e.Location)
-        ' The flag keeps its value until the next mouse press, so it reflects only the most recent
-        ' click.
+        ' The flag holds this value only while the button is down. MouseUp sets it back.
         If hi.InRowCell And e.Button = Windows.Forms.MouseButtons.Left Then
             podeMudarSelecao = True
         Else
             podeMudarSelecao = False
         End If
     End Sub
-    Private podeMudarSelecao As Boolean = False
+    Private Sub GridView1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles GridView1.MouseUp
+        podeMudarSelecao = True
+    End Sub
+    Private podeMudarSelecao As Boolean = True
     ''' <summary>
-    ''' Focus may leave a row only if the last mouse press was a left click inside a cell. After a
+    ''' During a mouse press, focus may leave a row only if it is a left click inside a cell. After a
     ''' right click the focused row stays put, so the context menu and Delete act on the row already
     ''' focused.
     ''' </summary>
