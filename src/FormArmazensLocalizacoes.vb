@@ -79,17 +79,17 @@ Public Class FormArmazensLocalizacoes
 
         GridView1.Columns("col_data_registo").Caption = "Data Registo"
         GridView1.Columns("col_data_registo").DisplayFormat.FormatType = FormatType.DateTime
-        GridView1.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns("col_user_registo").Caption = "User Registo"
         GridView1.Columns("col_data_alteracao").Caption = "Data Alteração"
         GridView1.Columns("col_data_alteracao").DisplayFormat.FormatType = FormatType.DateTime
-        GridView1.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns("col_user_alteracao").Caption = "User Alteração"
         GridView1.Columns("col_eliminado").Caption = "Eliminado"
         GridView1.Columns("col_user_eliminado").Caption = "User Eliminado"
         GridView1.Columns("col_data_eliminado").Caption = "Data Eliminado"
         GridView1.Columns("col_data_eliminado").DisplayFormat.FormatType = FormatType.DateTime
-        GridView1.Columns("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
 
         GridView1.BestFitColumns()
 
@@ -295,10 +295,10 @@ Public Class FormArmazensLocalizacoes
     End Sub
 
     ''' <summary>
-    ''' Set by MouseDown and read by BeforeLeaveRow. It is True only after a left click on a row
-    ''' cell.
+    ''' Set by MouseDown and read by BeforeLeaveRow. During a mouse press it is True only for a left
+    ''' click on a row cell. MouseUp sets it back.
     ''' </summary>
-    Private podeMudarSelecao As Boolean = False
+    Private podeMudarSelecao As Boolean = True
 
     Private Sub GridView1_MouseDown(sender As Object, e As MouseEventArgs) Handles GridView1.MouseDown
         Dim hInfo As GridHitInfo = GridView1.CalcHitInfo(e.Location)
@@ -309,9 +309,13 @@ Public Class FormArmazensLocalizacoes
         End If
     End Sub
 
+    Private Sub GridView1_MouseUp(sender As Object, e As MouseEventArgs) Handles GridView1.MouseUp
+        podeMudarSelecao = True
+    End Sub
+
     Private Sub GridView1_BeforeLeaveRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles GridView1.BeforeLeaveRow
-        ' Focus may leave the current row only after a left click on a data cell. Arrow keys and
-        ' right clicks keep the selected row and the fields filled from it.
+        ' During a mouse press, focus may leave the current row only for a left click on a data
+        ' cell. Right clicks keep the selected row and the fields filled from it.
         e.Allow = podeMudarSelecao
     End Sub
 
@@ -326,6 +330,7 @@ Public Class FormArmazensLocalizacoes
         txtDimensoes.Enabled = True
         chkPushBack.Enabled = True
         sbGravar.Enabled = True
+        sbEliminar.Enabled = True
     End Sub
 
     ''' <summary>

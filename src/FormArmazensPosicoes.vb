@@ -70,17 +70,17 @@ Public Class FormArmazensPosicoes
         GridView1.Columns.Item("col_descricao").Caption = "Descrição"
         GridView1.Columns.Item("col_data_registo").Caption = "Data Registo"
         GridView1.Columns.Item("col_data_registo").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        GridView1.Columns.Item("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns.Item("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns.Item("col_user_registo").Caption = "User Registo"
         GridView1.Columns.Item("col_data_alteracao").Caption = "Data Alteração"
         GridView1.Columns.Item("col_data_alteracao").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        GridView1.Columns.Item("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns.Item("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns.Item("col_user_alteracao").Caption = "User Alteração"
         GridView1.Columns.Item("col_eliminado").Caption = "Eliminado"
         GridView1.Columns.Item("col_user_eliminado").Caption = "User Eliminado"
         GridView1.Columns.Item("col_data_eliminado").Caption = "Data Eliminado"
         GridView1.Columns.Item("col_data_eliminado").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        GridView1.Columns.Item("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns.Item("col_data_eliminado").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
 
         GridView1.BestFitColumns()
 
@@ -293,10 +293,10 @@ Public Class FormArmazensPosicoes
     End Sub
 
     ''' <summary>
-    ''' Set only by MouseDown. It stays as it is until the next mouse-down, so after one left click
-    ''' in a cell later focus moves are also allowed.
+    ''' Set by MouseDown for the length of a mouse press and set back to True by MouseUp, so focus
+    ''' moves made without the mouse are allowed.
     ''' </summary>
-    Private podeMudarSelecao As Boolean = False
+    Private podeMudarSelecao As Boolean = True
     Private Sub GridView1_MouseDown(sender As Object, e As MouseEventArgs) Handles GridView1.MouseDown
         Dim hit As GridHitInfo = GridView1.CalcHitInfo(e.Location)
         If hit.InRowCell And e.Button = Windows.Forms.MouseButtons.Left Then
@@ -305,8 +305,11 @@ Public Class FormArmazensPosicoes
             podeMudarSelecao = False
         End If
     End Sub
+    Private Sub GridView1_MouseUp(sender As Object, e As MouseEventArgs) Handles GridView1.MouseUp
+        podeMudarSelecao = True
+    End Sub
     Private Sub GridView1_BeforeLeaveRow(sender As Object, e As RowAllowEventArgs) Handles GridView1.BeforeLeaveRow
-        ' Focus may leave a row only if the last mouse-down was a left click inside a cell. Right
+        ' During a mouse press, focus may leave a row only for a left click inside a cell. Right
         ' clicks and clicks on headers or empty space keep the current row.
         e.Allow = podeMudarSelecao
     End Sub
@@ -325,6 +328,7 @@ Public Class FormArmazensPosicoes
         txtDescricao.Enabled = True
 
         sbGravar.Enabled = True
+        sbEliminar.Enabled = True
     End Sub
 
     Private Sub PreencheTextBoxs(linha As Integer)
