@@ -127,6 +127,7 @@ Partial Public Class FormArtigos
                 e.Cancel = True
                 Exit Sub
             End If
+            Exit Sub
         End If
 
         ' Each line in the grid becomes one article entry in LstArtigos, keyed to the current team
@@ -195,7 +196,7 @@ Partial Public Class FormArtigos
 
         'validar se tem linhas sem tamanho...
         For i = 0 To gc_gvLinhas.RowCount - 1
-            Dim codJogador As String = gc_gvLinhas.GetRowCellValue(i, "col_cod_jogador")
+            Dim codJogador As String = gc_gvLinhas.GetRowCellValue(i, "col_jogador_codigo")
             Dim Tamanho As String = gc_gvLinhas.GetRowCellValue(i, "col_tamanho")
 
             If (Not String.IsNullOrWhiteSpace(codJogador)) And (String.IsNullOrWhiteSpace(Tamanho)) Then
@@ -286,7 +287,7 @@ Partial Public Class FormArtigos
 
             ' Only one visible kit for the team, so it is selected automatically.
             If gluevEquipamento.RowCount = 1 Then
-                glueEquipamento.EditValue = glueEquipamento.Properties.GetKeyValue(0)
+                glueEquipamento.EditValue = gluevEquipamento.GetRowCellValue(0, "Codigo")
             End If
         End If
 
@@ -449,7 +450,7 @@ Partial Public Class FormArtigos
     Private Sub gc_gvTamanhos_RowStyle(sender As Object, e As RowStyleEventArgs) Handles gc_gvTamanhos.RowStyle
         ' Goalkeeper rows are shown pink. HighPriority lets this colour take precedence over the
         ' grid's other row styling.
-        Dim bGR As Boolean = gc_gvTamanhos.GetRowCellValue(e.RowHandle, gc_gvTamanhos.Columns("Guarda-Redes"))
+        Dim bGR As Boolean = True.Equals(gc_gvTamanhos.GetRowCellValue(e.RowHandle, "col_gr"))
         If bGR = True Then
             e.Appearance.BackColor = Color.LightPink
             e.HighPriority = True
