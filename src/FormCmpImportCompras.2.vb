@@ -95,6 +95,7 @@ Partial Public Class FormCmpImportCompras
                     If row.Cells("codArtigo").Value = "" Then
                         MsgBox("Código Artigo não selecionada para o artigo " & row.Cells(art_barcode).Value & ", impossivel continuar.")
                         verifica = False
+                        errosgravacao += 1
                     End If
                 End If
 
@@ -102,6 +103,7 @@ Partial Public Class FormCmpImportCompras
                     If row.Cells("categoria").Value = "" Then
                         MsgBox("Categoria não selecionada para o artigo " & row.Cells(art_barcode).Value & ", impossivel continuar.")
                         verifica = False
+                        errosgravacao += 1
                     End If
                 End If
                 If verifica Then
@@ -267,9 +269,9 @@ Partial Public Class FormCmpImportCompras
             End If
 
         Next
-        ' Only rows counted in errosgravacao block the panel. Rows skipped by the code, category
-        ' or family checks are not counted, so the panel can unlock while some checked rows remain
-        ' unsaved.
+        ' Only rows counted in errosgravacao block the panel. Rows missing a code or category are
+        ' counted; rows skipped at the family prompt are not, so the panel can unlock while those
+        ' rows remain unsaved.
         If errosgravacao = 0 Then
             pnlDocumento.Enabled = True
         End If
@@ -501,9 +503,11 @@ Partial Public Class FormCmpImportCompras
                 End If
 
             Else
+                f_Medidas.Dispose()
                 f_Medidas = Nothing
                 Exit For
             End If
+            f_Medidas.Dispose()
             f_Medidas = Nothing
         Next
     End Sub
