@@ -209,14 +209,20 @@ Partial Public Class FormCmpImportCompras
             myEtiApp.OpenExercicio(selected_exercicio)
             myEtiApp.OpenSeccao(selected_seccao)
         Catch ex As Exception
-
+            MsgBox("ERRO: " & ex.Message)
+            Try
+                myEtiApp.OpenExercicio(Exercicio)
+                myEtiApp.OpenSeccao(secçao)
+            Catch
+            End Try
+            Exit Sub
         End Try
 
         ' abrir documento 
         Dim docBD As New Class_CmpDocumentos
         Dim docETI As MovCompra
         ' The lookup runs in the fiscal year and section opened above. If those calls failed,
-        ' their errors were ignored, so the search runs in whatever was open before.
+        ' the save was abandoned before reaching this point.
         docETI = myEtiApp.Movimentos.MovCompras.FindNumExterno(selected_documento.codDocumento, txtDocNumExterno.Text, selected_seccao)
         ' A document that is not new already carries this external number. Answering Yes reuses
         ' and overwrites it, and any other answer leaves without changes.
@@ -233,6 +239,8 @@ Partial Public Class FormCmpImportCompras
         Else
             docETI = myEtiApp.Movimentos.MovCompras.GetNew(selected_documento.codDocumento, selected_seccao)
         End If
+
+        Dim docNovo As Boolean = docETI.IsNew
 
         ' gravar cabeçalho
         With docETI.Cabecalho
@@ -374,7 +382,9 @@ Partial Public Class FormCmpImportCompras
                             Dim chave As String
                             chave = GetNumDocumento(selected_exercicio, selected_seccao, selected_documento.codDocumento, docETI.Cabecalho.Numero)
                         Else
-                            myEtiApp.Movimentos.MovCompras.Delete(docETI.Cabecalho.CodExercicio, docETI.Cabecalho.CodSeccao, docETI.Cabecalho.AbrevTpDoc, docETI.Cabecalho.Numero, "")
+                            If docNovo Then
+                                myEtiApp.Movimentos.MovCompras.Delete(docETI.Cabecalho.CodExercicio, docETI.Cabecalho.CodSeccao, docETI.Cabecalho.AbrevTpDoc, docETI.Cabecalho.Numero, "")
+                            End If
                             docOK = False
                         End If
                     End If
