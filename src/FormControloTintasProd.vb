@@ -63,7 +63,9 @@ Public Class FormControloTintasProd
         'Tenta carregar imagem do desenho
         Try
             ' A drawing without a loadable image shows a message box each time it is focused.
+            Dim imgAnterior As Image = picDesenho.Image
             picDesenho.Image = Image.FromFile(BETRACEDLL.Class_RstGlobais.getImageLocation(tvDesenhosEmProducao.GetFocusedRowCellValue("Desenho")))
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             picDesenho.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
         Catch ex As Exception
             MsgBox("Erro ao carregar imagem do desenho." & vbCrLf & "Erro: " & ex.Message)
@@ -81,7 +83,9 @@ Public Class FormControloTintasProd
 
         'Limpa imagem do desenho
         Try
+            Dim imgAnterior As Image = picDesenho.Image
             picDesenho.Image = Nothing
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
         Catch ex As Exception
             MsgBox("Erro ao carregar imagem do desenho." & vbCrLf & "Erro: " & ex.Message)
         End Try
@@ -360,7 +364,7 @@ Public Class FormControloTintasProd
         Dim dou_PesoLeitura As Double = FormRst0Principal.PesoBalanca
         LabelPesoBalanca.Text = FormatNumber(dou_PesoLeitura, 4)
         LabelPesoAtual.Text = FormatNumber(dou_PesoLeitura, 4)
-        LabelPesoBalanca.BackColor = If(FormRst0Principal.PesoEstavel, Color.Transparent, Color.FromArgb(RGB(255, 255, 173)))
+        LabelPesoBalanca.BackColor = If(FormRst0Principal.PesoEstavel, Color.Transparent, Color.FromArgb(255, 255, 173))
         LabelPesoNet.Visible = FormRst0Principal.PesoNet
 
         Me.Refresh()
@@ -466,7 +470,7 @@ Public Class FormControloTintasProd
         End If
 
         If XtraMessageBox.Show("Pretende enviar a tinta para o desenho " &
-                                   tvMaquinas.GetFocusedRowCellValue("Desenho") & " e ordem " & tvMaquinas.GetFocusedRowCellValue("Ordem") & "?",
+                                   tvDesenhosEmProducao.GetFocusedRowCellValue("Desenho") & " e ordem " & [of] & "?",
                                "Aviso", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
             'actualiza dados, o peso actual será o inicial, ou seja lançamento de saída de tinta
