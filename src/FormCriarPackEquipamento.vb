@@ -89,7 +89,7 @@ Public Class FormCriarPackEquipamento
         Me.Close()
     End Sub
     Private Sub alterarTabelaResumo()
-        For Each Col As GridColumn In gc_gvArtigos.Columns
+        For Each Col As GridColumn In gc_gvResumo.Columns
             Col.OptionsColumn.AllowEdit = False
             Col.ColumnEdit = Nothing
         Next
@@ -312,10 +312,10 @@ Public Class FormCriarPackEquipamento
         Next
         ' Picks the smallest family total. With A = 6 and B = 3, valorMinimo is 3, so at most 3
         ' packs can be asked for.
-        Dim first As Integer = 0
+        Dim first As Boolean = True
         For Each val As Integer In familiaQtd.Values
-            If first = 0 Then
-                first = val
+            If first Then
+                first = False
                 valorMinimo = val
             Else
                 If val < valorMinimo Then
@@ -549,6 +549,7 @@ Public Class FormCriarPackEquipamento
 
                 mSSCC.NovoSSCC(art, lote, "", "", "", "", "", "", "", artigo.QtdRececionada, artigo.QtdRececionada, artigo.QtdRececionada, 0, Class_RstGlobais.GlobalUtilizador, "RECEÇÃO", True, local, "", "", "", unLog, "", nEnc, "")
                 artigo.updateLocalizacaoSSCC(conn, sqlTrans, lote)
+                sqlTrans.Commit()
                 ' The Finally block still runs after this Return and closes the connection.
                 Return lote
             Else
@@ -703,9 +704,10 @@ Public Class FormCriarPackEquipamento
                         For z As Integer = 1 To qtdSSCCMistoPack
                             Dim ssccPrevisto As String = String.Empty
 
-                            ' On failure gravarSSCC returns an empty string, and that value is
-                            ' what gets passed on here as the pack code.
+                            ' On failure gravarSSCC returns an empty string, and pack creation
+                            ' stops here.
                             ssccMisto = gravarSSCC(artigo, True)
+                            If String.IsNullOrEmpty(ssccMisto) Then Exit Sub
                             artigosEquipamentos.Add(idEquipamento)
 
                             For j As Integer = 0 To gc_gvArtigos.RowCount - 1
@@ -717,7 +719,7 @@ Public Class FormCriarPackEquipamento
                                 ' When only part of the source code is allocated, DivideSSCC
                                 ' splits it and the new code goes into the pack. When all of it is
                                 ' allocated, the source code is used as it is.
-                                If qtdArtigoUtilizando < qtdMaximaArtigo Then
+                                If idEquipamento = idEquipamentoLoop AndAlso qtdArtigoUtilizando > 0 AndAlso qtdArtigoUtilizando < qtdMaximaArtigo Then
                                     Dim pSSCC As String = String.Empty
                                     Dim pId_Lote As String = String.Empty
                                     Class_RstSSCC.DivideSSCC(ssccPrevisto, artigo.QtdRececionada, pSSCC, Class_RstGlobais.GlobalUtilizador, lblArmazem.Text, artigo.Localizacao, 0, 0, 0, pId_Lote, Nothing, Nothing)
@@ -752,6 +754,7 @@ Public Class FormCriarPackEquipamento
                 Else
                     If Not artigosEquipamentos.Contains(idEquipamento) Then
                         ssccMisto = gravarSSCC(artigo, True)
+                        If String.IsNullOrEmpty(ssccMisto) Then Exit Sub
                         Dim ssccPrevisto As String = String.Empty
                         artigosEquipamentos.Add(idEquipamento)
 
@@ -761,11 +764,11 @@ Public Class FormCriarPackEquipamento
                             Dim qtdMaximaArtigo As Integer = gc_gvArtigos.GetRowCellValue(j, "col_qtd_rececionada")
                             ssccPrevisto = gc_gvArtigos.GetRowCellValue(j, "col_sscc")
 
-                            If qtdArtigoUtilizando < qtdMaximaArtigo Then
+                            If idEquipamento = idEquipamentoLoop AndAlso qtdArtigoUtilizando > 0 AndAlso qtdArtigoUtilizando < qtdMaximaArtigo Then
                                 Dim ssccMovSSCC As New obj_RstMovSSCC
                                 Dim pSSCC As String = String.Empty
                                 Dim pId_Lote As String = String.Empty
-                                Class_RstSSCC.DivideSSCC(ssccPrevisto, artigo.QtdRececionada, pSSCC, Class_RstGlobais.GlobalUtilizador, "", "", 0, 0, "", pId_Lote, Nothing, Nothing)
+                                Class_RstSSCC.DivideSSCC(ssccPrevisto, qtdArtigoUtilizando, pSSCC, Class_RstGlobais.GlobalUtilizador, "", "", 0, 0, "", pId_Lote, Nothing, Nothing)
                                 artigo.SSCC = pSSCC
                             ElseIf qtdArtigoUtilizando = qtdMaximaArtigo Then
                                 artigo.SSCC = ssccPrevisto
