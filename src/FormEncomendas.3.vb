@@ -35,7 +35,7 @@ Partial Public Class FormEncomendas
         gc_gvLinhas.FocusInvalidRow()
         gc_gvLista.FocusInvalidRow()
 
-        ' Any error while loading is swallowed here. The title and tab resets below still run with
+        ' Any error while loading is shown in a message box. The title and tab resets below still run with
         ' whatever item holds.
         Try
 
@@ -88,6 +88,9 @@ Partial Public Class FormEncomendas
                 End If
 
             End If
+
+            ' The order's own load errors are kept in item.message.
+            If Not String.IsNullOrEmpty(item.message) Then MsgBox("ERROR: " & item.message, MsgBoxStyle.Critical)
 
             chkAnulado.Checked = item.Anulado
             chkConcluida.Checked = item.Concluida
@@ -155,11 +158,12 @@ Partial Public Class FormEncomendas
 
 
         Catch ex As Exception
+            MsgBox("ERROR: " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
         ' A new order is shown as "ENCOMENDA". A numbered one adds the type and number on a second
         ' line, e.g. TipoDoc "ENC" and Numero 12 give "(ENC\12)".
-        If String.IsNullOrWhiteSpace(item.TipoDoc) OrElse item.Numero = 0 Then
+        If item Is Nothing OrElse String.IsNullOrWhiteSpace(item.TipoDoc) OrElse item.Numero = 0 Then
             Me.Text = "ENCOMENDA"
         Else
             Me.Text = "ENCOMENDA " & vbNewLine &
@@ -198,6 +202,7 @@ Partial Public Class FormEncomendas
 
             gc_gvLinhas.SetRowCellValue(rowHandle, "col_tipo", reg_linha.TipoLinha)
             gc_gvLinhas.SetRowCellValue(rowHandle, "col_lin", reg_linha.Linha)
+            gc_gvLinhas.SetRowCellValue(rowHandle, "col_posicao", reg_linha.Posicao)
             gc_gvLinhas.SetRowCellValue(rowHandle, "col_artigo_codigo", reg_linha.Artigo_Codigo)
             gc_gvLinhas.SetRowCellValue(rowHandle, "col_artigo_descricao", reg_linha.Artigo_Descricao)
             gc_gvLinhas.SetRowCellValue(rowHandle, "col_artigo_iva_codigo", reg_linha.IVA_Codigo)
