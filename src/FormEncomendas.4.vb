@@ -352,6 +352,7 @@ Partial Public Class FormEncomendas
             atualizaModelos()
             carregarInfoPorJogador()
         End If
+        f.Dispose()
         f = Nothing
     End Sub
 
