@@ -131,6 +131,7 @@ Partial Public Class FormEncomendas
                         ret = False
                     End If
                 End If
+                If Not ret Then Return ret
             End If
             ' Without a payment condition nothing is written locally, and the ERP result is
             ' returned as it stands.
@@ -277,13 +278,12 @@ Partial Public Class FormEncomendas
                 cm.Parameters.Add("@ObsEstado", SqlDbType.VarChar).Value = Me._Estado_Observacao
                 cm.Parameters.Add("@TotalDesconto", SqlDbType.Decimal).Value = Me._Total_Desconto
                 cm.Parameters.Add("@Total", SqlDbType.Decimal).Value = Me._Total_Documento
-                ' The ERP columns are filled from the local section, year, type and number, not
-                ' from the _ERP_ fields.
-                cm.Parameters.Add("@ERP_Seccao", SqlDbType.VarChar).Value = Me._Seccao
-                cm.Parameters.Add("@ERP_Exercicio", SqlDbType.VarChar).Value = Me._Exercicio
-                cm.Parameters.Add("@ERP_TipoDoc", SqlDbType.VarChar).Value = Me._TipoDoc
-                cm.Parameters.Add("@ERP_Numero", SqlDbType.Int).Value = Me._Numero
-                cm.Parameters.Add("@StrERPNumero", SqlDbType.NVarChar).Value = Me._Numero
+                ' The ERP columns are filled from the _ERP_ fields.
+                cm.Parameters.Add("@ERP_Seccao", SqlDbType.VarChar).Value = Me._ERP_Seccao
+                cm.Parameters.Add("@ERP_Exercicio", SqlDbType.VarChar).Value = Me._ERP_Exercicio
+                cm.Parameters.Add("@ERP_TipoDoc", SqlDbType.VarChar).Value = Me._ERP_Tipo_Doc
+                cm.Parameters.Add("@ERP_Numero", SqlDbType.Int).Value = Me._ERP_Numero
+                cm.Parameters.Add("@StrERPNumero", SqlDbType.NVarChar).Value = Me._ERP_StrNumero
                 cm.Parameters.Add("@Concluida", SqlDbType.Bit).Value = Concluida
                 ' The completion date is now when Concluida is set, otherwise NULL.
                 cm.Parameters.Add("@DataConcluida", SqlDbType.DateTime).Value = If(Concluida, Date.Now, DBNull.Value)
@@ -321,7 +321,7 @@ Partial Public Class FormEncomendas
             Try
                 cn.Open()
                 cm.Connection = cn
-                cm.CommandText = "UPDATE Mov_Encomenda_Cab SET dtmData = @Data, strCodCliente = @CodCliente, strNomeCliente = @NomeCliente, strNumExterno = @NumExterno, fltDesconto = @Desconto, strCodPag = @CodPagamento, strCodMoeda = @CodMoeda, strObs = @Obs, strEstado = @CodEstado, dtmEstado = @DataEstado, strEstadoObs = @ObsEstado, fltTotalDesconto = @TotalDesconto, fltTotal = @Total, strERP_Seccao = @ERP_Seccao, strERP_Exercicio = @ERP_Exercicio, strERP_TipoDoc = @ERP_TipoDoc, intERP_Numero = @ERP_Numero, bitConcluida = @Concluida, dtmDataConcluida = @DataConcluida, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strSeccao = @Seccao AND strExercicio = @Exercicio AND strTipoDoc = @TipoDoc AND intNumero = @Numero "
+                cm.CommandText = "UPDATE Mov_Encomenda_Cab SET dtmData = @Data, strCodCliente = @CodCliente, strNomeCliente = @NomeCliente, strNumExterno = @NumExterno, fltDesconto = @Desconto, strCodPag = @CodPagamento, strCodMoeda = @CodMoeda, strObs = @Obs, strEstado = @CodEstado, dtmEstado = @DataEstado, strEstadoObs = @ObsEstado, fltTotalDesconto = @TotalDesconto, fltTotal = @Total, strERP_Seccao = @ERP_Seccao, strERP_Exercicio = @ERP_Exercicio, strERP_TipoDoc = @ERP_TipoDoc, intERP_Numero = @ERP_Numero, bitConcluida = @Concluida, dtmDataConcluida = CASE WHEN @Concluida = 1 THEN ISNULL(dtmDataConcluida, @DataConcluida) END, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE strSeccao = @Seccao AND strExercicio = @Exercicio AND strTipoDoc = @TipoDoc AND intNumero = @Numero "
                 cm.Parameters.Add("@Seccao", SqlDbType.VarChar).Value = Me._Seccao
                 cm.Parameters.Add("@Exercicio", SqlDbType.VarChar).Value = Me._Exercicio
                 cm.Parameters.Add("@TipoDoc", SqlDbType.VarChar).Value = Me._TipoDoc
@@ -344,10 +344,10 @@ Partial Public Class FormEncomendas
                 cm.Parameters.Add("@ERP_TipoDoc", SqlDbType.VarChar).Value = Me._ERP_Tipo_Doc
                 cm.Parameters.Add("@ERP_Numero", SqlDbType.Int).Value = Me._ERP_Numero
                 cm.Parameters.Add("@Concluida", SqlDbType.Bit).Value = Concluida
-                ' Every update while Concluida is set moves the completion date to the current
-                ' time.
+                ' While Concluida is set, the current time is used only when no completion date
+                ' is stored yet.
                 cm.Parameters.Add("@DataConcluida", SqlDbType.DateTime).Value = If(Concluida, Date.Now, DBNull.Value)
-                cm.Parameters.Add("@User", SqlDbType.VarChar).Value = Me._UserRegisto
+                cm.Parameters.Add("@User", SqlDbType.VarChar).Value = GlobalUtilizador
                 Me.afected_rows = cm.ExecuteNonQuery
                 ret = True
             Catch ex As Exception
