@@ -71,20 +71,26 @@ Partial Public Class FormEncomendas
                             Try
                                 ' Only the first five columns form the key. Position (column 5) is
                                 ' not passed because the constructor reloads the full line itself.
-                                ' A row that fails to convert or load is skipped without a
+                                ' A row that fails to convert or load has its error added to
                                 ' message.
                                 Dim objt_temp As New linha(CStr(row(0)), CStr(row(1)), CStr(row(2)), CInt(row(3)), CInt(row(4)))
+                                If Not String.IsNullOrEmpty(objt_temp.message) Then
+                                    message = message + "[get data]" + vbCrLf + objt_temp.message + vbCrLf
+                                End If
                                 _Linhas.Add(objt_temp)
                             Catch ex As Exception
+                                message = message + "[get data]" + vbCrLf + ex.Message + vbCrLf
                             End Try
                         Next
                     Catch ex As Exception
+                        message = message + "[get data]" + vbCrLf + ex.Message + vbCrLf
                     End Try
                     Try
                         ' The list is replaced as a whole. If the call throws, _Modelos keeps
                         ' whatever it held before.
                         _Modelos = modelo.getLst(_Hash)
                     Catch ex As Exception
+                        message = message + "[get data]" + vbCrLf + ex.Message + vbCrLf
                     End Try
                     Try
                         ' A DBNull date throws here and leaves both the date and the user at their
@@ -393,8 +399,8 @@ Partial Public Class FormEncomendas
             End Sub
 
             ''' <summary>
-            ''' The result is never Nothing. It is empty when the hash has no lines or when the
-            ''' query fails, so an error and an order without lines look the same.
+            ''' The result is never Nothing. It is empty when the hash has no lines; a failed
+            ''' query throws to the caller.
             ''' </summary>
             Public Shared Function getLista(ByVal hash As String) As DataTable
                 Dim dt As DataTable = New DataTable
@@ -427,6 +433,7 @@ Partial Public Class FormEncomendas
                     End While
                     _SqlDataReader.Close()
                 Catch ex As Exception
+                    Throw
                 Finally
                     connection.Close()
                     _SqlDataReader = Nothing

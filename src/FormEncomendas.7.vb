@@ -169,9 +169,9 @@ Partial Public Class FormEncomendas
 
                     line.Close()
                 Catch ex As Exception
-                    ' On failure message is set to an empty string, and fields read before the
-                    ' error keep the values already assigned.
-                    message = ""
+                    ' On failure message holds the error, and fields read before the error keep
+                    ' the values already assigned.
+                    message = ex.Message
                 Finally
                     cn.Close()
                     line = Nothing
@@ -534,7 +534,8 @@ Partial Public Class FormEncomendas
 
             ''' <summary>
             ''' Returns one fully loaded modelo per kit row under the given header hash. An unknown
-            ''' hash gives an empty list, and with no ORDER BY the order is not fixed.
+            ''' hash gives an empty list, a failed query throws to the caller, and with no ORDER BY
+            ''' the order is not fixed.
             ''' </summary>
             Public Shared Function getLst(hash As String) As List(Of modelo)
                 Dim lista = New List(Of modelo)
@@ -569,7 +570,7 @@ Partial Public Class FormEncomendas
 
 
                 Catch ex As Exception
-
+                    Throw
                 Finally
                     cn.Close()
                     line = Nothing
