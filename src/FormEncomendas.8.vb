@@ -83,7 +83,7 @@ Partial Public Class FormEncomendas
                     ' The change date comes from the server clock via GETDATE(), not from
                     ' _DataAlteracao. The registration date and user are never written here.
                     Sql_Command.CommandText = "UPDATE Mov_Encomenda_Modelos SET strSeccao = @Seccao, strExercicio = @Exercicio, strTipoDoc = @TipoDoc, intNumero = @Numero, intLinha = @Linha, strHashCab = @Hash, strCodArtigo = @CodArtigo, fltQtd = @Qtd, strCodEquipa = @CodEquipa, strCodEquipamento = @CodEquipamento, strCodJogador = @CodJogador, strNomeJogador = @NomeJogador, strNomeJogadorCamisola = @NomeJogadorCamisola, strNumJogador = @NumJogador, bitJogadorGR = @JogadorGR, strCodModelo = @CodModelo, strDescModelo = @DescModelo, strFamiliaModelo = @CodFamilia, strCodCor = @CodCor, strDescCor = @DescCor, strCodTamanho = @CodTamanho, strDescTamanho = @DescTamanho, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User, intIdEquipamento = @Equipamento " & _
-                                                "WHERE intId = @Id AND NOT (strCodArtigo = @CodArtigo AND fltQtd = @Qtd) "
+                                                "WHERE intId = @Id "
 
 
                     Sql_Command.Parameters.Add("@Id", SqlDbType.Int).Value = _Id
@@ -95,8 +95,8 @@ Partial Public Class FormEncomendas
 
                     Sql_Command.Parameters.Add("@Hash", SqlDbType.VarChar).Value = _HashCab
                     Sql_Command.Parameters.Add("@CodArtigo", SqlDbType.VarChar).Value = _Artigo_Codigo
-                    ' The integer quantity is sent as a decimal, so the WHERE comparison is
-                    ' against a whole number; a stored 2.5 never equals it and the row is updated.
+                    ' The integer quantity is sent as a decimal, so a stored fraction such as
+                    ' 2.5 is overwritten by a whole number.
                     Sql_Command.Parameters.Add("@Qtd", SqlDbType.Decimal).Value = _Quantidade
                     Sql_Command.Parameters.Add("@CodEquipa", SqlDbType.VarChar).Value = _Equipa_Codigo
                     Sql_Command.Parameters.Add("@CodEquipamento", SqlDbType.VarChar).Value = _Equipamento_Codigo
@@ -171,7 +171,7 @@ Partial Public Class FormEncomendas
                     _Equipamento_Codigo = If(IsDBNull(Sql_Rst_GetData.Item("strCodEquipamento")), String.Empty, Sql_Rst_GetData.Item("strCodEquipamento"))
                     _Jogador_Codigo = If(IsDBNull(Sql_Rst_GetData.Item("strCodJogador")), String.Empty, Sql_Rst_GetData.Item("strCodJogador"))
                     _Jogador_Nome = If(IsDBNull(Sql_Rst_GetData.Item("strNomeJogador")), String.Empty, Sql_Rst_GetData.Item("strNomeJogador"))
-                    _Jogador_Nome_Camisola = Sql_Rst_GetData.Item("strNomeJogadorCamisola")
+                    _Jogador_Nome_Camisola = If(IsDBNull(Sql_Rst_GetData.Item("strNomeJogadorCamisola")), String.Empty, Sql_Rst_GetData.Item("strNomeJogadorCamisola"))
                     _Jogador_Numero = If(IsDBNull(Sql_Rst_GetData.Item("strNumJogador")), "", Sql_Rst_GetData.Item("strNumJogador"))
                     _Jogador_GR = If(IsDBNull(Sql_Rst_GetData.Item("bitJogadorGR")), False, Sql_Rst_GetData.Item("bitJogadorGR"))
                     _Modelo_Codigo = If(IsDBNull(Sql_Rst_GetData.Item("strCodModelo")), String.Empty, Sql_Rst_GetData.Item("strCodModelo"))
