@@ -182,8 +182,8 @@ Partial Public Class FormEncomendas
                 ' and the description second.
                 dtLista.Columns(0).ColumnName = "col_codigo"
                 dtLista.Columns(1).ColumnName = "col_descricao"
-                ' If loading or renaming the article list throws, the error is swallowed and the
-                ' editor is returned with its columns but no data.
+                ' If loading or renaming the article list throws, the error is shown to the user and
+                ' the editor is returned with its columns but no data.
                 rp.DataSource = New BindingSource(dtLista, Nothing)
                 Select Case type
                     Case 1
@@ -195,7 +195,7 @@ Partial Public Class FormEncomendas
                 End Select
                 .BestFitColumns()
             Catch ex As Exception
-
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
             End Try
         End With
         Return rp
@@ -542,7 +542,7 @@ Partial Public Class FormEncomendas
 
     ''' <summary>
     ''' Rows with no article code always pass, so empty lines are accepted. Once a code is set, the
-    ''' quantity must be at least 1 and the price must not be exactly 0.
+    ''' quantity must be at least 1 and the price must be greater than 0.
     ''' </summary>
     Private Sub gc_gvLinhas_ValidateRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles gc_gvLinhas.ValidateRow
         ' SCHEMA
@@ -580,7 +580,7 @@ Partial Public Class FormEncomendas
                     e.Valid = False
                     gridView.SetColumnError(columnQuantidade, "Quantidade inválida." & vbCrLf & "Quantidade não pode ser inferior a 1.")
                 End If
-                If preco = 0 Then
+                If preco <= 0 Then
                     e.Valid = False
                     gridView.SetColumnError(columnPreco, "Preço inválido." & vbCrLf & "Preço tem de ser superior a 0")
                 End If
