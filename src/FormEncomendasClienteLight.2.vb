@@ -94,7 +94,7 @@ Partial Public Class FormEncomendasClienteLight
         glueExercicio.Properties.DisplayMember = "col_codigo"
         glueExercicio.Properties.ValueMember = "col_codigo"
 
-        CType(glueSeccao.Properties, RepositoryItemGridLookUpEdit).View.OptionsView.ColumnAutoWidth = False
+        CType(glueExercicio.Properties, RepositoryItemGridLookUpEdit).View.OptionsView.ColumnAutoWidth = False
 
 
         glueExercicio.Refresh()
@@ -196,10 +196,10 @@ Partial Public Class FormEncomendasClienteLight
 
         glueCliente.Properties.DataSource = New BindingSource(dtltCliente, Nothing)
         glueCliente.Properties.DisplayMember = "col_codigo"
-        ' The value member is the description and the display member is the code. EditValue
-        ' therefore holds the customer name, and Gravar reads the code back through
+        ' The value member and the display member are both the code. EditValue
+        ' therefore holds the customer code, and Gravar reads it back through
         ' GetDisplayText.
-        glueCliente.Properties.ValueMember = "col_descricao"
+        glueCliente.Properties.ValueMember = "col_codigo"
 
         ' Hides inactive customers from the dropdown, while the data source still keeps them.
         gluevCliente.ActiveFilterString = "[col_inativo] = False"
@@ -352,7 +352,7 @@ Partial Public Class FormEncomendasClienteLight
         Dim oRstEncomendasLight As New Class_RstEncomendasLight
 
         Try
-            ' EditValue holds the customer name, so the code is taken from the displayed text.
+            ' EditValue holds the customer code, which the displayed text also shows.
             oRstEncomendasLight.Cliente_Codigo = glueCliente.Properties.GetDisplayText(glueCliente.EditValue)
             oRstEncomendasLight.Cliente_Nome = txtCliente.Text
             oRstEncomendasLight.Data_Prevista_Entrega = dtpDataEntrega.EditValue
@@ -387,8 +387,9 @@ Partial Public Class FormEncomendasClienteLight
             oRstEncomendasLight.TipoDoc = glueTipoDoc.EditValue
             oRstEncomendasLight.Numero = txtNumero.EditValue
 
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         oRstEncomendasLight.Grava(Nothing, Nothing)
@@ -485,7 +486,7 @@ Partial Public Class FormEncomendasClienteLight
             Return False
         End If
 
-        ' EditValue here is the customer description, because that is the value member.
+        ' EditValue here is the customer code, because that is the value member.
         If glueCliente.EditValue Is Nothing OrElse String.IsNullOrWhiteSpace(glueCliente.EditValue) Then
             MsgBox("Selecione um Cliente.")
             Return False
