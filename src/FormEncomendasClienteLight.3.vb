@@ -149,7 +149,8 @@ Partial Public Class FormEncomendasClienteLight
              OrElse _cod = "" Then 'Bug na devexpresss
                     txtCliente.Text = "[Cod] Nome Cliente"
                 Else
-                    txtCliente.Text = _cod
+                    ' EditValue is the customer code; the box shows that customer's name.
+                    txtCliente.Text = New Class_ERP.Cliente(_cod).Nome
                 End If
 
             Case Else
@@ -167,9 +168,9 @@ Partial Public Class FormEncomendasClienteLight
         btnGuardarEnc.Enabled = True
         dtpData.EditValue = DateTime.Now
         dtpDataEntrega.Properties.MinValue = DateTime.Now
-        ' Ten days are added to the editor's current DateTime, so a value of day D becomes D+10.
+        ' Ten days are added to the current date, so loading on day D gives D+10.
         ' MinValue blocks any delivery date earlier than when the form loaded.
-        dtpDataEntrega.EditValue = dtpDataEntrega.DateTime.AddDays(10)
+        dtpDataEntrega.EditValue = DateTime.Now.AddDays(10)
         CarregarGlues()
 
         '==========GRIDCONTROL E GRIDVIEW==============================================================================================================
@@ -324,6 +325,21 @@ Partial Public Class FormEncomendasClienteLight
             btnVerPDF.Visible = False
             chkInicio.Enabled = True
             chkInicio.Checked = False
+
+        ElseIf gvEncomendas.GetRowCellValue(e.FocusedRowHandle, "DataEntrega") IsNot DBNull.Value Then
+            lblEstado.Text = "Entregue"
+            lblEstado.ForeColor = Color.Black
+            chkInicio.Enabled = True
+            chkInicio.Checked = True
+            chkConcluida.Enabled = True
+            chkConcluida.Checked = True
+            chkEntregue.Enabled = True
+            chkEntregue.Checked = True
+            chkArmazem.Enabled = True
+            chkArmazem.Checked = True
+            btnPDF.Visible = False
+            btnPDF.Enabled = False
+            btnVerPDF.Visible = False
         End If
 
         ' The order folder is named "TipoDoc - Numero - NomeCliente". For example, tipo ECL,
@@ -335,7 +351,9 @@ Partial Public Class FormEncomendasClienteLight
 
             Dim pic As System.Drawing.Image
             Using fs As System.IO.Stream = IO.File.OpenRead(bitMap)
-                pic = Image.FromStream(fs)
+                Using tmp As System.Drawing.Image = Image.FromStream(fs)
+                    pic = New Bitmap(tmp)
+                End Using
                 fs.Close()
             End Using
 
@@ -386,8 +404,8 @@ Partial Public Class FormEncomendasClienteLight
     Private Sub btnPDF_Click(sender As Object, e As EventArgs) Handles btnPDF.Click
         'chama o formulario PdfLight para a introdução do pdf
         With PdfLight
-            .ShowDialog()
             .WindowState = FormWindowState.Maximized
+            .ShowDialog()
         End With
 
     End Sub
@@ -396,8 +414,8 @@ Partial Public Class FormEncomendasClienteLight
         ' order's PDF and bitmap.
         PdfPath = PdfLight.path_encomenda & lblTipoDoc.Text & " - " & lblNumEncomenda.Text & " - " & lblNomeCliente.Text & "\" & gvEncomendas.GetFocusedRowCellValue("PDF")
         bitMap = PdfLight.path_encomenda & lblTipoDoc.Text & " - " & lblNumEncomenda.Text & " - " & lblNomeCliente.Text & "\" & "bitMap1.bmp"
-        PdfLightConsulta.ShowDialog()
         PdfLightConsulta.WindowState = FormWindowState.Maximized
+        PdfLightConsulta.ShowDialog()
 
     End Sub
 
