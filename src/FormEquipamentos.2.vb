@@ -59,14 +59,15 @@ Partial Public Class FormEquipamentos
     End Sub
 
     Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled when the MDI parent is closing, and also when the user refuses to
+        ' Closing, also when the MDI parent is closing, is cancelled only when the user refuses to
         ' lose unsaved data.
-        If (e.CloseReason = CloseReason.MdiFormClosing) OrElse Not validaDadosPorGravar() Then
+        If Not validaDadosPorGravar() Then
             e.Cancel = True
         End If
     End Sub
 
     Private Sub btnAnterior_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnAnterior.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         ' A blank code means a new record, so going back starts from the end of the list.
         If String.IsNullOrWhiteSpace(txtCodigo.Text) Then
             'CARREGA O ULTIMO DA LISTA
@@ -90,6 +91,7 @@ Partial Public Class FormEquipamentos
     End Sub
 
     Private Sub btnSeguinte_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSeguinte.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         If String.IsNullOrWhiteSpace(txtCodigo.Text) Then
             'CARREGA O PRIMEIRO DA LISTA
             carregar(lst_navigation(0))
@@ -111,10 +113,12 @@ Partial Public Class FormEquipamentos
     End Sub
 
     Private Sub btnPrimeiro_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrimeiro.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(0))
     End Sub
 
     Private Sub btnUltimo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnUltimo.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(lst_navigation.Count - 1))
 
     End Sub
