@@ -168,7 +168,7 @@ Partial Public Class FormEquipamentos
         col.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         col = gc_gvModelo.Columns("col_cor_descricao")
         col.Caption = "Cor Descrição"
-        col.VisibleIndex = 6
+        col.VisibleIndex = 7
         col.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
     End Sub
 
@@ -181,12 +181,19 @@ Partial Public Class FormEquipamentos
                 dt = Class_RstEquipamento.Modelo.getView(txtCodigo.Text)
                 Dim dtS As DataTable = gcModelo.DataSource
                 For Each line As DataRow In dt.Rows
-                    Dim rstFam As New Class_RstFamilia(line(0))
+                    Dim rstFam As Class_RstFamilia = Nothing
+                    Dim descFam As String = String.Empty
+                    Try
+                        rstFam = New Class_RstFamilia(line(0))
+                        descFam = rstFam.Descricao
+                    Catch ex As Exception
+
+                    End Try
                     ' Family description is looked up per row. getView supplies the family in
                     ' column 0 and, from column 1 to 6, goalkeeper flag, model, inactive flag,
-                    ' grid, colour and colour description. An exception stops the loop but keeps
-                    ' the rows already added.
-                    dtS.Rows.Add(line(0), rstFam.Descricao, line(1), line(2), line(3), line(4), line(5), line(6))
+                    ' grid, colour and colour description. A family whose lookup fails keeps its
+                    ' row with an empty description.
+                    dtS.Rows.Add(line(0), descFam, line(1), line(2), line(3), line(4), line(5), line(6))
                     rstFam = Nothing
                 Next
             Catch ex As Exception
@@ -202,8 +209,11 @@ Partial Public Class FormEquipamentos
 
     Private Sub gc_gvModelo_CustomRowFilter(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowFilterEventArgs) Handles gc_gvModelo.CustomRowFilter
         ' Inactive lines are meant to stay out of view; col_inativo is hidden for the same reason.
-        Dim inativo As Boolean = gc_gvModelo.GetRowCellValue(e.ListSourceRow, "col_inativo")
+        Dim valor As Object = gc_gvModelo.GetListSourceRowCellValue(e.ListSourceRow, "col_inativo")
+        Dim inativo As Boolean = TypeOf valor Is Boolean AndAlso CBool(valor)
         e.Visible = Not inativo
+        ' Only inactive lines are decided here; the rest stay subject to the auto-filter row.
+        e.Handled = inativo
     End Sub
 
     Private Sub glueLinFamilia_EditValueChanged(sender As Object, e As EventArgs) Handles glueLinFamilia.EditValueChanged
@@ -441,7 +451,7 @@ Partial Public Class FormEquipamentos
         btnPDF.Enabled = False
         Dim equipa As String = glueEquipa.EditValue
 
-        txtCodigo.EditValue = Class_RstEquipamento.getNovoCodigo(equipa)
+        If Not String.IsNullOrWhiteSpace(equipa) Then txtCodigo.EditValue = Class_RstEquipamento.getNovoCodigo(equipa)
     End Sub
 
     Private Sub TXTs_CODIGO_EditValueChanged(sender As Object, e As EventArgs) Handles glueEquipa.EditValueChanged
