@@ -11,6 +11,7 @@ Public Class FormEquipas
 
   Private item As New Class_RstEquipa
   Private lst_navigation As New List(Of String)
+  Private nomeSugerido As String
 
   ''' <summary>
   ''' btnGuardar.Enabled is the form's only unsaved-changes flag. Returns False when the user
@@ -36,6 +37,7 @@ Public Class FormEquipas
     ' Preenchimento do form
     txtCodigo.EditValue = item.Codigo
     txtNome.EditValue = item.Nome
+    nomeSugerido = Nothing
     txtAbreviatura.EditValue = item.Abreviatura
     glueGenero.EditValue = item.Genero
     glueEscalao.EditValue = item.Escalao
@@ -155,7 +157,7 @@ Public Class FormEquipas
       End Try
 
       Try
-        c_item.Nome = gc_gvJogadores.GetRowCellValue(gc_gvJogadores.FocusedRowHandle, "Nome")
+        c_item.Nome = gc_gvJogadores.GetRowCellValue(e.HitInfo.RowHandle, "Nome")
       Catch ex As Exception
 
       End Try
@@ -271,9 +273,9 @@ Public Class FormEquipas
 
     If String.IsNullOrWhiteSpace(txtAbreviatura.EditValue) OrElse String.IsNullOrWhiteSpace(glueGenero.EditValue) Then
       txtCodigo.EditValue = String.Empty
+    Else
+      txtCodigo.EditValue = txtAbreviatura.EditValue & txtEpoca.EditValue & glueGenero.EditValue & glueEscalao.EditValue
     End If
-
-    txtCodigo.EditValue = txtAbreviatura.EditValue & txtEpoca.EditValue & glueGenero.EditValue & glueEscalao.EditValue
 
   End Sub
 
@@ -329,12 +331,11 @@ Public Class FormEquipas
   End Sub
 
   ''' <summary>
-  ''' The form refuses to close when its MDI parent is closing, and when the user declines to lose
-  ''' unsaved data.
+  ''' The form refuses to close, also when its MDI parent is closing, only when the user declines to
+  ''' lose unsaved data.
   ''' </summary>
   Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-    ' Caso o FORM esteja prestes a ser fechado pelo MDI pai
-    If e.CloseReason = CloseReason.MdiFormClosing OrElse Not validaDadosPorGravar() Then
+    If Not validaDadosPorGravar() Then
       e.Cancel = True
     Else
 
@@ -365,6 +366,7 @@ Public Class FormEquipas
 
     sugerirNome()
     atualizarCodigo()
+    trataBotaoGuardar()
   End Sub
 
 #Region "buttons click"
@@ -457,7 +459,8 @@ Public Class FormEquipas
 #End Region
 
   ''' <summary>
-  ''' Suggests a name only while Nome is empty, so a name typed by the user is never overwritten.
+  ''' Suggests a name only while Nome is empty or still holds the last suggestion, so a name typed by
+  ''' the user is never overwritten.
   ''' Non-empty parts get a trailing dash and the season is appended as is. For example "SUB", "M",
   ''' "U15" and "E1" give "SUB-M-U15-E1". With the age group empty, the same parts give "SUB-M-E1".
   ''' </summary>
@@ -467,7 +470,7 @@ Public Class FormEquipas
     Dim escalao As String = glueEscalao.EditValue
     Dim epoca As String = txtEpoca.EditValue
 
-    If Not String.IsNullOrWhiteSpace(txtNome.EditValue) Then
+    If Not String.IsNullOrWhiteSpace(txtNome.EditValue) AndAlso Not txtNome.Text = nomeSugerido Then
       Exit Sub
     End If
 
@@ -486,6 +489,7 @@ Public Class FormEquipas
     End If
 
     txtNome.EditValue = abreviatura & genero & escalao & epoca
+    nomeSugerido = txtNome.Text
   End Sub
 
   ''' <summary>
