@@ -106,6 +106,7 @@ Public Class FormEscaloes
         ' Adicione qualquer inicialização após a chamada de InitializeComponent().
 
 
+        CarregarLista()
         carregar(codigo)
     End Sub
 
@@ -125,28 +126,34 @@ Public Class FormEscaloes
     End Sub
 
     Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' A close started by the MDI parent is always cancelled. Otherwise the form closes only
-        ' when validaDadosPorGravar allows it.
-        If e.CloseReason = CloseReason.MdiFormClosing OrElse Not validaDadosPorGravar() Then
+        ' Any close, including one started by the MDI parent, goes ahead only when
+        ' validaDadosPorGravar allows it.
+        If Not validaDadosPorGravar() Then
             e.Cancel = True
-        Else
-            item = Nothing
-            lst_navigation = Nothing
-            ' Errors while detaching the grid are ignored so that the close still goes ahead.
-            Try
-                gc_gvLista.Columns.Clear()
-                gcLista.DataSource = Nothing
-
-            Catch ex As Exception
-
-            End Try
         End If
 
     End Sub
 
+    ''' <summary>
+    ''' Released only once the close has gone ahead, so a close cancelled by another screen of the
+    ''' MDI parent leaves this one usable.
+    ''' </summary>
+    Private Sub FormModelos_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        item = Nothing
+        lst_navigation = Nothing
+        ' Errors while detaching the grid are ignored.
+        Try
+            gc_gvLista.Columns.Clear()
+            gcLista.DataSource = Nothing
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
 
     Private Sub btnAnterior_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnAnterior.ItemClick
-
+        If lst_navigation.Count = 0 Then Exit Sub
 
         ' A blank code jumps to the last entry. At the first entry, or with a code not in the
         ' list, nothing happens.
@@ -166,7 +173,7 @@ Public Class FormEscaloes
     End Sub
 
     Private Sub btnSeguinte_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnSeguinte.ItemClick
-
+        If lst_navigation.Count = 0 Then Exit Sub
 
         ' A blank code jumps to the first entry. At the last entry, or with a code not in the
         ' list, nothing happens.
@@ -187,11 +194,12 @@ Public Class FormEscaloes
     End Sub
 
     Private Sub btnPrimeiro_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnPrimeiro.ItemClick
-        ' An empty list makes the index access throw.
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(0))
     End Sub
 
     Private Sub btnUltimo_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnUltimo.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(lst_navigation.Count - 1))
     End Sub
 
@@ -270,6 +278,11 @@ Public Class FormEscaloes
         gc_gvLista.Columns("col_idade").Caption = "Idade"
         gc_gvLista.BestFitColumns()
 
+        lst_navigation.Clear()
+        For i As Integer = 0 To gc_gvLista.RowCount - 1
+            lst_navigation.Add(gc_gvLista.GetRowCellValue(i, "col_codigo"))
+        Next
+
     End Sub
 
     Private Sub gc_gvLista_RowCellClick(sender As Object, e As RowCellClickEventArgs) Handles gc_gvLista.RowCellClick
@@ -316,6 +329,7 @@ Public Class FormEscaloes
                 Me.txtCodigo.EditValue = gc_gvLista.GetRowCellValue(i, "col_codigo")
                 Me.txtDescricao.EditValue = gc_gvLista.GetRowCellValue(i, "col_descricao")
                 Me.txtIdade.EditValue = gc_gvLista.GetRowCellValue(i, "col_idade")
+                btnGuardar.Enabled = False
             End If
         Next
     End Sub
