@@ -15,9 +15,8 @@ Public Class FormExpedicao
         'Popula combo Confeção
         carregarConfecoes()
         carregarTabelaFolhaExpedicao()
-        ' A saved shipment dated earlier than this makes the Value assignment throw. The loaders
-        ' then fall back to DateTime.Now.
-        dtmDataExpedicao.MinDate = Date.Now()
+        ' Any date is accepted, so a saved shipment shows the date it was stored with.
+        dtmDataExpedicao.MinDate = DateTimePicker.MinimumDateTime
 
         'Carrega os tipos de documentos e compras que podem ser utilizados
         'Esta combo popula os dados utilizados para guardar a informação do documento da guia
@@ -89,7 +88,7 @@ Public Class FormExpedicao
             gc_gvFolhaExpedicao.Columns("col_data_expedicao").Caption = "Data Expedição"
             'Formatar a data
             gc_gvFolhaExpedicao.Columns("col_data_expedicao").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-            gc_gvFolhaExpedicao.Columns("col_data_expedicao").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+            gc_gvFolhaExpedicao.Columns("col_data_expedicao").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
             gc_gvFolhaExpedicao.Columns("col_desc_confecao").Caption = "Confeção"
             gc_gvFolhaExpedicao.Columns("col_cod_confecao").Visible = False
             gc_gvFolhaExpedicao.Columns("col_eliminado").Visible = False
@@ -205,8 +204,8 @@ Public Class FormExpedicao
         Dim blnNovaExp As Boolean = False
         Dim blnNumExpVazio As Boolean = False
 
-        ' An empty sheet, not an empty shipment number, decides whether a saved shipment may be
-        ' loaded from the scanned SSCC.
+        ' An empty sheet, or a confirmed switch to another shipment, decides whether a saved
+        ' shipment may be loaded from the scanned SSCC.
         If gc_gvFolhaExpedicao.RowCount = 0 Then
             blnNumExpVazio = True
         End If
@@ -243,6 +242,7 @@ Public Class FormExpedicao
                         If MsgBox("Está prestes a carregar uma nova expedição qualquer alteração não guardada vai ser perdida." & vbCrLf & "SSCC já existe numa expedição." & vbCrLf & "Continuar?", MsgBoxStyle.YesNo, "BE TRACE") = MsgBoxResult.Yes Then
                             'Carrega na informação da expedicao essa mesma expedição
                             txtNumExp.EditValue = strNumExpedicao
+                            blnNumExpVazio = True
                         Else
                             txtSSCC.Focus()
                             Exit Sub
@@ -488,6 +488,10 @@ Public Class FormExpedicao
 
             'Adicionar o codigo de artigo à grid
             Dim dt As DataTable = gcFolhaExpedicao.DataSource
+            If dt Is Nothing Then
+                carregarTabelaFolhaExpedicao()
+                dt = gcFolhaExpedicao.DataSource
+            End If
             ' The new row is added only if no existing row matches. On a match, linha is
             ' reassigned to the existing row.
             Dim linha As DataRow = dt.NewRow
@@ -748,9 +752,10 @@ Public Class FormExpedicao
 
                 linEpx.DescConfecao = gc_gvFolhaExpedicao.GetRowCellValue(i2, "col_desc_confecao")
 
-                ' The warehouse comes from the row focused in the confeção lookup view, so every
+                ' The warehouse comes from the confeção selected in the lookup, so every
                 ' line gets the same value. The same applies to DescConfecao above.
-                linEpx.CodArmazem = gluevConfecao.GetRowCellDisplayText(gluevConfecao.FocusedRowHandle, "col_armazem")
+                Dim rowConfecao As DataRowView = TryCast(glueConfecao.Properties.GetRowByKeyValue(glueConfecao.EditValue), DataRowView)
+                linEpx.CodArmazem = If(rowConfecao Is Nothing, gluevConfecao.GetRowCellDisplayText(gluevConfecao.FocusedRowHandle, "col_armazem"), rowConfecao("col_armazem").ToString())
 
                 If Not linEpx.gravar(sqlCon, SqlTRns) Then
                     Throw New Exception
@@ -1129,7 +1134,8 @@ Public Class FormExpedicao
             reader.Close()
 
         Catch ex As Exception
-
+            MsgBox("Erro ao ler linhas da expedição: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Eticadata")
+            Exit Sub
         Finally
             sqlCon.Close()
         End Try
