@@ -76,6 +76,8 @@ Partial Public Class FormExpedicaoRececao
             If MsgBox("Está prestes a iniciar um novo documento sem guardar as alterações!" & vbNewLine &
             "Pretende continuar?", vbYesNo, "BE TRACE") = vbYes Then
                 limparForm()
+            Else
+                Exit Sub
             End If
         Else
             limparForm()
@@ -83,7 +85,7 @@ Partial Public Class FormExpedicaoRececao
         recessaoSaved = False
         gcOF.DataSource = Nothing
         gcArtigos.DataSource = Nothing
-        PdfViewEquipamento.Dispose()
+        PdfViewEquipamento.DocumentFilePath = Nothing
         btnAdicionarLinha.Enabled = True
         carregarClientes()
     End Sub
@@ -109,7 +111,7 @@ Partial Public Class FormExpedicaoRececao
 
     Private Sub btnArmazem_Click(sender As Object, e As EventArgs) Handles btnArmazem.Click
         ' The current location parts are joined and passed in so the dialog can start from them.
-        Dim f As New FormSelecionaLocalizacao(lblArmazem.Text & lblEstante.Text & lblPosicaoNivel.Text, True)
+        Using f As New FormSelecionaLocalizacao(lblArmazem.Text & lblEstante.Text & lblPosicaoNivel.Text, True)
         f.ShowDialog()
 
         If f.DialogResult = DialogResult.OK Then
@@ -123,6 +125,7 @@ Partial Public Class FormExpedicaoRececao
                 lblLocalizacao.Text = (f.codArmazem & f.codEstante & f.codPosicao & f.codNivel)
             End If
         End If
+        End Using
     End Sub
 
     ''' <summary>
@@ -157,15 +160,16 @@ Partial Public Class FormExpedicaoRececao
 
     'STEP 2: CLientes
     Private Sub gc_tvClientes_ItemClick(sender As Object, e As TileViewItemClickEventArgs) Handles gc_tvClientes.ItemClick
-        ' btnGuardarDocumento.Enabled acts as the marker for unsaved header data. Whether or not
-        ' the user confirms, the clicked client's orders are still loaded, and only Yes clears the
-        ' form.
+        ' btnGuardarDocumento.Enabled acts as the marker for unsaved header data. Yes clears the
+        ' form and loads the clicked client's orders; No keeps the current client and document.
         If Not btnGuardarDocumento.Enabled Then
             carregarIdDocumento()
         Else
             If MsgBox("Está prestes a sair sem guardar as informação do cabeçalho do documento pretende continuar?", vbYesNo, "BE TRACE") = vbYes Then
                 carregarIdDocumento()
                 limparForm()
+            Else
+                Exit Sub
             End If
         End If
         ' The client code is read from the clicked tile's row handle, not the focused row, because
@@ -203,7 +207,9 @@ Partial Public Class FormExpedicaoRececao
     Private Sub criarSumario()
         gc_gvArtigos.OptionsView.ShowFooter = True
         Dim item As New DevExpress.XtraGrid.GridColumnSummaryItem()
-        item.SummaryType = DevExpress.Data.SummaryItemType.Count
+        ' The custom summary counts only the checked rows.
+        item.FieldName = "col_check"
+        item.SummaryType = DevExpress.Data.SummaryItemType.Custom
         item.DisplayFormat = "Total Selecionado: {0}"
 
         ' Clearing before adding keeps footer items from piling up each time another production
@@ -223,7 +229,16 @@ Partial Public Class FormExpedicaoRececao
     End Sub
 
     Private Sub gc_gvArtigos_CustomSummaryCalculate(sender As Object, e As DevExpress.Data.CustomSummaryEventArgs) Handles gc_gvArtigos.CustomSummaryCalculate
-        If e.IsTotalSummary Then
+        Dim itemSumario = TryCast(e.Item, DevExpress.XtraGrid.GridColumnSummaryItem)
+        If e.IsTotalSummary AndAlso itemSumario IsNot Nothing AndAlso itemSumario.FieldName = "col_check" Then
+            e.TotalValue = 0
+            For index As Integer = 0 To gc_gvArtigos.RowCount - 1
+                If Object.Equals(gc_gvArtigos.GetRowCellValue(index, "col_check"), True) Then
+                    e.TotalValue += 1
+                End If
+            Next
+            e.TotalValueReady = True
+        ElseIf e.IsTotalSummary Then
             ' The total is rebuilt from zero on every calculation pass, because it is computed in
             ' one go rather than row by row.
             e.TotalValue = 0
@@ -303,16 +318,18 @@ Partial Public Class FormExpedicaoRececao
             Else
                 Try
 
-                    ' A missing folder or file is ignored and no message is shown to the user.
+                    ' A missing folder or file shows no message; the viewer is cleared instead.
                     Try
                         ' A backslash is inserted only when neither the folder nor the file name
                         ' supplies one. For example, "C:\OF" and "123.pdf" give "C:\OF\123.pdf".
                         Dim folderOF As String = Class_RstAnexos.path_ordem_fabrico + If(Class_RstAnexos.path_ordem_fabrico.EndsWith("\") OrElse pdfname.StartsWith("\"), "", "\") + pdfname
                         PdfViewEquipamento.LoadDocument(folderOF)
                     Catch ex2 As IO.DirectoryNotFoundException
+                        PdfViewEquipamento.DocumentFilePath = Nothing
                     End Try
 
                 Catch ex As IO.FileNotFoundException
+                    PdfViewEquipamento.DocumentFilePath = Nothing
                 End Try
             End If
         End If
