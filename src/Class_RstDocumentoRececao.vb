@@ -668,7 +668,7 @@ Public Class Class_RstDocumentoRececao
         ''' are rounded when loaded.
         ''' </summary>
         Private _QtdExpedida As Integer = 0
-        Private _QtdRececionada As Integer = 0
+        Private _QtdRececionada As Double = 0
         Private _ERP_Numero As String = String.Empty
         ''' <summary>
         ''' Part of the key used by isNew, and written by update and insert. It stays empty until a
@@ -779,11 +779,11 @@ Public Class Class_RstDocumentoRececao
             End Set
         End Property
 
-        Public Property QtdRececionada As Integer
+        Public Property QtdRececionada As Double
             Get
                 Return _QtdRececionada
             End Get
-            Set(value As Integer)
+            Set(value As Double)
                 _QtdRececionada = value
             End Set
         End Property

@@ -6,9 +6,14 @@ Imports DevExpress.XtraGrid.Columns
 Partial Public Class FormExpedicaoRececao
     Inherits System.Windows.Forms.Form
 
+    Private linhasGravadas As Boolean
+    Private cabecalhoGravado As Boolean
+
     Private Sub gc_tvFamilias_ItemClick(sender As Object, e As TileViewItemClickEventArgs) Handles gc_tvFamilias.ItemClick
         Dim selecionado As Integer = gc_gvArtigos.SelectedRowsCount
         '---
+        ' An order must be focused, because its number scopes the sizes lookup.
+        If gc_tvOF.GetFocusedRow() Is Nothing Then Return
         Dim num_of As String = gc_tvOF.GetFocusedRow()("col_numero")
         Dim cod_familia As String = gc_tvFamilias.GetRowCellValue(e.Item.RowHandle, "col_cod_familia")
         Dim desc_familia As String = gc_tvFamilias.GetRowCellValue(e.Item.RowHandle, "col_desc_familia")
@@ -43,23 +48,26 @@ Partial Public Class FormExpedicaoRececao
 
     ''' <summary>
     ''' Order: take a document id, validate (which also splits SSCCs), write the lines, clear the
-    ''' selection, then check completeness and reload the articles of the focused OF.
+    ''' selection once the lines are stored, then check completeness and reload the articles of
+    ''' the focused OF.
     ''' </summary>
     Private Sub btnAdicionarLinha_Click(sender As Object, e As EventArgs) Handles btnAdicionarLinha.Click
         If recessaoSaved = False Then
             carregarIdDocumento()
         End If
-        ' validarLinhas is not read-only. It calls updateDivideSSCC for each checked row it
-        ' accepts, so if a later row fails, the rows already processed have been split even though
-        ' False is returned.
+        ' validarLinhas is not read-only. Once every checked row has passed, it calls
+        ' updateDivideSSCC for each accepted row. If any row fails, nothing is split and False is
+        ' returned.
         Dim validado As Boolean = validarLinhas()
         If validado Then
             gravarDocumentoRecessao()
-            For i = 0 To gc_gvArtigos.RowCount - 1 Step 1
-                gc_gvArtigos.UnselectRow(i)
-            Next
-            recessaoSaved = True
-            btnGuardarDocumento.Enabled = True
+            If linhasGravadas Then
+                For i = 0 To gc_gvArtigos.RowCount - 1 Step 1
+                    gc_gvArtigos.UnselectRow(i)
+                Next
+                recessaoSaved = True
+                btnGuardarDocumento.Enabled = True
+            End If
         End If
         ' This runs whether or not validation passed.
         validarExpedicaoCompleta()
@@ -73,13 +81,13 @@ Partial Public Class FormExpedicaoRececao
     Private Sub validarExpedicaoCompleta()
         Dim completa As Boolean = True
         Dim existe As Boolean
-        ' GridView.RowCount counts only the rows shown under the current family and size filters,
-        ' so completeness is judged on those rows only.
-        For i = 0 To gc_gvArtigos.RowCount - 1
+        ' Completeness is judged on every row of the data source, including rows hidden by the
+        ' family and size filters.
+        Dim dtArtigos As DataTable = CType(gcArtigos.DataSource, DataTable)
+        For Each linha As DataRow In If(dtArtigos Is Nothing, New DataRow() {}, dtArtigos.Select())
 
-            ' Pending is read as Integer, so VB rounds it to even: 0.4 and 0.5 become 0 and count
-            ' as nothing pending, while 1.5 becomes 2.
-            Dim qtd As Integer = gc_gvArtigos.GetRowCellValue(i, "col_qtd_pendente")
+            ' Pending is read as Double, so fractional quantities still count as pending.
+            Dim qtd As Double = linha("col_qtd_pendente")
 
             If qtd > 0 Then
                 completa = False
@@ -122,6 +130,7 @@ Partial Public Class FormExpedicaoRececao
     ''' </summary>
     Private Function validarLinhas() As Boolean
         Dim unidivSSCC As New List(Of String)
+        Dim divisoes As New List(Of Tuple(Of String, Double, Double, String, String))
         If gc_gvArtigos.SelectedRowsCount = 0 Then
             Return False
         Else
@@ -157,13 +166,16 @@ Partial Public Class FormExpedicaoRececao
                     End If
                     If val_recessao > 0 Then
                         If unidivSSCC Is Nothing Or Not (unidivSSCC.Contains(sscc)) Then
-                            updateDivideSSCC(sscc, val_recessao, val_pendente, armazemOrigem, localizacaoOrigem)
+                            divisoes.Add(Tuple.Create(sscc, val_recessao, val_pendente, armazemOrigem, localizacaoOrigem))
                             unidivSSCC.Add(sscc)
                         End If
                     End If
 
                 End If
 
+            Next
+            For Each d In divisoes
+                updateDivideSSCC(d.Item1, d.Item2, d.Item3, d.Item4, d.Item5)
             Next
             Return True
         End If
@@ -284,15 +296,15 @@ Partial Public Class FormExpedicaoRececao
         Class_RstDocumentoRececao.getInfo(txtIdDocumento.EditValue, matricula, id_doc_erp, tipo_doc, data)
 
         ' If getInfo leaves data at its default, dtpDataRececao.Value throws because the date is
-        ' below the picker's MinDate, and the exception is swallowed. The fields assigned before
-        ' it keep their new values.
+        ' below the picker's MinDate, and a warning is shown. The fields assigned before it keep
+        ' their new values.
         Try
             txtMatricula.EditValue = matricula
             txtIdDoc.EditValue = id_doc_erp
             glueTipoDoc.EditValue = tipo_doc
             dtpDataRececao.Value = data
         Catch ex As Exception
-
+            Microsoft.VisualBasic.MsgBox("Não foi possível carregar todos os dados do documento.", MsgBoxStyle.Exclamation, "BE TRACE")
         End Try
 
     End Sub
@@ -321,7 +333,8 @@ Partial Public Class FormExpedicaoRececao
     End Sub
 
     ''' <summary>
-    ''' After the ERP post, recessaoSaved is reset so the next add-line takes a new document id.
+    ''' After the ERP post, recessaoSaved is reset so the next add-line takes a new document id. A
+    ''' failed header save or ERP post stops before that.
     ''' </summary>
     Private Sub btnGuardarDocumento_Click(sender As Object, e As EventArgs) Handles btnGuardarDocumento.Click
 
@@ -330,8 +343,10 @@ Partial Public Class FormExpedicaoRececao
             carregarIdDocumento()
         End If
         updateCab()
+        If Not cabecalhoGravado Then Exit Sub
         Dim erro As Boolean = False
         GravaEntradaERP(erro)
+        If erro Then Exit Sub
         recessaoSaved = False
         btnGuardarDocumento.Enabled = False
     End Sub
@@ -367,9 +382,14 @@ Partial Public Class FormExpedicaoRececao
 
 
             If Not cabDoc.gravar(cn, transaction) Then Throw New Exception
-
+            transaction.Commit()
+            cabecalhoGravado = True
         Catch ex As Exception
-
+            cabecalhoGravado = False
+            Microsoft.VisualBasic.MsgBox("Erro ao gravar cabeçalho do documento", vbCritical)
+            transaction.Rollback()
+        Finally
+            cn.Close()
         End Try
     End Sub
 
@@ -437,9 +457,8 @@ Partial Public Class FormExpedicaoRececao
                     cabDoc.LstMovimentos.Add(movDoc)
 
 
-                    ' Rounds to even: 2.5 becomes 2 and 3.5 becomes 4. QtdRececionada above keeps
-                    ' the Double value.
-                    Dim qtd As Integer = gc_gvArtigos.GetRowCellValue(i, "col_qtd_recebendo")
+                    ' Read as Double, so the grid quantity is not rounded here.
+                    Dim qtd As Double = gc_gvArtigos.GetRowCellValue(i, "col_qtd_recebendo")
                     If Not movDoc.gravar(cn, transaction, qtd) Then Throw New Exception
 
                 End If
@@ -460,6 +479,7 @@ Partial Public Class FormExpedicaoRececao
 
         End Try
 
+        linhasGravadas = gravado
         If gravado Then
             btnGuardarDocumento.Enabled = False
         End If
@@ -494,6 +514,7 @@ Partial Public Class FormExpedicaoRececao
         cmd.Parameters.AddWithValue("@strNumDocumento", Convert.ToString(txtIdDocumento.EditValue))
 
         Dim myReader As SqlDataReader = cmd.ExecuteReader()
+        Try
         FormRst0Principal.ToolStripProgressBar1.Value = 50
         ' The outer loop walks any further result sets. This single SELECT yields one.
         Do
@@ -552,20 +573,25 @@ Partial Public Class FormExpedicaoRececao
             Loop
         Loop While myReader.NextResult()
         myMovStock.CalculaTotais()
-
-        myReader.Close()
-        cn.Close()
+        Finally
+            myReader.Close()
+            cn.Close()
+        End Try
         FormRst0Principal.ToolStripProgressBar1.Value = 70
         ' Nothing is sent when no unposted rows were found. A failed Validate or an exception from
-        ' Update gives no message to the user.
+        ' Update is shown to the user and sets Erro.
         If myMovStock.CountLin > 0 Then
             Try
                 If myMovStock.Validate(True) Then
                     myEtiApp.Movimentos.MovStocks.Update(myMovStock, False, True)
                     FormRst0Principal.ToolStripProgressBar1.Value = 40
+                Else
+                    Erro = True
+                    Microsoft.VisualBasic.MsgBox("Erro ao gravar movimento no ERP", vbCritical)
                 End If
             Catch exception_Update As Exception
-
+                Erro = True
+                Microsoft.VisualBasic.MsgBox("Erro ao gravar movimento no ERP", vbCritical)
             End Try
         End If
 
