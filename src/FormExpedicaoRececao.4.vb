@@ -378,10 +378,11 @@ Partial Public Class FormExpedicaoRececao
         End If
 
         validarCheck()
+        txtSSCC.EditValue = String.Empty
     End Sub
 
     ''' <summary>
-    ''' Ticks the line of a scanned SSCC. A scan only sets the tick and never clears it, unlike
+    ''' Ticks the lines of a scanned SSCC. A scan only sets the tick and never clears it, unlike
     ''' clicking the tick cell.
     ''' </summary>
     Private Sub validarCheck()
@@ -397,16 +398,19 @@ Partial Public Class FormExpedicaoRececao
             Return
         End If
 
+        Dim encontrado As Boolean = False
         For i As Integer = 0 To rowCount
             Dim sscc_atual As String = gc_gvArtigos.GetRowCellValue(i, "col_sscc")
             If sscc_a_validar = sscc_atual Then
-                ' Only the first row with this SSCC is ticked before returning. The other rows of
-                ' the same pallet keep their value, and the merged tick cell shows the value of
-                ' its first row.
+                ' Every row with this SSCC is ticked, so all rows of the same pallet are
+                ' processed on save.
                 gc_gvArtigos.SetRowCellValue(i, "col_check", 1)
-                Return
+                encontrado = True
             End If
         Next
+        If encontrado Then
+            Return
+        End If
 
         ' Reached only when no row has the scanned SSCC.
         MsgBox("O SSCC em questão não se encontra nesta ordem de produção.")
