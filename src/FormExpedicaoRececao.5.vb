@@ -81,7 +81,7 @@ Partial Public Class FormExpedicaoRececao
                         Dim row As Integer = gc_gvArtigos.LocateByValue("col_sscc_rececionado", gravarSSCC)
                         gc_gvArtigos.SelectRow(row)
 
-                        Await Class_RstProducao.imprimirEtiquetaExpedicaoRececao(sscc, qtdRecebendo)
+                        Await Class_RstProducao.imprimirEtiquetaExpedicaoRececao(gravarSSCC, qtdRecebendo)
 
                         ' Only the first line with a matching SSCC is handled.
                         Exit For
