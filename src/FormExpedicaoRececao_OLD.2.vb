@@ -161,7 +161,7 @@ Partial Public Class FormExpedicaoRececao_OLD
 
                     row("col_localizacao") = lblArmazem.Text & lblEstante.Text & lblPosicaoNivel.Text
 
-                    row("col_qtd_rececionada") = lblQtdRececionada.Text
+                    row("col_qtd_rececionada") = Me.txtQtdRececioanda.EditValue
                     ' AcceptChanges marks the edited row as unchanged, so the DataTable does not
                     ' track this edit as a modification.
                     row.AcceptChanges()
@@ -226,7 +226,7 @@ Partial Public Class FormExpedicaoRececao_OLD
         intNumDocERP = MovStock.Cabecalho.Numero
 
         FormRst0Principal.ToolStripProgressBar1.Value = 20
-        Dim conn As New SqlConnection(Class_RstGlobais.conexao)
+        Using conn As New SqlConnection(Class_RstGlobais.conexao)
 
         conn.Open()
 
@@ -235,7 +235,7 @@ Partial Public Class FormExpedicaoRececao_OLD
                        "strCodArmazemDestino, strCodArtigo, strDescArtigo, strNumeroExpedicao, " &
                        "SUM(fltQtdRececionada) AS QtdRececionada, strERP_Numero " &
                        "FROM Mov_Recessao_Confecao_Lin " &
-                       "GROUP BY strNumDocumento, strCodArtigo, strDescArtigo, strNumeroExpedicao, strERP_Numero, " &
+                       "GROUP BY strSSCC, strNumDocumento, strCodArtigo, strDescArtigo, strNumeroExpedicao, strERP_Numero, " &
                        "strCodArmazemDestino HAVING (strERP_Numero IS NULL) and strNumDocumento = @strNumDocumento"
 
         '//Criar o objeto SqlCommand
@@ -255,17 +255,17 @@ Partial Public Class FormExpedicaoRececao_OLD
             Do While reader.Read()
                 Dim intNumDocInt As Integer = Nothing
                 Dim strCodArmazemDestino As String = ""
-                Dim dblCodArtigo As Double = Nothing
+                Dim dblCodArtigo As String = ""
                 Dim strQtdRececionada As String = ""
 
-                ' Each field is read in its own Try, so a failed read or conversion leaves the
-                ' previous value. strDocumento lives outside the loop and can carry over from the
-                ' previous row. A non-numeric article code leaves dblCodArtigo at 0.
-                Try : strDocumento = reader.Item("strSSCC") : Catch ex As Exception : End Try
-                Try : intNumDocInt = reader.Item("strNumDocumento") : Catch ex As Exception : End Try
-                Try : strCodArmazemDestino = reader.Item("strCodArmazemDestino") : Catch ex As Exception : End Try
-                Try : dblCodArtigo = reader.Item("strCodArtigo") : Catch ex As Exception : End Try
-                Try : strQtdRececionada = reader.Item("QtdRececionada") : Catch ex As Exception : End Try
+                ' Each field is read in its own Try. A failed read or conversion sets Erro and
+                ' stops before any line with a previous row's value is sent. The article code is
+                ' kept as text.
+                Try : strDocumento = reader.Item("strSSCC") : Catch ex As Exception : Erro = True : Exit Sub : End Try
+                Try : intNumDocInt = reader.Item("strNumDocumento") : Catch ex As Exception : Erro = True : Exit Sub : End Try
+                Try : strCodArmazemDestino = reader.Item("strCodArmazemDestino") : Catch ex As Exception : Erro = True : Exit Sub : End Try
+                Try : dblCodArtigo = reader.Item("strCodArtigo") : Catch ex As Exception : Erro = True : Exit Sub : End Try
+                Try : strQtdRececionada = reader.Item("QtdRececionada") : Catch ex As Exception : Erro = True : Exit Sub : End Try
 
 
                 ' AddLin with CountLin + 1 appends a line. intMilisecondsTimeout then holds that
@@ -289,7 +289,7 @@ Partial Public Class FormExpedicaoRececao_OLD
         MovStock.CalculaTotais()
 
         reader.Close()
-        conn.Close()
+        End Using
 
         FormRst0Principal.ToolStripProgressBar1.Value = 70
         ' A document with no lines is never sent to the ERP, and Update is called only when
@@ -298,12 +298,15 @@ Partial Public Class FormExpedicaoRececao_OLD
             Try
                 If MovStock.Validate(True) = True Then
                     Class_RstGlobais.myEtiApp.Movimentos.MovStocks.Update(MovStock, False, True)
-                    If String.IsNullOrEmpty(MovStock.EtiErrorCode) Then
+                    If Not String.IsNullOrEmpty(MovStock.EtiErrorCode) Then
+                        Erro = True
                     End If
                     '//Alterar Progressbar
                     FormRst0Principal.ToolStripProgressBar1.Value = 40
+                Else
+                    Erro = True
                 End If
-            Catch ex As Exception : End Try
+            Catch ex As Exception : Erro = True : End Try
         End If
 
         '//Alterar Progressbar
