@@ -190,7 +190,7 @@ Partial Public Class FormExpedicaoRececao_OLD
 
         ' A received quantity and a destination warehouse are both required before a line can be
         ' added.
-        If txtQtdRececioanda.EditValue = 0 Then
+        If String.IsNullOrEmpty(Convert.ToString(txtQtdRececioanda.EditValue)) OrElse txtQtdRececioanda.EditValue = 0 Then
             MsgBox("Insira a quantidade rececionada.", MsgBoxStyle.Exclamation, "BE TRACE")
             Exit Sub
         End If
@@ -247,6 +247,8 @@ Partial Public Class FormExpedicaoRececao_OLD
 
             If result = MsgBoxResult.Yes Then
                 limparForm()
+            Else
+                Exit Sub
             End If
         Else
             limparForm()
@@ -401,7 +403,7 @@ Partial Public Class FormExpedicaoRececao_OLD
 
         localizacaoAtual = lblArmazem.Text & lblEstante.Text & lblPosicaoNivel.Text
 
-        Dim frmArm As New FormSelecionaLocalizacao(localizacaoAtual, True)
+        Using frmArm As New FormSelecionaLocalizacao(localizacaoAtual, True)
         frmArm.ShowDialog()
 
         If frmArm.DialogResult = DialogResult.OK Then
@@ -416,6 +418,7 @@ Partial Public Class FormExpedicaoRececao_OLD
                 lblPosicaoNivel.Text = frmArm.codPosicao & frmArm.codNivel
             End If
         End If
+        End Using
 
     End Sub
 
