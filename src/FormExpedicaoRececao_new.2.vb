@@ -77,9 +77,8 @@ Partial Public Class FormExpedicaoRececao_new
             Dim novoDocumento = MsgBox("Está prestes a iniciar um novo documento sem guardar as alterações!" & vbNewLine &
                                        "Pretende continuar?", MsgBoxStyle.YesNo, "BE TRACE")
 
-            If novoDocumento = vbYes Then
-                limparForm()
-            End If
+            If novoDocumento <> vbYes Then Return
+            limparForm()
         Else
             limparForm()
         End If
@@ -88,7 +87,7 @@ Partial Public Class FormExpedicaoRececao_new
         recessaoSaved = False
         Me.gcOF.DataSource = Nothing
         Me.gcArtigos.DataSource = Nothing
-        PdfViewEquipamento.Dispose()
+        PdfViewEquipamento.DocumentFilePath = Nothing
 
         Me.btnAdicionarLinha.Enabled = True
 
@@ -131,7 +130,7 @@ Partial Public Class FormExpedicaoRececao_new
     Private Sub btnArmazem_Click(sender As Object, e As EventArgs) Handles btnArmazem.Click
         ' The current location is passed as the same concatenated code, so the dialog can start
         ' from it.
-        Dim local As New FormSelecionaLocalizacao(Me.lblArmazem.Text + Me.lblEstante.Text + Me.lblPosicaoNivel.Text, True)
+        Using local As New FormSelecionaLocalizacao(Me.lblArmazem.Text + Me.lblEstante.Text + Me.lblPosicaoNivel.Text, True)
         local.ShowDialog()
         If Not local.DialogResult = DialogResult.OK Then Return
         ' The location is kept only when all four parts are filled. Otherwise the labels stay as
@@ -145,6 +144,7 @@ Partial Public Class FormExpedicaoRececao_new
             Me.lblLocalizacao.Text = local.codArmazem + local.codEstante + local.codPosicao + local.codNivel
 
         End If
+        End Using
 
     End Sub
 
@@ -188,10 +188,9 @@ Partial Public Class FormExpedicaoRececao_new
         Else
             Dim ClientesNovo = MsgBox("Está prestes a sair sem guardar as informação do cabeçalho do documento pretende continuar?", MsgBoxStyle.YesNo, "BE TRACE")
 
-            If ClientesNovo = vbYes Then
-                carregarIdDocumento()
-                limparForm()
-            End If
+            If ClientesNovo <> vbYes Then Return
+            carregarIdDocumento()
+            limparForm()
         End If
 
         ' The orders list depends on the clicked client and is reloaded each time.
@@ -238,8 +237,9 @@ Partial Public Class FormExpedicaoRececao_new
 
         'Selecionado
         Dim itemsumConferido As New DevExpress.XtraGrid.GridColumnSummaryItem
-        ' Count counts rows, not only checked ones.
-        itemsumConferido.SummaryType = DevExpress.Data.SummaryItemType.Count
+        ' The custom summary counts only the checked rows.
+        itemsumConferido.FieldName = "col_check"
+        itemsumConferido.SummaryType = DevExpress.Data.SummaryItemType.Custom
         itemsumConferido.DisplayFormat = "Total Selecionado: {0}"
         ' Summaries are cleared before adding, so reloading another order does not stack duplicate
         ' footer items.
@@ -256,12 +256,21 @@ Partial Public Class FormExpedicaoRececao_new
     End Sub
 
     ''' <summary>
-    ''' Each run of consecutive rows with the same SSCC adds its "Qtd. Enviada" once, so a pallet's
-    ''' sent quantity is not summed per line. Example: SSCC A, A, B with 10, 10, 5 gives 15. Rows
-    ''' must stay grouped by SSCC for this to hold.
+    ''' The "Seleção" footer counts the ticked rows. Each run of consecutive rows with the same SSCC
+    ''' adds its "Qtd. Enviada" once, so a pallet's sent quantity is not summed per line. Example:
+    ''' SSCC A, A, B with 10, 10, 5 gives 15. Rows must stay grouped by SSCC for this to hold.
     ''' </summary>
     Private Sub gc_gvArtigos_CustomSummaryCalculate(sender As Object, e As DevExpress.Data.CustomSummaryEventArgs) Handles gc_gvArtigos.CustomSummaryCalculate
-        If e.IsTotalSummary Then
+        Dim itemSumario = TryCast(e.Item, DevExpress.XtraGrid.GridColumnSummaryItem)
+        If e.IsTotalSummary AndAlso itemSumario IsNot Nothing AndAlso itemSumario.FieldName = "col_check" Then
+            e.TotalValue = 0
+            For i As Integer = 0 To gc_gvArtigos.RowCount - 1
+                If Object.Equals(gc_gvArtigos.GetRowCellValue(i, "col_check"), True) Then
+                    e.TotalValue += 1
+                End If
+            Next
+            e.TotalValueReady = True
+        ElseIf e.IsTotalSummary Then
             e.TotalValue = 0
             For i As Integer = 0 To gc_gvArtigos.RowCount - 1
                 Dim sscc_ant As String = String.Empty
@@ -341,7 +350,9 @@ Partial Public Class FormExpedicaoRececao_new
             Dim ficheiro As String = Class_RstAnexos.path_ordem_fabrico + If(Not Class_RstAnexos.path_ordem_fabrico.EndsWith("\") AndAlso Not filepath.StartsWith("\"), "\", "") + filepath
             PdfViewEquipamento.LoadDocument(ficheiro)
         Catch ex As IO.DirectoryNotFoundException
+            PdfViewEquipamento.DocumentFilePath = Nothing
         Catch ex As IO.FileNotFoundException
+            PdfViewEquipamento.DocumentFilePath = Nothing
         End Try
     End Sub
 
@@ -358,6 +369,7 @@ Partial Public Class FormExpedicaoRececao_new
     Private Sub gc_tvFamilias_ItemClick(sender As Object, e As DevExpress.XtraGrid.Views.Tile.TileViewItemClickEventArgs) Handles gc_tvFamilias.ItemClick
         Dim sel_row_count = gc_gvArtigos.SelectedRowsCount
         ' An order must be focused, because its number scopes the sizes lookup.
+        If Me.gc_tvOF.GetFocusedRow() Is Nothing Then Return
         Dim numOf As String = Me.gc_tvOF.GetFocusedRow()("col_numero")
         Dim codFamilia As String = Me.gc_tvFamilias.GetRowCellValue(e.Item.RowHandle, "col_cod_familia")
         Dim descFamilia As String = Me.gc_tvFamilias.GetRowCellValue(e.Item.RowHandle, "col_desc_familia")
