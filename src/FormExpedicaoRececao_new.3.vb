@@ -17,19 +17,26 @@ Partial Public Class FormExpedicaoRececao_new
         End If
         ' validarLinhas does more than validate: for each ticked row it splits or relabels the
         ' SSCC and adds rows to the grid before returning.
-        Dim linhaValida As Boolean = validarLinhas()
+        Dim linhaValida As Boolean
+        Try
+            linhaValida = validarLinhas()
+        Catch ex As Exception
+            linhaValida = False
+        End Try
 
         If linhaValida Then
             gravarDocumentoRecessao()
 
-            ' With the selection cleared, the next click fails the SelectedRowsCount check in
-            ' validarLinhas until rows are selected again.
-            For x As Integer = 0 To gc_gvArtigos.RowCount - 1
-                gc_gvArtigos.UnselectRow(x)
-            Next
+            ' Only stored lines clear the selection. With the selection cleared, the next click
+            ' fails the SelectedRowsCount check in validarLinhas until rows are selected again.
+            If linhasGravadas Then
+                For x As Integer = 0 To gc_gvArtigos.RowCount - 1
+                    gc_gvArtigos.UnselectRow(x)
+                Next
 
-            recessaoSaved = True
-            btnGuardarDocumento.Enabled = True
+                recessaoSaved = True
+                btnGuardarDocumento.Enabled = True
+            End If
         End If
 
         validarExpedicaoCompleta()
@@ -44,10 +51,11 @@ Partial Public Class FormExpedicaoRececao_new
     Private Sub validarExpedicaoCompleta()
         Dim sucesso As Boolean = True
 
-        ' The shipment counts as complete only when no row has pending above zero. With an empty
-        ' grid, nothing is marked.
-        For x As Integer = 0 To gc_gvArtigos.RowCount - 1
-            Dim qtdPendentes As Integer = gc_gvArtigos.GetRowCellValue(x, "col_qtd_pendente")
+        ' The shipment counts as complete only when no row of the data source, filtered out or
+        ' not, has pending above zero. Pending is read as Double, so a fraction still counts.
+        Dim dt_artigos As DataTable = CType(gcArtigos.DataSource, DataTable)
+        For Each linha As DataRow In If(dt_artigos Is Nothing, New DataRow() {}, dt_artigos.Select())
+            Dim qtdPendentes As Double = linha("col_qtd_pendente")
             If qtdPendentes > 0 Then sucesso = False
         Next
 
@@ -91,8 +99,15 @@ Partial Public Class FormExpedicaoRececao_new
             Return False
         End If
 
-        ' Checks and label writes happen in the same pass, so when a later ticked row fails a
-        ' check, the rows before it have already been split and written. The upper bound is fixed
+        For i As Integer = 0 To gc_gvArtigos.RowCount - 1
+            Dim checkedLinha As Boolean = gc_gvArtigos.GetRowCellValue(i, "col_check")
+            If checkedLinha AndAlso Not validarQuantidadesLinha(i) Then
+                Return False
+            End If
+        Next
+
+        ' Every ticked row is checked by the loop above before any label is split or written.
+        ' The upper bound is fixed
         ' when the loop starts, so rows appended by updateDivideSSCC are not visited here.
         For i As Integer = 0 To gc_gvArtigos.RowCount - 1
             Dim checked As Boolean = gc_gvArtigos.GetRowCellValue(i, "col_check")
@@ -171,6 +186,37 @@ Partial Public Class FormExpedicaoRececao_new
                 End If
             End If
         Next
+
+        Return True
+    End Function
+
+    Private Function validarQuantidadesLinha(ByVal i As Integer) As Boolean
+        Dim qtdPendente As Double = gc_gvArtigos.GetRowCellValue(i, "col_qtd_pendente")
+        Dim qtdRecebendo As Double = gc_gvArtigos.GetRowCellValue(i, "col_qtd_recebendo")
+        Dim qtdRecebendo_pack As Double = gc_gvArtigos.GetRowCellValue(i, "col_qtd_recebendo_pack")
+        Dim localizacao As String = gc_gvArtigos.GetRowCellValue(i, "col_localizacao")
+        Dim localizacao_pack As String = gc_gvArtigos.GetRowCellValue(i, "col_localizacao_pack")
+        Dim f_sscc As String = gc_gvArtigos.GetRowCellValue(i, "col_sscc")
+
+        If qtdPendente = 0 Then
+            MsgBox("Está tentado receber sem quantidade pendente." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
+            Return False
+        End If
+
+        If qtdRecebendo + qtdRecebendo_pack > qtdPendente Then
+            MsgBox("Está tentado receber uma quantidade maior à que tem para receber." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
+            Return False
+        End If
+
+        If qtdRecebendo = 0 And qtdRecebendo_pack = 0 Then
+            MsgBox("Está tentado receber uma quantidade igual a 0." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
+            Return False
+        End If
+
+        If String.IsNullOrWhiteSpace(localizacao) And String.IsNullOrWhiteSpace(localizacao_pack) Then
+            MsgBox("Está tentado receber sem indicar uma localização." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
+            Return False
+        End If
 
         Return True
     End Function
@@ -379,6 +425,7 @@ Partial Public Class FormExpedicaoRececao_new
 
                 artigo.updateLocalizacaoSSCC(SqlConn, SqlTrans, sscc)
 
+                SqlTrans.Commit()
                 Return sscc
             End If
 
@@ -402,6 +449,7 @@ Partial Public Class FormExpedicaoRececao_new
         Catch ex As Exception
             MsgBox("Erro ao atualizar armazéns.", MsgBoxStyle.Critical)
             SqlTrans.Rollback()
+            Throw
         Finally
             SqlConn.Close()
             SqlCmd = Nothing
@@ -409,8 +457,8 @@ Partial Public Class FormExpedicaoRececao_new
             SqlConn = Nothing
         End Try
 
-        ' This is empty both after a full receipt and after a caught failure and rollback.
-        ' updateDivideSSCC sends both cases to its relabel-in-place branch.
+        ' This is empty after a full receipt; a failure is rolled back and passed on.
+        ' updateDivideSSCC sends the empty case to its relabel-in-place branch.
         Return ssccMisto
     End Function
 
@@ -466,7 +514,7 @@ Partial Public Class FormExpedicaoRececao_new
         Dim dt_dataRececao As DateTime
 
         Class_RstDocumentoRececao.getInfo(CInt(txtIdDocumento.EditValue), int_matricula, int_idDoc, str_tipoDoc, dt_dataRececao)
-        ' A failing assignment skips the remaining ones silently. dtpDataRececao is set last, and
+        ' A failing assignment skips the remaining ones and shows a warning. dtpDataRececao is set last, and
         ' DateTimePicker rejects a value outside MinDate and MaxDate, such as an unset DateTime.
         Try
             txtMatricula.EditValue = int_matricula
@@ -474,6 +522,7 @@ Partial Public Class FormExpedicaoRececao_new
             glueTipoDoc.EditValue = str_tipoDoc
             dtpDataRececao.Value = dt_dataRececao
         Catch ex As Exception
+            MsgBox("Não foi possível carregar todos os dados do documento.", MsgBoxStyle.Exclamation, "BE TRACE")
         End Try
     End Sub
 
@@ -515,7 +564,10 @@ Partial Public Class FormExpedicaoRececao_new
                    "Pretende continuar e sair?", MsgBoxStyle.YesNo)
 
             If dialogo = MsgBoxResult.No Then
-                GravaEntradaERP(False)
+                Dim erroERP As Boolean = False
+                GravaEntradaERP(erroERP)
+                ' A failed ERP post keeps the document id for another try.
+                If erroERP Then Exit Sub
             End If
         End If
 
