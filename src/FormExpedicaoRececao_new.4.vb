@@ -5,6 +5,8 @@ Imports BETRACEDLL
 Partial Public Class FormExpedicaoRececao_new
     Inherits System.Windows.Forms.Form
 
+    Private linhasGravadas As Boolean
+
     Private Sub gravarDocumentoRecessao()
 
         Dim Erro As Boolean = False
@@ -81,9 +83,8 @@ Partial Public Class FormExpedicaoRececao_new
 
                     objDoc.LstMovimentos.Add(objLinha)
 
-                    ' The grid value is converted to Integer, so a fractional quantity is rounded
-                    ' before it is passed to gravar.
-                    Dim qtd As Integer = gc_gvArtigos.GetRowCellValue(i, "col_qtd_recebendo")
+                    ' The grid value is read as Double, so a fractional quantity is not rounded here.
+                    Dim qtd As Double = gc_gvArtigos.GetRowCellValue(i, "col_qtd_recebendo")
                     ' 'GRAVAR Documento_rececao_conf
 
                     If Not objLinha.gravar(cn, transaction, qtd) Then Throw New Exception()
@@ -109,6 +110,7 @@ Partial Public Class FormExpedicaoRececao_new
             cn = Nothing
         End Try
 
+        linhasGravadas = Erro
         If Erro Then
             btnGuardarDocumento.Enabled = False
         End If
@@ -156,6 +158,7 @@ Partial Public Class FormExpedicaoRececao_new
         dr = cm.ExecuteReader()
         FormRst0Principal.ToolStripProgressBar1.Value = 50
 
+        Try
         Do
             Do While dr.Read()
 
@@ -228,8 +231,10 @@ Partial Public Class FormExpedicaoRececao_new
         ' Totals for the whole movement, after all lines are added.
         MovStock.CalculaTotais()
 
-        dr.Close()
-        cn.Close()
+        Finally
+            dr.Close()
+            cn.Close()
+        End Try
 
 
         FormRst0Principal.ToolStripProgressBar1.Value = 70
@@ -253,9 +258,12 @@ Partial Public Class FormExpedicaoRececao_new
 
                     FormRst0Principal.ToolStripProgressBar1.Value = 40
 
+                Else
+                    Erro = True
                 End If
 
             Catch ex As Exception
+                Erro = True
             End Try
 
         End If
