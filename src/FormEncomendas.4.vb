@@ -219,9 +219,9 @@ Partial Public Class FormEncomendas
     End Sub
 
     Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is refused whenever the MDI parent is closing, and also when
-        ' validaDadosPorGravar returns False.
-        If e.CloseReason = CloseReason.MdiFormClosing OrElse Not validaDadosPorGravar() Then
+        ' Any close, including one started by the MDI parent, goes ahead only if nothing is
+        ' pending or the user agrees to discard.
+        If Not validaDadosPorGravar() Then
             e.Cancel = True
         End If
     End Sub

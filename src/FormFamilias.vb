@@ -127,9 +127,9 @@ Public Class FormFamilias
     End Sub
 
     Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' A close started by the MDI parent is always cancelled here. Any other close goes ahead
-        ' only if nothing is pending or the user agrees to discard.
-        If e.CloseReason = CloseReason.MdiFormClosing OrElse Not validaDadosPorGravar() Then
+        ' Any close, including one started by the MDI parent, goes ahead only if nothing is
+        ' pending or the user agrees to discard.
+        If Not validaDadosPorGravar() Then
             e.Cancel = True
         End If
     End Sub
@@ -137,6 +137,7 @@ Public Class FormFamilias
     Private Sub btnAnterior_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnAnterior.ItemClick
         ' With no code loaded, Anterior wraps to the last entry and Seguinte to the first. A code
         ' not found in the list loads nothing.
+        If lst_navigation.Count = 0 Then Exit Sub
         If String.IsNullOrWhiteSpace(txtCodigo.Text) Then
             carregar(lst_navigation(lst_navigation.Count - 1))
         Else
@@ -153,6 +154,7 @@ Public Class FormFamilias
     End Sub
 
     Private Sub btnSeguinte_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSeguinte.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         If String.IsNullOrWhiteSpace(txtCodigo.Text) Then
             carregar(lst_navigation(0))
         Else
@@ -170,10 +172,12 @@ Public Class FormFamilias
     End Sub
 
     Private Sub btnPrimeiro_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrimeiro.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(0))
     End Sub
 
     Private Sub btnUltimo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnUltimo.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(lst_navigation.Count - 1))
     End Sub
 

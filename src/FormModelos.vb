@@ -302,19 +302,16 @@ Public Class FormModelos
 
 
     Private Sub FormModelos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' When the MDI parent closes, this form always cancels its own close.
-        If e.CloseReason = CloseReason.MdiFormClosing Then
+        ' Any close, including one started by the MDI parent, goes ahead only if nothing is
+        ' pending or the user agrees to discard.
+        If Not Me.validaDadosPorGravar() Then
             e.Cancel = True
             Exit Sub
-        Else
-            If Not Me.validaDadosPorGravar() Then
-                e.Cancel = True
-                Exit Sub
-            End If
         End If
     End Sub
 
     Private Sub btnAnterior_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnAnterior.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         ' With no code loaded, Anterior jumps to the last model. On the first model, or on a code
         ' not in the list, nothing happens.
         If String.IsNullOrWhiteSpace(txtCodigo.Text) Then
@@ -332,6 +329,7 @@ Public Class FormModelos
     End Sub
 
     Private Sub btnSeguinte_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSeguinte.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         ' With no code loaded, Seguinte jumps to the first model. On the last model, or on a code
         ' not in the list, nothing happens.
         If String.IsNullOrWhiteSpace(txtCodigo.Text) Then
@@ -349,10 +347,12 @@ Public Class FormModelos
     End Sub
 
     Private Sub btnPrimeiro_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrimeiro.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(0))
     End Sub
 
     Private Sub btnUltimo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnUltimo.ItemClick
+        If lst_navigation.Count = 0 Then Exit Sub
         carregar(lst_navigation(lst_navigation.Count - 1))
     End Sub
 
