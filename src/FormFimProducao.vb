@@ -88,14 +88,17 @@ Public Class FormFimProducao
     End Sub
 
     Private Sub btnMenos_Click(sender As Object, e As EventArgs) Handles btnMenos.Click
-        ' CInt throws if the operator has typed non-numeric or empty text in this box.
-        Dim qtd As Integer = CInt(txtQtdNaoConf.Text)
+        Dim qtd As Integer
+        ' Empty or non-numeric text counts as zero.
+        Integer.TryParse(txtQtdNaoConf.Text, qtd)
         ' Keeps the rejected count from going below zero.
         If qtd <= 0 Then Exit Sub
         qtd -= 1 : txtQtdNaoConf.Text = CStr(qtd)
     End Sub
     Private Sub btnMais_Click(sender As Object, e As EventArgs) Handles btnMais.Click
-        Dim qtd As Integer = CInt(txtQtdNaoConf.Text)
+        Dim qtd As Integer
+        ' Empty or non-numeric text counts as zero.
+        Integer.TryParse(txtQtdNaoConf.Text, qtd)
         qtd += 1 : txtQtdNaoConf.Text = CStr(qtd)
     End Sub
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
@@ -104,7 +107,8 @@ Public Class FormFimProducao
     End Sub
     Private Sub btnConfirmar_Click(sender As Object, e As EventArgs) Handles btnConfirmar.Click
         gravar()
-        Me.Estado = DialogResult.OK
+        ' gravar sets Estado to OK only when every row was saved.
+        If Me.Estado <> DialogResult.OK Then Exit Sub
         Me.Close()
     End Sub
 
@@ -116,8 +120,9 @@ Public Class FormFimProducao
         ' -- gravar na bd
         Dim quebra As New Class_RstProducao.Quebra
         ' -- verificar se tem dados na tabela de quebras
-        If Not (gc_gvNaoConf.RowCount > 0) Then Exit Sub
+        If Not (gc_gvNaoConf.RowCount > 0) Then Me.Estado = DialogResult.OK : Exit Sub
 
+        Dim gravadas As Integer = 0
         Try
             For i As Integer = 0 To gc_gvNaoConf.RowCount - 1
 
@@ -140,12 +145,17 @@ Public Class FormFimProducao
                 quebra.CodModelo = CStr(gc_gvNaoConf.GetRowCellValue(i, "col_cod_modelo"))
 
                 ' gravar handles its own errors, so a failed save stops the remaining rows, keeps
-                ' the rows already saved, shows the message, and btnConfirmar still closes the
-                ' form with OK.
+                ' the rows already saved and removes them from the grid, shows the message, and
+                ' the form stays open.
                 If Not quebra.gravar Then Throw New Exception
+                gravadas += 1
             Next
+            Me.Estado = DialogResult.OK
 
         Catch ex As Exception
+            For j As Integer = gravadas - 1 To 0 Step -1
+                gc_gvNaoConf.DeleteRow(j)
+            Next
             MsgBox("Erro ao gravar motivo.", MsgBoxStyle.Critical)
         End Try
 
