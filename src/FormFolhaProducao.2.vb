@@ -62,10 +62,11 @@ Partial Public Class FormFolhaProducao
             For i As Integer = 0 To Me.gc_gvArtigosEncomenda.RowCount - 1
                 ' A DBNull allocation counts as zero.
                 Dim valor As Integer = IIf(IsDBNull(Me.gc_gvArtigosEncomenda.GetRowCellValue(i, "col_qtd_alocada")), 0, Me.gc_gvArtigosEncomenda.GetRowCellValue(i, "col_qtd_alocada"))
-                If gc_gvArtigosProducao.RowCount = 0 And valor = 0 Then
-                    ' When no production lines exist yet and the allocation reads as zero, zero is
-                    ' written back into the row so col_qtd_alocada holds a number rather than
-                    ' DBNull; the SelectionChanged handler converts this cell to Double.
+                If (gc_gvArtigosProducao.RowCount = 0 And valor = 0) Or IsDBNull(Me.gc_gvArtigosEncomenda.GetRowCellValue(i, "col_qtd_alocada")) Then
+                    ' When no production lines exist yet and the allocation reads as zero, or the
+                    ' allocation is DBNull, zero is written back into the row so col_qtd_alocada
+                    ' holds a number rather than DBNull; the SelectionChanged handler converts this
+                    ' cell to Double.
                     gc_gvArtigosEncomenda.SetRowCellValue(i, "col_qtd_alocada", 0)
                 End If
             Next
@@ -140,8 +141,7 @@ Partial Public Class FormFolhaProducao
 
     ' EVENTO QUE SERVE PARA QDO UMA LINHA FICAR SELECIONADA NÃO PODER SER ALTERADA
     Private Sub gc_gvArtigosEncomenda_SelectionChanged(sender As Object, e As DevExpress.Data.SelectionChangedEventArgs) Handles gc_gvArtigosEncomenda.SelectionChanged
-        ' The selected count is read before any deselection below, so it still includes the row
-        ' that may be unselected.
+        ' The selected count is read again after any deselection below.
         Dim cnt As Integer = Me.gc_gvArtigosEncomenda.SelectedRowsCount
 
         ' ControllerRow is the row whose selection state just changed, so only that row is checked
@@ -155,6 +155,7 @@ Partial Public Class FormFolhaProducao
         ' deselected right away and cannot be added to a production sheet.
         If qtd = qtd_alocada Then
             Me.gc_gvArtigosEncomenda.UnselectRow(row)
+            cnt = Me.gc_gvArtigosEncomenda.SelectedRowsCount
         End If
 
         ' The add button is enabled only while at least one line is selected.
