@@ -42,6 +42,8 @@ Partial Public Class FormFolhaProducao
 
         For Each _row As Int32 In SelectedRows
 
+            bolJaExisteEliminado = False
+            Dim bolLinhaInserida As Boolean = False
             Dim CodArtigo As String = gc_gvArtigosEncomenda.GetRowCellValue(_row, "col_cod_artigo")
             Dim CodJogador As String = gc_gvArtigosEncomenda.GetRowCellValue(_row, "col_cod_jogador")
 
@@ -70,6 +72,7 @@ Partial Public Class FormFolhaProducao
                                 ' An active match means the line is already on the sheet; this
                                 ' flag drives the warning shown after the loop.
                                 bolJaInserido = True
+                                bolLinhaInserida = True
                                 bolJaExisteEliminado = True
                                 Exit For
                             End If
@@ -112,7 +115,7 @@ Partial Public Class FormFolhaProducao
                 gc_gvArtigosEncomenda.UnselectRow(_row)
             End If
 
-            If bolJaExisteEliminado And Not bolJaInserido Then
+            If bolJaExisteEliminado And Not bolLinhaInserida Then
                 ' definir qtd_alocada como a qtd
                 qtd = gc_gvArtigosEncomenda.GetRowCellValue(_row, "col_qtd")
                 gc_gvArtigosEncomenda.SetRowCellValue(_row, "col_qtd_alocada", qtd)
@@ -215,7 +218,7 @@ Partial Public Class FormFolhaProducao
 
             ' When the model code is Nothing, the article code is used in its place to look up
             ' sections.
-            If gc_gvArtigosProducao.GetRowCellValue(i, "col_cod_modelo") Is Nothing Then
+            If gc_gvArtigosProducao.GetRowCellValue(i, "col_cod_modelo") Is Nothing OrElse IsDBNull(gc_gvArtigosProducao.GetRowCellValue(i, "col_cod_modelo")) Then
                 modelo = gc_gvArtigosProducao.GetRowCellValue(i, "col_cod_artigo")
             Else
                 modelo = gc_gvArtigosProducao.GetRowCellValue(i, "col_cod_modelo")
@@ -309,6 +312,7 @@ Partial Public Class FormFolhaProducao
 
             ' gravar linhas da ordem de produçao
             For i As Integer = 0 To gc_gvArtigosProducao.RowCount - 1
+                linha = New Class_RstFolhaProducao.Linha
                 ' set ao linha aser gravada
                 linha.CodArtigo = CStr(gc_gvArtigosProducao.GetRowCellValue(i, "col_cod_artigo"))
                 linha.DescArtigo = CStr(gc_gvArtigosProducao.GetRowCellValue(i, "col_desc_artigo"))
@@ -530,6 +534,9 @@ Partial Public Class FormFolhaProducao
                 bolCompleto = False
                 ' Em fila de espera is set only while no complete line has been seen yet.
                 strEstado = "Em fila de espera"
+            ElseIf qtdProd = 0 Then
+                ' A complete line already seen means production has started.
+                strEstado = "Em Produção"
             End If
 
         Next
@@ -578,7 +585,7 @@ Partial Public Class FormFolhaProducao
 
         Else
 
-            Dim NumOf As String = gluevOF.GetRowCellValue(1, "col_numero")
+            Dim NumOf As String = gluevOF.GetRowCellValue(0, "col_numero")
 
             glueOF.EditValue = NumOf
             carregarArtigosProd()
