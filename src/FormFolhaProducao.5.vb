@@ -139,10 +139,10 @@ Partial Public Class FormFolhaProducao
                     Dim codtam As String = gc_gvArtigosProducao.GetRowCellValue(i, "strCodtamanho")
                     Dim codcor As String = gc_gvArtigosProducao.GetRowCellValue(i, "col_cod_cor")
 
-                    ' Any deleted line of the same model is undeleted, whatever its colour and
-                    ' size. It keeps its stored quantity, and boolExiste then stops a new line
+                    ' A deleted line of the same model, colour and size is undeleted. It keeps its
+                    ' stored quantity, and boolExiste then stops a new line
                     ' being added.
-                    If linModelo = colmodelo And bitelim Then
+                    If linModelo = colmodelo And bitelim And descart = codcor And desctam = codtam Then
                         'is deleted
                         If gc_gvArtigosProducao.GetRowCellValue(i, "bitEliminado") Then
                             gc_gvArtigosProducao.SetRowCellValue(i, "bitEliminado", False)
@@ -364,7 +364,7 @@ Partial Public Class FormFolhaProducao
             glueOF.Properties.PopulateViewColumns()
             glueOF.EditValue = codigoOF
         Else
-            Dim codigoOF As String = gluevOF.GetRowCellValue(1, "col_numero")
+            Dim codigoOF As String = gluevOF.GetRowCellValue(0, "col_numero")
             glueOF.EditValue = codigoOF
             carregarArtigosProd()
             carregarSeccoes()
@@ -524,11 +524,12 @@ Partial Public Class FormFolhaProducao
 
         If view.RowCount = 0 Then
             Dim text As String = "Não existem cores ou tamanhos para este modelo ou nenhum modelo está selecionado."
-            Dim sf As New StringFormat()
-            sf.LineAlignment = StringAlignment.Center
-            ' Centres the text both vertically and horizontally.
-            sf.Alignment = sf.LineAlignment
-            e.Graphics.DrawString(text, e.Appearance.Font, SystemBrushes.ControlDark, New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height), sf)
+            Using sf As New StringFormat()
+                sf.LineAlignment = StringAlignment.Center
+                ' Centres the text both vertically and horizontally.
+                sf.Alignment = sf.LineAlignment
+                e.Graphics.DrawString(text, e.Appearance.Font, SystemBrushes.ControlDark, New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height), sf)
+            End Using
         End If
 
     End Sub
