@@ -164,8 +164,20 @@ Public Class FormGeneros
         Dim strAux As String = ""
         '-- recarrega e ordena a lista
         carregarGeneros()
-        '-- Codigo = Count+1
-        strAux = strAux & (gc_gvGenero.RowCount + 1)
+        '-- Codigo = Count+1, avançando enquanto o codigo já existir
+        Dim novoCod As Integer = gc_gvGenero.RowCount + 1
+        Dim existe As Boolean = True
+        While existe
+            existe = False
+            For a = 0 To (gc_gvGenero.RowCount - 1)
+                If Convert.ToString(gc_gvGenero.GetRowCellValue(a, "col_cod")) = CStr(novoCod) Then
+                    existe = True
+                    novoCod += 1
+                    Exit For
+                End If
+            Next a
+        End While
+        strAux = strAux & novoCod
 
         txtCodGenero.EditValue = strAux
     End Sub
@@ -186,6 +198,7 @@ Public Class FormGeneros
 
         txtCodGenero.EditValue = ""
         txtDescricaoGenero.EditValue = ""
+        chkEliminado.Checked = False
         gc_gvGenero.FocusedRowHandle = Int32.MinValue
     End Sub
 
