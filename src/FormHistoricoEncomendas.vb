@@ -51,7 +51,7 @@ Public Class FormHistoricoEncomendas
         ' no completion date is orange even if it is cancelled.
         If (gvHistorico.GetRowCellValue(e.RowHandle, "DataConclusao") Is DBNull.Value AndAlso Not gvHistorico.GetRowCellValue(e.RowHandle, "DataInicioProd") Is DBNull.Value) Then
             e.Appearance.ForeColor = Color.Orange
-        ElseIf (Not gvHistorico.GetRowCellValue(e.RowHandle, "DataConclusao") Is DBNull.Value AndAlso gvHistorico.GetRowCellValue(e.RowHandle, "DataExpedicao") Is DBNull.Value) Then
+        ElseIf (Not gvHistorico.GetRowCellValue(e.RowHandle, "DataConclusao") Is DBNull.Value AndAlso gvHistorico.GetRowCellValue(e.RowHandle, "DataEntrega") Is DBNull.Value) Then
 
             e.Appearance.ForeColor = Color.Green
 
@@ -59,7 +59,7 @@ Public Class FormHistoricoEncomendas
 
             e.Appearance.ForeColor = Color.Red
 
-        ElseIf (gvHistorico.GetRowCellValue(e.RowHandle, "bitAnulado") = True) Then
+        ElseIf (gvHistorico.GetRowCellValue(e.RowHandle, "Anulada") = True) Then
 
             e.Appearance.ForeColor = Color.Gray
             e.Appearance.FontStyleDelta = FontStyle.Strikeout
