@@ -16,7 +16,7 @@ Public Class FormIniciarInterrupcao
 
     Public Sub New()
         InitializeComponent()
-        lblHoraNow.Text = Now.ToString("hh:mm:ss")
+        lblHoraNow.Text = Now.ToString("HH:mm:ss")
     End Sub
 
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click

@@ -637,9 +637,9 @@ Public Class FormProducao
             gc_gvPausas.Columns("col_data_alteracao").Caption = "Data Fim"
             gc_gvPausas.Columns("col_user_alteracao").Caption = "User Fim"
             gc_gvPausas.Columns("col_data_registo").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-            gc_gvPausas.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+            gc_gvPausas.Columns("col_data_registo").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
             gc_gvPausas.Columns("col_data_alteracao").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-            gc_gvPausas.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+            gc_gvPausas.Columns("col_data_alteracao").DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
 
 
             gc_gvPausas.Columns("col_cod_motivo").Visible = False
