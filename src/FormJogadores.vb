@@ -39,8 +39,12 @@ Public Class FormJogadores
         ' A player with no team keeps whatever team is already selected. Assigning a different
         ' team raises EditValueChanged, which unlocks the editors and reloads families, the list
         ' and the sizes grid.
+        Dim equipaAnterior As String = CType(glueEquipa.EditValue, String)
         If Not String.IsNullOrWhiteSpace(item.Cod_Equipa) Then
             glueEquipa.EditValue = item.Cod_Equipa
+        End If
+        If Not String.IsNullOrWhiteSpace(equipaAnterior) AndAlso equipaAnterior = CType(glueEquipa.EditValue, String) Then
+            CarregarGrelhaTamanhos()
         End If
 
         ' This must follow the txtNome assignment, because changing txtNome copies the name into
@@ -261,14 +265,10 @@ Public Class FormJogadores
         FormRst0Principal.RenomearSeparador(Me.GetHashCode, Me.Text)
     End Sub
     Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' A close started by the MDI parent is always cancelled here, so the unsaved-data prompt
-        ' only runs when this form is closed directly.
-        If e.CloseReason = CloseReason.MdiFormClosing Then
+        ' Any close, including one started by the MDI parent, goes ahead only if nothing is
+        ' pending or the user agrees to discard.
+        If Not validaDadosPorGravar() Then
             e.Cancel = True
-        Else
-            If Not validaDadosPorGravar() Then
-                e.Cancel = True
-            End If
         End If
     End Sub
 #End Region
@@ -327,7 +327,8 @@ Public Class FormJogadores
 
         If e.FocusedRowHandle < 0 Then Exit Sub
         Dim codFamilia As String = CType(glueFamilia.EditValue, String)
-        glueTamanho.Properties.DataSource = Class_RstFamilia.getGrelhaTam(codFamilia)
+        Dim modelo As New Class_RstFamilia(codFamilia)
+        glueTamanho.Properties.DataSource = Class_RstFamilia.getGrelhaTam(modelo.Grelha)
         Class_RstGlobais.TratarGlue(glueTamanho, "Descrição", "Código",
                          New Dictionary(Of String, String) From {
                            {"Código", "Código"},
@@ -500,9 +501,10 @@ Public Class FormJogadores
     End Sub
 
     Private Sub btnGuardar_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnGuardar.ItemClick
-        ' After this, the form always moves to a blank player with a fresh code from getCodigo and
+        ' After a successful save, the form moves to a blank player with a fresh code from getCodigo and
         ' keeps the selected team.
         gravar()
+        If btnGuardar.Enabled Then Exit Sub
 
         If Not String.IsNullOrWhiteSpace(CType(glueEquipa.EditValue, String)) Then
             carregar("")
