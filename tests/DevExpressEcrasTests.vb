@@ -176,6 +176,24 @@ Public Class DevExpressEcrasTests
         End Try
     End Sub
 
+    ''' <summary>Géneros: a new gender takes a free code, also when the saved codes have a gap, and the gender holding the code the count gives is kept.</summary>
+    <Fact>
+    Public Sub GenderScreenGivesANewGenderACodeNoOtherGenderHolds()
+        Sessao.Inicia()
+        ' With n genders saved, this one takes code n + 2, the code a count of n + 1 rows gives.
+        Dim ocupado = CStr(CInt(Valor("SELECT COUNT(*) FROM Tbl_Genero")) + 2)
+        Sql("INSERT INTO Tbl_Genero (strCodigo, strDescricao, bitEliminado) VALUES ('" & ocupado & "', 'DEG Existente', 0)")
+        Dim f = Abre(New FormGeneros)
+        Try
+            Controlo(f, "txtDescricaoGenero").EditValue = "DEG Novo"
+            Assert.Empty(Dialogos.Corre(Sub() CType(Controlo(f, "btnAdicionar"), Button).PerformClick()))
+            Assert.Equal("DEG Existente", Valor("SELECT strDescricao FROM Tbl_Genero WHERE strCodigo = '" & ocupado & "'"))
+            Assert.NotEqual(ocupado, CStr(Valor("SELECT strCodigo FROM Tbl_Genero WHERE strDescricao = 'DEG Novo'")))
+        Finally
+            Dialogos.Corre(Sub() f.Close(), Function(d) DialogResult.Yes)
+        End Try
+    End Sub
+
     ''' <summary>Seeds a map of the family DEM over the SSCC view, open to the admin's profile.</summary>
     Private Shared Sub SemeiaMapa()
         Sql("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, fltQtdActual, bitEliminado) VALUES ('DEM0001', 'DEM-A1', 'DEMA', 2, 0)")
@@ -281,6 +299,87 @@ Public Class DevExpressEcrasTests
             f.Close()
         End Try
     End Sub
+
+#Region "Receiving from the workshop"
+
+    ''' <summary>
+    ''' A client's production order shipped to the workshop: one line per (SSCC, player, quantity,
+    ''' family), the player's family reached through the order line's model.
+    ''' </summary>
+    Private Shared Sub ExpedicaoConfecao(cliente As String, numOf As String, expedicao As String, ParamArray linhas()() As Object)
+        Sql("INSERT INTO Mov_OrdemProducao_Cab (strNumero, strCodCliente, strNomeCliente) VALUES ('" & numOf & "', '" & cliente & "', 'Cliente " & cliente & "')")
+        Sql("INSERT INTO Mov_Expedicao_Cab (strNumero, strNumeroOf, bitCompleto, bitEliminado) VALUES ('" & expedicao & "', '" & numOf & "', 0, 0)")
+        For Each l In linhas
+            Sql("INSERT INTO Mov_Expedicao_Lin (strNumExpedicao, strSSCC, strCodArtigo, strCodJogador, fltQtd, strTamanho, bitEliminado) VALUES ('" &
+                expedicao & "', '" & l(0) & "', 'GRART', '" & l(1) & "', " & l(2) & ", 'M', 0)")
+            Sql("INSERT INTO Mov_OrdemProducao_Lin (strNumOfCab, strCodArtigo, strCodJogador, strCodModelo) VALUES ('" & numOf & "', 'GRART', '" & l(1) & "', 'M" & l(3) & "')")
+            If CInt(Valor("SELECT COUNT(*) FROM Tbl_Familia WHERE strCodigo = '" & l(3) & "'")) = 0 Then
+                Sql("INSERT INTO Tbl_Modelo (strCodigo, strCodFamilia) VALUES ('M" & l(3) & "', '" & l(3) & "')")
+                Sql("INSERT INTO Tbl_Familia (strCodigo, strDescricao) VALUES ('" & l(3) & "', 'Família " & l(3) & "')")
+            End If
+        Next
+    End Sub
+
+    Private Shared Sub Rececionado(sscc As String, ssccRececionado As String, qtd As Integer)
+        Sql("INSERT INTO Mov_Recessao_Confecao_Lin (strNumDocumento, strSSCC, strSSCCRececionado, fltQtdRececionada) VALUES ('9901', '" &
+            sscc & "', '" & ssccRececionado & "', " & qtd & ")")
+    End Sub
+
+    ''' <summary>Opens the receiving screen on the client's order: its client tile, then its order tile.</summary>
+    Private Shared Function AbreRececao(cliente As String, numOf As String) As Form
+        Dim f = Abre(New FormExpedicaoRececao)
+        Dim clientes = CType(Vista(f, "gcClientes"), TileView)
+        ClicaTile(clientes, clientes.LocateByValue("col_codigo", cliente))
+        Dim ordens = CType(Vista(f, "gcOF"), TileView)
+        ClicaTile(ordens, ordens.LocateByValue("col_numero", numOf))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ScanningAPalletTicksEveryRowOfItAndEmptiesTheField()
+        Sessao.Inicia()
+        ExpedicaoConfecao("GRC1", "GROF1", "GREXP1", {"GRS01", "GRJ1", 10, "GRF1"}, {"GRS02", "GRJ2", 4, "GRF1"})
+        ' Two partial receipts of the first pallet show it on two rows.
+        Rececionado("GRS01", "GRS01A", 3)
+        Rececionado("GRS01", "GRS01B", 2)
+        Dim f = AbreRececao("GRC1", "GROF1")
+        Try
+            Dim artigos = Vista(f, "gcArtigos")
+            Assert.Equal({"GRS01", "GRS01", "GRS02"}, Coluna(artigos, "col_sscc").OrderBy(Function(x) x))
+
+            Dim sscc = CType(Controlo(f, "txtSSCC"), Control)
+            sscc.Text = "GRS01"
+            Dim caixa = sscc.Controls.OfType(Of TextBox).Single()
+            Assert.Empty(Dialogos.Corre(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caixa, {New KeyEventArgs(Keys.Enter)})))
+
+            For h = 0 To artigos.DataRowCount - 1
+                Assert.Equal(CStr(artigos.GetRowCellValue(h, "col_sscc")) = "GRS01", CBool(artigos.GetRowCellValue(h, "col_check")))
+            Next
+            Assert.Equal("", sscc.Text)
+        Finally
+            Dialogos.Corre(Sub() f.Close(), Function(d) DialogResult.Yes)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShipmentWithPendingRowsOutsideTheFamilyShownIsNotMarkedComplete()
+        Sessao.Inicia()
+        ExpedicaoConfecao("GRC2", "GROF2", "GREXP2", {"GRS03", "GRJ3", 5, "GRF2"}, {"GRS04", "GRJ4", 6, "GRF3"})
+        Rececionado("GRS03", "GRS03A", 5)
+        Dim f = AbreRececao("GRC2", "GROF2")
+        Try
+            Dim familias = CType(Vista(f, "gcFamilias"), TileView)
+            ClicaTile(familias, familias.LocateByValue("col_cod_familia", "GRF2"))
+            Assert.Equal({"GRS03"}, Coluna(Vista(f, "gcArtigos"), "col_sscc"))
+
+            Dialogos.Corre(Sub() CType(Controlo(f, "btnAdicionarLinha"), Button).PerformClick())
+            Assert.False(CBool(Valor("SELECT bitCompleto FROM Mov_Expedicao_Cab WHERE strNumero = 'GREXP2'")))
+        Finally
+            Dialogos.Corre(Sub() f.Close(), Function(d) DialogResult.Yes)
+        End Try
+    End Sub
+
+#End Region
 
     Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))

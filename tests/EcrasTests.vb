@@ -565,6 +565,41 @@ Public Class EcrasTests
         End Try
     End Sub
 
+    ''' <summary>A saved shipment to a workshop, with its SSCC lines, as the confeção shipment screen saves it.</summary>
+    Private Shared Sub ExpedicaoConfecao(numero As String, ParamArray ssccs() As String)
+        Rst("INSERT INTO Mov_Expedicao_Cab (strNumero, strNumeroOf, strCodConfecao, dtmDataRegisto, bitEliminado) VALUES (@n, 'ECOF1', 'ECCONF', @d, 0)", "@n", numero, "@d", Now)
+        For Each s In ssccs
+            Rst("INSERT INTO Mov_Expedicao_Lin (strNumExpedicao, strSSCC, strCodArtigo, fltQtd, dtmDataExpedicao, strCodConfecao, bitEliminado) VALUES (@n, @s, 'ECART7', 1, @d, 'ECCONF', 0)",
+                "@n", numero, "@s", s, "@d", Now)
+        Next
+    End Sub
+
+    ''' <summary>Expedição à confeção: with a saved shipment loaded, an SSCC of another saved shipment is scanned and the switch accepted; the sheet then holds that shipment's lines only.</summary>
+    <Fact>
+    Public Sub ConfectionShipmentSwitchesToTheSavedShipmentOfAScannedSscc()
+        Sessao.Inicia()
+        ' The screen takes only SSCCs with the company's own prefix.
+        Dim prefixo = "3" & Class_RstGlobais.CodPaisEAN & Class_RstGlobais.CodRegCodipor
+        Dim a1 = prefixo & "0009320101", b1 = prefixo & "0009320201", b2 = prefixo & "0009320202"
+        ExpedicaoConfecao("ECOF1-1", a1)
+        ExpedicaoConfecao("ECOF1-2", b1, b2)
+        Dim f = Abre(New FormExpedicao)
+        Try
+            Dim folha = CType(Campo(Of DevExpress.XtraGrid.GridControl)(f, "gcFolhaExpedicao").MainView, DevExpress.XtraGrid.Views.Base.ColumnView)
+            Dim ssccs = Function() Enumerable.Range(0, folha.DataRowCount).Select(Function(h) CStr(folha.GetRowCellValue(h, "col_sscc"))).OrderBy(Function(x) x).ToArray()
+            Campo(Of Object)(f, "txtNumExp").EditValue = "ECOF1-1"
+            Assert.Empty(Enter(f, "txtNumExp_KeyDown"))
+            Assert.Equal({a1}, ssccs())
+
+            Campo(Of Object)(f, "txtSSCC").EditValue = b1
+            Assert.Contains("SSCC já existe numa expedição", Assert.Single(Enter(f, "txtSSCC_KeyDown", Function(d) DialogResult.Yes)))
+            Assert.Equal("ECOF1-2", Campo(Of Object)(f, "txtNumExp").EditValue)
+            Assert.Equal({b1, b2}, ssccs())
+        Finally
+            Dialogos.Corre(Sub() f.Close(), Function(d) DialogResult.Yes)
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Samples"

@@ -10,6 +10,13 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub UserWithNoLoginYetIsNotOnline()
+        Sessao.Inicia()
+        Dim user As New Class_RstUtilizador With {.IdUtilizador = 987654}
+        Assert.False(user.Online())
+    End Sub
+
+    <Fact>
     Public Sub EmptyLoginAndWrongPasswordAreRefused()
         Sessao.Inicia()
         Assert.NotEqual("", FormRst1Login.Autentica("", "admin"))

@@ -297,6 +297,52 @@ Public Class MovimentosTests
         etiquetas.Close()
     End Sub
 
+    <Fact>
+    Public Sub LoweringTheRejectsAtTheOvenExitGivesThePiecesBack()
+        Sessao.Inicia()
+        Rst("INSERT INTO Tbl_MotivosQuebra (strCodMotivo, strDescricaoMotivo, bitExterno, bitNaoEstampado) VALUES ('MVR64', 'MV risco', 0, 0)")
+        Dim sscc = SsccEmProducao(64)
+        Dim f = AbreSaida(64, sscc)
+        Escreve(f, "ButtonCarroNC", "8")
+        Dim caixa = Campo(Of Control)(f, "TextBoxQtdNC")
+        ' 5 pieces are rejected, then the operator lowers that to 2: 3 of them go back to the pallet.
+        For Each n In {5, 2}
+            Dim motivo = Function(d As Form) As DialogResult
+                             For Each r As DataGridViewRow In Campo(Of DataGridView)(d, "DataGridViewMotivos").Rows
+                                 If CStr(r.Cells("Motivo").Value) = "MV risco" Then r.Cells("Qtd").Value = n
+                             Next
+                             Chama(d, "Soma")
+                             Campo(Of Button)(d, "ButtonOK").PerformClick()
+                             Return DialogResult.OK
+                         End Function
+            Dialogos.Corre(Sub() GetType(Control).GetMethod("OnMouseClick", Membros).Invoke(caixa, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), motivo)
+        Next
+        Assert.Equal("2", caixa.Text)
+        Assert.Equal("38", Campo(Of Control)(f, "TextBoxQtd").Text)
+        Assert.Equal(38.0, Qtd(sscc))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LabelMaintenanceDeletesOnlyTheSsccItShows()
+        Sessao.Inicia()
+        Dim mostrado = NovoSscc("MVL65", 20)
+        Dim outro = NovoSscc("MVL66", 20)
+        Dim eliminado = Function(s As String) Rst("SELECT 1 FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s AND bitEliminado = 1", "@s", s).Rows.Count = 1
+        Dim f = Abre(New Form3CorrigirSSCC)
+        Escreve(f, "TextBoxSSCC", Curto(mostrado))
+        Assert.Empty(Tecla(f, "TextBoxSSCC_KeyDown"))
+        ' Another number typed in the search box, without loading it, is not what gets deleted.
+        Escreve(f, "TextBoxSSCC", Curto(outro))
+        Clica(f, "Button15_Click", Function(d) DialogResult.Yes)
+        Assert.False(eliminado(outro))
+        Assert.False(eliminado(mostrado))
+        Escreve(f, "TextBoxSSCC", Curto(mostrado))
+        Assert.Contains(Clica(f, "Button15_Click", Function(d) DialogResult.Yes), Function(t) t.Contains("Eliminado com sucesso"))
+        Assert.True(eliminado(mostrado))
+        f.Close()
+    End Sub
+
 #End Region
 
     Private Shared Sub SeedSscc(sscc As String, lote As String, qtd As Double)
