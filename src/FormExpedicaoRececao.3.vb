@@ -6,9 +6,6 @@ Imports DevExpress.XtraGrid.Columns
 Partial Public Class FormExpedicaoRececao
     Inherits System.Windows.Forms.Form
 
-    Private linhasGravadas As Boolean
-    Private cabecalhoGravado As Boolean
-
     Private Sub gc_tvFamilias_ItemClick(sender As Object, e As TileViewItemClickEventArgs) Handles gc_tvFamilias.ItemClick
         Dim selecionado As Integer = gc_gvArtigos.SelectedRowsCount
         '---
@@ -60,8 +57,7 @@ Partial Public Class FormExpedicaoRececao
         ' returned.
         Dim validado As Boolean = validarLinhas()
         If validado Then
-            gravarDocumentoRecessao()
-            If linhasGravadas Then
+            If gravarDocumentoRecessao() Then
                 For i = 0 To gc_gvArtigos.RowCount - 1 Step 1
                     gc_gvArtigos.UnselectRow(i)
                 Next
@@ -342,8 +338,7 @@ Partial Public Class FormExpedicaoRececao
         If recessaoSaved = False Then
             carregarIdDocumento()
         End If
-        updateCab()
-        If Not cabecalhoGravado Then Exit Sub
+        If Not updateCab() Then Exit Sub
         Dim erro As Boolean = False
         GravaEntradaERP(erro)
         If erro Then Exit Sub
@@ -354,7 +349,7 @@ Partial Public Class FormExpedicaoRececao
     ''' <summary>
     ''' Saves only the header fields from the form. Lines are written by gravarDocumentoRecessao.
     ''' </summary>
-    Private Sub updateCab()
+    Private Function updateCab() As Boolean
         Dim idDoc As Integer = txtIdDocumento.EditValue
 
         '========================
@@ -383,21 +378,20 @@ Partial Public Class FormExpedicaoRececao
 
             If Not cabDoc.gravar(cn, transaction) Then Throw New Exception
             transaction.Commit()
-            cabecalhoGravado = True
+            updateCab = True
         Catch ex As Exception
-            cabecalhoGravado = False
             Microsoft.VisualBasic.MsgBox("Erro ao gravar cabeçalho do documento", vbCritical)
             transaction.Rollback()
         Finally
             cn.Close()
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' The header and every checked line share one transaction. Any failed gravar rolls everything
     ''' back and shows the message, and the button is disabled only on commit.
     ''' </summary>
-    Private Sub gravarDocumentoRecessao()
+    Private Function gravarDocumentoRecessao() As Boolean
         Dim gravado As Boolean = False
         Dim idDoc As Integer = txtIdDocumento.EditValue
 
@@ -479,13 +473,12 @@ Partial Public Class FormExpedicaoRececao
 
         End Try
 
-        linhasGravadas = gravado
         If gravado Then
             btnGuardarDocumento.Enabled = False
         End If
+        Return gravado
 
-
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Builds one stock movement of type R_CON in the ERP. The lines come from this document's view

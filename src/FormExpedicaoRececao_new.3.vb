@@ -24,12 +24,10 @@ Partial Public Class FormExpedicaoRececao_new
             linhaValida = False
         End Try
 
+        ' Only stored lines clear the selection. With the selection cleared, the next click
+        ' fails the SelectedRowsCount check in validarLinhas until rows are selected again.
         If linhaValida Then
-            gravarDocumentoRecessao()
-
-            ' Only stored lines clear the selection. With the selection cleared, the next click
-            ' fails the SelectedRowsCount check in validarLinhas until rows are selected again.
-            If linhasGravadas Then
+            If gravarDocumentoRecessao() Then
                 For x As Integer = 0 To gc_gvArtigos.RowCount - 1
                     gc_gvArtigos.UnselectRow(x)
                 Next
@@ -107,8 +105,8 @@ Partial Public Class FormExpedicaoRececao_new
         Next
 
         ' Every ticked row is checked by the loop above before any label is split or written.
-        ' The upper bound is fixed
-        ' when the loop starts, so rows appended by updateDivideSSCC are not visited here.
+        ' The upper bound is fixed when the loop starts, so rows appended by updateDivideSSCC are
+        ' not visited here.
         For i As Integer = 0 To gc_gvArtigos.RowCount - 1
             Dim checked As Boolean = gc_gvArtigos.GetRowCellValue(i, "col_check")
             If checked Then 'Apenas corre as linhas selecionadas
@@ -122,30 +120,6 @@ Partial Public Class FormExpedicaoRececao_new
                 Dim localizacao_pack As String = gc_gvArtigos.GetRowCellValue(i, "col_localizacao_pack")
                 Dim f_sscc As String = gc_gvArtigos.GetRowCellValue(i, "col_sscc")
                 Dim codArmDestino As String = If(IsDBNull(gc_gvArtigos.GetRowCellValue(i, "col_cod_arm_destino")), "", gc_gvArtigos.GetRowCellValue(i, "col_cod_arm_destino"))
-
-                If qtdPendente = 0 Then
-                    MsgBox("Está tentado receber sem quantidade pendente." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
-                    Return False
-                End If
-
-                ' Article and pack quantities draw on the same pending quantity: pending 10 with 6
-                ' as article and 5 as pack gives 11 and is rejected.
-                If qtdRecebendo + qtdRecebendo_pack > qtdPendente Then
-                    MsgBox("Está tentado receber uma quantidade maior à que tem para receber." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
-                    Return False
-                End If
-
-                If qtdRecebendo = 0 And qtdRecebendo_pack = 0 Then
-                    MsgBox("Está tentado receber uma quantidade igual a 0." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
-                    Return False
-                End If
-
-                ' One location is enough; each branch below runs only for its own non-empty
-                ' location.
-                If String.IsNullOrWhiteSpace(localizacao) And String.IsNullOrWhiteSpace(localizacao_pack) Then
-                    MsgBox("Está tentado receber sem indicar uma localização." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
-                    Return False
-                End If
 
                 'Validações e atualizações de armazéns de artigos e packs pendentes
                 If qtdRecebendo > 0 And Not String.IsNullOrWhiteSpace(localizacao) Then
@@ -203,6 +177,8 @@ Partial Public Class FormExpedicaoRececao_new
             Return False
         End If
 
+        ' Article and pack quantities draw on the same pending quantity: pending 10 with 6
+        ' as article and 5 as pack gives 11 and is rejected.
         If qtdRecebendo + qtdRecebendo_pack > qtdPendente Then
             MsgBox("Está tentado receber uma quantidade maior à que tem para receber." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
             Return False
@@ -213,6 +189,8 @@ Partial Public Class FormExpedicaoRececao_new
             Return False
         End If
 
+        ' One location is enough; each branch of validarLinhas runs only for its own non-empty
+        ' location.
         If String.IsNullOrWhiteSpace(localizacao) And String.IsNullOrWhiteSpace(localizacao_pack) Then
             MsgBox("Está tentado receber sem indicar uma localização." + vbCrLf + f_sscc, MsgBoxStyle.Exclamation, "BE TRACE")
             Return False

@@ -5,9 +5,7 @@ Imports BETRACEDLL
 Partial Public Class FormExpedicaoRececao_new
     Inherits System.Windows.Forms.Form
 
-    Private linhasGravadas As Boolean
-
-    Private Sub gravarDocumentoRecessao()
+    Private Function gravarDocumentoRecessao() As Boolean
 
         Dim Erro As Boolean = False
 
@@ -110,13 +108,12 @@ Partial Public Class FormExpedicaoRececao_new
             cn = Nothing
         End Try
 
-        linhasGravadas = Erro
         If Erro Then
             btnGuardarDocumento.Enabled = False
         End If
+        Return Erro
 
-
-    End Sub
+    End Function
 
 
     Private Sub GravaEntradaERP(ByRef Erro As Boolean)
