@@ -35,6 +35,7 @@ Public Class FormLocalizacaoQuadros
             'Atualizar tabela
             CarregaTabela()
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -184,6 +185,7 @@ Public Class FormLocalizacaoQuadros
                             'Atualizar tabela
                             Call CarregaTabela()
                         End If
+                        frm.Dispose()
 
                     End If
                 End If
@@ -248,10 +250,10 @@ Public Class FormLocalizacaoQuadros
 
         'DATA
         If Me.chkData.Checked Then
-            ' The date filter applies only while chkData is checked, and it compares the picker's
-            ' full DateTime value.
-            strParam = " dtmData = @dtmData AND "
-            cmd.Parameters.AddWithValue("@dtmData", Me.dtData.Value)
+            ' The date filter applies only while chkData is checked, and it matches any time on
+            ' the picker's day.
+            strParam = " dtmData >= @dtmData AND dtmData < DATEADD(day, 1, @dtmData) AND "
+            cmd.Parameters.AddWithValue("@dtmData", Me.dtData.Value.Date)
         End If
 
         'Cod Cliente
@@ -333,7 +335,7 @@ Public Class FormLocalizacaoQuadros
         ' names.
         cmd.CommandText = "SELECT ClienteCodigo, ClienteNome FROM View_Clientes ORDER BY " + orderBy
 
-        ' A failure returns an empty table, which leaves the combos empty without any message.
+        ' On error the message is shown and an empty table is returned, which leaves the combos empty.
         Try
             cnn.Open()
 
@@ -341,7 +343,7 @@ Public Class FormLocalizacaoQuadros
             dtDados.Load(dtReader)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             cnn.Close()
         End Try
