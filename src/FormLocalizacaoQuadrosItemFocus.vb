@@ -70,6 +70,7 @@ Public Class FormLocalizacaoQuadrosItemFocus
         End If
         If SelectedIdsMatch(cbCodCliente, cbNomeCliente) = False Then
             MessageBox.Show("O Código de Cliente não corresponde com o nome do Cliente", "ERRO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End If
 
         Dim codDesenho As String = txtCodDesenho.Text
@@ -179,10 +180,11 @@ Public Class FormLocalizacaoQuadrosItemFocus
             connection.Open()
             Dim SqlDataReader As SqlDataReader = command.ExecuteReader()
 
-            ' Any exception is swallowed, so callers get an empty or partly filled table and the
-            ' combo boxes simply stay short.
+            ' Any exception is reported to the user, and callers then get an empty or partly
+            ' filled table, so the combo boxes stay short.
             dataTable.Load(SqlDataReader)
         Catch ex As Exception
+            MessageBox.Show("Ocorreu um erro ao obter a lista de clientes: " & ex.Message, "ERRO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             connection.Close()
         End Try
