@@ -351,6 +351,7 @@ Partial Public Class FormManutencaoStock
 
         Dim obj_excel As New Microsoft.Office.Interop.Excel.Application()
         Dim wb As Microsoft.Office.Interop.Excel.Workbook = obj_excel.Workbooks.Open(caminho)
+        Try
         Dim ws As Microsoft.Office.Interop.Excel.Worksheet = wb.Worksheets(1)
         Dim rg As Microsoft.Office.Interop.Excel.Range = ws.UsedRange
 
@@ -363,6 +364,7 @@ Partial Public Class FormManutencaoStock
 
         ' BeginUpdate stops the grid repainting on every added row until EndUpdate.
         GridView1.BeginUpdate()
+        Try
         GridControl1.DataSource = table
         Class_RstGlobais.atualizaProgressBar(FormRst0Principal.ToolStripProgressBar1, 0)
 
@@ -401,14 +403,18 @@ Partial Public Class FormManutencaoStock
         Next
 
         Class_RstGlobais.atualizaProgressBar(FormRst0Principal.ToolStripProgressBar1, 0)
+        Finally
         GridView1.EndUpdate()
+        End Try
 
         GridView1.BestFitColumns()
 
         ' The workbook is closed and Excel is quit so that no Excel instance is left open after
         ' reading.
+        Finally
         wb.Close()
         obj_excel.Quit()
+        End Try
     End Sub
 
     Private Sub CarregarArmazens()
