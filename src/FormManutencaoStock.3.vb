@@ -90,7 +90,7 @@ Partial Public Class FormManutencaoStock
     Private Sub txtSSCC_Leave(sender As Object, e As EventArgs) Handles txtSSCC.Leave
         ValidarSSCC()
     End Sub
-    Private Sub txtSSCC_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtSSCC.Validating
+    Private Sub txtSSCC_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtQtdSSCC.Validating
         ' On overflow, str keeps 0 and is then written back. Both failure paths therefore leave
         ' the quantity at 0.
         Dim str As Decimal = 0
@@ -194,7 +194,7 @@ Partial Public Class FormManutencaoStock
         If e.RowHandle < 0 Then Exit Sub
         Dim _dt As DataTable = GridControl1.DataSource
         ' Errors set through SetColumnError in CellValueChanged are what colour these cells.
-        Dim _msgErro = _dt.Rows(e.RowHandle).GetColumnError(e.Column.FieldName)
+        Dim _msgErro = GridView1.GetDataRow(e.RowHandle).GetColumnError(e.Column.FieldName)
 
         If Not String.IsNullOrWhiteSpace(_msgErro) Then
             e.Appearance.BackColor = Color.LightYellow
@@ -211,18 +211,18 @@ Partial Public Class FormManutencaoStock
             ' in upper case.
             Dim codArtNaoExistente As Boolean = Not Class_RstArtigo.GetListaSimples.Exists(Function(x) x = producto)
             If codArtNaoExistente Then
-                dt.Rows(e.RowHandle).SetColumnError("col_artigo", "Artigo inexistente.")
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_artigo", "Artigo inexistente.")
             Else
-                dt.Rows(e.RowHandle).SetColumnError("col_artigo", Nothing)
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_artigo", Nothing)
             End If
         ElseIf e.Column Is GridView1.Columns("col_lote") Then
             Dim Lote = e.Value.ToString().ToUpper()
             ' This flag is True when the lot is absent from the list.
             Dim lotFinded As Boolean = Not obj_RstMovLotes.GetListaSimples.Exists(Function(x) x = Lote)
             If lotFinded Then
-                dt.Rows(e.RowHandle).SetColumnError("col_lote", "Lote inexistente.")
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_lote", "Lote inexistente.")
             Else
-                dt.Rows(e.RowHandle).SetColumnError("col_lote", Nothing)
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_lote", Nothing)
             End If
         ElseIf e.Column Is GridView1.Columns("col_pcr") Then
             Dim pcr As Decimal = 0
@@ -232,25 +232,25 @@ Partial Public Class FormManutencaoStock
                 ' and fails.
                 pcr = e.Value.ToString().Replace(".", SeparadorDecimal).Replace(",", SeparadorDecimal)
             Catch ex As Exception
-                dt.Rows(e.RowHandle).SetColumnError("col_pcr", "Insira uma valor numérico.")
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_pcr", "Insira uma valor numérico.")
                 Exit Sub
             End Try
             ' Only negative values are rejected; zero is accepted.
             If pcr < 0 Then
-                dt.Rows(e.RowHandle).SetColumnError("col_pcr", "PCR não válido.")
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_pcr", "PCR não válido.")
             Else
-                dt.Rows(e.RowHandle).SetColumnError("col_pcr", Nothing)
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_pcr", Nothing)
             End If
         ElseIf e.Column Is GridView1.Columns("col_qtd") Then
             Dim qtd As Decimal = 0
             Try
                 qtd = e.Value.ToString().Replace(".", SeparadorDecimal).Replace(",", SeparadorDecimal)
             Catch ex As Exception
-                dt.Rows(e.RowHandle).SetColumnError("col_qtd", "Insira uma valor numérico.")
+                GridView1.GetDataRow(e.RowHandle).SetColumnError("col_qtd", "Insira uma valor numérico.")
                 Exit Sub
             End Try
             ' Any number clears the quantity error, including zero and negative values.
-            dt.Rows(e.RowHandle).SetColumnError("col_qtd", Nothing)
+            GridView1.GetDataRow(e.RowHandle).SetColumnError("col_qtd", Nothing)
         End If
     End Sub
     Private Sub Controlos_Properties_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles glueLocalizacoes.ButtonClick, glueArmazens.ButtonClick, glueLotes.ButtonClick
@@ -402,18 +402,20 @@ Partial Public Class FormManutencaoStock
             If tnpEtiqueta.PageVisible Then tabPane.SelectedTabPage = tnpEtiqueta
 
             Dim peiteAll As Boolean = chkEtiquetasUnitarias.Checked
-            ' Printing gets the open connection and transaction, so it runs inside the same
-            ' transaction as the label creation. The commit happens only after printing returns.
-            Await ImprimirEtiqueta(peiteAll, "", cn, trn)
+            ' The label creation is committed before printing, so no transaction stays open
+            ' while the labels are printed.
             trn.Commit()
+            btnConfirmarNovoSSCC.Enabled = False
+            Await ImprimirEtiqueta(peiteAll, "", Nothing, Nothing)
 
         Catch ex As Exception
-            ' A failure anywhere after BeginTransaction undoes both the label creation and the
+            ' A failure before the commit undoes both the label creation and the
             ' state change to 3.
-            trn.Rollback()
+            If trn.Connection IsNot Nothing Then trn.Rollback()
             MsgBox("ERRO: " & ex.Message & vbNewLine & ex.StackTrace, vbCritical, "BE TRACE")
             atualizaProgressBar(FormRst0Principal.ToolStripProgressBar1, 0)
         Finally
+            btnConfirmarNovoSSCC.Enabled = True
             cn.Close()
             cmd = Nothing
             trn = Nothing

@@ -587,7 +587,7 @@ Public Class MovimentosTests
         Assert.Equal("7", Campo(Of Control)(f, "LabelRstQtd").Text)
         Assert.Equal("MVL71", Campo(Of Control)(f, "LabelRstLote").Text)
 
-        ' The job prints the label, then commits the new SSCC.
+        ' The job commits the new SSCC, then prints the label.
         Dim fim = Date.Now.AddSeconds(20)
         Do While (IO.Directory.GetFiles(pasta).Length = etiquetas OrElse Rst("SELECT * FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc).Rows.Count = 0) AndAlso Date.Now < fim
             Application.DoEvents()
