@@ -53,6 +53,7 @@ Partial Public Class FormManutencaoStock
 
         Dim mSSCC As New Class_RstSSCC
 
+        Try
         For Each rowArtigo As DataRow In dtArtigo.Rows
 
             ' Cleared on each row so the previous row's code never carries into this row's label.
@@ -92,9 +93,10 @@ Partial Public Class FormManutencaoStock
 
             End If
         Next
-
-        ' Closed first so the log is flushed and unlocked before it is opened or deleted.
-        writer.Close()
+        Finally
+            ' Closed first so the log is flushed and unlocked before it is opened or deleted.
+            writer.Close()
+        End Try
 
         'Prompt se quiser abrir ficheiro log caso tenha ocorrido erros, caso contrário
         'apaga ficheiro log
