@@ -39,9 +39,9 @@ Partial Public Class FormMapas
     ''' Worker que carrega os filtros aplicados ao mapa
     ''' </summary>
     Private Sub bwGridFiltros_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwGridFiltros.DoWork
-        Dim view As String = CType(glueViews.EditValue, String)
+        Dim view As String = CType(Me.Invoke(New Func(Of Object)(Function() glueViews.EditValue)), String)
         ' The map id comes from txtIdMapa's text and must convert to Integer.
-        Dim idMapa As Integer = CType(txtIdMapa.Text, Integer)
+        Dim idMapa As Integer = CType(Me.Invoke(New Func(Of Object)(Function() txtIdMapa.Text)), Integer)
         GridFiltros = BETRACEDLL.Class_RstMapa.GetFiltrosView(view, idMapa)
     End Sub
     Private Sub bwGridFiltros_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwGridFiltros.RunWorkerCompleted
@@ -217,14 +217,14 @@ Partial Public Class FormMapas
                 filtrosTemp.Add(filtrosAdicioais)
             End If
 
-            ' There are four items only when the clause held both the date range and at least one
-            ' "AND" filter. A date range alone leaves three items and falls to the clearing
-            ' branch, so the date controls are not filled.
-            If Not filtrosTemp Is Nothing AndAlso filtrosTemp.Count = 4 Then
+            ' There are four items when the clause held both the date range and at least one
+            ' "AND" filter. A date range alone leaves three items and fills only the date
+            ' controls.
+            If Not filtrosTemp Is Nothing AndAlso filtrosTemp.Count >= 3 Then
                 Dim colunaData As String = CType(filtrosTemp(0), String)
                 Dim dataInicio As String = CType(filtrosTemp(1), String)
                 Dim dataFim As String = CType(filtrosTemp(2), String)
-                Dim filtrosValores As Dictionary(Of String, String) = CType(filtrosTemp(3), Dictionary(Of String, String))
+                Dim filtrosValores As Dictionary(Of String, String) = If(filtrosTemp.Count = 4, CType(filtrosTemp(3), Dictionary(Of String, String)), New Dictionary(Of String, String))
 
                 glueColunaData.EditValue = colunaData
                 dtpDataInicio.EditValue = dataInicio
@@ -383,12 +383,12 @@ Partial Public Class FormMapas
     End Sub
 
     Private Sub bwFiltros2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwFiltros2.RunWorkerCompleted
-        Dim filtrosTemp = CType(e.Result, List(Of Object))
-        If Not filtrosTemp Is Nothing AndAlso filtrosTemp.Count = 4 Then
+        Dim filtrosTemp = If(e.Error Is Nothing AndAlso Not e.Cancelled, CType(e.Result, List(Of Object)), Nothing)
+        If Not filtrosTemp Is Nothing AndAlso filtrosTemp.Count >= 3 Then
             Dim colunaData As String = CType(filtrosTemp(0), String)
             Dim dataInicio As String = CType(filtrosTemp(1), String)
             Dim dataFim As String = CType(filtrosTemp(2), String)
-            Dim filtrosValores As Dictionary(Of String, String) = CType(filtrosTemp(3), Dictionary(Of String, String))
+            Dim filtrosValores As Dictionary(Of String, String) = If(filtrosTemp.Count = 4, CType(filtrosTemp(3), Dictionary(Of String, String)), New Dictionary(Of String, String))
 
             glueColunaData.EditValue = colunaData
             dtpDataInicio.EditValue = dataInicio
@@ -397,9 +397,12 @@ Partial Public Class FormMapas
             For i = 0 To lcFiltros.Controls.Count - 1
                 Dim strNome As String = lcFiltros.Controls(i).Name
                 If filtrosValores.ContainsKey(strNome) Then
-                    ' Unlike CarregarFiltrosView, this sets every matched control through Text,
-                    ' CheckEdit included, rather than through Checked.
-                    lcFiltros.Controls(i).Text = filtrosValores(strNome)
+                    ' As in CarregarFiltrosView, a CheckEdit is set through Checked.
+                    If TypeOf (lcFiltros.Controls(i)) Is DevExpress.XtraEditors.CheckEdit Then
+                        TryCast(lcFiltros.Controls(i), CheckEdit).Checked = CBool(filtrosValores(strNome))
+                    Else
+                        lcFiltros.Controls(i).Text = filtrosValores(strNome)
+                    End If
                 End If
             Next
 
