@@ -81,7 +81,7 @@ Public Class FormModeloArtigos
         If ALTERACOES Then
             Select Case MsgBox("Pretende gravar as alterações efetuadas?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton3, "BE TRACE")
                 Case MsgBoxResult.Yes
-                    If Gravar() Then Me.Close()
+                    Gravar(True)
                 Case MsgBoxResult.No
                     Me.Close()
                 Case MsgBoxResult.Cancel
