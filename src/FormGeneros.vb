@@ -247,6 +247,8 @@ Public Class FormGeneros
 
         '-- Gravar o campo Eliminado no datatable
         gc_gvGenero.SetRowCellValue(linha, "col_eliminado", True)
+        btnGuardar.Enabled = True
+        gravar(gc_gvGenero.GetRowCellValue(linha, "col_cod"), gc_gvGenero.GetRowCellValue(linha, "col_desc"), True)
         gc_gvGenero.FocusedRowHandle = Int32.MinValue
     End Sub
     Private Sub gc_gvMotivos_RowCountChanged(sender As Object, e As EventArgs) Handles gc_gvGenero.RowCountChanged

@@ -117,8 +117,6 @@ Public Class FormMotivos
         Dim myEliminado As Boolean = chkEliminado.Checked
 
 
-        CarregarMotivos()
-
         ' An empty code means a new reason, so a code is generated for it. A filled code means an
         ' existing reason being edited.
         If String.IsNullOrWhiteSpace(myCod) Then
@@ -134,6 +132,8 @@ Public Class FormMotivos
             myCod = txtCodMotivo.EditValue
         End If
 
+        CarregarMotivos()
+
         Dim dt As DataTable = gcMotivos.DataSource
         Dim Row As DataRow
         Row = dt.NewRow
@@ -144,7 +144,7 @@ Public Class FormMotivos
         Else
             txtDescricaoMotivo.ResetBackColor()
 
-            If Not (chkInterrupcao.Checked Or chkQuebra.Checked) Then
+            If Not (myInterrupcao Or myQuebra) Then
                 chkQuebra.BackColor = Color.LightCoral
                 chkInterrupcao.BackColor = Color.LightCoral
             Else
@@ -198,11 +198,14 @@ Public Class FormMotivos
 
     Private Sub GerarCodigo()
         Dim cod As String = ""
+        Dim desc As String = txtDescricaoMotivo.EditValue
+        Dim interrupcao As Boolean = chkInterrupcao.Checked
+        Dim quebra As Boolean = chkQuebra.Checked
         CarregarMotivos()
 
         ' Uses the same conditions as the checks in btnAdicionar_Click.
-        If Not String.IsNullOrWhiteSpace(txtDescricaoMotivo.EditValue) And (chkInterrupcao.Checked Or chkQuebra.Checked) Then
-            If chkQuebra.Checked Then
+        If Not String.IsNullOrWhiteSpace(desc) And (interrupcao Or quebra) Then
+            If quebra Then
                 cod &= "Q-"
             Else
                 cod &= "I-"
@@ -210,8 +213,8 @@ Public Class FormMotivos
             ' Builds the prefix plus the row count + 1, joined as text. For example, 7 rows with
             ' Quebra checked gives "Q-8". Rows marked deleted are still counted.
             cod &= gc_gvMotivos.RowCount + 1
-            Me.txtCodMotivo.EditValue = cod
         End If
+        Me.txtCodMotivo.EditValue = cod
 
     End Sub
 
@@ -277,8 +280,10 @@ Public Class FormMotivos
     Private Sub MenuContexto_EliminarLinha(sender As Object, e As EventArgs)
         Dim item As DXMenuItem = CType(sender, DXMenuItem)
         Dim row As Integer = CInt(item.Tag)
-        ' Changes only the grid's data; gravar is not called here.
+        ' Marks the row in the grid's data and stores it through gravar.
         gc_gvMotivos.SetRowCellValue(row, "col_eliminado", True)
+        btnGuardar.Enabled = True
+        gravar(gc_gvMotivos.GetRowCellValue(row, "col_cod"), gc_gvMotivos.GetRowCellValue(row, "col_desc"), gc_gvMotivos.GetRowCellValue(row, "col_interrupcao"), gc_gvMotivos.GetRowCellValue(row, "col_quebra"), True)
         gc_gvMotivos.FocusedRowHandle = Integer.MinValue
     End Sub
 
