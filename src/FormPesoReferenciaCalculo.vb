@@ -51,7 +51,7 @@ Public Class FormPesoReferenciaCalculo
             End If
 
             Try
-                Dim Con As New SqlConnection(Class_RstGlobais.conexao)
+                Using Con As New SqlConnection(Class_RstGlobais.conexao)
 
                 Con.Open()
 
@@ -64,6 +64,7 @@ Public Class FormPesoReferenciaCalculo
 
                 resultado = cmdUpdate.ExecuteNonQuery()
                 Con.Close()
+                End Using
 
             Catch ex As Exception
                 ' Rethrown so the outer handler shows its single validation message.
@@ -111,7 +112,7 @@ Public Class FormPesoReferenciaCalculo
         End Try
         ' Zero or negative results, such as a reading at or below the tare, are shown as "NaN"
         ' rather than as a weight.
-        If pesoReferencia <= 0 Then
+        If pesoReferencia <= 0 OrElse Double.IsInfinity(pesoReferencia) Then
             Me.TextBoxPesoRef.Text = "NaN"
             Exit Sub
         Else
