@@ -69,6 +69,7 @@ Partial Public Class FormProdAmostras
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
+                    Throw
                 Finally
                     cn.Close()
                 End Try
@@ -95,7 +96,7 @@ Partial Public Class FormProdAmostras
                     idCabecalho = CInt(objReader)
 
                 Catch ex As Exception
-
+                    Throw
                 Finally
                     cn.Close()
                 End Try
@@ -127,6 +128,7 @@ Partial Public Class FormProdAmostras
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
+                    Throw
                 Finally
                     cn.Close()
                 End Try
@@ -398,7 +400,7 @@ Partial Public Class FormProdAmostras
         If GetEtiquetaSelecionada(intIdSSCC, intIdAmostrasLin) Then
 
             Try
-                Dim cn As New SqlConnection(conexao)
+                Using cn As New SqlConnection(conexao)
                 cn.Open()
                 ' Deletion only sets bitEliminado, first on the SSCC header and then on its sample
                 ' line. Rows stay in the tables.
@@ -411,8 +413,10 @@ Partial Public Class FormProdAmostras
                 cmdEliminaSSCC_Amostras.Parameters.AddWithValue("@intIdSSCC", intIdAmostrasLin)
                 cmdEliminaSSCC_Amostras.ExecuteNonQuery()
                 cn.Close()
+                End Using
             Catch ex As Exception
-
+                MsgBox("Erro: " & ex.Message, MsgBoxStyle.Critical, "Be-Trace")
+                Exit Sub
             End Try
 
             MsgBox("SSCC Eliminado com Sucesso!")
@@ -463,8 +467,8 @@ Partial Public Class FormProdAmostras
 
     ''' <summary>
     ''' Momento must be "INICIO", "FIM" or "ENTREGUE". Column names are only ever taken from this
-    ''' fixed set, never from input. Any other value leaves them empty, the statement fails, and the
-    ''' exception is dropped silently.
+    ''' fixed set, never from input. Any other value leaves them empty, the statement fails, and erro
+    ''' receives the exception's message.
     ''' </summary>
     Private Sub ProducaoAmostra(ByVal idSSCC As String, ByVal Momento As String, ByVal Qtd As Double, ByVal operadores As Double, ByRef erro As String)
 
@@ -493,7 +497,7 @@ Partial Public Class FormProdAmostras
 
         Try
 
-            Dim cn As New SqlConnection(conexao)
+            Using cn As New SqlConnection(conexao)
 
             cn.Open()
 
@@ -535,9 +539,10 @@ Partial Public Class FormProdAmostras
 
             cn.Close()
 
+            End Using
 
         Catch ex As Exception
-
+            erro = ex.Message
         End Try
 
     End Sub
@@ -553,7 +558,7 @@ Partial Public Class FormProdAmostras
                 ' The chosen file's extension decides the format and the comparison is
                 ' case-sensitive. A name ending in neither ".xls" nor ".pdf" writes nothing.
                 If dialog.FileName.EndsWith(".xls") Then
-                    gc_gvHistorico.ExportToXlsx(dialog.FileName)
+                    gc_gvHistorico.ExportToXls(dialog.FileName)
                 ElseIf dialog.FileName.EndsWith(".pdf") Then
                     gc_gvHistorico.ExportToPdf(dialog.FileName)
                 End If
