@@ -132,9 +132,9 @@ Public Class FormProducao
 
     Private Sub BTNs_Click(sender As Object, e As EventArgs) Handles btnIniciarProd.Click, btnFimProd.Click, btnIniciarInterrupcao.Click, btnFimInterrupcao.Click
         If sender Is btnIniciarProd Then
-            ' With no tile focused the value defaults to True, so this message also appears when
-            ' no section is picked.
-            Dim seccaoProduzida As Boolean = If(gc_tvSeccoes.IsValidRowHandle(gc_tvSeccoes.FocusedRowHandle), gc_tvSeccoes.GetFocusedRowCellValue("Producao"), True)
+            ' With no tile focused the value defaults to False, so the missing-section check below
+            ' reports it.
+            Dim seccaoProduzida As Boolean = If(gc_tvSeccoes.IsValidRowHandle(gc_tvSeccoes.FocusedRowHandle), gc_tvSeccoes.GetFocusedRowCellValue("Producao"), False)
             If seccaoProduzida Then
                 MsgBox("Já foi produzida toda a quantidade destinada á secção selecionada.")
                 Exit Sub
@@ -281,7 +281,11 @@ Public Class FormProducao
         ' Uses the focused section, so it must run before anything refocuses or reloads the tiles.
         Dim codSeccao As String = gc_tvSeccoes.GetRowCellValue(gc_tvSeccoes.FocusedRowHandle, "col_codigo")
         seccao.CodSeccao = codSeccao
-        seccao.NumOf = glueOF.EditValue
+        If String.IsNullOrWhiteSpace(glueOfStock.EditValue) Then
+            seccao.NumOf = glueOF.EditValue
+        Else
+            seccao.NumOf = glueOfStock.EditValue
+        End If
 
         For i = 0 To gc_gvInfo.RowCount - 1
             seccao.CodArtigo = gc_gvInfo.GetRowCellValue(i, "col_cod_artigo")
@@ -357,7 +361,11 @@ Public Class FormProducao
         ' Clearing the tile focus makes carregarProducao take the no-section branch, which loads
         ' every line of the order into the articles grid.
         gc_tvSeccoes.FocusedRowHandle = Integer.MinValue
-        carregarProducao(False)
+        If String.IsNullOrWhiteSpace(glueOfStock.EditValue) Then
+            carregarProducao(False)
+        Else
+            carregarProducao(True)
+        End If
         TabPane1.SelectedPage = tnpArtigosOf
         For linhas = 0 To gc_gvArtigosGeral.RowCount - 1
             Dim codArtigo As String = gc_gvArtigosGeral.GetRowCellValue(linhas, "col_cod_artigo")
@@ -689,6 +697,7 @@ Public Class FormProducao
     Private Sub FormProducao_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If TempoSeccao.Enabled = True Then
             MsgBox("Não pode sair da produção quando existe produção em curso.", MsgBoxStyle.Exclamation, "BE TRACE")
+            e.Cancel = True
             Exit Sub
         Else
 
