@@ -99,17 +99,22 @@ Public Class FormQuebra
 
         ' Both branches end in terminarProducao, because atualizarProducaoSeccao calls it first.
         ' The defect records are saved before any production record.
-        If qtd <> 0 Then
-            '--["Grava tabela de quebras"]--
-            gravar()
-            '--[atualiza a tabela de producao]
-            atualizarProducaoSeccao()
-            ' Set only on this path, so callers can tell that defect records were written.
-            _Quebras = True
-        Else
-            '--["Não existem quebras - Termina a produção --"]--
-            terminarProducao()
-        End If
+        Try
+            If qtd <> 0 Then
+                '--["Grava tabela de quebras"]--
+                gravar()
+                '--[atualiza a tabela de producao]
+                atualizarProducaoSeccao()
+                ' Set only on this path, so callers can tell that defect records were written.
+                _Quebras = True
+            Else
+                '--["Não existem quebras - Termina a produção --"]--
+                terminarProducao()
+            End If
+        Catch ex As Exception
+            MsgBox("Erro ao gravar produção.", vbCritical)
+            Return
+        End Try
         '--[Associar Rolo]--
 
         associarRoloOf()
@@ -161,8 +166,8 @@ Public Class FormQuebra
                         objProducao.CodSeccao = gc_tvSeccoes.GetRowCellValue(i, "col_cod_seccao")
                         objProducao.CodJogador = gc_gvNaoConf.GetRowCellValue(j, "col_cod_jogador")
                         objProducao.QtdProduzida = gc_gvNaoConf.GetRowCellValue(j, "col_qtd_conforme")
-                        ' A failure ends the rows for this section only. The Catch below reports
-                        ' it and the next checked section is still processed.
+                        ' A failure ends the rows. The Catch below reports it and passes it on
+                        ' to the confirm handler.
                         If Not objProducao.gravar(True) Then Throw New Exception()
 
                     Next
@@ -170,6 +175,7 @@ Public Class FormQuebra
                 Catch ex As Exception
 
                     MsgBox(ex, MsgBoxStyle.Critical)
+                    Throw
 
                 End Try
 
@@ -217,6 +223,7 @@ Public Class FormQuebra
             Dim codTamanhoGridArtigos As String = gc_gvArtigos.GetRowCellValue(i, "col_cod_tam")
             Dim codCorGridArtigos As String = gc_gvArtigos.GetRowCellValue(i, "col_cod_cor")
             Dim qtdGridArtigos As Integer = gc_gvArtigos.GetRowCellValue(i, "col_qtd")
+            Dim qtdSubtraida As Boolean = False
 
             qtdArtigo += qtdGridArtigos
             qtdPreenchida += qtdGridArtigos
@@ -238,7 +245,8 @@ Public Class FormQuebra
                     ' 10, conforming "8" gives qtdArtigo 10 and qtdPreenchida 8. qtdConforme is
                     ' text and converts implicitly here.
                     If qtdGridArtigos <> qtdConforme Then
-                        qtdPreenchida -= qtdGridArtigos
+                        If Not qtdSubtraida Then qtdPreenchida -= qtdGridArtigos
+                        qtdSubtraida = True
                         qtdPreenchida += qtdConforme
                     End If
                     ' The sum covers every matching defect row and becomes the roll's QtdQuebras.
@@ -269,6 +277,7 @@ Public Class FormQuebra
             frmAssociarRolo.ShowDialog()
             ' IDRolo is read however the picker was closed.
             idRoloProducaoWasStarted = frmAssociarRolo.IDRolo
+            frmAssociarRolo.Dispose()
 
         Else
             ProducaoRecuperacaoBool = True
@@ -280,6 +289,7 @@ Public Class FormQuebra
                 Dim frmAssociarRolo As New FormAssociarRolo
                 frmAssociarRolo.ShowDialog()
                 idRoloProducaoWasStarted = frmAssociarRolo.IDRolo
+                frmAssociarRolo.Dispose()
 
             End If
         End If
@@ -342,9 +352,10 @@ Public Class FormQuebra
 
             Catch ex As Exception
 
-                ' Rows saved before the failure stay saved. The confirm flow then carries on to
+                ' Rows saved before the failure stay saved. The confirm flow then stops before
                 ' the production update.
                 MsgBox("Erro ao gravar motivo.", vbCritical)
+                Throw
 
             End Try
 
@@ -474,6 +485,11 @@ Public Class FormQuebra
 
         ' A zero non-conforming quantity blocks adding the row.
         If txtQtdNaoConf.EditValue = 0 Then
+            MsgBox("Quantidade não conforme não indicada.", MsgBoxStyle.Exclamation, "BE TRACE")
+            Exit Sub
+        End If
+
+        If Not gc_gvArtigos.IsValidRowHandle(gc_gvArtigos.FocusedRowHandle) Then
             MsgBox("Artigo não selecionado.", MsgBoxStyle.Exclamation, "BE TRACE")
             Exit Sub
         End If
