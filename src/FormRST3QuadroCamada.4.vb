@@ -361,9 +361,12 @@ Partial Public Class FormRst3QuadroCamada
         ' find "(".
         LabelRstLargDesenho.Text = "0 (cm)"
         LabelRstAltDesenho.Text = "0 (cm)"
+        TextBoxRstDescDesenho.Text = ""
+        TextBoxRstObs.Text = ""
+        PictureBox1.ImageLocation = ""
         Try
             ' If the ERP item is not found, the error is swallowed, and the description, notes and
-            ' picture keep their previous values.
+            ' picture stay empty.
             Dim art As Artigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(ComboBoxRstCodDesenho.Text)
             TextBoxRstDescDesenho.Text = art.Descricao
             TextBoxRstObs.Text = art.Observacoes
