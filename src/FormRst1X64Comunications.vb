@@ -42,8 +42,8 @@ Partial Public Class FormRst1X64Comunications
         Select Case ScrName
             Case "LOGIN"
                 TerminalOf(TerminalId)
+                Dim cn As New SqlClient.SqlConnection()
                 Try
-                    Dim cn As New SqlClient.SqlConnection()
                     cn.ConnectionString = BETRACEDLL.Class_RstGlobais.conexaolog
                     cn.Open()
                     Dim cmd As New SqlClient.SqlCommand
@@ -70,6 +70,7 @@ Partial Public Class FormRst1X64Comunications
                     dr.Close()
                     cn.Close()
                 Catch ex As Exception
+                    cn.Close()
                     TerminalOf(TerminalId)
                     AskScreen(TerminalId, "USERNOTOK")
                     Return
@@ -110,11 +111,11 @@ Partial Public Class FormRst1X64Comunications
                     X_Maquina(T) = "ND"
                 End Try
                 ProducaoAmostra(X_Sscc(T), "INICIO", 0, X_NumOperadores(T), X_Maquina(T), paradoB01)
-                AskScreen(TerminalId, "Amostra01")
                 If paradoB01 = True Then
                     AskScreen(TerminalId, "Amostra01Erro01")
                     Exit Sub
                 End If
+                AskScreen(TerminalId, "Amostra01")
             Case "Amostra02"
                 SSCC = Trim(SSCC)
                 Try
@@ -140,11 +141,11 @@ Partial Public Class FormRst1X64Comunications
                     Exit Sub
                 End If
                 ProducaoAmostra(X_Sscc(T), "FIM", X_Qtd(T), 0, 0, paradoB02)
-                AskScreen(TerminalId, "Amostra02")
                 If paradoB02 = True Then
                     AskScreen(TerminalId, "Amostra02Erro01")
                     Exit Sub
                 End If
+                AskScreen(TerminalId, "Amostra02")
             Case "Amostra03"
                 SSCC = Trim(SSCC)
                 Try
@@ -163,11 +164,11 @@ Partial Public Class FormRst1X64Comunications
                     Exit Sub
                 End If
                 ProducaoAmostra(X_Sscc(T), "ENTREGUE", 0, 0, 0, paradoB04)
-                AskScreen(TerminalId, "Amostra03")
                 If paradoB04 = True Then
                     AskScreen(TerminalId, "Amostra03Erro01")
                     Exit Sub
                 End If
+                AskScreen(TerminalId, "Amostra03")
             Case "Prod01"
                 ' VERIFICA MAQUINA OK 
                 Maquina = Trim(Maquina)
@@ -249,6 +250,8 @@ Partial Public Class FormRst1X64Comunications
                     X_Qtd(T) = Strings.Trim(qtd.Replace(Chr(0), ""))
                 Catch ex As Exception
                     'erro no alguma coisa aqui
+                    AskScreen(TerminalId, "Prod02Erro03")
+                    Exit Sub
                 End Try
                 caneta.VerificaSSCCInicioEstampagem(X_Sscc(T), paradoCA)
                 caneta.VerificaSSCCEliminado(X_Sscc(T), paradoancora)
@@ -334,19 +337,18 @@ Partial Public Class FormRst1X64Comunications
                     Exit Sub
                 End If
 
-                'se a máquina estier em pausa, finaliza a pausa...chama Obj RST pausa e fecha pausa
-                Dim pc01 As New Obj_RstPausas
-                Dim idMovPaus As Integer = 0
-                If pc01.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
-                    pc01.finalizaPausa(idMovPaus, x_login(T), "")
-                End If
-
-
                 Dim ExisteDesenho As String = String.Empty
                 tomate02.VerificaDesenhoMaquina(X_Maquina(T), ExisteDesenho)
                 If ExisteDesenho = X_CodDesenho(T) Then
                     AskScreen(TerminalId, "Prod04Erro06")
                     Exit Sub
+                End If
+
+                'se a máquina estier em pausa, finaliza a pausa...chama Obj RST pausa e fecha pausa
+                Dim pc01 As New Obj_RstPausas
+                Dim idMovPaus As Integer = 0
+                If pc01.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
+                    pc01.finalizaPausa(idMovPaus, x_login(T), "")
                 End If
 
                 tomate02.LibertaMaquina(X_Maquina(T), x_login(T), tc)
@@ -373,6 +375,8 @@ Partial Public Class FormRst1X64Comunications
                     X_Qtd(T) = Strings.Trim(qtd.Replace(Chr(0), ""))
                 Catch ex As Exception
                     'erro no alguma coisa aqui
+                    AskScreen(TerminalId, "Prod05Erro03")
+                    Exit Sub
                 End Try
                 tomate021.VerificaSSCCInicioEstampagem(X_Sscc(T), ExisteD1)
                 tomate021.VerificaSSCCEliminado(X_Sscc(T), SSCCExisteNaoPRod)
