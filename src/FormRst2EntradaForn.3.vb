@@ -23,9 +23,10 @@ Partial Public Class FormRst2EntradaForn
 
     Private Sub respondebotoesArmazem(ByVal sender As Object, ByVal e As EventArgs)
         Dim b As Button = sender
-        ' Only the Text is set here, while CriaEtiqueta reads the warehouse from
+        ' The Tag is set as well as the Text, because CriaEtiqueta reads the warehouse from
         ' TextBoxRstArmazemDestino.Tag.
         TextBoxRstArmazemDestino.Text = b.Tag
+        TextBoxRstArmazemDestino.Tag = b.Tag
         FormRst2ArtigosEAN.Close()
     End Sub
 
@@ -220,13 +221,19 @@ Partial Public Class FormRst2EntradaForn
 
     Private Sub ListaSsccRecepcionados()
 
+        Dim Yconexao As SqlClient.SqlConnection = Nothing
+        Dim leitor As SqlClient.SqlDataReader = Nothing
+
         Try
 
             Dim YconString As String = conexao 'Definido no codigo Modulo Class_RstGlobais
-            Dim Yconexao As New SqlClient.SqlConnection(YconString)
+            Yconexao = New SqlClient.SqlConnection(YconString)
 
             ' The panel and the counter are cleared first, so each call rebuilds the whole list
             ' from the database.
+            While FlowLayoutPanelRstSSCCRececionados.Controls.Count > 0
+                FlowLayoutPanelRstSSCCRececionados.Controls(0).Dispose()
+            End While
             FlowLayoutPanelRstSSCCRececionados.Controls.Clear()
             SSCC_por_Integrar = 0
 
@@ -240,7 +247,6 @@ Partial Public Class FormRst2EntradaForn
                                                  & "WHERE [intIdMovimentoCab] = @IdCab" & _
                                                  " and  [bitEliminado] is null  ORDER BY [strSSCC] DESC", Yconexao)
             myComando.Parameters.AddWithValue("@IdCab", LabelRstIdCab.Text)
-            Dim leitor As SqlClient.SqlDataReader
             leitor = myComando.ExecuteReader()
 
             FormRst0Principal.ToolStripProgressBar1.Value = 40
@@ -316,6 +322,9 @@ Partial Public Class FormRst2EntradaForn
             FlowLayoutPanelRstSSCCRececionados.Enabled = True
 
         Catch ex As Exception
+            If leitor IsNot Nothing Then leitor.Close()
+            If Yconexao IsNot Nothing Then Yconexao.Close()
+            FlowLayoutPanelRstSSCCRececionados.Enabled = True
             MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace)
         End Try
 
@@ -393,7 +402,7 @@ Partial Public Class FormRst2EntradaForn
         TextBoxRstNumDoc.Text = ""
         TextBoxRstQtdSSCC.Text = ""
         TextBoxQtdEtiq.Text = "1"
-        DateTimePickerRstDataValidade.Value = Format(Now, "dd-MM-yyyy")
+        DateTimePickerRstDataValidade.Value = Today
         LabelRstObs.Text = ""
 
         TextBoxRstLoteForn.Enabled = False
@@ -489,14 +498,16 @@ Partial Public Class FormRst2EntradaForn
         ' Updates only the in-memory order line. Errors here, such as myLinhas being Nothing, are
         ' swallowed so that label creation is not stopped after the database writes.
         Try
-            Dim myIndex As Integer = 0
+            Dim myIndex As Integer = -1
             For i = 0 To myLinhas.Count - 1
                 If myLinhas(i).NumLinha = LabelRstIdLinEnc.Text Then
                     myIndex = i
                     Exit For
                 End If
             Next
-            myLinhas(myIndex).QtdRecebida += CxCompleta
+            If myIndex >= 0 Then
+                myLinhas(myIndex).QtdRecebida += CxCompleta
+            End If
         Catch ex As Exception
 
         End Try
@@ -532,7 +543,9 @@ Partial Public Class FormRst2EntradaForn
         End Try
 
         If EtiquetaNumero <= QtdEtiq Then
+            TimerEtiquetasMultiplas.Enabled = False
             CriaEtiqueta()
+            TimerEtiquetasMultiplas.Enabled = True
             EtiquetaNumero += 1
         End If
 
@@ -559,7 +572,7 @@ Partial Public Class FormRst2EntradaForn
 
         LabelRstNumEntrada.Text = 0
         TextBoxRstLoteForn.Text = ""
-        DateTimePickerRstDataValidade.Value = Format(Now, "dd-MM-yyyy")
+        DateTimePickerRstDataValidade.Value = Today
         LabelRstObs.Text = ""
 
         TextBoxRstLoteForn.Enabled = False

@@ -92,7 +92,7 @@ Partial Public Class FormRst2EntradaForn
             Exit Sub
         End If
 
-        If DateTimePickerRstDataValidade.Value = (Format(Now, "dd-MM-yyyy")) Then
+        If DateTimePickerRstDataValidade.Value = Today Then
             TimerEtiquetasMultiplas.Enabled = False
             MsgBox(" Falta inserir a Data de Validade ")
             Exit Sub

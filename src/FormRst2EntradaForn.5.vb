@@ -256,9 +256,8 @@ Partial Public Class FormRst2EntradaForn
             TextBoxRstMatricula.Text = ""
             TextBoxRstNumDoc.Text = ""
             TextBoxRstQtdSSCC.Text = ""
-            ' Format and CDate strip the time part, resetting the expiry date to today at
-            ' midnight. The parse uses the current culture.
-            DateTimePickerRstDataValidade.Value = CDate(Format(Now, "dd-MM-yyyy"))
+            ' The expiry date goes back to today at midnight.
+            DateTimePickerRstDataValidade.Value = Today
             ComboBoxRstTiposDocumento.Text = ""
             LabelRstObs.Text = ""
             TextBoxRstLoteForn.Enabled = False
