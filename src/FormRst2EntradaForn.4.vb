@@ -276,8 +276,7 @@ Partial Public Class FormRst2EntradaForn
     ''' </summary>
     Private Sub VerificaSeExisteNaEntrada(ByRef Existe As Boolean, sscc As String, idcab As Integer, ByRef eliminado As Boolean, ByRef integrado As Boolean)
         Try
-            ' Any connection or query error is swallowed by the outer Catch, so the caller sees
-            ' Existe as it passed it in.
+            ' Any connection or query error is passed on to the caller by the outer Catch.
             Dim conn As New SqlConnection(Class_RstGlobais.conexao)
 
             conn.Open()
@@ -313,7 +312,7 @@ Partial Public Class FormRst2EntradaForn
             lerSql.Close()
             conn.Close()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Private Sub TextBoxRstArmazemDestino_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxRstArmazemDestino.MouseClick
@@ -346,7 +345,13 @@ Partial Public Class FormRst2EntradaForn
                 Dim integrado As Boolean = False
                 Dim eliminado As Boolean = False
                 FormRst0Principal.ToolStripProgressBar1.Value = 30
-                VerificaSeExisteNaEntrada(Existe, sscc, CInt(LabelRstIdCab.Text), eliminado, integrado)
+                Try
+                    VerificaSeExisteNaEntrada(Existe, sscc, CInt(LabelRstIdCab.Text), eliminado, integrado)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    FormRst0Principal.ToolStripProgressBar1.Value = 0
+                    Exit Sub
+                End Try
 
                 If Existe = True Then
                     ' Codes already integrated in Eticadata are refused, which is why the e-mail
