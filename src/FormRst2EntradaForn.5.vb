@@ -9,6 +9,7 @@ Partial Public Class FormRst2EntradaForn
         ' is written.
         If TextBoxObs.Text.Length > 250 Then
             MsgBox("O Campo de Observações esta grande de mais. Reduza o seu texto ao maximo de 250 caracteres.")
+            Erro = True 'Marcar para não paginar
         Else
             ' The progress bar moves in fixed steps and is reset to 0 on every error exit and
             ' after the form is cleared.
@@ -171,7 +172,7 @@ Partial Public Class FormRst2EntradaForn
 
                                     Dim cmdLin As New SqlCommand(SqlStringLin, cnLin)
                                     cmdLin.Parameters.AddWithValue("@IdCab", LabelRstIdCab.Text)
-                                    cmdLin.Parameters.AddWithValue("@NumEnc", TextBoxRstNumEnc.Text)
+                                    cmdLin.Parameters.AddWithValue("@NumEnc", NumEnc)
                                     Dim Sql_DataLin As SqlDataReader = cmdLin.ExecuteReader
                                     Do
                                         While Sql_DataLin.Read
@@ -213,6 +214,7 @@ Partial Public Class FormRst2EntradaForn
                                     Catch ex As Exception
 
                                     End Try
+                                    cn11.Close()
                                     Sql_DataLin.Close()
                                     cnLin.Close()
                                     FormRst0Principal.ToolStripProgressBar1.Value = 80
@@ -222,24 +224,32 @@ Partial Public Class FormRst2EntradaForn
                                     ' its data for another attempt.
                                     Erro = True 'Marcar para não paginar
                                     FormRst0Principal.ToolStripProgressBar1.Value = 0
+                                    Sql_Data_EncEntrada.Close()
+                                    cnEncEntrada.Close()
                                     Exit Sub
                                 End Try
                             Else
                                 MessageBox.Show("Erro no documento de recepção: " & Rec.EtiErrorDescription)
                                 Erro = True 'Marcar para não paginar
                                 FormRst0Principal.ToolStripProgressBar1.Value = 0
+                                Sql_Data_EncEntrada.Close()
+                                cnEncEntrada.Close()
                                 Exit Sub
                             End If
                         Else
                             MessageBox.Show("Erro no documento de recepção: " + Rec.EtiErrorDescription)
                             Erro = True 'Marcar para não paginar
                             FormRst0Principal.ToolStripProgressBar1.Value = 0
+                            Sql_Data_EncEntrada.Close()
+                            cnEncEntrada.Close()
                             Exit Sub
                         End If
                     Catch ex As Exception
                         MessageBox.Show("Erro no documento de recepção: " & ex.Message)
                         Erro = True 'Marcar para não paginar
                         FormRst0Principal.ToolStripProgressBar1.Value = 0
+                        Sql_Data_EncEntrada.Close()
+                        cnEncEntrada.Close()
                         Exit Sub
                     End Try
                 End If
@@ -247,6 +257,7 @@ Partial Public Class FormRst2EntradaForn
             End While
 
             Sql_Data_EncEntrada.Close()
+            cnEncEntrada.Close()
             FormRst0Principal.ToolStripProgressBar1.Value = 100
 
 
