@@ -89,6 +89,9 @@ Partial Public Class FormRst2EntradaForn
         Dim i As Integer
         Dim j As Integer = 0
 
+        Do While FlowLayoutPanelRstLinhasEncomenda.Controls.Count > 0
+            FlowLayoutPanelRstLinhasEncomenda.Controls(0).Dispose()
+        Loop
         FlowLayoutPanelRstLinhasEncomenda.Controls.Clear()
 
         ' An order number of "0" counts as empty, so no lookup is attempted for it.
@@ -188,6 +191,11 @@ Partial Public Class FormRst2EntradaForn
                     Next
                     FlowLayoutPanelRstLinhasEncomenda.Enabled = True
                     FormRst0Principal.ToolStripProgressBar1.Value = 100
+                Else
+                    LimparFormulario()
+                    MsgBox("Encomenda não existe!")
+                    FormRst0Principal.ToolStripProgressBar1.Value = 100
+                    Exit Sub
                 End If
             Else
                 LimparFormulario()
@@ -217,6 +225,7 @@ Partial Public Class FormRst2EntradaForn
         ' shown are the current ones.
         Dim EncAlt = Class_RstGlobais.myEtiApp.Movimentos.MovEncomendasFor.FindFormat("ENCFO", TextBoxRstNumEnc.Text, BETRACEDLL.Class_RstGlobais.secçao)
         If EncAlt.IsNew Then
+            EncAlt.Dispose()
             MsgBox("Não existe encomenda!")
             FormRst0Principal.ToolStripProgressBar1.Value = 0
             Exit Sub
@@ -252,7 +261,7 @@ Partial Public Class FormRst2EntradaForn
         ' Picking a line clears the receipt inputs from the previous line. The expiry date goes
         ' back to today and the label count to 1.
         TextBoxRstLoteForn.Text = ""
-        DateTimePickerRstDataValidade.Value = Format(Now, "dd-MM-yyyy")
+        DateTimePickerRstDataValidade.Value = Now.Date
         TextBoxRstQtdSSCC.Text = ""
         TextBoxQtdEtiq.Text = "1"
 
@@ -261,6 +270,7 @@ Partial Public Class FormRst2EntradaForn
 
         Selected_CodArmazem = EncAlt.Lines(EncAlt.LinhaActiva).CodArmazem
         Selected_DescArmazem = EncAlt.Lines(EncAlt.LinhaActiva).DescArmazem
+        EncAlt.Dispose()
 
         CheckBox_Gots.Checked = False
 
@@ -323,27 +333,29 @@ Partial Public Class FormRst2EntradaForn
                     Do While myData1.Read
                         FormRst0Principal.ToolStripProgressBar1.Value = 20
 
-                        ' Each field has its own Try. A NULL or unreadable column keeps the value
-                        ' from the previous row; for example, a NULL dtmDataVencimento repeats the
-                        ' last delivery date.
+                        ' Each field has its own Try. A NULL or unreadable column leaves that
+                        ' field empty for this row; for example, a NULL dtmDataVencimento shows
+                        ' no delivery date.
                         Try
                             Selected_Encomenda_ID = myData1.Item("intNumero")
                             LabelRstNumFornecedor.Text = NumForn
                         Catch ex As Exception
+                            Selected_Encomenda_ID = ""
                         End Try
                         Try
                             Selected_Encomenda_Num = myData1.Item("strNumero")
                         Catch ex As Exception
+                            Selected_Encomenda_Num = ""
                         End Try
                         Try
                             Selected_Encomenda_DataEnt = myData1.Item("dtmDataVencimento").Date
                         Catch ex As Exception
-
+                            Selected_Encomenda_DataEnt = ""
                         End Try
                         Try
                             Selected_Encomenda_DataReq = myData1.Item("dtmDataRequisicao").Date
                         Catch ex As Exception
-
+                            Selected_Encomenda_DataReq = ""
                         End Try
 
                         Dim BtnMenu As New System.Windows.Forms.Button
