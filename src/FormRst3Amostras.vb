@@ -668,7 +668,12 @@ Public Class FormRst3Amostras
 
     Private Sub CarregaCamadas(ByVal NumTabuleiros As Integer)
         Dim numTab As Integer = NumTabuleiros
-        FlowLayoutPanelCamadas.Controls.Clear()
+        Do While FlowLayoutPanelCamadas.Controls.Count > 0
+            Dim CtrlAntigo As Control = FlowLayoutPanelCamadas.Controls(0)
+            Dim FonteAntiga As Font = CtrlAntigo.Font
+            CtrlAntigo.Dispose()
+            If Not FonteAntiga Is FlowLayoutPanelCamadas.Font Then FonteAntiga.Dispose()
+        Loop
         Cursor.Current = Cursors.WaitCursor
 
         ' One query per board position, from 1 to the machine's board count. A position with a
@@ -975,6 +980,7 @@ Public Class FormRst3Amostras
         TextBoxNumOrdem.ReadOnly = True
         GroupBoxTabuleiro.Enabled = True
         Dim BtCamada As Button = CType(sender, Button)
+        GroupBoxCamadas.Tag = 0
         TextBoxNumOrdem.Tag = BtCamada.Text
         TextBoxNumOrdem.Text = BtCamada.Text
 
@@ -1082,6 +1088,7 @@ Public Class FormRst3Amostras
                     ' On success the layer view is cleared. The version buttons keep their colours
                     ' until CarregaVersoes runs again.
                     LimpaCamada()
+                    BitVersaoFinalizada = True
                 Else
                     MsgBox(ErroCodErro, MsgBoxStyle.Critical, "Erro ao Finalizar Versão!")
                 End If
@@ -1302,8 +1309,11 @@ Public Class FormRst3Amostras
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Dim ObjDesign As New Obj_RstDesenho
         Dim ErroCodErro As String = ""
-        If TextBoxNumOrdem.Text = "" Then
+        If TextBoxNumOrdem.Text = "" OrElse GroupBoxCamadas.Tag = 0 Then
             MsgBox("Selecione um tabuleiro.")
+            Exit Sub
+        ElseIf Not Integer.TryParse(TextBoxNumOrdem.Text, Nothing) Then
+            MsgBox("Número de tabuleiro inválido.")
             Exit Sub
         ElseIf CInt(TextBoxNumOrdem.Text) = CInt(TextBoxDescMaq.Tag) Then
             MsgBox("Camada já se encontra na ultima posição.")
@@ -1332,7 +1342,7 @@ Public Class FormRst3Amostras
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         Dim ObjDesign As New Obj_RstDesenho
         Dim ErroCodErro As String = ""
-        If TextBoxNumOrdem.Text = "" Then
+        If TextBoxNumOrdem.Text = "" OrElse GroupBoxCamadas.Tag = 0 Then
             MsgBox("Selecione um tabuleiro.")
             Exit Sub
         ElseIf TextBoxNumOrdem.Text = "1" Then
