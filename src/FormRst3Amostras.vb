@@ -280,7 +280,9 @@ Public Class FormRst3Amostras
     End Sub
 
     Public Sub CarregaVersoes()
-        FlowLayoutPanelVersoes.Controls.Clear()
+        Do While FlowLayoutPanelVersoes.Controls.Count > 0
+            FlowLayoutPanelVersoes.Controls(0).Dispose()
+        Loop
         Cursor.Current = Cursors.WaitCursor
         'Cria uma conexão
         Dim minhaConnection As New SqlClient.SqlConnection(Class_RstGlobais.conexao)

@@ -115,9 +115,9 @@ Public Class FormRst3AvaliaAmostras
     ''' </summary>
     Private Function GetLastNumVersao() As Integer
         Dim IntUltimaVersao As Integer
+        Dim sqlconnectionSELECT As New SqlConnection(Class_RstGlobais.conexao)
         Try
 
-            Dim sqlconnectionSELECT As New SqlConnection(Class_RstGlobais.conexao)
             sqlconnectionSELECT.Open()
 
             Dim sqlcommandSELECT As New SqlCommand
@@ -139,6 +139,8 @@ Public Class FormRst3AvaliaAmostras
 
         Catch ex As Exception
 
+        Finally
+            sqlconnectionSELECT.Close()
         End Try
         Return IntUltimaVersao
     End Function
@@ -409,6 +411,9 @@ Public Class FormRst3AvaliaAmostras
 
         Button1.Enabled = True
 
+        For i As Integer = FlowLayoutPanelVersoes.Controls.Count - 1 To 0 Step -1
+            FlowLayoutPanelVersoes.Controls(i).Dispose()
+        Next
         FlowLayoutPanelVersoes.Controls.Clear()
 
         Dim sqlConnectionSELECT As New SqlConnection(Class_RstGlobais.conexao)
@@ -525,8 +530,8 @@ Public Class FormRst3AvaliaAmostras
 
                     FlowLayoutPanelVersoes.Controls.Add(VersaoButton)
 
-                    ' Each refresh creates new buttons and handlers. The old ones go with
-                    ' Controls.Clear at the start of the method.
+                    ' Each refresh creates new buttons and handlers. The old ones are disposed
+                    ' at the start of the method.
                     AddHandler VersaoButton.Click, AddressOf RespondeBotoesVersoes
 
                 End While
@@ -855,12 +860,12 @@ Public Class FormRst3AvaliaAmostras
         End If
         ' This is a text comparison. It catches "0,0" only because the Leave handler first
         ' rewrites the box to CStr of the parsed number, which is "0".
-        If TextBoxRstAlt.Text = "" Or TextBoxRstAlt.Text = "0" Then
+        If TextBoxRstAlt.Text = "" Or TextBoxRstAlt.Text = "0" Or TextBoxRstAlt.Text.StartsWith("-") Then
             MsgBox("Altura tem de ser maior do que 0!", MsgBoxStyle.Exclamation, "Be-Trace")
             TextBoxRstAlt.Focus()
             Exit Sub
         End If
-        If TextBoxRstLarg.Text = "" Or TextBoxRstLarg.Text = "0" Then
+        If TextBoxRstLarg.Text = "" Or TextBoxRstLarg.Text = "0" Or TextBoxRstLarg.Text.StartsWith("-") Then
             MsgBox("Largura tem de ser maior do que 0!", MsgBoxStyle.Exclamation, "Be-Trace")
             TextBoxRstLarg.Focus()
             Exit Sub
@@ -1046,7 +1051,7 @@ Public Class FormRst3AvaliaAmostras
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Be-Trace")
         End Try
 
         Cursor.Current = Cursors.Default
@@ -1253,9 +1258,13 @@ Public Class FormRst3AvaliaAmostras
                 Dim StrErro1 As String = String.Empty
                 ' The recipients passed below are read from Class_RstGlobais after these two
                 ' loading calls, so the calls must come first.
-                Obj_EnviaEmails.CarregaDadosEnvioMails()
-                Obj_EnviaEmails.CarregaDestinatariosMail(6)
-                Obj_EnviaEmails.EnviarMail(Class_RstGlobais.Mail_To, Class_RstGlobais.Mail_CC, Class_RstGlobais.Mail_BCC, "OBVATO BeTrace - ALERTAS - Desenho " & ComboBoxRstCodDesenho.Text, "ALERTA : Foi alterado o estado do desenho " & ComboBoxRstCodDesenho.Text & " de encomendado para não encomendado." & vbNewLine & "- Utilizador: " & Class_RstGlobais.GlobalUtilizador & vbNewLine & "- Data: " & Date.Now, "BE TRACE - ALERTA", StrErro1)
+                Try
+                    Obj_EnviaEmails.CarregaDadosEnvioMails()
+                    Obj_EnviaEmails.CarregaDestinatariosMail(6)
+                    Obj_EnviaEmails.EnviarMail(Class_RstGlobais.Mail_To, Class_RstGlobais.Mail_CC, Class_RstGlobais.Mail_BCC, "OBVATO BeTrace - ALERTAS - Desenho " & ComboBoxRstCodDesenho.Text, "ALERTA : Foi alterado o estado do desenho " & ComboBoxRstCodDesenho.Text & " de encomendado para não encomendado." & vbNewLine & "- Utilizador: " & Class_RstGlobais.GlobalUtilizador & vbNewLine & "- Data: " & Date.Now, "BE TRACE - ALERTA", StrErro1)
+                Catch ex As Exception
+                    StrErro1 = ex.Message
+                End Try
                 If Not StrErro1 = String.Empty Then
                     MsgBox(StrErro1)
                 End If
@@ -1271,6 +1280,8 @@ Public Class FormRst3AvaliaAmostras
                 CarregaVersoes()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Be-Trace")
+            CarregaVersoes()
         End Try
 
         Cursor.Current = Cursors.Default
@@ -1278,13 +1289,18 @@ Public Class FormRst3AvaliaAmostras
     End Sub
 
     ''' <summary>
-    ''' Only a drawing is required. FinalizaVersao runs with the selected version's Tag, which is 0
-    ''' when no version is picked, and it runs even if the UPDATE above failed.
+    ''' A drawing and a version are required. FinalizaVersao runs with the selected version's Tag,
+    ''' and only if the UPDATE above succeeded.
     ''' </summary>
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 
         If ComboBoxRstCodDesenho.Text = "" Then
             MsgBox("Selecione o desenho.")
+            Exit Sub
+        End If
+
+        If LabelRstVersao.Tag = 0 Then
+            MsgBox("Por Favor Selecione a Versão!", MsgBoxStyle.Exclamation, "Be-Trace")
             Exit Sub
         End If
 
@@ -1312,6 +1328,7 @@ Public Class FormRst3AvaliaAmostras
 
         Catch ex As Exception
             MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+            Exit Sub
         Finally
             sqlConnectionUPDATE.Close()
         End Try
@@ -1393,6 +1410,7 @@ Public Class FormRst3AvaliaAmostras
 
         Catch ex As Exception
             MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+            Exit Sub
         Finally
             sqlConnectionUPDATE.Close()
             sqlcommandUPDATE = Nothing
@@ -1401,7 +1419,7 @@ Public Class FormRst3AvaliaAmostras
 
         ' Envio de emails
         Dim StrErro As String = String.Empty
-        ' The e-mail and the alert are sent after the Try block, whether or not the UPDATE
+        ' The e-mail and the alert are sent after the Try block, only when the UPDATE
         ' succeeded.
         Obj_EnviaEmails.CarregaDadosEnvioMails()
         Obj_EnviaEmails.CarregaDestinatariosMail(6)
