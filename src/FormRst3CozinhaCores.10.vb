@@ -356,6 +356,10 @@ Partial Public Class FormRst3CozinhaCores
         Dim Artigo As String = String.Empty
         Dim Lote As String = String.Empty
 
+        If DataGridViewConsumos.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
+
         filtro = DataGridViewConsumos.CurrentRow.Cells("SSCC").Value
         Artigo = DataGridViewConsumos.CurrentRow.Cells("Artigo").Value
         Lote = DataGridViewConsumos.CurrentRow.Cells("Lote").Value
