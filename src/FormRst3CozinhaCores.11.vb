@@ -303,9 +303,14 @@ Partial Public Class FormRst3CozinhaCores
             ' Component weight is planned quantity times its share, e.g. 20 × 0,1500 = 3.
             comm.Parameters.AddWithValue("@Peso", qtplaneada * percentagem)
 
-            _Tolerancia = comm.ExecuteScalar()
+            Dim _Resultado As Object = comm.ExecuteScalar()
+            If _Resultado Is Nothing OrElse IsDBNull(_Resultado) Then
+                Throw New Exception("Não existe tolerância definida para o tipo " & _Tipo & ".")
+            End If
+            _Tolerancia = CDec(_Resultado)
 
         Catch ex As Exception
+            Throw
         Finally
 
             conn.Close()
