@@ -121,6 +121,8 @@ Partial Public Class FormRst3CozinhaCores
 
             Catch ex As Exception      'catch1
                 'connection failed!
+                MsgBox("Erro ao obter stock!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Be-Trace")
+                Exit Sub
             Finally                  'finally1
                 ' The connection is closed after every pass and opened again on the next one.
                 ConstrConxSSCCPartido.Close()
