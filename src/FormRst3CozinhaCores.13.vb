@@ -83,7 +83,8 @@ Partial Public Class FormRst3CozinhaCores
                 End If
                 rdrTemp.Close()
             Catch ex As Exception
-                'nothing
+                MsgBox("Erro ao consultar Stock!" & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Be-Trace")
+                Exit Sub
             Finally
                 ConnSQL.Close()
             End Try

@@ -215,7 +215,9 @@ Continuar:
                 dr.Close()
 
             Catch ex As Exception
-
+                MsgBox("Erro: " & ex.Message & Chr(10) & "Fonte:" & ex.Source & Chr(10) & "Detalhe:" & ex.StackTrace,
+                           MsgBoxStyle.Critical, "Be-Trace")
+                Exit Sub
             Finally
                 cn.Close()
             End Try
