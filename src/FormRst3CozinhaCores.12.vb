@@ -233,6 +233,10 @@ Partial Public Class FormRst3CozinhaCores
             ' components.
             If DateDiff(DateInterval.Day, DataExpiracao, ValidadeSSCCDesenho) > 0 Then
                 Obj_RstMovLotes_.AlteraValidade(StrAuxLoteDesenho, LabelArtigo.Text, DataExpiracao, "TINTAS: Alteração de fórmula", GlobalUtilizador, False, StrResult)
+                If Not StrResult = "" Then
+                    MsgBox("Erro ao Alterar Validade!" & vbCrLf & StrResult)
+                    Exit Sub
+                End If
             End If
 
             ' Cria Linha Movimentação

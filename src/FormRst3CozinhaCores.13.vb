@@ -198,6 +198,10 @@ Partial Public Class FormRst3CozinhaCores
             ' components.
             If DateDiff(DateInterval.Day, DtValTinta, DtValidade1) > 0 Then
                 objMovLotes.AlteraValidade(LoteTinta, NrFormula2, DtValTinta, "TINTAS: Alteração de fórmula", Class_RstGlobais.GlobalUtilizador, False, Err1)
+                If Err1 <> "" Then
+                    MsgBox("Erro ao Alterar Validade da Fórmula!" & vbCrLf & Err1)
+                    Exit Sub
+                End If
             End If
 
             Dim IdLin As Integer = 0

@@ -118,6 +118,8 @@ Partial Public Class FormRst3CozinhaCores
             End If
             read.Close()
         Catch ex As Exception
+            MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+            Exit Sub
         Finally
             CursorCN.Close()
         End Try
@@ -232,6 +234,10 @@ Partial Public Class FormRst3CozinhaCores
         'Altera a data de validade apenas se for menor do que a actual
         If DateDiff(DateInterval.Day, validadeForm, verValidadeForm) > 0 Then
             ObjMovLotes.AlteraValidade(ValidadeInt, ArtigoInterno, validadeForm, "TINTAS: Alteração de fórmula", GlobalUtilizador, False, DestSSCC)
+            If DestSSCC <> "" Then
+                MsgBox("Erro ao Alterar Validade da Fórmula!" & vbNewLine & DestSSCC, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
         End If
 
 

@@ -327,6 +327,10 @@ Continuar:
             ' earlier date; this step only ever moves it earlier.
             If DateDiff(DateInterval.Day, DtValidade_Prod, ValidadeLote) > 0 Then
                 Call objRstMovLotes.AlteraValidade(lote_Prod, Me.LabelArtigoProd.Text, DtValidade_Prod, "TINTAS: Alteração de fórmula", GlobalUtilizador, False, Erro)
+                If Erro <> "" Then
+                    MsgBox("Erro ao Alterar Validade!" & vbNewLine & Erro)
+                    Exit Sub
+                End If
             End If
             Obj_RstMovSSCC.NovoSSCCLin(0, Me.LabelSSCCProd.Tag, Me.LabelSSCCProd.Text, 1, SSCC_Code_Origem, QtdUtilizada, GlobalUtilizador, 1, Erro)
             If Erro <> "" Then
