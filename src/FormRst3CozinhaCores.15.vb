@@ -24,6 +24,7 @@ Partial Public Class FormRst3CozinhaCores
         'VERIFICAR SE O ARTIGO É O ARTIGO HOMOLOGADO QUE GEROU A FORMULA
         Dim Produzido As Double
         Produzido = 0
+        Dim QtdPlaneadaInicial As Double = CDbl(Me.LabelQtdPlaneada.Text)
 
         Dim i As Integer
         For i = 0 To num
@@ -50,7 +51,7 @@ Partial Public Class FormRst3CozinhaCores
                     constante_3 = 0
                     ' The plan grows in proportion to the overconsumption: 12 consumed * 100
                     ' planned / 10 formula = 120.
-                    constante_3 = Produzido * CDbl(Me.LabelQtdPlaneada.Text) / CDbl(Me.DataGridViewFormula.Rows(i_2).Cells("Quantidade").Value)
+                    constante_3 = Produzido * QtdPlaneadaInicial / CDbl(Me.DataGridViewFormula.Rows(i_2).Cells("Quantidade").Value)
                     Me.LabelQtdPlaneada.Text = FormatNumber(constante_3, 4)
                     ' The database pass below runs only when the plan changed, so an on-target or
                     ' underconsumed article leaves the formula quantities untouched.
@@ -561,6 +562,9 @@ Partial Public Class FormRst3CozinhaCores
             sqlDataReader2.Close()
         Catch ex As Exception
 
+        Finally
+            If sqlDataReader2 IsNot Nothing Then sqlDataReader2.Close()
+            sqlConnection1.Close()
         End Try
     End Sub
 
