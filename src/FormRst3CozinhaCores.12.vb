@@ -198,8 +198,6 @@ Partial Public Class FormRst3CozinhaCores
             ' of 5 gives 45, next pass of 7 gives 52.
             TotalBalancaTemp = TotalBalancaTemp + QtdUtilizada
             TotalBalancaTemp_ = TotalBalancaTemp
-            ' The label shows the new total after every pallet, not only at the end.
-            LabelTotalBalanca.Text = TotalBalancaTemp_
             TableLayoutPanelPad.BackColor = Color.Transparent
 
             'Cria SSCC Desenho e Obtem Lote Desenho
@@ -255,6 +253,8 @@ Partial Public Class FormRst3CozinhaCores
                 Exit Sub
             End If
 
+            ' The label shows the new total after every pallet, once its pass is recorded.
+            LabelTotalBalanca.Text = TotalBalancaTemp_
             'Subtrai ao valor a adicionar o total já adicionado
             QtdPendente = QtdPendente - QtdUtilizada
         End While

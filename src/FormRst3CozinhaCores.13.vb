@@ -137,7 +137,6 @@ Partial Public Class FormRst3CozinhaCores
             ' this running total.
             TotalBalancaTemp = TotalBalancaTemp + QtdUtilizada
             TotalBalanca = TotalBalancaTemp
-            LabelTotalBalanca.Text = TotalBalanca
             TableLayoutPanelPad.BackColor = Color.Transparent
 
             '''''''''''''''''''''''''''''''''Verificar se já existe formula para o Desenho'''''''''''''''''''''''''
@@ -236,6 +235,8 @@ Partial Public Class FormRst3CozinhaCores
                 End If
             End If
 
+            ' The label shows the new total only once this pass is recorded.
+            LabelTotalBalanca.Text = TotalBalanca
             ' The loop ends only when this reaches 0 or below, and every exit inside the loop
             ' skips the reset and refresh that follow.
             QtdPendente = QtdPendente - QtdUtilizada

@@ -270,6 +270,7 @@ Continuar:
             End If
 
             Dim Erro As String = ""
+            Dim TotalBalancaAnterior As String = LabelTotalBalancaProd.Text
             Try
 
                 'Ao concluir transfere as quantidades para as produtos internas
@@ -314,6 +315,7 @@ Continuar:
                                             "", "", UCase(lote_Prod), 0, 0, 0, PesoBalde, GlobalUtilizador, "Tintas", False, ScrArmazem, "", "", "", Erro, 0, 0, False)
                 If Erro <> "" Then
                     MsgBox("Erro ao Criar SSCC!" & vbNewLine & Erro)
+                    LabelTotalBalancaProd.Text = TotalBalancaAnterior
                     Exit Sub
                 End If
 
@@ -329,12 +331,14 @@ Continuar:
                 Call objRstMovLotes.AlteraValidade(lote_Prod, Me.LabelArtigoProd.Text, DtValidade_Prod, "TINTAS: Alteração de fórmula", GlobalUtilizador, False, Erro)
                 If Erro <> "" Then
                     MsgBox("Erro ao Alterar Validade!" & vbNewLine & Erro)
+                    LabelTotalBalancaProd.Text = TotalBalancaAnterior
                     Exit Sub
                 End If
             End If
             Obj_RstMovSSCC.NovoSSCCLin(0, Me.LabelSSCCProd.Tag, Me.LabelSSCCProd.Text, 1, SSCC_Code_Origem, QtdUtilizada, GlobalUtilizador, 1, Erro)
             If Erro <> "" Then
                 MsgBox("Erro ao Criar Linha de Produção!" & vbNewLine & Erro)
+                LabelTotalBalancaProd.Text = TotalBalancaAnterior
                 Exit Sub
             End If
 
@@ -347,6 +351,7 @@ Continuar:
                 ' Removes the consumption line just written, so it is not left without the
                 ' matching quantity update.
                 Obj_RstMovSSCC.EliminaSSCCLin(SSCC_Code_Origem, Me.LabelSSCCProd.Text, UCase(lote_Prod), GlobalUtilizador, 0, Erro)
+                LabelTotalBalancaProd.Text = TotalBalancaAnterior
                 Exit Sub
             End If
 
