@@ -28,8 +28,8 @@ Partial Public Class FormRst3CozinhaCores
 
         End If
 
-        ' This is a text comparison, so it only matches a total shown exactly as "0".
-        If LabelTotalBalancaProd.Text = "0" Then
+        ' This is a text comparison, so it matches a total shown as "0" or as zero in the four-decimal format.
+        If LabelTotalBalancaProd.Text = "0" OrElse LabelTotalBalancaProd.Text = FormatNumber(0, 4) Then
 
             MsgBox("Ainda não adicionou componentes, por favor adicione os componentes!")
 
@@ -381,7 +381,7 @@ Partial Public Class FormRst3CozinhaCores
 
         End If
 
-        If LabelTotalBalancaProd.Text = "0" Then
+        If LabelTotalBalancaProd.Text = "0" OrElse LabelTotalBalancaProd.Text = FormatNumber(0, 4) Then
 
             MsgBox("Ainda não adicionou componentes, por favor adicione os componentes!")
 

@@ -164,8 +164,8 @@ Partial Public Class FormRst3CozinhaCores
             Exit Sub
         End If
 
-        ' This is an exact text match against "0".
-        If LabelTotalBalancaTeste.Text = "0" Then
+        ' This is a text match against "0" or zero in the four-decimal format.
+        If LabelTotalBalancaTeste.Text = "0" OrElse LabelTotalBalancaTeste.Text = FormatNumber(0, 4) Then
             MsgBox("Ainda não adicionou componentes, por favor adicione os componentes!")
             Exit Sub
         End If

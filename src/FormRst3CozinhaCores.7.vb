@@ -230,7 +230,7 @@ Partial Public Class FormRst3CozinhaCores
             Exit Sub
         End If
 
-        If LabelTotalBalanca.Text = "0" Then
+        If LabelTotalBalanca.Text = "0" OrElse LabelTotalBalanca.Text = FormatNumber(0, 4) Then
             MsgBox("Ainda não adicionou componentes, por favor adicione os componentes!")
             Exit Sub
         End If
