@@ -191,6 +191,9 @@ Partial Public Class FormRst3CozinhaCores
                          "Fonte:" & ex.Source & vbLf &
                          "Detalhe:" & ex.StackTrace)
 
+            FormRst0Principal.ToolStripProgressBar1.Value = 0
+            Exit Sub
+
         Finally
 
             cn.Close()
@@ -296,6 +299,13 @@ Partial Public Class FormRst3CozinhaCores
                         End If
 
 
+                    Else
+
+                        MsgBox("Erro no documento de tranferência de stock: " & myStockMov.EtiErrorDescription,
+                                   MsgBoxStyle.Critical, "Eticadata")
+
+                        Exit Sub
+
                     End If
 
                 Catch ex As Exception
@@ -304,6 +314,7 @@ Partial Public Class FormRst3CozinhaCores
                     MsgBox("Erro no documento de tranferência de stock: " & ex.Message & vbLf &
                        "Fonte:" & ex.Source & vbLf &
                        "Detalhe:" & ex.StackTrace & vbNewLine & "Por favor faça a transferência no módulo das transferências.", MsgBoxStyle.Critical, "Eticadata")
+                    Exit Sub
                 End Try
 
 
@@ -372,9 +383,9 @@ Partial Public Class FormRst3CozinhaCores
             ' --------------------------
         ElseIf GroupBox7.Text = "Consumo" Then
 
-            ' This is a text comparison with "0". A computed "0,0" (for example 5,0 − 5, since
-            ' Decimal keeps the scale) is not equal to it and passes.
-            If LabelQtdARetirar.Text <> "0" Then
+            ' This is a numeric comparison with 0, so a computed "0,0" (for example 5,0 − 5, since
+            ' Decimal keeps the scale) is also refused.
+            If FltQtdRetida <> 0 Then
 
                 vMotivo = "Saida de Stock por consumo em produção." & vbNewLine &
                           "SSCC: " & vSSCC
@@ -433,7 +444,7 @@ Partial Public Class FormRst3CozinhaCores
 
         ElseIf GroupBox7.Text = "Quebra" Then
 
-            If LabelQtdARetirar.Text <> "0" Then
+            If FltQtdRetida <> 0 Then
 
                 vMotivo = "Quebra em armazém." & vbNewLine &
                           "SSCC: " & vSSCC
@@ -689,7 +700,7 @@ Partial Public Class FormRst3CozinhaCores
         If LabelPesoBaldeTeste.Text = 0 Then
             MsgBox("Ainda não selecionou o peso do balde.", MsgBoxStyle.Exclamation, "Be-Trace")
         Else
-            TableLayoutPadPanelTeste.BackColor = BtnC8.BackColor
+            TableLayoutPadPanelTeste.BackColor = BtnTC8.BackColor
             TextBoxCodArtigoTeste.Text = "MP.01.0042"
         End If
     End Sub
