@@ -128,9 +128,9 @@ Partial Public Class FormRst3CozinhaCores
 
             Catch ex As Exception
 
-                ' A database error leaves QteStock at 0, so the add is refused as insufficient
-                ' stock rather than failing outright.
-                Exit Try
+                ' A database error is shown to the operator and the add is abandoned.
+                MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+                Exit Sub
 
             Finally
                 conn.Close()
@@ -325,11 +325,11 @@ Partial Public Class FormRst3CozinhaCores
     End Sub
 
     Private Sub BtnUp_Click(sender As Object, e As EventArgs) Handles BtnUp.Click
-        ' The move is made by selecting the SSCC cell of the previous row. On the first row
-        ' nothing happens.
+        ' The move is made by making the SSCC cell of the previous row the current cell. On the
+        ' first row nothing happens.
         If DataGridViewConsumos.Rows.Count <> 0 Then
             If DataGridViewConsumos.CurrentRow.Index <> 0 Then
-                DataGridViewConsumos.Rows(DataGridViewConsumos.CurrentRow.Index - 1).Cells("SSCC").Selected = True
+                DataGridViewConsumos.CurrentCell = DataGridViewConsumos.Rows(DataGridViewConsumos.CurrentRow.Index - 1).Cells("SSCC")
             End If
         End If
     End Sub
@@ -340,7 +340,7 @@ Partial Public Class FormRst3CozinhaCores
         ' it is.
         Try
             If DataGridViewConsumos.CurrentRow.Index <> rowsCount - 1 Then
-                DataGridViewConsumos.Rows(DataGridViewConsumos.CurrentRow.Index + 1).Cells("SSCC").Selected = True
+                DataGridViewConsumos.CurrentCell = DataGridViewConsumos.Rows(DataGridViewConsumos.CurrentRow.Index + 1).Cells("SSCC")
             End If
         Catch ex As Exception
             Exit Sub

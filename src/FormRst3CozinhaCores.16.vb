@@ -84,8 +84,7 @@ Partial Public Class FormRst3CozinhaCores
 
         Dim StockDisponivelGlobal As Double = 0
 
-        ' Any connection or query error is swallowed here and also leaves the stock at 0, which is
-        ' then reported as insufficient stock.
+        ' A connection or query error is shown to the user and the add is abandoned.
         Try
             cn.Open()
             Dim cmd As New SqlClient.SqlCommand
@@ -119,7 +118,9 @@ Partial Public Class FormRst3CozinhaCores
 Continuar:
             dr.Close()
         Catch ex As Exception
-
+            MsgBox("Erro: " & ex.Message & Chr(10) & "Fonte:" & ex.Source & Chr(10) & "Detalhe:" & ex.StackTrace,
+                           MsgBoxStyle.Critical, "Be-Trace")
+            Exit Sub
         Finally
             cn.Close()
         End Try

@@ -321,8 +321,8 @@ Partial Public Class FormRst3CozinhaCores
 
         Else
 
-            ' Selecting a cell in the previous row also makes that row the current row.
-            DataGridViewProdInterna.Rows(DataGridViewProdInterna.CurrentRow.Index - 1).Cells("SSCCProd").Selected = True
+            ' Making a cell of the previous row the current cell also makes that row the current row.
+            DataGridViewProdInterna.CurrentCell = DataGridViewProdInterna.Rows(DataGridViewProdInterna.CurrentRow.Index - 1).Cells("SSCCProd")
 
         End If
 
@@ -346,7 +346,7 @@ Partial Public Class FormRst3CozinhaCores
 
             Else
 
-                DataGridViewProdInterna.Rows(DataGridViewProdInterna.CurrentRow.Index + 1).Cells("SSCCProd").Selected = True
+                DataGridViewProdInterna.CurrentCell = DataGridViewProdInterna.Rows(DataGridViewProdInterna.CurrentRow.Index + 1).Cells("SSCCProd")
 
             End If
 

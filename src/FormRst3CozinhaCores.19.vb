@@ -138,7 +138,7 @@ Partial Public Class FormRst3CozinhaCores
             ' Nothing happens on the top row.
             If DataGridViewTeste.CurrentRow.Index = 0 Then
             Else
-                DataGridViewTeste.Rows(DataGridViewTeste.CurrentRow.Index - 1).Cells("SSCC").Selected = True
+                DataGridViewTeste.CurrentCell = DataGridViewTeste.Rows(DataGridViewTeste.CurrentRow.Index - 1).Cells("SSCC")
             End If
         End If
     End Sub
@@ -151,7 +151,7 @@ Partial Public Class FormRst3CozinhaCores
             ' Nothing happens on the last row.
             If DataGridViewTeste.CurrentRow.Index = temp - 1 Then
             Else
-                DataGridViewTeste.Rows(DataGridViewTeste.CurrentRow.Index + 1).Cells("SSCC").Selected = True
+                DataGridViewTeste.CurrentCell = DataGridViewTeste.Rows(DataGridViewTeste.CurrentRow.Index + 1).Cells("SSCC")
             End If
         Catch ex As Exception
 
@@ -324,8 +324,7 @@ Partial Public Class FormRst3CozinhaCores
         Dim Con As New SqlConnection(conexao)
         Dim StockActual As Double = 0
 
-        ' Any failure in this block is swallowed and leaves StockActual at 0, so a query error is
-        ' reported as a stock shortfall rather than as an error.
+        ' A failure in this block is shown to the user and the addition is abandoned.
         Try
             Con.Open()
 
@@ -374,6 +373,8 @@ EncontrouStock:
             DbReader.Close()
 
         Catch ex As Exception
+            MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+            Exit Sub
         Finally
             Con.Close()
         End Try

@@ -378,9 +378,9 @@ Public Class FormRst3QuantidadeRecuperada
         If DataGridViewMotivos.CurrentRow.Index = 0 Then
             Exit Sub
         Else
-            ' Selecting the Qtd cell of the adjacent row also moves CurrentRow, which plus, minus
-            ' and "Altera Qtd" act on.
-            DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index - 1).Cells("Qtd").Selected = True
+            ' Making the Qtd cell of the adjacent row the current cell also moves CurrentRow, which
+            ' plus, minus and "Altera Qtd" act on.
+            DataGridViewMotivos.CurrentCell = DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index - 1).Cells("Qtd")
             Exit Sub
         End If
     End Sub
@@ -393,7 +393,7 @@ Public Class FormRst3QuantidadeRecuperada
             If DataGridViewMotivos.CurrentRow.Index = RowCount - 1 Then
                 Exit Sub
             Else
-                DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index + 1).Cells("Qtd").Selected = True
+                DataGridViewMotivos.CurrentCell = DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index + 1).Cells("Qtd")
                 Exit Sub
             End If
         Catch ex As Exception
