@@ -128,6 +128,11 @@ Partial Public Class FormRst3CozinhaCores
                 ConstrConxSSCCPartido.Close()
             End Try                  'Try1
 
+            If QtdActualOrigem <= 0 Then
+                MsgBox("Não existe Stock disponivel no Armazém '" & ComboBoxArmazem.SelectedItem & "' para o Artigo '" & TextBoxCodArtigo.Text & "'!" & vbCrLf & "Por favor transfira stock primeiro!", MsgBoxStyle.OkOnly, "Be-Trace")
+                Exit Sub
+            End If
+
             Obj_RstDesenho_ = New Obj_RstDesenho
             Obj_RstMovSSCC_ = New obj_RstMovSSCC
             Obj_RstMovLotes_ = New obj_RstMovLotes

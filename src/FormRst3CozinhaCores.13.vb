@@ -89,6 +89,11 @@ Partial Public Class FormRst3CozinhaCores
                 ConnSQL.Close()
             End Try
 
+            If QtdActTemp1 <= 0 Then
+                MsgBox("Não existe Stock disponivel no Armazém '" & ComboBoxArmazem.SelectedItem & "' para o Artigo '" & TextBoxCodArtigo.Text & "'!" & vbCrLf & "Por favor transfira stock primeiro!", MsgBoxStyle.OkOnly, "Be-Trace")
+                Exit Sub
+            End If
+
             'Pode consumir o SSCC em questão
             Dim ObjRst As New Obj_RstDesenho
             Dim ObjMovSSCC As New obj_RstMovSSCC

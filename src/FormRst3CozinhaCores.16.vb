@@ -223,6 +223,12 @@ Continuar:
                 cn.Close()
             End Try
 
+            If Qtd_Actual <= 0 Then
+                MsgBox("Não existe Stock disponivel no Armazém '" & ComboBoxArmazemProd.SelectedItem & "' para o Artigo '" & TextBoxCodArtigoProd.Text & "'!" & vbNewLine &
+                       "Por favor transfira stock primeiro!")
+                Exit Sub
+            End If
+
             Dim ObjRstDesenho As New Obj_RstDesenho
             Dim Obj_RstMovSSCC As New obj_RstMovSSCC
             Dim objRstMovLotes As New obj_RstMovLotes

@@ -70,11 +70,18 @@ Partial Public Class FormRst3CozinhaCores
                 End If
                 SqlReader_StockTmp.Close()
             Catch ex As Exception
+                MsgBox("Erro: " & ex.Message & Chr(10) & "Fonte:" & ex.Source & Chr(10) & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+                Exit Sub
             Finally
                 ' The same connection object is opened again on the next pass, so it must be
                 ' closed here.
                 SqlConnection_StockTmp.Close()
             End Try
+
+            If _fltQtdDisponivel <= 0 Then
+                MsgBox("Não existe Stock disponivel no Armazém '" & ComboBoxArmazemTeste.SelectedItem & "' para o Artigo '" & TextBoxCodArtigoTeste.Text & "'!" & vbNewLine & "Por favor transfira stock primeiro!")
+                Exit Sub
+            End If
 
             Dim ObjRstDesenho As New Obj_RstDesenho
 
@@ -121,7 +128,7 @@ Partial Public Class FormRst3CozinhaCores
             End If
             ' Cleared so the checks below see only errors from the SSCC calls.
             _erro = ""
-
+            Dim TotalBalancaAnterior As String = LabelTotalBalancaTeste.Text
 
 
             Try
@@ -163,6 +170,7 @@ Partial Public Class FormRst3CozinhaCores
                 ObjMovSSCC.NovoSSCC(LabelSSCCTeste.Tag, LabelSSCCTeste.Text, CodArtigo, DescArtigo, "", "", "", "", "", 0, 0, 0, DoubleToQuery(CDbl(LabelPesoBaldeTeste.Text)), GlobalUtilizador, "Tintas", False, ScrArmazem, "", "", "", _erro, Decimal.Zero, Decimal.Zero, False)
                 If _erro <> "" Then
                     MsgBox("Erro ao Criar SSCC!" & vbNewLine & _erro)
+                    LabelTotalBalancaTeste.Text = TotalBalancaAnterior
                     Exit Sub
                 End If
             End If
@@ -171,6 +179,7 @@ Partial Public Class FormRst3CozinhaCores
             ObjMovSSCC.NovoSSCCLin(0, LabelSSCCTeste.Tag, LabelSSCCTeste.Text, 1, _strCodigoSSCC, QtdUtilizada, GlobalUtilizador, 1, _erro)
             If _erro <> "" Then
                 MsgBox("Erro ao Criar Linha de Produção!" & vbNewLine & _erro)
+                LabelTotalBalancaTeste.Text = TotalBalancaAnterior
                 Exit Sub
             End If
 
@@ -179,6 +188,7 @@ Partial Public Class FormRst3CozinhaCores
             ' On failure, the line just added for this SSCC is removed before leaving.
             If _erro <> "" Then
                 MsgBox("Erro ao Atualizar Quantidade!" & vbNewLine & _erro)
+                LabelTotalBalancaTeste.Text = TotalBalancaAnterior
                 _erro = ""
                 ObjMovSSCC.EliminaSSCCLin(_strCodigoSSCC, LabelSSCCTeste.Text, "", GlobalUtilizador, 0, _erro)
                 Exit Sub
