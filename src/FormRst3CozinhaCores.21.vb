@@ -126,14 +126,14 @@ Partial Public Class FormRst3CozinhaCores
 
             saidaCompon.CalculaTotais()
 
-            ' With no component rows the issue document is not saved. The flow still continues to
-            ' the receipt, and intEntSaida keeps the number read above.
+            ' With no component rows the issue document is not saved, a message is shown and the
+            ' flow stops before the receipt.
             If saidaCompon.Lines.Count > 0 Then
 
                 ' guarda dados
                 Try
-                    ' When Validate returns False, the document is not saved, no message is shown,
-                    ' and the flow goes on.
+                    ' When Validate returns False, the document is not saved, a message is shown,
+                    ' and the flow stops.
                     If saidaCompon.Validate() = True Then
 
                         myEtiApp.Movimentos.MovStocks.Update(saidaCompon)
@@ -149,6 +149,12 @@ Partial Public Class FormRst3CozinhaCores
                             Exit Sub
 
                         End If
+
+                    Else
+
+                        MsgBox("Documento de saída de componentes inválido.", vbOKOnly + vbCritical, "Eticadata")
+
+                        Exit Sub
 
                     End If
 
@@ -167,6 +173,12 @@ Partial Public Class FormRst3CozinhaCores
 
                     saidaCompon.Dispose()
                 End Try
+
+            Else
+
+                MsgBox("Documento de saída de componentes sem linhas.", vbOKOnly + vbCritical, "Eticadata")
+
+                Exit Sub
 
             End If
 
@@ -201,10 +213,9 @@ Partial Public Class FormRst3CozinhaCores
                 Dim ReadSql As SqlDataReader
                 ReadSql = ReadSqlCommand.ExecuteReader()
 
-                ' The row is read without checking the result. If no row matches the SSCC, each
-                ' field read fails inside its own Try and the defaults stay: empty article, empty
-                ' warehouse and quantity 0.
-                ReadSql.Read()
+                ' The row is read and checked. If no row matches the SSCC, an error is raised and
+                ' handled by the Catch below, which undoes the issue.
+                If Not ReadSql.Read() Then Throw New InvalidOperationException("SSCC não encontrado: " & LabelSSCCTeste.Text)
 
                 Try
                     strCodArmazem = ReadSql("strCodArmazem")
@@ -226,6 +237,15 @@ Partial Public Class FormRst3CozinhaCores
                 ReadSql.Close()
 
             Catch ex As Exception
+
+                MsgBox("Erro: " & ex.Message & vbLf &
+                       "Fonte:" & ex.Source & vbLf &
+                       "Detalhe:" & ex.StackTrace, vbOKOnly + vbCritical, "Be-Trace")
+
+                ' Only the issue is undone, because the receipt was not built.
+                EliminaDoc(True, intEntSaida, False, 0)
+
+                Exit Sub
             Finally
                 Sqlconection.Close()
             End Try
@@ -260,6 +280,14 @@ Partial Public Class FormRst3CozinhaCores
                             Exit Sub
 
                         End If
+
+                    Else
+
+                        MsgBox("Documento de entrada de stock inválido.", vbOKOnly + vbCritical, "Eticadata")
+
+                        EliminaDoc(True, intEntSaida, False, 0)
+
+                        Exit Sub
 
                     End If
 
@@ -352,6 +380,9 @@ Partial Public Class FormRst3CozinhaCores
                                        "Fonte:" & ex.Source & vbLf &
                                        "Detalhe:" & ex.StackTrace, vbOKOnly + vbCritical, "Be-Trace")
 
+                ' Both the issue and the receipt were saved, so both are undone.
+                EliminaDoc(True, intEntSaida, True, intEntrada)
+
                 Exit Sub
 
             Finally
@@ -415,6 +446,7 @@ Partial Public Class FormRst3CozinhaCores
                             EliminaDoc(True, intEntSaida, True, intEntrada)
 
                             Dim ErroElimina As String = String.Empty
+                            Dim ErroEnviarMail As String = String.Empty
 
                             myEtiApp.Movimentos.MovStocks.Delete(Exercicio, secçao, "SAI_S", saidaEliminar.Cabecalho.Numero, ErroElimina)
 
@@ -443,11 +475,11 @@ Partial Public Class FormRst3CozinhaCores
                                                            vbNewLine &
                                                            "Por favor proceda à eliminação manual.",
                                                            "BE TRACE - ALERTA",
-                                                           ErroElimina
+                                                           ErroEnviarMail
                                         )
 
-                                If ErroElimina <> String.Empty Then
-                                    MsgBox("Erro ao envial e-mail" & vbNewLine & "Erro: " & ErroElimina)
+                                If ErroEnviarMail <> String.Empty Then
+                                    MsgBox("Erro ao envial e-mail" & vbNewLine & "Erro: " & ErroEnviarMail)
                                 End If
 
                                 'grava alerta 
@@ -478,6 +510,14 @@ Partial Public Class FormRst3CozinhaCores
 
                     End If
 
+                Else
+
+                    MsgBox("Documento de baixa de stock inválido.", vbOKOnly + vbCritical, "Eticadata")
+
+                    EliminaDoc(True, intEntSaida, True, intEntrada)
+
+                    Exit Sub
+
                 End If
 
             Catch ex As Exception
@@ -506,7 +546,7 @@ Partial Public Class FormRst3CozinhaCores
 
             ' Stores the receipt number on the SSCC header and the issue number on its lines, in
             ' one batch that shares @SSCC. For example, intEntrada 1234 is written as the text
-            ' '1234'. The write-off number is not stored. An error here is not reported, and the
+            ' '1234'. The write-off number is not stored. An error here is reported, and the
             ' saved documents remain.
             Sqlconection.Open()
 
@@ -529,6 +569,10 @@ Partial Public Class FormRst3CozinhaCores
             SqlCommandUpdate3.Dispose()
 
         Catch ex As Exception
+
+            MsgBox("Erro: " & ex.Message & vbLf &
+                   "Fonte:" & ex.Source & vbLf &
+                   "Detalhe:" & ex.StackTrace, vbOKOnly + vbCritical, "Be-Trace")
 
         Finally
             Sqlconection.Close()
