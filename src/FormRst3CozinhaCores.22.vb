@@ -21,9 +21,9 @@ Partial Public Class FormRst3CozinhaCores
     ''' <summary>
     ''' Books one correction as a consumption row, then lowers the bucket's stored quantity by the
     ''' same amount. The two statements use separate connections and are not in one transaction. Qtd
-    ''' is expected to be positive.
+    ''' is expected to be positive. Returns False when the consumption row is not booked.
     ''' </summary>
-    Private Sub ConsumirMistura(SSCC As Integer, Qtd As Decimal, Tipo As Integer)
+    Private Function ConsumirMistura(SSCC As Integer, Qtd As Decimal, Tipo As Integer) As Boolean
         Dim ConsumoConnection As New SqlConnection(Class_RstGlobais.conexao)
         Dim ConsumoCmd As New SqlCommand
         Try
@@ -39,6 +39,7 @@ Partial Public Class FormRst3CozinhaCores
             ConsumoCmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("Erro: " + ex.Message + vbLf + "Fonte:" + ex.Source + vbLf + "Detalhe:" + ex.StackTrace)
+            Return False
         Finally
             ConsumoConnection.Close()
             ConsumoCmd = Nothing
@@ -69,7 +70,8 @@ Partial Public Class FormRst3CozinhaCores
             ConsumoCmdCab = Nothing
             ConsumoConnectionCab = Nothing
         End Try
-    End Sub
+        Return True
+    End Function
 
     Private Sub ButtonAcertoMisturaTestes_Click(sender As Object, e As EventArgs) Handles ButtonAcertoMisturaTestes.Click
 
@@ -78,7 +80,7 @@ Partial Public Class FormRst3CozinhaCores
 
         Dim SSCCID As Integer = Converte_SSCC_String_Para_ID(LabelSSCCTeste.Text)
         ' A reading of -0.35 is booked as 0.35 consumed.
-        ConsumirMistura(SSCCID, CDec(LabelUltimaAdicaoTeste.Text) * -1, TipoConsumo.CozinhaCores)
+        If Not ConsumirMistura(SSCCID, CDec(LabelUltimaAdicaoTeste.Text) * -1, TipoConsumo.CozinhaCores) Then Exit Sub
         ' Adds the negative reading, so a total of 12.00 becomes 11.65.
         LabelTotalBalancaTeste.Text = CDec(LabelTotalBalancaTeste.Text) + CDec(LabelUltimaAdicaoTeste.Text)
         LabelPesoDesperdicioMisturadorTeste.Text = FormatNumber(GetTotalConsumos(SSCCID), 4)
@@ -94,7 +96,7 @@ Partial Public Class FormRst3CozinhaCores
         If LabelUltimaAdicaoProd.Text >= 0 Then Exit Sub
 
         Dim SSCCID As Integer = Converte_SSCC_String_Para_ID(LabelSSCCProd.Text)
-        ConsumirMistura(SSCCID, CDec(LabelUltimaAdicaoProd.Text) * -1, TipoConsumo.CozinhaCores)
+        If Not ConsumirMistura(SSCCID, CDec(LabelUltimaAdicaoProd.Text) * -1, TipoConsumo.CozinhaCores) Then Exit Sub
         LabelTotalBalancaProd.Text = CDec(LabelTotalBalancaProd.Text) + CDec(LabelUltimaAdicaoProd.Text)
         LabelPesoDesperdicioMisturadorProd.Text = FormatNumber(GetTotalConsumos(SSCCID), 4)
         LabelUltimaAdicaoProd.Text = 0
@@ -106,7 +108,7 @@ Partial Public Class FormRst3CozinhaCores
         If LabelUltimaAdicao.Text >= 0 Then Exit Sub
 
         Dim SSCCID As Integer = Converte_SSCC_String_Para_ID(LabelSSCC.Text)
-        ConsumirMistura(SSCCID, CDec(LabelUltimaAdicao.Text) * -1, TipoConsumo.CozinhaCores)
+        If Not ConsumirMistura(SSCCID, CDec(LabelUltimaAdicao.Text) * -1, TipoConsumo.CozinhaCores) Then Exit Sub
         LabelTotalBalanca.Text = CDec(LabelTotalBalanca.Text) + CDec(LabelUltimaAdicao.Text)
         LabelPesoDesperdicioMisturador.Text = FormatNumber(GetTotalConsumos(SSCCID), 4)
         LabelUltimaAdicao.Text = 0
@@ -130,8 +132,8 @@ Partial Public Class FormRst3CozinhaCores
 
         ' Codes longer than 18 characters lose a leading "00", the GS1 application identifier for
         ' SSCC, to match strIA_00_SSCC.
-        If ssccBalde.Length > 18 Then
-            If ssccBalde.StartsWith("00") Then ssccBalde = ssccBalde.Substring(2)
+        If ssccBalde.Length >= 18 Then
+            If ssccBalde.Length > 18 AndAlso ssccBalde.StartsWith("00") Then ssccBalde = ssccBalde.Substring(2)
         Else
             Dim ID As Integer
             ' Short input that is not an integer is dropped with no message.
@@ -286,8 +288,8 @@ Partial Public Class FormRst3CozinhaCores
         End If
 
 
-        If ssccBalde.Length > 18 Then
-            If ssccBalde.StartsWith("00") Then ssccBalde = ssccBalde.Substring(2)
+        If ssccBalde.Length >= 18 Then
+            If ssccBalde.Length > 18 AndAlso ssccBalde.StartsWith("00") Then ssccBalde = ssccBalde.Substring(2)
         Else
             Dim ID As Integer
             If Not Integer.TryParse(ssccBalde, ID) Then
