@@ -21,7 +21,7 @@ Partial Public Class FormRst3CozinhaCores
 
         Dim con As New SqlConnection(conexao)
 
-        ' Any connection or query error is swallowed and leaves the panel empty with no message.
+        ' Any connection or query error is shown in a message and leaves the panel empty.
         Try
             ' Temporarios
             Dim StrCodCliente As String = String.Empty
@@ -63,7 +63,11 @@ Partial Public Class FormRst3CozinhaCores
             con.Close()
             reader.Close()
         Catch ex As Exception
-
+            MsgBox("Erro: " & ex.Message & vbLf & _
+                             "Fonte:" & ex.Source & vbLf & _
+                             "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+        Finally
+            con.Close()
         End Try
     End Sub
 
@@ -335,8 +339,6 @@ Partial Public Class FormRst3CozinhaCores
 
                         If Strings.Right(res, 5) = "00001" Then SegueBuscar = True
 
-                        QtdCarregadaAmost = Strings.Right(res, 5)
-
                         Contador += 1
 
                         Dim knapp As New PictureBox
@@ -388,8 +390,6 @@ Partial Public Class FormRst3CozinhaCores
 
         If Contador < QtdACarregarAmost Then SegueBuscar = True
 
-        If SegueBuscar = False Then ButtonMostraMaisAmostras.Visible = True Else ButtonMostraMaisAmostras.Visible = False
-
     End Sub
 
     Private Sub ButtonMostraMaisAmostras_Click(sender As Object, e As EventArgs) Handles ButtonMostraMaisAmostras.Click
@@ -414,8 +414,12 @@ Partial Public Class FormRst3CozinhaCores
             Dim cmd As New SqlCommand
             cmd.Connection = con
 
-            'Sql para trazer unicamente as amostras
-            cmd.CommandText = "SELECT TOP " & QtdACarregarAmost & " [StrCodDesenho] FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] = @StrCodCliente AND RIGHT([StrCodDesenho],5) < " & QtdCarregadaAmost & " AND [StrCodDesenho] Like @CodDesenhoAno AND [IntDesenhoOrigem] = 0 ORDER BY [StrCodDesenho] DESC"
+            If CheckBoxTodosDesenhos.Checked = True Then
+                cmd.CommandText = "SELECT TOP " & QtdACarregarAmost & " [StrCodDesenho] FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] = @StrCodCliente AND RIGHT([StrCodDesenho],5) < " & QtdCarregadaAmost & " AND [StrCodDesenho] Like @CodDesenhoAno ORDER BY [StrCodDesenho] DESC"
+            Else
+                'Sql para trazer unicamente as amostras
+                cmd.CommandText = "SELECT TOP " & QtdACarregarAmost & " [StrCodDesenho] FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] = @StrCodCliente AND RIGHT([StrCodDesenho],5) < " & QtdCarregadaAmost & " AND [StrCodDesenho] Like @CodDesenhoAno AND [IntDesenhoOrigem] = 0 and [bitAmostra]=1 ORDER BY [StrCodDesenho] DESC"
+            End If
             cmd.Parameters.AddWithValue("@StrCodCliente", LabelCodCliente.Text)
             cmd.Parameters.AddWithValue("@CodDesenhoAno", Class_RstGlobais.ScrCharEmp & AnoTurb & "%")
 
