@@ -153,7 +153,7 @@ Partial Public Class FormRst3CozinhaCores
 
         LimpaDesenho()
         'limpar a flowpanelamostras
-        FlowLayoutPanelAmostras.Controls.Clear()
+        LimpaPainelDesenhos(FlowLayoutPanelAmostras)
 
         Dim con As New SqlConnection(conexao)
 

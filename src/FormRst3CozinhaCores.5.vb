@@ -15,7 +15,7 @@ Partial Public Class FormRst3CozinhaCores
         LimpaDesenho()
 
         'LIMPA ARRAY
-        FlowLayoutPanelDesenhosProd.Controls.Clear()
+        LimpaPainelDesenhos(FlowLayoutPanelDesenhosProd)
 
         Dim Sqlconn As New SqlConnection(Class_RstGlobais.conexao)
 
@@ -117,6 +117,21 @@ Partial Public Class FormRst3CozinhaCores
 
     End Sub
 
+    Private Sub LimpaPainelDesenhos(ByVal Painel As FlowLayoutPanel)
+        For i As Integer = Painel.Controls.Count - 1 To 0 Step -1
+            Dim Ctrl As Control = Painel.Controls(i)
+            Dim Fontes As New System.Collections.Generic.List(Of Font)
+            For Each Filho As Control In Ctrl.Controls
+                If Filho.Font IsNot Ctrl.Font Then Fontes.Add(Filho.Font)
+            Next
+            Ctrl.Dispose()
+            For Each F As Font In Fontes
+                F.Dispose()
+            Next
+        Next
+        Painel.Controls.Clear()
+    End Sub
+
     ''' <summary>
     ''' Loads the first page of closed designs (BitFechado = 1) for the chosen year, up to
     ''' QtdACarregarAprov rows, newest IntIdDesenho first. It resets the panel, sets the cursor and
@@ -125,7 +140,7 @@ Partial Public Class FormRst3CozinhaCores
     Sub CarregaDesenhosAprov()
 
         'LIMPA ARRAY
-        FlowLayoutPanelDesenhosAprv.Controls.Clear()
+        LimpaPainelDesenhos(FlowLayoutPanelDesenhosAprv)
 
         Dim Sqlconn As New SqlConnection(Class_RstGlobais.conexao)
 
@@ -283,7 +298,7 @@ Partial Public Class FormRst3CozinhaCores
             SQLCmd.Connection = Sqlconn
 
             'CRIA UMA STRING C/ A QUERY
-            SQLCmd.CommandText = "SELECT TOP " & QtdACarregarAprov & " [StrCodDesenho] FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] = @StrCodCliente AND [BitFechado] = 1 AND RIGHT([StrCodDesenho],5) < " & QtdCarregadaAprov & " AND [StrCodDesenho] Like @StrCodDesenho AND [IntDesenhoOrigem] = 0 ORDER BY [IntIdDesenho] Desc"
+            SQLCmd.CommandText = "SELECT TOP " & QtdACarregarAprov & " [StrCodDesenho] FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] = @StrCodCliente AND [BitFechado] = 1 AND RIGHT([StrCodDesenho],5) < " & QtdCarregadaAprov & " AND [StrCodDesenho] Like @StrCodDesenho" & If(CheckBoxTodosDesenhosAprov.Checked = True, "", " AND [IntDesenhoOrigem] = 0") & " ORDER BY [IntIdDesenho] Desc"
             SQLCmd.Parameters.AddWithValue("@StrCodCliente", LabelCodCliente.Text)
             SQLCmd.Parameters.AddWithValue("@StrCodDesenho", ScrCharEmp & AnoLimit & "%")
 
@@ -341,7 +356,7 @@ Partial Public Class FormRst3CozinhaCores
                 Loop While SQLRd.NextResult
                 SQLRd.Close()
             Else
-                FlowLayoutPanelDesenhosAprv.Controls.Clear()
+                AchouPrimeiroDesenho = True
             End If
 
         Catch ex As Exception
@@ -436,7 +451,8 @@ Partial Public Class FormRst3CozinhaCores
             SQLRd.Close()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         Finally
             Sqlconn.Close()
         End Try
@@ -628,6 +644,7 @@ Partial Public Class FormRst3CozinhaCores
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         Finally
             Sqlconn2.Close()
