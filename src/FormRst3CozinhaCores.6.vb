@@ -9,6 +9,9 @@ Partial Public Class FormRst3CozinhaCores
     ''' can be called again after any change of selection.
     ''' </summary>
     Private Sub CarregaCamadas()
+        Do While FlowLayoutPanelCamadas.Controls.Count > 0
+            FlowLayoutPanelCamadas.Controls(0).Dispose()
+        Loop
         FlowLayoutPanelCamadas.Controls.Clear()
         DataGridViewFormula.Rows.Clear()
         DataGridViewConsumos.Rows.Clear()
@@ -163,9 +166,12 @@ Partial Public Class FormRst3CozinhaCores
             LabelDocEti.Text = StrNumEti
             LabelRstPesoBalde.Text = FormatNumber(GetPesoBalde(StrSSCC), 4)
             LabelTotalBalanca.Text = FormatNumber(GetQtdTinta(StrSSCC), 4)
-            ' With no SSCC on the layer, the call below throws and the outer Catch silently skips
-            ' the rest of this block, but the reloads after End Try still run.
-            LabelPesoDesperdicioMisturador.Text = FormatNumber(GetTotalConsumos(Converte_SSCC_String_Para_ID(StrSSCC)), 4)
+            ' With no SSCC on the layer there is no id to convert, so the consumption total shows 0.
+            If StrSSCC <> "" Then
+                LabelPesoDesperdicioMisturador.Text = FormatNumber(GetTotalConsumos(Converte_SSCC_String_Para_ID(StrSSCC)), 4)
+            Else
+                LabelPesoDesperdicioMisturador.Text = FormatNumber(0, 4)
+            End If
             oLeitor.Close()
             DataGridViewFormula.Rows.Clear()
             DataGridViewConsumos.Rows.Clear()
@@ -331,10 +337,10 @@ Partial Public Class FormRst3CozinhaCores
             MovSSCCEdita.TransfereArmazemBeTrace(LabelSSCC.Text, ComboBoxArmazem.Text, Class_RstGlobais.GlobalUtilizador, msgerro)
             If msgerro <> "" Then
                 MsgBox("Erro ao reabrir balde. Por favor, tente novamente." & vbCrLf & msgerro, MsgBoxStyle.Critical, "Be-Trace")
-                GroupBox5.Enabled = True
-                GroupBox6.Enabled = True
-                Panel2.Enabled = True
-                BtnEliminaSSCC.Enabled = True
+                GroupBox5.Enabled = False
+                GroupBox6.Enabled = False
+                Panel2.Enabled = False
+                BtnEliminaSSCC.Enabled = False
             End If
 
         End If
@@ -391,6 +397,7 @@ Partial Public Class FormRst3CozinhaCores
             ' The wait cursor is reset in the Finally of the lookup, also on the Exit Sub path.
             Cursor.Current = Cursors.WaitCursor
             Dim CodTinta As String = Ecra.TextBoxResposta.Text
+            Ecra.Dispose()
             If CodTinta <> String.Empty Then
                 Dim IntIdFormula As Integer = 0
                 Dim Sc As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
@@ -421,15 +428,20 @@ Partial Public Class FormRst3CozinhaCores
                     End If
                 Catch ex As Exception
                     MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Exclamation, "Be-Trace")
+                    Exit Sub
                 Finally
                     Cursor.Current = Cursors.Default
                     Sc.Close()
                 End Try
+                If IntIdFormula = 0 Then
+                    MsgBox("Código da Tinta sem fórmula associada.", MsgBoxStyle.Exclamation, "Be-Trace")
+                    Exit Sub
+                End If
                 '******************************************************************
                 'Se existe formulação então fica aqui
                 Try
-                    ' The same connection is reopened after being closed above. If the lookup
-                    ' failed with an error, execution reaches here with IntIdFormula at 0.
+                    ' The same connection is reopened after being closed above. Only a lookup
+                    ' that found a formula id reaches here.
                     Sc.Open()
                     Dim oComando As New SqlClient.SqlCommand
                     Dim esteComando As String
@@ -448,7 +460,6 @@ Partial Public Class FormRst3CozinhaCores
                 Finally
                     Sc.Close()
                 End Try
-                Ecra.Dispose()
             End If
         Else
             MsgBox("Selecione uma camada!", MsgBoxStyle.Critical, "Be-Trace")
