@@ -209,6 +209,7 @@ Partial Public Class FormRst3CozinhaCores
             End If
             Exit Sub
         Catch ex As Exception
+            MsgBox("Erro ao carregar dados." + vbCrLf + ex.Message + vbCrLf + ex.Source + vbCrLf + ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
             Exit Sub
         Finally
             ConnectionSQL.Close()
