@@ -73,9 +73,9 @@ Partial Public Class FormRst3CozinhaCores
             End If
             ReadEncontraComp.Close()
         Catch ex As Exception
-            ' An error in this lookup does not stop the method; description, lot and quantity keep
-            ' their defaults.
-            Exit Try
+            ' An error in this lookup stops the method before anything is saved.
+            MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+            Exit Sub
         Finally
             ConexaoLocal.Close()
         End Try
@@ -149,6 +149,8 @@ Partial Public Class FormRst3CozinhaCores
                     ' yields one.
                     Do
                         Do While myComponentes.Read
+                            CodigoCompFolhaObra = ""
+                            PercentagemComp = 0
                             Try
                                 CodigoCompFolhaObra = myComponentes("strM2004CodArtigo")
                             Catch ex As Exception
@@ -257,7 +259,12 @@ Partial Public Class FormRst3CozinhaCores
                     ErroGravacao = True
                     MsgBox("Código Erro: " & MovProd.EtiErrorCode & vbNewLine & "Descrição Erro: " & MovProd.EtiErrorDescription, MsgBoxStyle.Exclamation, "Eticadata")
                     FormRst0Principal.ToolStripProgressBar1.Value = 0
+                    Exit Sub
                 End If
+            Else
+                MsgBox(MovProd.EtiErrorCode + vbNewLine + MovProd.EtiErrorDescription, MsgBoxStyle.Exclamation, "Eticadata")
+                FormRst0Principal.ToolStripProgressBar1.Value = 0
+                Exit Sub
             End If
         End If
 
@@ -377,6 +384,10 @@ Partial Public Class FormRst3CozinhaCores
                             MsgBox("Código Erro: " & myMovProd.EtiErrorCode & vbNewLine & "Descrição Erro: " & myMovProd.EtiErrorDescription)
                             FormRst0Principal.ToolStripProgressBar1.Value = 0
                         End If
+                    Else
+                        ErroGravacao = True
+                        MsgBox(myMovProd.EtiErrorCode + vbNewLine + myMovProd.EtiErrorDescription)
+                        FormRst0Principal.ToolStripProgressBar1.Value = 0
                     End If
                 Catch ex As Exception
                     ErroGravacao = True
@@ -402,7 +413,7 @@ Partial Public Class FormRst3CozinhaCores
 
             LocalCriarDesenho.AdicionaCor(LabelFormula.Tag, WebColor, ErroResposta)
 
-            ' An error from AdicionaCor ends the method with no message.
+            ' An error from AdicionaCor is reported and ends the method.
             If ErroResposta = "" Then
 
                 LocalCriarDesenho.AdicionaDocEti(LabelFormula.Tag, LabelSSCC.Text, DocumentoEticadata, ErroResposta)
@@ -447,6 +458,8 @@ Partial Public Class FormRst3CozinhaCores
                 ' Reloads the open-container list so it shows the container's new state.
                 CarregaBaldesEmAberto()
 
+            Else
+                MsgBox("Erro ao adicionar a cor!" & vbNewLine + ErroResposta, MsgBoxStyle.Exclamation, "Be-Trace")
             End If
 
         End If
