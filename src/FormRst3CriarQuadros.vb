@@ -22,9 +22,9 @@ Public Class FormRst3CriarQuadros
 
     Private Sub CarregaQuadros()
         DataGridViewRstQuadros.Rows.Clear()
+        Dim conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
         Try
             FormRst0Principal.ToolStripProgressBar1.Value = 20
-            Dim conn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             conn.Open()
             Dim command As New SqlClient.SqlCommand
             command.Connection = conn
@@ -66,7 +66,9 @@ Public Class FormRst3CriarQuadros
             Loop While reader.NextResult
             FormRst0Principal.ToolStripProgressBar1.Value = 100
         Catch ex As Exception
-
+            MsgBox("Erro ao Carregar Quadros!" & vbNewLine & ex.Message)
+        Finally
+            conn.Close()
         End Try
         ' This runs on every path, so the main form's progress bar is always back at 0 when
         ' loading ends, even if the query failed.
@@ -164,6 +166,7 @@ Public Class FormRst3CriarQuadros
             Dim teclado As New FormRst2Keyboard
             ' ShowDialog blocks until the keyboard form is closed.
             teclado.ShowDialog()
+            teclado.Dispose()
         End If
     End Sub
 
