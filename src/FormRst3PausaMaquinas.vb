@@ -48,6 +48,7 @@ Public Class FormRst3PausaMaquinas
             reader.Close()
 
         Catch ex As Exception
+            MsgBox("Erro ao carregar máquinas." & vbNewLine & ex.Message)
         Finally
             con.Close()
         End Try
@@ -126,7 +127,8 @@ Public Class FormRst3PausaMaquinas
             rd.Close()
 
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar pausas da máquina." & vbNewLine & ex.Message)
+            Exit Sub
         Finally
             con.Close()
             rd = Nothing
