@@ -288,9 +288,9 @@ Partial Public Class FormRst3Pecas
 
         Cb_Ano.Items.Clear()
         Dim Ano_existente As String = String.Empty
+        Dim cn As New SqlConnection(Class_RstGlobais.conexao)
         Try
 
-            Dim cn As New SqlConnection(Class_RstGlobais.conexao)
 
             cn.Open()
 
@@ -318,7 +318,9 @@ Partial Public Class FormRst3Pecas
             drd.Close()
 
         Catch ex As Exception
-
+            MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
+        Finally
+            cn.Close()
         End Try
 
     End Sub
@@ -389,7 +391,7 @@ Partial Public Class FormRst3Pecas
             drd.Close()
 
         Catch eSql As Exception
-
+            MsgBox("Erro: " & eSql.Message & vbLf & "Fonte:" & eSql.Source & vbLf & "Detalhe:" & eSql.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
         Finally
             cn.Close()
 
@@ -452,7 +454,7 @@ Partial Public Class FormRst3Pecas
             drd.Close()
 
         Catch eSql As Exception
-
+            MsgBox("Erro: " & eSql.Message & vbLf & "Fonte:" & eSql.Source & vbLf & "Detalhe:" & eSql.StackTrace, MsgBoxStyle.Critical, "Be-Trace")
         Finally
             cn.Close()
         End Try
