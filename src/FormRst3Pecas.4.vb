@@ -44,11 +44,13 @@ Partial Public Class FormRst3Pecas
         End If
 
         Try
-            ' This conversion only proves the text fits an Integer. The value is discarded and the
-            ' text is converted again at each call.
+            ' These conversions only prove the texts fit their types. The values are discarded and
+            ' the texts are converted again at each call.
             Dim qtdPecasHora As Integer = CInt(TextBoxQtdPecasHora.Text)
+            Dim tempEstufa As Double = CDbl(TextBoxTempEstufa.Text)
+            Dim velocidadeEstufa As Integer = CInt(TextBoxVelocidadeEstufa.Text)
         Catch ex As Exception
-            MsgBox("Erro ao validar quantidade de peças/hora." & vbNewLine & "Erro: " & ex.Message, vbCritical, "Be Trace")
+            MsgBox("Erro ao validar quantidade de peças/hora, temperatura ou velocidade da estufa." & vbNewLine & "Erro: " & ex.Message, vbCritical, "Be Trace")
             Exit Sub
         End Try
 
@@ -411,7 +413,7 @@ Partial Public Class FormRst3Pecas
     Private Sub DataGridViewDelTamanhos_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewDelTamanhos.CellClick
         Dim ErroAoEliminar As Boolean = False
         ' Column 4 is the delete column. Clicks on other cells do nothing.
-        If e.ColumnIndex = 4 Then
+        If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
             Dim msg_erro As String = ""
             ' Cell 1 holds the ERP article code. Cell 0 holds the local sub-article code used
             ' further down.
