@@ -84,7 +84,7 @@ Partial Public Class FormRst3Pecas
                 FormRst9FormPecas.BarcodeProfessional2.Code = RefErp
                 ' A zero width or height hides the drawing barcode and shows the approval label
                 ' instead.
-                If Largura = 0 Or Altura = 0 Then
+                If Largura = "" OrElse Altura = "" OrElse Largura = 0 OrElse Altura = 0 Then
                     FormRst9FormPecas.BarcodeProfessional1.Visible = False
                     FormRst9FormPecas.LabelAPROVACAO.Visible = True
                 Else
@@ -105,7 +105,7 @@ Partial Public Class FormRst3Pecas
 
 
     Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged
-        If CheckBox3.Enabled = True Then
+        If CheckBox3.Checked = True Then
             TextBoxQtdPecasHora.Enabled = True
         Else
             TextBoxQtdPecasHora.Enabled = False

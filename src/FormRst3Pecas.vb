@@ -471,7 +471,6 @@ Partial Public Class FormRst3Pecas
     Private Sub DesbloqueiaDesenho()
         Me.TextBoxDescDesenho.Enabled = True
         Me.TextBoxObsDesenho.Enabled = True
-        Me.TextBoxQtdPecasHora.Enabled = True
         Me.ComboBoxCodDesenho.Focus()
         Me.Button7.Enabled = True
         ' Button7 and Button2 are always set opposite to each other, here and in BloqueiaDesenho.
@@ -485,8 +484,10 @@ Partial Public Class FormRst3Pecas
         Me.ButtonUncheck.Visible = False
         Me.CheckBox3.Visible = False
         ' CheckBox3 is unchecked in both the locked and unlocked states, so it never carries over
-        ' between drawings.
+        ' between drawings. Unchecking it disables the pieces-per-hour box, so that box is enabled
+        ' after it.
         Me.CheckBox3.Checked = False
+        Me.TextBoxQtdPecasHora.Enabled = True
     End Sub
 
     Private Sub BloqueiaDesenho()
