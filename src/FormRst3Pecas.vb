@@ -26,7 +26,7 @@ Partial Public Class FormRst3Pecas
             ' The filter accepts either this article or a drawing with no article, and either this
             ' colour or the generic colour '00'. Only the first row returned is read, so the rest
             ' are ignored.
-            Dim comm1 As SqlCommand = New SqlCommand("select * from View_ListaDesenhos_Artigo where StrCodDesenho = @CodDesenho and StrCodCliente = @CodCliente and (StrCodArtigo = @CodArtigo or StrCodArtigo is null) and (StrCodCor = @CodCor or StrCodCor = '00')", myConnection2)
+            Dim comm1 As SqlCommand = New SqlCommand("select * from View_ListaDesenhos_Artigo where StrCodDesenho = @CodDesenho and StrCodCliente = @CodCliente and (StrCodArtigo = @CodArtigo or StrCodArtigo is null) and (StrCodCor = @CodCor or StrCodCor = '00') order by case when StrCodCor = @CodCor then 0 else 1 end", myConnection2)
             comm1.Parameters.AddWithValue("@CodDesenho", Me.ComboBoxCodDesenho.Text)
             comm1.Parameters.AddWithValue("@CodCliente", Me.LabelCodCliente.Text)
             comm1.Parameters.AddWithValue("@CodArtigo", Me.ComboBox_ArtigoCodigo.Text)
@@ -129,6 +129,8 @@ Partial Public Class FormRst3Pecas
             reader1.Close()
         Catch ex As Exception
             LimpaDesenhoRef()
+            LabelRstCodDesenho.Text = ""
+            MsgBox("ERRO: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Exclamation, "Be-Trace")
         Finally
             myConnection2.Close()
         End Try
@@ -230,6 +232,7 @@ Partial Public Class FormRst3Pecas
             reader1.Close()
         Catch ex As Exception
             LimpaDadosDesenho()
+            MsgBox("ERRO: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Exclamation, "Be-Trace")
         Finally
             myConnection2.Close()
         End Try
@@ -341,8 +344,8 @@ Partial Public Class FormRst3Pecas
             Loop While reader4.NextResult()
             reader4.Close()
         Catch ex As Exception
-            ' Failures in the size lists are shown to the user, while the drawing loaders fail
-            ' silently.
+            ' Failures in the size lists are shown to the user, as are those of the drawing
+            ' loaders.
             MsgBox("ERRO: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace, MsgBoxStyle.Exclamation, "Be-Trace")
         Finally
             myConnection4.Close()
