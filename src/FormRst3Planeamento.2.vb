@@ -101,7 +101,7 @@ Partial Public Class FormRst3Planeamento
                         ' option picked. -f forces applications closed, and -t 10 waits ten
                         ' seconds first.
                         RunCommandCom("shutdown -m \\" & ip & " " & If([option] = FormPlaneamentoPockets.options.shutdown, "-s", "") & If([option] = FormPlaneamentoPockets.options.restart, "-r", "") & " -f -t 10", "", False)
-                        RunCommandCom("net use x: /delete", "", False)
+                        RunCommandCom("net use h: /delete", "", False)
                     Else
                         MsgBox("ERRO: Impossivel conectar ao pocket.")
                     End If
