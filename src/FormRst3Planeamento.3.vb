@@ -7,6 +7,9 @@ Partial Public Class FormRst3Planeamento
 
     Private Sub carregaPlaneamentoMaquina(maq As String)
 
+        For i As Integer = Me.flpOrdens.Controls.Count - 1 To 0 Step -1
+            Me.flpOrdens.Controls(i).Dispose()
+        Next
         Me.flpOrdens.Controls.Clear()
 
         Dim p As New ordemFabrico
@@ -412,6 +415,7 @@ Partial Public Class FormRst3Planeamento
             'Fechar Ligaçao
             sqldata.Close()
         Catch ex2 As Exception
+            erro2 = True
 
         Finally
             ligaBD.Close()
