@@ -83,7 +83,7 @@ Partial Public Class FormRst3Planeamento
                 reader.Close()
 
             Catch ex As Exception
-
+                MsgBox("Erro ao carregar ordens de fabrico." & vbNewLine & "ERRO: " & ex.Message, MsgBoxStyle.OkOnly, "BE TRACE")
             Finally
                 sqlConnection1.Close()
                 reader = Nothing
@@ -135,7 +135,7 @@ Partial Public Class FormRst3Planeamento
                 Loop While reader.NextResult()
                 reader.Close()
             Catch ex As Exception
-
+                MsgBox("Erro ao carregar máquinas." & vbNewLine & "ERRO: " & ex.Message, MsgBoxStyle.OkOnly, "BE TRACE")
             Finally
                 sqlConnection1.Close()
                 reader = Nothing
@@ -177,7 +177,7 @@ Partial Public Class FormRst3Planeamento
                 Loop While reader.NextResult()
                 reader.Close()
             Catch ex As Exception
-
+                MsgBox("Erro ao carregar empresas." & vbNewLine & "ERRO: " & ex.Message, MsgBoxStyle.OkOnly, "BE TRACE")
             Finally
                 sqlConnection1.Close()
                 reader = Nothing
@@ -237,7 +237,7 @@ Partial Public Class FormRst3Planeamento
                 Loop While reader.NextResult()
                 reader.Close()
             Catch ex As Exception
-
+                MsgBox("Erro ao carregar clientes." & vbNewLine & "ERRO: " & ex.Message, MsgBoxStyle.OkOnly, "BE TRACE")
             Finally
                 sqlConnection1.Close()
                 reader = Nothing
@@ -293,7 +293,7 @@ Partial Public Class FormRst3Planeamento
                 reader.Close()
 
             Catch ex As Exception
-
+                MsgBox("Erro ao carregar camadas." & vbNewLine & "ERRO: " & ex.Message, MsgBoxStyle.OkOnly, "BE TRACE")
             Finally
                 sqlConnection1.Close()
                 reader = Nothing
@@ -325,7 +325,12 @@ Partial Public Class FormRst3Planeamento
         Catch ex As Exception
 
         End Try
-        num = txtNumero.Text
+        Try
+            num = txtNumero.Text
+        Catch ex As Exception
+            MsgBox("Número de documento inválido.", MsgBoxStyle.OkOnly, "BE TRACE")
+            Exit Sub
+        End Try
         ' The stamps for the header and for the lines must both still match the ones held by the
         ' form. A change to either one by another user blocks the link. The machine plan is then
         ' reloaded, using the last two characters of lblMaquina.
