@@ -29,6 +29,8 @@ Partial Public Class FormRst3QuadroCamada
             datareader.Close()
             TMPcon3.Close()
         Catch ex As Exception
+        Finally
+            TMPcon3.Close()
         End Try
     End Function
 
@@ -319,6 +321,8 @@ Partial Public Class FormRst3QuadroCamada
                 MsgBox("Erro ao carregar ID do Desenho!", 0 + 16, "Be-Trace")
                 ' Leaves without loading versions when the code typed in the combo matches no
                 ' active drawing.
+                TMPdataread.Close()
+                TMPcon3.Close()
                 Exit Sub
             End Try
 
@@ -386,6 +390,8 @@ Partial Public Class FormRst3QuadroCamada
                 TMPdataread.Close()
                 TMPcon3.Close()
             Else
+                TMPdataread.Close()
+                TMPcon3.Close()
                 MsgBox("Nenhuma Versão Criada!", 0 + 0, "Be-Trace")
             End If
         Catch ex As Exception
