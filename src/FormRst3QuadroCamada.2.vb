@@ -295,7 +295,7 @@ Partial Public Class FormRst3QuadroCamada
     Private Sub CarregaVersoes()
 
         'CARREGA VERSOES ************************************************************************************************************************
-        FlowLayoutPanelRstVersoes.Controls.Clear()
+        LimpaBotoes(FlowLayoutPanelRstVersoes)
         ' Stays 0 if the drawing lookup throws before the read. The versions query then runs with
         ' IntIdDesenho = 0.
         Dim IdDesenho As Integer = 0

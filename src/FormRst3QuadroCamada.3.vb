@@ -44,9 +44,13 @@ Partial Public Class FormRst3QuadroCamada
                 Reader.Read()
 
                 Try
-                    ' Both sizes share one Try, so a null FltAltura also skips FltLargura and both
-                    ' stay 0.
+                    ' Each size has its own Try, so a null value leaves only that size at 0.
                     AlturaDesenho = Reader.Item("FltAltura") 'não esquecer de tratar de posíveis DBNulls no reader quando se vai buscar o registo
+                Catch ex As Exception
+
+                End Try
+
+                Try
                     LarguraDesenho = Reader.Item("FltLargura")
 
                 Catch ex As Exception
@@ -74,7 +78,7 @@ Partial Public Class FormRst3QuadroCamada
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Be-Trace")
         Finally
             UsrConn.Close()
 
@@ -136,8 +140,22 @@ Partial Public Class FormRst3QuadroCamada
 
     End Sub
 
+    Private Sub LimpaBotoes(Painel As FlowLayoutPanel)
+        Dim BotoesAntigos(Painel.Controls.Count - 1) As Control
+        Painel.Controls.CopyTo(BotoesAntigos, 0)
+        Painel.Controls.Clear()
+        If BotoesAntigos.Length > 0 Then
+            ' The old buttons are released after the current click finishes, since one of them may be its sender.
+            BeginInvoke(New MethodInvoker(Sub()
+                                              For Each BotaoAntigo As Control In BotoesAntigos
+                                                  BotaoAntigo.Dispose()
+                                              Next
+                                          End Sub))
+        End If
+    End Sub
+
     Private Sub CarregaCamadas(IntVersao As Integer)
-        FlowLayoutPanelRstCamadas.Controls.Clear()
+        LimpaBotoes(FlowLayoutPanelRstCamadas)
 
 
         Dim userConn As SqlConnection = New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
@@ -350,10 +368,10 @@ Partial Public Class FormRst3QuadroCamada
 
 
             For i As Integer = 0 To ComboBoxRstTipoQuadro.Items.Count - 1
-                ' Items are built in CarregaQuadros as "id / code-desc", so the id is matched as a
-                ' prefix and the first match wins. With no match, the combo stays empty because
+                ' Items are built in CarregaQuadros as "id / code-desc", so the id and its separator
+                ' are matched as a prefix and the first match wins. With no match, the combo stays empty because
                 ' LimpaCamadaInfo already cleared it.
-                If ComboBoxRstTipoQuadro.Items(i).Text.ToString.StartsWith(idTipoQuadro) Then 'não há um valor para o idtipo no combo com a mesma BD, porque lê da class registada na BD
+                If ComboBoxRstTipoQuadro.Items(i).Text.ToString.StartsWith(idTipoQuadro & " / ") Then 'não há um valor para o idtipo no combo com a mesma BD, porque lê da class registada na BD
                     ComboBoxRstTipoQuadro.SelectedIndex = i
                     Exit For
                 End If
@@ -405,13 +423,14 @@ Partial Public Class FormRst3QuadroCamada
             reader.Close()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Be-Trace")
+            IntIdVersao = GroupBoxVersoes.Tag
         Finally
             UsrConn.Close()
         End Try
 
-        ' Reloads the layer list so the button for this layer is highlighted. If IntIdVersao could
-        ' not be read it stays 0 and the list is loaded for version 0.
+        ' Reloads the layer list so the button for this layer is highlighted. If the query fails the
+        ' open version is used; if IntIdVersao could not be read from the row it stays 0.
         CarregaCamadas(IntIdVersao)
 
         CarregaQuadrosPorProcesso(Botao.Tag)
@@ -453,14 +472,14 @@ Partial Public Class FormRst3QuadroCamada
         UsrConn = New SqlConnection(conexao)
         cmd = New SqlCommand(query, UsrConn)
         cmd.Parameters.AddWithValue("@IntIdProcesso", idProcesso)
-        ' Open sits outside the Try, so a connection failure propagates to the caller. A failure
-        ' in Fill instead leaves dt Nothing and empties the grid.
-        UsrConn.Open()
+        ' A failure in Open or Fill is reported, leaves dt Nothing and empties the grid.
         Try
+            UsrConn.Open()
             Dim dataAdapter As SqlDataAdapter = New SqlDataAdapter(cmd)
             dt.Locale = CultureInfo.InvariantCulture
             dataAdapter.Fill(dt)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Be-Trace")
             dt = Nothing
         Finally
             UsrConn.Close()
