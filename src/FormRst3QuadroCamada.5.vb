@@ -138,9 +138,9 @@ Partial Public Class FormRst3QuadroCamada
             Form.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
 
             Form.ShowDialog()
-            ' A form shown with ShowDialog is not disposed on close, so it is disposed here.
-            Form.Dispose()
         End If
+        ' A form shown with ShowDialog is not disposed on close, so it is disposed here.
+        Form.Dispose()
     End Sub
 
     Private Sub ComboBoxDesenhoPrincipal_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxDesenhoPrincipal.SelectedIndexChanged
@@ -194,7 +194,7 @@ Partial Public Class FormRst3QuadroCamada
             ' Only the first selected row is deleted.
             If gvQuadros.SelectedRowsCount = 0 Then Throw New Exception("Nenhuma linha selecionado para eliminar.")
 
-            handle = gvQuadros.GetRowHandle(gvQuadros.GetSelectedRows(0))
+            handle = gvQuadros.GetSelectedRows(0)
             If Not gvQuadros.IsValidRowHandle(handle) Then Throw New Exception("Nenhuma linha selecionado para eliminar.")
 
             DeleteQuadro(gvQuadros, handle)
