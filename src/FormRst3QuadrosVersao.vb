@@ -77,6 +77,7 @@ Public Class FormRst3QuadrosVersao
             reader.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Be-Trace")
         Finally
             SQLConn.Close()
 
@@ -226,7 +227,9 @@ Public Class FormRst3QuadrosVersao
                 reader = sqlcommand.ExecuteReader()
 
                 ' The result of Read is not checked. With no row, the Item calls throw inside the
-                ' inner Try, and both boxes keep the previous frame's values.
+                ' inner Try, and the boxes stay empty, so BtnGravar refuses to save.
+                TextBoxRstNumLinhas.Text = ""
+                TextBoxRstAngulo.Text = ""
                 reader.Read()
 
                 Try
