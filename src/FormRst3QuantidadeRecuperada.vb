@@ -45,7 +45,15 @@ Public Class FormRst3QuantidadeRecuperada
                 ' A null or missing column leaves its default of 0 or empty, without an error.
                 Try
                     QtdActual = DbDataReaderSSCC("fltQtdActual")
+                Catch ex As Exception
+
+                End Try
+                Try
                     QtdEstampada = DbDataReaderSSCC("fltQuantidadeEstampada")
+                Catch ex As Exception
+
+                End Try
+                Try
                     CarroMae = DbDataReaderSSCC("StrCarro")
                 Catch ex As Exception
 
@@ -285,6 +293,12 @@ Public Class FormRst3QuantidadeRecuperada
             Dim ObjSSCC As New obj_RstMovSSCC
             Dim msgErro As String = String.Empty
             ObjSSCC.AtualizaCarro(TextBoxSSCC.Text, TextBoxCarroDestino.Text, "Rec. Peças", TextBoxUser.Text, msgErro)
+            If msgErro <> String.Empty Then
+                MsgBox("Erro ao gravar quantidade recuperada. Por favor grave novamente." & vbCrLf _
+                   & "Se o erro persistir, por favor contacte o suporte técnico." & vbCrLf _
+                   & "Detalhes: " & msgErro)
+                Exit Sub
+            End If
 
             'Se tudo tiver ok muda a quantidade recuperada do SSCC
             Dim QueryUpdateSSCC As String
@@ -330,7 +344,7 @@ Public Class FormRst3QuantidadeRecuperada
                     If CInt(TextBoxQtdNConf.Text) >= 15 Then
                         AbrirAlerta = True
                     End If
-                ElseIf CInt(TextBoxQtdTotal.Text) >= 20 Then
+                ElseIf CInt(TextBoxQtdNConf.Text) >= 20 Then
                     AbrirAlerta = True
                 End If
             End If
@@ -341,6 +355,7 @@ Public Class FormRst3QuantidadeRecuperada
         End If
 
         'Limpar os campos
+        TextBoxSSCC.Text = ""
         LimpaSSCC()
 
     End Sub
@@ -406,6 +421,9 @@ Public Class FormRst3QuantidadeRecuperada
     ''' stays constant. Nothing moves once NC reaches 0.
     ''' </summary>
     Private Sub BtnPlus_Click(sender As Object, e As EventArgs) Handles BtnPlus.Click
+        If DataGridViewMotivos.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         If DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index).Cells("QtdNaoConf").Value > 0 Then
             DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index).Cells("Qtd").Value += 1
             DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index).Cells("QtdNaoConf").Value -= 1
@@ -417,6 +435,9 @@ Public Class FormRst3QuantidadeRecuperada
     ''' moves once recovered is 0.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnLess.Click
+        If DataGridViewMotivos.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         If DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index).Cells("Qtd").Value = 0 Then
         Else
             DataGridViewMotivos.Rows(DataGridViewMotivos.CurrentRow.Index).Cells("Qtd").Value -= 1
@@ -536,6 +557,9 @@ Public Class FormRst3QuantidadeRecuperada
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If DataGridViewMotivos.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         alteraQtdRecuperada(DataGridViewMotivos.CurrentRow.Index)
     End Sub
 
