@@ -64,6 +64,7 @@ Public Class FormRstLinguas
             dr.Close()
 
         Catch ex As Exception
+            MsgBox("ERRO: " + ex.Message + vbCrLf + "SOURCE: " + ex.Source + vbCrLf + "DETAILS: " + ex.StackTrace)
         Finally
             conn.Close()
             dr = Nothing
