@@ -12,6 +12,7 @@ Public Class FormSSCCsWarning
     Public SSCC As String = String.Empty
     Private lstMaquinas As New List(Of maquina)()
     Private lstSSCC As New List(Of String)()
+    Private fechaConfirmado As Boolean = False
 #End Region
 
 #Region "FUNCTIONS AND PROCEDURES"
@@ -92,7 +93,7 @@ Public Class FormSSCCsWarning
                 idMov = RstMov.Item("IntId")
             Else
                 ' This sends the no-run case to the same message as database errors and leaves
-                ' idMov at 0, so the SSCC list is not reloaded.
+                ' idMov at 0, so the SSCC list is cleared instead of reloaded.
                 Throw New Exception("Nenhuma produção na máquina.")
             End If
             RstMov.Close()
@@ -109,16 +110,20 @@ Public Class FormSSCCsWarning
         ' carrega sscc ou sifir a lista
         If (Not idMov = 0) Then
             lstSSCC = carregaSSCCs(idMov)
-            If lstSSCC.Count() = 0 Then
+            If lstSSCC Is Nothing Then
+                lstSSCC = New List(Of String)()
+            ElseIf lstSSCC.Count() = 0 Then
                 MsgBox("Nenhum SSCC com aviso para a máquina selecionada.")
             End If
             ' This runs even when the list is empty so the previous machine's SSCC buttons are
             ' cleared.
             listaSSCCs(lstSSCC)
+        Else
+            limpaSSCCs()
         End If
     End Sub
     ''' <summary>
-    ''' Returns an empty list on any database error. Rows whose StrSSCC cannot be converted to a
+    ''' Reports any database error and returns Nothing. Rows whose StrSSCC cannot be converted to a
     ''' string, such as NULL, are skipped.
     ''' </summary>
     Private Function carregaSSCCs(ByVal idMovimento) As List(Of String)
@@ -148,7 +153,8 @@ Public Class FormSSCCsWarning
             RstSSCC.Close()
 
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar SSCCs." + vbNewLine + "ERRO: " + ex.Message)
+            lst = Nothing
         Finally
             Connection.Close()
             RstSSCC = Nothing
@@ -216,6 +222,7 @@ Public Class FormSSCCsWarning
         If (SSCC = "") Then
             MsgBox("Selecione o SSCC.")
         Else
+            fechaConfirmado = True
             Me.Close()
         End If
     End Sub
@@ -223,6 +230,12 @@ Public Class FormSSCCsWarning
         ' Clearing SSCC here lets the caller treat cancel the same as no selection.
         SSCC = ""
         Me.Close()
+    End Sub
+    Private Sub FormSSCCsWarning_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not fechaConfirmado Then
+            SSCC = ""
+        End If
+        fechaConfirmado = False
     End Sub
 
 #End Region
