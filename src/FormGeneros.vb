@@ -151,7 +151,9 @@ Public Class FormGeneros
 
                 dt.Rows.Add(drAux)
             End If
+            btnGuardar.Enabled = True
             gravar(cod, desc, eliminado)
+            If btnGuardar.Enabled Then Exit Sub
             btnGuardar.Enabled = True
 
             Call limparForm()

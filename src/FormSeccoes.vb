@@ -141,21 +141,23 @@ Public Class FormSeccoes
     ''' </summary>
     Private Sub GerarCodigo()
         Dim cod As String = ""
-
+        Dim desc As String = txtDescricao.EditValue
+        Dim producao As Boolean = chkProducao.Checked
+        Dim externo As Boolean = chkExterno.Checked
 
         CarregarSeccoes()
 
-        If Not String.IsNullOrWhiteSpace(txtDescricao.EditValue) And (chkProducao.Checked Or chkExterno.Checked) Then
+        If Not String.IsNullOrWhiteSpace(desc) And (producao Or externo) Then
 
-            If chkExterno.Checked Then
+            If externo Then
                 cod &= "E-"
             Else
                 cod &= "P-"
             End If
 
             cod &= gc_gvSeccoes.RowCount + 1
-            txtCodigo.EditValue = cod
         End If
+        txtCodigo.EditValue = cod
 
     End Sub
 
@@ -168,7 +170,7 @@ Public Class FormSeccoes
 
         Dim cod, descricao As String
         Dim ordem As Integer
-        Dim producao, externo, eliminado, modified As Boolean
+        Dim producao, externo, eliminado, modified, temOrdem As Boolean
         Dim itemDataSource As DataTable
         Dim newListItem As DataRow
         Dim linesInsertedByGcCode As Integer
@@ -178,15 +180,11 @@ Public Class FormSeccoes
         producao = chkProducao.Checked
         externo = chkExterno.Checked
         eliminado = chkEliminado.Checked
-        ordem = glueOrdem.EditValue
+        temOrdem = Integer.TryParse(Convert.ToString(glueOrdem.EditValue), ordem)
 
         itemDataSource = gcSeccoes.DataSource
         newListItem = itemDataSource.NewRow
         modified = False
-
-        'carrega Seccoes from Db
-        CarregarSeccoes()
-
 
         'check if section is new
         If String.IsNullOrWhiteSpace(cod) Then
@@ -201,6 +199,9 @@ Public Class FormSeccoes
             cod = txtCodigo.EditValue
         End If
 
+        'carrega Seccoes from Db
+        CarregarSeccoes()
+
         ' The checks run in a cascade: description, then type, then order. Each failing field is
         ' painted LightCoral. Later fields are only checked once the earlier ones pass.
         If String.IsNullOrWhiteSpace(descricao) Then
@@ -211,7 +212,7 @@ Public Class FormSeccoes
         Else
             'Resets txtDescricao original backcolor - bug: troca cor de fundo com dropdown menu aberto
             txtDescricao.ResetBackColor()
-            If Not (chkProducao.Checked Or chkExterno.Checked) Then
+            If Not (producao Or externo) Then
                 'Pinta producao as checks de vermelho
                 chkExterno.BackColor = Color.LightCoral
                 chkProducao.BackColor = Color.LightCoral
@@ -221,8 +222,9 @@ Public Class FormSeccoes
                 chkExterno.ResetBackColor()
                 chkProducao.ResetBackColor()
 
-                If String.IsNullOrWhiteSpace(glueOrdem.EditValue) Then
+                If Not temOrdem Then
                     glueOrdem.BackColor = Color.LightCoral
+                    Exit Sub
                 Else
 
                     glueOrdem.ResetBackColor()
@@ -266,7 +268,9 @@ Public Class FormSeccoes
                     'set ordem values of other lines on bd
                     Call atualizarOrdem(ordem, cod)
                 End If
+                btnGuardar.Enabled = True
                 gravar(cod, descricao, ordem, producao, externo, eliminado)
+                If btnGuardar.Enabled Then Exit Sub
                 btnGuardar.Enabled = True
                 'save ( and visible in controller grid  (also full db grid) )
                 limparForm()
@@ -303,8 +307,8 @@ Public Class FormSeccoes
 
     ''' <summary>
     ''' Every other row whose order is at or above the new one moves down by one. If the new section
-    ''' takes order 3, rows at 3 and 4 become 4 and 5, and rows at 1 and 2 stay. Only grid values
-    ''' change here.
+    ''' takes order 3, rows at 3 and 4 become 4 and 5, and rows at 1 and 2 stay. Each shifted row is
+    ''' also saved to the database.
     ''' </summary>
     Private Sub atualizarOrdem(ByVal ordem As Integer, ByVal cod As String)
 
@@ -322,6 +326,7 @@ Public Class FormSeccoes
             If codigo_iterado <> cod And ordem <= valor_ordem_iter Then
 
                 Dim new_valor As Integer = valor_ordem_iter + 1
+                gravar(codigo_iterado, gc_gvSeccoes.GetRowCellValue(line, "col_descricao"), new_valor, gc_gvSeccoes.GetRowCellValue(line, "col_producao"), gc_gvSeccoes.GetRowCellValue(line, "col_Externo"), gc_gvSeccoes.GetRowCellValue(line, "col_eliminado"))
                 gc_gvSeccoes.SetRowCellValue(line, "col_ordem", new_valor)
             End If
         Next
@@ -334,6 +339,7 @@ Public Class FormSeccoes
         glueOrdem.EditValue = ""
         chkExterno.Checked = False
         chkProducao.Checked = False
+        chkEliminado.Checked = False
 
     End Sub
 
@@ -403,8 +409,10 @@ Public Class FormSeccoes
 
         MenuItem = CType(sender, DevExpress.Utils.Menu.DXMenuItem)
         Linha = MenuItem.Tag
-        ' Only the grid value changes here, and nothing is written to the database.
+        ' Marks the row in the grid's data and stores it through gravar.
         gc_gvSeccoes.SetRowCellValue(Linha, "col_eliminado", True)
+        btnGuardar.Enabled = True
+        gravar(gc_gvSeccoes.GetRowCellValue(Linha, "col_codigo"), gc_gvSeccoes.GetRowCellValue(Linha, "col_descricao"), gc_gvSeccoes.GetRowCellValue(Linha, "col_ordem"), gc_gvSeccoes.GetRowCellValue(Linha, "col_producao"), gc_gvSeccoes.GetRowCellValue(Linha, "col_Externo"), True)
         gc_gvSeccoes.FocusedRowHandle = GridControl.InvalidRowHandle
 
     End Sub
