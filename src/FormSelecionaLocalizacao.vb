@@ -112,7 +112,17 @@ Public Class FormSelecionaLocalizacao
         atualizaCodigoLocalizacao(codArmazem, codEstante, codPosicao, codNivel)
     End Sub
 
+    Private Sub descartaBotoes(painel As Control)
+        For i As Integer = painel.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = painel.Controls(i)
+            Dim f As Font = c.Font
+            c.Dispose()
+            f.Dispose()
+        Next
+    End Sub
+
     Private Sub limpaEstantes()
+        descartaBotoes(flpEstante)
         flpEstante.Controls.Clear()
         limpaEstante()
     End Sub
@@ -161,6 +171,7 @@ Public Class FormSelecionaLocalizacao
     End Sub
 
     Private Sub limpaPosicoes()
+        descartaBotoes(flpPosicao)
         flpPosicao.Controls.Clear()
         limpaPosicao()
     End Sub
@@ -209,6 +220,7 @@ Public Class FormSelecionaLocalizacao
     End Sub
 
     Private Sub limpaNiveis()
+        descartaBotoes(flpNivel)
         flpNivel.Controls.Clear()
         limpaNivel()
     End Sub
@@ -326,7 +338,7 @@ Public Class FormSelecionaLocalizacao
             carregaArmazens()
             ' An unknown warehouse makes Find return Nothing, so reading codigo throws and control
             ' goes straight to the Catch.
-            codArmazem = lstArmazens.Find(Function(x) x.codigo = armazem).codigo
+            codArmazem = lstArmazens.Find(Function(x) x.codigo = armazem AndAlso (Not rececao OrElse x.rececao)).codigo
             If codArmazem = "" Then
                 Throw New Exception("Armazém inválido")
             End If
