@@ -229,7 +229,7 @@ Partial Public Class FormSubAmostras
                 rstAno.Close()
             End If
         Catch ex As Exception
-            'Do Nothing
+            MsgBox(ex.Message)
         End Try
         ConAux.Close()
     End Sub
@@ -265,7 +265,7 @@ Partial Public Class FormSubAmostras
                 rstDesenho.Close()
             End If
         Catch ex As Exception
-            'Do Nothing
+            MsgBox(ex.Message)
         End Try
         ConAux.Close()
     End Sub
