@@ -81,7 +81,16 @@ Partial Public Class FormSubAmostras
 
 
         If TbInfoOsPo.Text <> "" Then GetDadosUpdatedGlobal.AddField("strOS_PO", TbInfoOsPo.Text)
-        If TbInfoVersaoNum.Text <> "" Then GetDadosUpdatedGlobal.AddField("intNumVersao", Convert.ToInt32(TbInfoVersaoNum.Text))
+        If TbInfoVersaoNum.Text <> "" Then
+            Try
+                Dim temp As Integer = Convert.ToInt32(TbInfoVersaoNum.Text)
+            Catch ex As Exception
+                MessageBox.Show(ErrorVal & " | Campo: Versão", "Aviso", System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                flag = False
+                Return GetDadosUpdatedGlobal
+            End Try
+            GetDadosUpdatedGlobal.AddField("intNumVersao", Convert.ToInt32(TbInfoVersaoNum.Text))
+        End If
         If TbInfoTipoVersao.Text <> "" Then GetDadosUpdatedGlobal.AddField("strTipoVersao", TbInfoTipoVersao.Text)
         ' Lado Sublimar is optional. With no selection both the id and the text are left out, with
         ' no warning.
