@@ -42,6 +42,7 @@ Partial Public Class FormSubAmostras
                 cn.Close()
 
             Catch ex As Exception
+                cn.Close()
                 MsgBox(ex.ToString)
 
                 AtualizaDadosDetalhe = False
@@ -100,6 +101,7 @@ Partial Public Class FormSubAmostras
                 comando.ExecuteNonQuery()
                 cn.Close()
             Catch ex As Exception
+                cn.Close()
                 MsgBox(ex.ToString)
 
                 ' On failure the entered data is not cleared, so the user can retry.
@@ -200,7 +202,7 @@ Partial Public Class FormSubAmostras
 
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
 
         cn.Close()
@@ -237,10 +239,10 @@ Partial Public Class FormSubAmostras
                 Do
                     While reader.Read()
                         IdDesenho = Convert.ToInt32(reader("intId"))
-                        versao = reader("versao")
+                        versao = reader("versao").ToString()
                         isBlocked = reader("bitVersaoBloqueada")
-                        strTipoVersao = reader("strTipoVersao")
-                        strEstado = reader("strEstado")
+                        strTipoVersao = reader("strTipoVersao").ToString()
+                        strEstado = reader("strEstado").ToString()
 
                         'Create Button
                         Dim versaoButton As New Button
@@ -290,7 +292,7 @@ Partial Public Class FormSubAmostras
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
         cn.Close()
     End Sub
