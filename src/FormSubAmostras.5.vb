@@ -746,6 +746,8 @@ Partial Public Class FormSubAmostras
             End If
         Catch ex As Exception
 
+        Finally
+            cnSBbs5.Dispose()
         End Try
 
     End Sub
