@@ -42,7 +42,7 @@ Partial Public Class FormSubAmostras
                 rs1.Close()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         conn.Close()
     End Sub
@@ -263,6 +263,8 @@ Partial Public Class FormSubAmostras
                 Catch ex As Exception
                     MsgBox(ex.ToString)
                     Exit Sub
+                Finally
+                    conn.Close()
                 End Try
 
                 LimpaDadosDetalhe()
@@ -415,6 +417,7 @@ Partial Public Class FormSubAmostras
             Catch ex As Exception
                 XtraMessageBox.Show("ERROR: O template de Report não foi encontrado." & vbNewLine & "-" & vbNewLine & ex.Message, "BE TRACE", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+            fEtq.Dispose()
         End If
 
     End Sub
