@@ -22,9 +22,9 @@ Public Class Obj_Pecas
 
         Dim Str01 As String = String.Empty
 
-        Try
+        Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
 
-            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
+        Try
 
             MyConn.Open()
 
@@ -74,6 +74,8 @@ Public Class Obj_Pecas
 
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+        Finally
+            MyConn.Close()
         End Try
 
 
@@ -86,8 +88,8 @@ Public Class Obj_Pecas
     Public Sub IntereTamanhos(ByVal CodigoArtigo As String, CodigoPeca As String, CodTamanho As String, CodDesenho As String, CodPeca As String, CodRefCliente As String, ByRef ErroStr As String)
         ErroStr = ""
         Dim Str01 As String = String.Empty
+        Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
         Try
-            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             MyConn.Open()
             Dim MyComand As New SqlClient.SqlCommand
             MyComand.Connection = MyConn
@@ -117,6 +119,8 @@ Public Class Obj_Pecas
             MyConn.Close()
         Catch ex As Exception
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
+        Finally
+            MyConn.Close()
         End Try
     End Sub
 
@@ -157,9 +161,10 @@ Public Class Obj_Pecas
         ErroStr = ""
         Dim Str01 As String = String.Empty
 
+        Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
+
         Try
 
-            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             MyConn.Open()
 
             Dim MyComand As New SqlClient.SqlCommand
@@ -217,6 +222,8 @@ Public Class Obj_Pecas
 
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+        Finally
+            MyConn.Close()
         End Try
 
 
@@ -231,9 +238,10 @@ Public Class Obj_Pecas
         ErroStr = ""
         Dim Str01 As String = String.Empty
 
+        Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
+
         Try
 
-            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             MyConn.Open()
 
             Dim MyComand As New SqlClient.SqlCommand
@@ -267,6 +275,8 @@ Public Class Obj_Pecas
 
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+        Finally
+            MyConn.Close()
         End Try
 
     End Sub
@@ -323,10 +333,17 @@ Public Class Obj_Pecas
         ' Upsert keyed on client and design. When a row already exists, only width and height are
         ' updated; description, notes, pieces per hour, colour and ERP reference passed here are
         ' ignored.
-        If ConsultaDesenhoEtiquetado(CodCliente, CodDesenho) = False Then
+        Dim lExiste As Boolean
+        Try
+            lExiste = ConsultaDesenhoEtiquetado(CodCliente, CodDesenho)
+        Catch ex As Exception
+            ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
+            Exit Sub
+        End Try
+        If lExiste = False Then
             Dim Str01 As String = String.Empty
+            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             Try
-                Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
                 MyConn.Open()
                 Dim MyComand As New SqlClient.SqlCommand
                 MyComand.Connection = MyConn
@@ -368,6 +385,8 @@ Public Class Obj_Pecas
             Catch ex As Exception
                 ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+            Finally
+                MyConn.Close()
             End Try
         Else
             'existe desenho
@@ -404,9 +423,8 @@ Public Class Obj_Pecas
             reader.Close()
 
         Catch ex As Exception
-            ' A query failure reads as "not found", which makes InsereDesenho insert instead of
-            ' update.
-            Return False
+            ' A query failure is passed on to the caller, so it is not read as "not found".
+            Throw
         Finally
             MyConn.Close()
         End Try
@@ -454,9 +472,10 @@ Public Class Obj_Pecas
             End Try
             reader.Close()
         Catch ex As Exception
-            ' If the lookup query itself fails, IdRef stays 0 and ErroStr holds this error. The
-            ' insert below still runs.
+            ' If the lookup query itself fails, ErroStr holds this error and the insert below is
+            ' skipped.
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
+            Exit Sub
         Finally
             MyConn.Close()
         End Try
@@ -524,6 +543,8 @@ Public Class Obj_Pecas
 
         Catch ex As Exception
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
+        Finally
+            MyConn.Close()
         End Try
 
     End Sub
@@ -538,9 +559,10 @@ Public Class Obj_Pecas
 
         Dim Str01 As String = String.Empty
 
+        Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
+
         Try
 
-            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             MyConn.Open()
 
             Dim MyCommand As New SqlClient.SqlCommand
@@ -574,6 +596,8 @@ Public Class Obj_Pecas
 
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+        Finally
+            MyConn.Close()
         End Try
 
 
@@ -590,9 +614,10 @@ Public Class Obj_Pecas
 
         Dim Str01 As String = String.Empty
 
+        Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
+
         Try
 
-            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             MyConn.Open()
 
             Dim MyComand As New SqlClient.SqlCommand
@@ -651,6 +676,8 @@ Public Class Obj_Pecas
 
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+        Finally
+            MyConn.Close()
         End Try
 
 
@@ -662,9 +689,10 @@ Public Class Obj_Pecas
 
         Dim Str01 As String = String.Empty
 
+        Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
+
         Try
 
-            Dim MyConn As New SqlClient.SqlConnection(Class_RstGlobais.conexao)
             MyConn.Open()
 
             Dim MyComand As New SqlClient.SqlCommand
@@ -692,6 +720,8 @@ Public Class Obj_Pecas
 
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+        Finally
+            MyConn.Close()
         End Try
 
     End Sub
