@@ -90,10 +90,12 @@ Public Class PdfLight
         documentProcessor.LoadDocument(PDFView.DocumentFilePath)
         ' Only page 1 is rendered, as pages count from 1.
         Dim bm As Bitmap = documentProcessor.CreateBitmap(1, w)
+        documentProcessor.Dispose()
         If FormEncomendasClienteLight.pctPDF.Image IsNot Nothing Then
             FormEncomendasClienteLight.pctPDF.Image.Dispose()
             IO.File.Delete(pathFolder + "\bitMap1.bmp")
             bm.Save(pathFolder + "\bitMap1.bmp")
+            bm.Dispose()
 
         Else
             bm.Save(pathFolder + "\bitMap1.bmp")
