@@ -18,10 +18,12 @@ Public Class obj_RstAlertaErros
     Public Sub Enviaemail(ByVal subject As String, ByVal messagetext As String)
 
         Try
-            Dim msg As New MailMessage("desenvolvimento@empresa.example", "suporte@empresa.example", subject, messagetext)
-            Dim client As New SmtpClient("mail.empresa.example")
+            Using msg As New MailMessage("desenvolvimento@empresa.example", "suporte@empresa.example", subject, messagetext)
+                Using client As New SmtpClient("mail.empresa.example")
 
-            client.Send(msg)
+                    client.Send(msg)
+                End Using
+            End Using
         Catch
 
         End Try
