@@ -56,7 +56,9 @@ Public Class FormModelos
             Try
                 Dim im As Image
                 Using strm = System.IO.File.OpenRead(item.CaminhoImagem)
-                    im = Image.FromStream(strm)
+                    Using tmp = Image.FromStream(strm)
+                        im = New Bitmap(tmp)
+                    End Using
                 End Using
                 picModelo.EditValue = im
                 picModelo.Tag = item.CaminhoImagem
@@ -89,7 +91,7 @@ Public Class FormModelos
 
 
         ' Rows are matched by their col_codigo value. This only has an effect once CarregarSeccoes
-        ' has filled the grid, and that happens in Load, after the constructor's call.
+        ' has filled the grid, so Load calls carregar again after filling it.
         For x = 0 To gc_gvSeccoes.RowCount - 1
             gc_gvSeccoes.UnselectRow(x)
             Dim seccao As String = gc_gvSeccoes.GetRowCellValue(x, "col_codigo")
@@ -112,6 +114,7 @@ Public Class FormModelos
             item.Descricao = txtDescricao.Text
             item.Descritivo = txtObservacoes.Text
             item.CodFamilia = glueFamilias.EditValue
+            Dim extensaoGuardada As String = Path.GetExtension(item.CaminhoImagem)
             item.CaminhoImagem = String.Empty
 
             ' Tag holds the full path of the picture on screen. It is an empty string when there
@@ -125,7 +128,7 @@ Public Class FormModelos
             Dim caminhoPasta As String
 
             ' IsModified is set only by the picture's context buttons. An unchanged picture keeps
-            ' the derived name without copying anything.
+            ' the derived name without copying anything, and no picture keeps no name.
             If picModelo.IsModified Then
                 caminhoPasta = Class_RstAnexos.path_modelos
                 If Not System.IO.Directory.Exists(caminhoPasta) Then System.IO.Directory.CreateDirectory(caminhoPasta)
@@ -139,9 +142,9 @@ Public Class FormModelos
 
                 Try
                     ' An empty Tag while modified means the picture was cleared, so the stored
-                    ' file is deleted.
+                    ' file, named with its own extension, is deleted.
                     If String.IsNullOrWhiteSpace(pathOrigem) Then
-                        IO.File.Delete(caminhoPasta & CaminhoImgFinal)
+                        IO.File.Delete(caminhoPasta & codigoArtigo & extensaoGuardada)
                     Else
                         ' Overwrite is on, so saving again replaces the previous image for this
                         ' code.
@@ -159,7 +162,7 @@ Public Class FormModelos
                     End If
                 End Try
             Else
-                item.CaminhoImagem = CaminhoImgFinal
+                item.CaminhoImagem = If(String.IsNullOrWhiteSpace(pathOrigem), String.Empty, CaminhoImgFinal)
             End If
 
             item.Inativo = chkInativo.Checked
@@ -282,6 +285,7 @@ Public Class FormModelos
     Private Sub FormModelo_Load(sender As Object, e As EventArgs) Handles Me.Load
         CarregarLista()
         CarregarSeccoes()
+        carregar(item.Codigo)
     End Sub
 
     Public Sub CarregarSeccoes()
@@ -449,7 +453,9 @@ Public Class FormModelos
             If dlg.ShowDialog() = DialogResult.OK Then
                 Dim im As Image
                 Using strm = System.IO.File.OpenRead(dlg.FileName)
-                    im = Image.FromStream(strm)
+                    Using tmp = Image.FromStream(strm)
+                        im = New Bitmap(tmp)
+                    End Using
                 End Using
 
                 picModelo.EditValue = im
