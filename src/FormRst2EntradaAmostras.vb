@@ -1778,8 +1778,8 @@ Sair:
                 Loop While rs1.NextResult()
                 rs1.Close()
             Else
-                ' With no rows, the caller gets Nothing instead of an empty list. Callers that
-                ' read Count need at least one design in the table.
+                ' With no rows, the caller gets Nothing instead of an empty list, which the
+                ' callers read as an empty list.
                 Anos = Nothing
                 GoTo Sair
             End If
@@ -1798,7 +1798,7 @@ Sair:
         ' Clearing drops the selected year. Choosing again fires SelectedIndexChanged, which
         ' reloads the designs.
         ComboBoxAno.Items.Clear()
-        Dim TempList As List(Of String) = CarregaAnosTrabalho()
+        Dim TempList As List(Of String) = If(CarregaAnosTrabalho(), New List(Of String))
         For i As Integer = 0 To TempList.Count - 1
             ComboBoxAno.Items.Add(TempList(i))
         Next
