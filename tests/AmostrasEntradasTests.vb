@@ -332,6 +332,29 @@ Public Class AmostrasEntradasTests
         f.Close()
     End Sub
 
+    ''' <summary>Amostras: a layer is clicked, then an empty position; moving down then moves no layer.</summary>
+    <Fact>
+    Public Sub MoveAfterAnEmptyPositionLeavesTheLayerInPlace()
+        Sessao.Inicia()
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9216.00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9216, 'Cliente AE16', 0)")
+        Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, IntQtdCamadas, intTipoMaquina, BitManutencao) VALUES ('AE16', 'Maquina AE16', 4, 1, 0)")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9216", codigo, "REFAE16", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Dim ordem = "SELECT p.IntNumOrdem FROM T032_DesenhosProcesso p JOIN T031_DesenhosVersoes v ON v.IntIdVersao = p.IntIdVersao JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c"
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrCodMaquina, StrUserCamada) SELECT v.IntIdVersao, 'AZUL AE', 1, 'AE16', 'admin' " &
+            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)
+        Dim f = Abre(New FormRst3Amostras)
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9216"))
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
+        Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelVersoes").Controls.OfType(Of Button).Single())
+        Escolhe(f, "FlowLayoutPanelCamadas", "1-AZUL AE", "RespondeBotoesCamadas")
+        Escolhe(f, "FlowLayoutPanelCamadas", "3", "RespondeBotoesSemCamada")
+        Chama(f, "Button12_Click", Nothing)
+        Assert.Equal(1, CInt(Linha(ordem, "@c", codigo)(0)))
+        f.Close()
+    End Sub
+
     ''' <summary>51 drawings of a client: the first page shows 50 and "Mostrar mais" adds the last, among the samples and among the open drawings.</summary>
     <Fact>
     Public Sub ShowMoreAddsTheDrawingsAfterTheFirstFifty()
@@ -412,6 +435,37 @@ Public Class AmostrasEntradasTests
         Assert.Equal({"45,5", "60", "quadro AE15"}, {Texto(f, "TextBoxRstAltura"), Texto(f, "TextBoxRstLargura"), Texto(f, "TextBoxRstObservacoes")})
         Assert.EndsWith("AE15-Quadro AE15", tipo.Text)
         f.Close()
+    End Sub
+
+    ''' <summary>Atribuir Quadros: with the layer's frames sorted, the frame selected is the one deleted.</summary>
+    <Fact>
+    Public Sub SelectedFrameIsDeletedWhenSorted()
+        Sessao.Inicia()
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9217.00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9217, 'Cliente AE17', 0)")
+        Rst("INSERT INTO T033_TiposQuadros (StrCodTpQuadro, StrDescTpQuadro, intNumeroLinhas, intAngulo, BitEliminado) VALUES ('AE17', 'Quadro AE17', 43, 22, 0)")
+        Rst("INSERT INTO Tbl_QuadrosMotivos (strMotivo, bitInactivo) VALUES ('Motivo AE17', 0)")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9217", codigo, "REFAE17", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrUserCamada) SELECT v.IntIdVersao, 'AZUL AE17', 1, 'admin' " &
+            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)
+        For Each obs In {"AE17 a", "AE17 b"}
+            Rst("INSERT INTO T033_DesenhosQuadros (IntIdProcesso, IntIdMotivo, IntIdTpQuadro, StrObservacoes, BitEliminado) SELECT p.IntIdProcesso, " &
+                "(SELECT intId FROM Tbl_QuadrosMotivos WHERE strMotivo = 'Motivo AE17'), (SELECT IntIdTpQuadro FROM T033_TiposQuadros WHERE StrCodTpQuadro = 'AE17'), @o, 0 " &
+                "FROM T032_DesenhosProcesso p WHERE p.StrCamada = 'AZUL AE17'", "@o", obs)
+        Next
+        Dim f = Abre(New FormRst3QuadroCamada)
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9217"))
+        Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
+        Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelRstVersoes").Controls.OfType(Of Button).Single(), Function(d) DialogResult.No)
+        Chama(f, "RespondeBotoesCamadas", Campo(Of Control)(f, "FlowLayoutPanelRstCamadas").Controls.OfType(Of Button).Single())
+        Dim grelha = Campo(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuadros")
+        grelha.Columns("StrObservacoes").SortOrder = DevExpress.Data.ColumnSortOrder.Descending
+        grelha.FocusedRowHandle = 0
+        Assert.Equal("AE17 b", CStr(grelha.GetRowCellValue(0, "StrObservacoes")))
+        Assert.Empty(Chama(f, "BtnEliminarQuadro_Click", Nothing))
+        Assert.Equal({"AE17 a"}, Rst("SELECT StrObservacoes FROM T033_DesenhosQuadros WHERE StrObservacoes LIKE 'AE17 %' AND BitEliminado = 0").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+        Dialogos.Corre(Sub() f.Close())
     End Sub
 
 #End Region

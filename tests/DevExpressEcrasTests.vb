@@ -55,15 +55,15 @@ Public Class DevExpressEcrasTests
         Clica(painel, New Point(o.Padding.Left + col * (o.ItemSize.Width + o.IndentBetweenItems) + 5, o.Padding.Top + lin * (o.ItemSize.Height + o.IndentBetweenItems) + 5))
     End Sub
 
-    ''' <summary>A left click on the first cell of a row of a grid.</summary>
-    Private Shared Sub ClicaLinha(v As ColumnView, linha As Integer, Optional cliques As Integer = 1)
+    ''' <summary>A click (left unless told) on the first cell of a row of a grid.</summary>
+    Private Shared Sub ClicaLinha(v As ColumnView, linha As Integer, Optional cliques As Integer = 1, Optional botao As MouseButtons = MouseButtons.Left)
         Dim grelha = v.ViewControl.Controls.OfType(Of DataGridView).Single()
         Dim r = grelha.GetCellDisplayRectangle(grelha.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, linha, False)
-        Clica(grelha, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2), cliques)
+        Clica(grelha, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2), cliques, botao)
     End Sub
 
-    Private Shared Sub Clica(c As Control, p As Point, Optional cliques As Integer = 1)
-        Dim e As New MouseEventArgs(MouseButtons.Left, cliques, p.X, p.Y, 0)
+    Private Shared Sub Clica(c As Control, p As Point, Optional cliques As Integer = 1, Optional botao As MouseButtons = MouseButtons.Left)
+        Dim e As New MouseEventArgs(botao, cliques, p.X, p.Y, 0)
         For Each nome In {"OnMouseDown", "OnMouseUp"}
             GetType(Control).GetMethod(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
         Next
@@ -194,6 +194,21 @@ Public Class DevExpressEcrasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ModelScreenOpenedOnAModelTicksItsSectionsSoASaveKeepsThem()
+        Sessao.Inicia()
+        Sql("INSERT INTO Tbl_Seccoes (strCodigo, strDescricao, intOrdem, bitEliminado) VALUES ('DSM', 'DSM Secção', 99, 0)")
+        Sql("INSERT INTO Tbl_Modelo (strCodigo, strDescricao, bitInativo, intCodIVA, strCodTipoArtigo, strCodUnidade) VALUES ('DSM-M', 'DSM Modelo', 0, 23, 'DSM', 'UN')")
+        Sql("INSERT INTO Tbl_Modelo_Seccao (strCodModelo, strCodSeccao) VALUES ('DSM-M', 'DSM')")
+        Dim f = Abre(New FormModelos("DSM-M"))
+        Try
+            Dim v = Vista(f, "gcSeccoes")
+            Assert.Equal({"DSM"}, v.GetSelectedRows().Select(Function(h) CStr(v.GetRowCellValue(h, "col_codigo"))))
+        Finally
+            Dialogos.Corre(Sub() f.Close(), Function(d) DialogResult.Yes)
+        End Try
+    End Sub
+
     ''' <summary>Seeds a map of the family DEM over the SSCC view, open to the admin's profile.</summary>
     Private Shared Sub SemeiaMapa()
         Sql("INSERT INTO M01_SSCC_Cab (strIA_00_SSCC, strArtigoCodigo, strCodArmazem, fltQtdActual, bitEliminado) VALUES ('DEM0001', 'DEM-A1', 'DEMA', 2, 0)")
@@ -283,6 +298,10 @@ Public Class DevExpressEcrasTests
         Try
             Dim grelha = Vista(f, "gcDados")
             Assert.Contains("Registo adicionado com sucesso", String.Join("|", Dialogos.Corre(Sub() CType(Controlo(f, "btnNovoRegisto"), Button).PerformClick(), Localizacao("B12", "btnGuardar"))))
+            ' A search by today's date finds the location added a moment ago.
+            CType(Controlo(f, "chkData"), DevExpress.XtraEditors.CheckEdit).Checked = True
+            CType(Controlo(f, "btnProcurar"), Button).PerformClick()
+            Assert.Contains("DEL-D1", Coluna(grelha, "strCodDesenho"))
             Dim linha = grelha.LocateByValue("strCodDesenho", "DEL-D1")
             Assert.Equal({"Data", "Nome Cliente", "Código Cliente", "Código Desenho", "Número Quadros", "Número Estante"},
                          {"dtmData", "strCliente", "strCodCliente", "strCodDesenho", "strNumQuadros", "strNumEstante"}.Select(Function(c) grelha.Columns(c).Caption))
@@ -297,6 +316,27 @@ Public Class DevExpressEcrasTests
             Assert.True(CBool(Valor("SELECT bitEliminado FROM Tbl_LocalizacaoQuadros WHERE strCodDesenho = 'DEL-D1'")))
         Finally
             f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>Motivos: a reason deleted from its row menu is stored as deleted.</summary>
+    <Fact>
+    Public Sub ReasonDeletedFromTheRowMenuIsStored()
+        Sessao.Inicia()
+        Sql("INSERT INTO Tbl_Motivos (strCod, strDescricao, bitInterrupcao, bitQuebra, bitEliminado) VALUES ('Q-DEL', 'Motivo DEL', 0, 1, 0)")
+        Dim f = Abre(New FormMotivos)
+        Try
+            Dim grelha = CType(Vista(f, "gcMotivos"), DevExpress.XtraGrid.Views.Grid.GridView)
+            ' The menu's Eliminar is clicked as the menu opens.
+            AddHandler grelha.PopupMenuShowing, Sub(s, e)
+                                                    e.Allow = False
+                                                    e.Menu.Items.First(Function(i) i.Caption = "Eliminar").PerformClick()
+                                                End Sub
+            ClicaLinha(grelha, grelha.LocateByValue("col_cod", "Q-DEL"))
+            ClicaLinha(grelha, grelha.LocateByValue("col_cod", "Q-DEL"), botao:=MouseButtons.Right)
+            Assert.True(CBool(Valor("SELECT bitEliminado FROM Tbl_Motivos WHERE strCod = 'Q-DEL'")))
+        Finally
+            Dialogos.Corre(Sub() f.Close(), Function(d) DialogResult.Yes)
         End Try
     End Sub
 

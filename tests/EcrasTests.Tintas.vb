@@ -304,6 +304,38 @@ Partial Public Class EcrasTests
     End Sub
 
     ''' <summary>
+    ''' A sample's layer with no bucket yet is open for weighing also after a layer whose bucket is saved (and so
+    ''' locked) was picked, and its remove button, with nothing weighed, does nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenLayerWithNoBucketIsOpenAfterASavedOne()
+        Sessao.Inicia()
+        Cliente(94131, "TK Cliente Camadas")
+        Dim ano = (Now.Year Mod 100).ToString("00")
+        Dim amostra As String = Class_RstGlobais.ScrCharEmp & ano & "94131", variante As String = Class_RstGlobais.ScrCharEmp & ano & "94132"
+        For Each d In {amostra, variante}
+            Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, BitFechado, bitAmostra, BitEliminado, StrDesenhoPai, FltPercentagem) VALUES ('94131', @d, 1, 1, 0, @p, 100)", "@d", d, "@p", amostra)
+        Next
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, BitVersaoAprovada) SELECT IntIdDesenho, 'A', 1, 1 FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", amostra)
+        Rst("INSERT INTO T034_TintasFormulas (StrCodArtigo, StrSSCC, StrCamada, BitEliminado) VALUES ('T2694131.1', '356000000009413103', 'AZUL', 0)")
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, IntNumOrdem, StrCamada, IntIdFormula, StrNumEti) SELECT v.IntIdVersao, 1, 'AZUL', f.IntIdFormula, 'PROD 94131' FROM T031_DesenhosVersoes v " &
+            "JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho, T034_TintasFormulas f WHERE d.StrCodDesenho = @d AND f.StrSSCC = '356000000009413103'", "@d", amostra)
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, IntNumOrdem, StrCamada) SELECT v.IntIdVersao, 2, 'VERDE' FROM T031_DesenhosVersoes v " &
+            "JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @d", "@d", amostra)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            EscolheAmostra(f, "94131", amostra, variante)
+            For Each nome In {"AZUL", "VERDE"}
+                Assert.Empty(Dialogos.Corre(Sub() CType(Ctl(f, "FlowLayoutPanelCamadas").Controls.Cast(Of Control).First(Function(c) c.Text = nome), Button).PerformClick()))
+                Assert.Equal(nome = "VERDE", Ctl(f, "GroupBox5").Enabled)
+            Next
+            Assert.Empty(Clica(f, "ButtonEliminaSSCC_Click"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The screen keeps the id of the last bucket when another layer, with no bucket, is picked: that layer's formula
     ''' still gets a bucket of its own.
     ''' </summary>
@@ -315,6 +347,66 @@ Partial Public Class EcrasTests
         Assert.Equal("", erro)
         Assert.Equal(balde, Rst("SELECT StrSSCC FROM T034_TintasFormulas WHERE IntIdFormula = @f", "@f", idFormula).Rows(0)(0))
         Assert.Equal({CStr(idBalde), "A1"}, Rst("SELECT intIdCabSSCC, strCodArmazem FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", balde).Rows(0).ItemArray.Select(Function(x) CStr(x)))
+    End Sub
+
+    ''' <summary>
+    ''' A production formula follows what was weighed: three weighings of 6 kg of a component planned at 10 kg of
+    ''' 100 kg take the plan to 180 kg, in proportion to the 18 kg consumed.
+    ''' </summary>
+    <Fact>
+    Public Sub InkFormulaPlanFollowsTheWholeConsumption()
+        Sessao.Inicia()
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Ctl(f, "LabelQtdPlaneada").Text = "100,0000"
+            Ctl(f, "LabelFormula").Tag = 0
+            Ctl(f, "LabelCamada").Tag = 0
+            CType(Ctl(f, "DataGridViewFormula"), DataGridView).Rows.Add("TK.01.0031", "", "10,0000")
+            For i = 1 To 3
+                CType(Ctl(f, "DataGridViewConsumos"), DataGridView).Rows.Add("TK.01.0031", "", "TKC0031", "6", "TKL31")
+            Next
+            Dialogos.Corre(Sub() Chama(f, "RecalculaFormula", "TK.01.0031"))
+            Assert.Equal(180.0, CDbl(Ctl(f, "LabelQtdPlaneada").Text), 3)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>The up button of a test bucket's components picks the row above, and that row is the one removed.</summary>
+    <Fact>
+    Public Sub InkTestBucketRemovesTheComponentPickedWithTheUpButton()
+        Sessao.Inicia()
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Campo(Of TabControl)(f, "TabControl1").SelectedTab = Campo(Of TabPage)(f, "TabPage12")
+            Dim grelha = CType(Ctl(f, "DataGridViewTeste"), DataGridView)
+            grelha.Rows.Add(1, "TK.01.0032", "TKC0032", 1, "TKL32")
+            grelha.Rows.Add(2, "TK.01.0033", "TKC0033", 1, "TKL33")
+            grelha.CurrentCell = grelha.Rows(1).Cells("SSCC")
+            Ctl(f, "LabelTotalBalancaTeste").Text = "2"
+            Assert.Empty(Clica(f, "BtnUpTeste_Click"))
+            Dim textos = Clica(f, "BtnEliminaSSCCTeste_Click", Function(d) DialogResult.No)
+            Assert.Contains("TKC0032", Assert.Single(textos))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>The up button of the kitchen's consumptions picks the row above, and that row is the one removed.</summary>
+    <Fact>
+    Public Sub InkKitchenRemovesTheComponentPickedWithTheUpButton()
+        Sessao.Inicia()
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Try
+            Dim grelha = CType(Ctl(f, "DataGridViewConsumos"), DataGridView)
+            grelha.Rows.Add("TK.01.0034", "TK", "TKC0034", 1, "TKL34")
+            grelha.Rows.Add("TK.01.0035", "TK", "TKC0035", 1, "TKL35")
+            grelha.CurrentCell = grelha.Rows(1).Cells("SSCC")
+            Assert.Empty(Clica(f, "BtnUp_Click"))
+            Assert.Contains("TKC0034", Assert.Single(Clica(f, "ButtonEliminaSSCC_Click", Function(d) DialogResult.No)))
+        Finally
+            f.Close()
+        End Try
     End Sub
 
 #End Region

@@ -448,6 +448,25 @@ Public Class EcrasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TooLongObservationsSaveNoChecklistAndKeepTheReceipt()
+        Sessao.Inicia()
+        LigaErp()
+        Class_RstGlobais.myEtiApp.Tabelas.Artigos.Update(New Eticadata.ERP.Artigo With {.Codigo = "ECMP7", .Descricao = "Tinta EC7"})
+        Dim f = Abre(New FormRst2EntradaForn)
+        Try
+            Receciona(f, 93116, "EC-16-01")
+            Dim entrada = Ctl(f, "LabelRstNumEntrada").Text
+            Clica(f, "Button7_Click", Function(d) DialogResult.Yes)
+            Ctl(f, "TextBoxObs").Text = New String("x"c, 251)
+            Assert.Contains(Clica(f, "Button11_Click"), Function(t) t.Contains("250 caracteres"))
+            Assert.Equal(0, Rst("SELECT * FROM T11_ControlFornecedores WHERE intCodFornecedor = 93116").Rows.Count)
+            Assert.Equal(entrada, Ctl(f, "LabelRstNumEntrada").Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Planning"
@@ -510,6 +529,74 @@ Public Class EcrasTests
             Assert.NotNull(Botao(Ctl(f, "flpOrdens"), numero1))
         Finally
             f.Close()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Pieces"
+
+    ''' <summary>Peças: of a drawing's rows for the generic colour 00 and for the chosen colour, the chosen colour's row is loaded.</summary>
+    <Fact>
+    Public Sub PiecesLoadsTheDrawingRowOfTheChosenColour()
+        Sessao.Inicia()
+        Rst("INSERT INTO T09_Cores (StrCodCor, StrNomeCor) VALUES ('Z7', 'EC COR 93171')")
+        Rst("INSERT INTO T03_Desenhos (StrCodCliente, StrCodDesenho, StrCodArtigoCliente, IntIdArtigoCliente, StrCodCor, StrDescricaoDesenho) VALUES ('93171', 'EC93171', 'ECREF0', 1, '00', 'EC generico')")
+        Rst("INSERT INTO T03_Desenhos (StrCodCliente, StrCodDesenho, StrCodArtigoCliente, IntIdArtigoCliente, StrCodCor, StrDescricaoDesenho) VALUES ('93171', 'EC93171', 'ECREF1', 2, 'Z7', 'EC cor Z7')")
+        Dim f = Abre(New FormRst3Pecas)
+        Try
+            Ctl(f, "LabelCodCliente").Text = "93171"
+            Ctl(f, "ComboBox_ArtigoCodigo").Text = "EC-ART-93171"
+            Ctl(f, "ComboBoxCorFundo").Text = "EC COR 93171"
+            Ctl(f, "ComboBoxCodDesenho").Text = "EC93171"
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "CarregaDesenho")))
+            Assert.Equal("EC cor Z7", Ctl(f, "TextBoxDescDesenho").Text)
+            Assert.Equal("EC93171.2.Z7", Ctl(f, "LabelRstCodDesenho").Text)
+        Finally
+            Dialogos.Corre(Sub() f.Close())
+        End Try
+    End Sub
+
+    ''' <summary>Peças: a save with an oven temperature that is not a number is refused before anything is written; a click on the delete column's header does nothing.</summary>
+    <Fact>
+    Public Sub PiecesRefusesANonNumericOvenTemperatureAndIgnoresTheDeleteHeader()
+        Sessao.Inicia()
+        Dim f = Abre(New FormRst3Pecas)
+        Try
+            Ctl(f, "TextBoxQtdPecasHora").Text = "10"
+            Ctl(f, "LabelCodCliente").Text = "93172"
+            Ctl(f, "ComboBox_ArtigoCodigo").Text = "EC-ART-93172"
+            Ctl(f, "ComboBoxCodDesenho").Text = "EC93172"
+            Ctl(f, "TextBoxTempEstufa").Text = "quente"
+            Ctl(f, "TextBoxVelocidadeEstufa").Text = "5"
+            Ctl(f, "ComboBoxRefCli").Text = "ECREF2"
+            Assert.Contains("Erro ao validar", Assert.Single(Clica(f, "Button12_Click_1")))
+            Assert.Equal(0, Rst("SELECT * FROM T03_Desenhos WHERE StrCodDesenho = 'EC93172'").Rows.Count)
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "DataGridViewDelTamanhos_CellClick", Nothing, New DataGridViewCellEventArgs(4, -1))))
+        Finally
+            Dialogos.Corre(Sub() f.Close())
+        End Try
+    End Sub
+
+    ''' <summary>Peças: "Alterar Peças/Hora" opens and closes the pieces-per-hour box of a locked drawing; an unlocked drawing keeps it open.</summary>
+    <Fact>
+    Public Sub PiecesPerHourBoxFollowsItsCheckBox()
+        Sessao.Inicia()
+        Dim f = Abre(New FormRst3Pecas)
+        Try
+            Dim caixa = Ctl(f, "TextBoxQtdPecasHora")
+            Dim alterar = Campo(Of CheckBox)(f, "CheckBox3")
+            Chama(f, "BloqueiaDesenho")
+            Assert.False(caixa.Enabled)
+            alterar.Checked = True
+            Assert.True(caixa.Enabled)
+            alterar.Checked = False
+            Assert.False(caixa.Enabled)
+            alterar.Checked = True
+            Chama(f, "DesbloqueiaDesenho")
+            Assert.True(caixa.Enabled)
+        Finally
+            Dialogos.Corre(Sub() f.Close())
         End Try
     End Sub
 

@@ -249,6 +249,26 @@ Public Class MovimentosTests
     End Sub
 
     <Fact>
+    Public Sub SavingTheRecoveryAgainDoesNotZeroTheLot()
+        Sessao.Inicia()
+        Rst("INSERT INTO Tbl_MotivosQuebra (strCodMotivo, strDescricaoMotivo, bitExterno, bitNaoEstampado) VALUES ('MVR86', 'MV falha', 0, 0)")
+        Dim sscc = NovoSscc("MVL86", 40)
+        Rst("UPDATE M01_SSCC_Cab SET fltQuantidadeEstampada = 40, fltQtdActual = 35, fltQtdNaoConforme = 5 WHERE strIA_00_SSCC = @s", "@s", sscc)
+        Rst("INSERT INTO M13_SSCC_QtdNaoConforme (strSSCC, intIdMotivo, intQtdNaoConf, intQtdRecuperada) SELECT @s, intId, 5, 0 FROM Tbl_MotivosQuebra WHERE strCodMotivo = 'MVR86'", "@s", sscc)
+        Dim f = Abre(New FormRst3QuantidadeRecuperada)
+        Escreve(f, "TextBoxSSCC", sscc)
+        Assert.Empty(Tecla(f, "TextBoxSSCC_KeyDown"))
+        ' The operator presses Save a second time, giving the user and the cart again.
+        For Each vez In {1, 2}
+            Escreve(f, "TextBoxUser", "admi")
+            Escreve(f, "TextBoxCarroDestino", "9")
+            Clica(f, "BtnSave_Click")
+        Next
+        Assert.Equal(35.0, CDbl(Linha("SELECT fltQtdActual FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)(0)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub FastnessTestIsSavedWithTheDrawingsTargetAge()
         Sessao.Inicia()
         Dim sscc = SsccEmProducao(83)
