@@ -192,7 +192,6 @@ Partial Public Class FormManutencaoStock
     Private Sub GridView1_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles GridView1.RowCellStyle
         ' Negative handles do not point at data rows, so they are skipped.
         If e.RowHandle < 0 Then Exit Sub
-        Dim _dt As DataTable = GridControl1.DataSource
         ' Errors set through SetColumnError in CellValueChanged are what colour these cells.
         Dim _msgErro = GridView1.GetDataRow(e.RowHandle).GetColumnError(e.Column.FieldName)
 
@@ -204,7 +203,6 @@ Partial Public Class FormManutencaoStock
         Importar()
     End Sub
     Private Sub GridView1_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView1.CellValueChanged
-        Dim dt As DataTable = GridControl1.DataSource
         If e.Column Is GridView1.Columns("col_artigo") Then
             Dim producto = e.Value.ToString().ToUpper()
             ' Values are uppercased before an exact match, so they only match list entries stored

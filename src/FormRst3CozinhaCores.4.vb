@@ -282,9 +282,6 @@ Partial Public Class FormRst3CozinhaCores
 
         Dim con As New SqlConnection(conexao)
 
-        Dim SegueBuscar As Boolean = False
-        Dim Contador As Integer = 0
-
         '-------------------------
         Dim AnoTurb As Integer = 0
         Dim desenhoAmostra As Boolean = False
@@ -337,10 +334,6 @@ Partial Public Class FormRst3CozinhaCores
                         Catch ex As Exception
                         End Try
 
-                        If Strings.Right(res, 5) = "00001" Then SegueBuscar = True
-
-                        Contador += 1
-
                         Dim knapp As New PictureBox
                         Dim Label As New Label
 
@@ -387,8 +380,6 @@ Partial Public Class FormRst3CozinhaCores
             con.Close()
 
         End Try
-
-        If Contador < QtdACarregarAmost Then SegueBuscar = True
 
     End Sub
 

@@ -9,10 +9,7 @@ Partial Public Class FormRst3CozinhaCores
     ''' can be called again after any change of selection.
     ''' </summary>
     Private Sub CarregaCamadas()
-        Do While FlowLayoutPanelCamadas.Controls.Count > 0
-            FlowLayoutPanelCamadas.Controls(0).Dispose()
-        Loop
-        FlowLayoutPanelCamadas.Controls.Clear()
+        LimpaPainelDesenhos(FlowLayoutPanelCamadas)
         DataGridViewFormula.Rows.Clear()
         DataGridViewConsumos.Rows.Clear()
         'Carrega as camadas associadas à versão
