@@ -266,6 +266,26 @@ Public Class AmostrasEntradasTests
         Return f
     End Function
 
+    ''' <summary>
+    ''' A drawing of this year for client n (named "Cliente AE" and n's last two digits), made as the samples screen
+    ''' makes it, whose version has the one layer camada at position 1; returns the drawing's code.
+    ''' </summary>
+    Private Shared Function DesenhoComCamada(n As Integer, camada As String) As String
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & "." & n & ".00001"
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (@n, @nome, 0)", "@n", n, "@nome", "Cliente AE" & (n - 9200))
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab(CStr(n), codigo, "REFAE" & (n - 9200), "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrUserCamada) SELECT v.IntIdVersao, @camada, 1, 'admin' " &
+            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo, "@camada", camada)
+        Return codigo
+    End Function
+
+    ''' <summary>Atribuir Quadros: opens the drawing's only version, then its only layer.</summary>
+    Private Shared Sub AbreCamada(f As Form)
+        Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelRstVersoes").Controls.OfType(Of Button).Single(), Function(d) DialogResult.No)
+        Chama(f, "RespondeBotoesCamadas", Campo(Of Control)(f, "FlowLayoutPanelRstCamadas").Controls.OfType(Of Button).Single())
+    End Sub
+
     <Fact>
     Public Sub SampleDrawingIsCreatedAndItsVersionApproved()
         Sessao.Inicia()
@@ -336,14 +356,10 @@ Public Class AmostrasEntradasTests
     <Fact>
     Public Sub MoveAfterAnEmptyPositionLeavesTheLayerInPlace()
         Sessao.Inicia()
-        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9216.00001"
-        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9216, 'Cliente AE16', 0)")
         Rst("INSERT INTO T07_Maquinas (StrCodMaquina, StrDescricao, IntQtdCamadas, intTipoMaquina, BitManutencao) VALUES ('AE16', 'Maquina AE16', 4, 1, 0)")
-        Dim erro As String = Nothing
-        Call New Obj_RstDesenho().NovoDesenhoCab("9216", codigo, "REFAE16", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
+        Dim codigo = DesenhoComCamada(9216, "AZUL AE")
         Dim ordem = "SELECT p.IntNumOrdem FROM T032_DesenhosProcesso p JOIN T031_DesenhosVersoes v ON v.IntIdVersao = p.IntIdVersao JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c"
-        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrCodMaquina, StrUserCamada) SELECT v.IntIdVersao, 'AZUL AE', 1, 'AE16', 'admin' " &
-            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)
+        Rst("UPDATE T032_DesenhosProcesso SET StrCodMaquina = 'AE16' WHERE IntIdVersao IN (SELECT v.IntIdVersao FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c)", "@c", codigo)
         Dim f = Abre(New FormRst3Amostras)
         Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9216"))
         Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
@@ -409,21 +425,12 @@ Public Class AmostrasEntradasTests
     <Fact>
     Public Sub LayerFrameSizeIsSavedAndShownAgain()
         Sessao.Inicia()
-        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9215.00001"
-        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9215, 'Cliente AE15', 0)")
         Rst("INSERT INTO T033_TiposQuadros (StrCodTpQuadro, StrDescTpQuadro, intNumeroLinhas, intAngulo, BitEliminado) VALUES ('AE15', 'Quadro AE15', 43, 22, 0)")
-        Dim erro As String = Nothing
-        Call New Obj_RstDesenho().NovoDesenhoCab("9215", codigo, "REFAE15", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
-        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrUserCamada) SELECT v.IntIdVersao, 'AZUL AE', 1, 'admin' " &
-            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)
+        Dim codigo = DesenhoComCamada(9215, "AZUL AE")
         Dim f = Abre(New FormRst3QuadroCamada)
         Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9215"))
         Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
-        Dim abreCamada = Sub()
-                             Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelRstVersoes").Controls.OfType(Of Button).Single(), Function(d) DialogResult.No)
-                             Chama(f, "RespondeBotoesCamadas", Campo(Of Control)(f, "FlowLayoutPanelRstCamadas").Controls.OfType(Of Button).Single())
-                         End Sub
-        abreCamada()
+        AbreCamada(f)
         Dim tipo = Campo(Of ComboBox)(f, "ComboBoxRstTipoQuadro")
         tipo.SelectedIndex = Enumerable.Range(0, tipo.Items.Count).First(Function(i) CStr(tipo.Items(i).Text).EndsWith("AE15-Quadro AE15"))
         Escreve(f, "TextBoxRstAltura", "45,5")
@@ -431,7 +438,7 @@ Public Class AmostrasEntradasTests
         Escreve(f, "TextBoxRstObservacoes", "quadro AE15")
         Assert.Empty(Chama(f, "Button2_Click", Nothing))
 
-        abreCamada()
+        AbreCamada(f)
         Assert.Equal({"45,5", "60", "quadro AE15"}, {Texto(f, "TextBoxRstAltura"), Texto(f, "TextBoxRstLargura"), Texto(f, "TextBoxRstObservacoes")})
         Assert.EndsWith("AE15-Quadro AE15", tipo.Text)
         f.Close()
@@ -441,14 +448,9 @@ Public Class AmostrasEntradasTests
     <Fact>
     Public Sub SelectedFrameIsDeletedWhenSorted()
         Sessao.Inicia()
-        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9217.00001"
-        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9217, 'Cliente AE17', 0)")
         Rst("INSERT INTO T033_TiposQuadros (StrCodTpQuadro, StrDescTpQuadro, intNumeroLinhas, intAngulo, BitEliminado) VALUES ('AE17', 'Quadro AE17', 43, 22, 0)")
         Rst("INSERT INTO Tbl_QuadrosMotivos (strMotivo, bitInactivo) VALUES ('Motivo AE17', 0)")
-        Dim erro As String = Nothing
-        Call New Obj_RstDesenho().NovoDesenhoCab("9217", codigo, "REFAE17", "Sol AE", "", "admin", "", "Costas", "+ 3", "", 0, True, codigo, 100, "", "", erro)
-        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, StrCamada, IntNumOrdem, StrUserCamada) SELECT v.IntIdVersao, 'AZUL AE17', 1, 'admin' " &
-            "FROM T031_DesenhosVersoes v JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho WHERE d.StrCodDesenho = @c", "@c", codigo)
+        Dim codigo = DesenhoComCamada(9217, "AZUL AE17")
         For Each obs In {"AE17 a", "AE17 b"}
             Rst("INSERT INTO T033_DesenhosQuadros (IntIdProcesso, IntIdMotivo, IntIdTpQuadro, StrObservacoes, BitEliminado) SELECT p.IntIdProcesso, " &
                 "(SELECT intId FROM Tbl_QuadrosMotivos WHERE strMotivo = 'Motivo AE17'), (SELECT IntIdTpQuadro FROM T033_TiposQuadros WHERE StrCodTpQuadro = 'AE17'), @o, 0 " &
@@ -457,8 +459,7 @@ Public Class AmostrasEntradasTests
         Dim f = Abre(New FormRst3QuadroCamada)
         Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9217"))
         Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", codigo))
-        Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelRstVersoes").Controls.OfType(Of Button).Single(), Function(d) DialogResult.No)
-        Chama(f, "RespondeBotoesCamadas", Campo(Of Control)(f, "FlowLayoutPanelRstCamadas").Controls.OfType(Of Button).Single())
+        AbreCamada(f)
         Dim grelha = Campo(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuadros")
         grelha.Columns("StrObservacoes").SortOrder = DevExpress.Data.ColumnSortOrder.Descending
         grelha.FocusedRowHandle = 0
