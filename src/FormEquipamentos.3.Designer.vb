@@ -1,4 +1,0 @@
-Partial Class FormEquipamentos
-    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
-
-End Class
