@@ -183,8 +183,8 @@ Partial Public Class FormRst1X64Comunications
                 'Verifica se o SSCC está elimindo. SE estiver ERRO
 
                 Dim tc As String = ""
-                Dim TomateEMPepino As New Obj_RstMovProducao
-                TomateEMPepino.VerificaMaquina(X_Maquina(T), tc, paradoCA)
+                Dim objMovProducao As New Obj_RstMovProducao
+                objMovProducao.VerificaMaquina(X_Maquina(T), tc, paradoCA)
                 If paradoCA = False Then
 
                     AskScreen(TerminalId, "Prod01Erro03")
@@ -192,13 +192,13 @@ Partial Public Class FormRst1X64Comunications
                 End If
 
                 Dim TP As String = ""
-                TomateEMPepino.ConsultaDesenhoEmProducao(X_Maquina(T), X_CodDesenho(T), paradoCA, TP)
+                objMovProducao.ConsultaDesenhoEmProducao(X_Maquina(T), X_CodDesenho(T), paradoCA, TP)
 
-                TomateEMPepino.VerificaDesenhoSSCC(X_CodDesenho(T), X_Sscc(T), paradoCA)
-                TomateEMPepino.VerificaSSCCEliminado(X_Sscc(T), paradoE01)
+                objMovProducao.VerificaDesenhoSSCC(X_CodDesenho(T), X_Sscc(T), paradoCA)
+                objMovProducao.VerificaSSCCEliminado(X_Sscc(T), paradoE01)
                 'SE já estár iniciada a estampagem -> ERRO
-                TomateEMPepino.VerificaIdMovimentoMaq(X_Maquina(T), X_IdMovimentoMaq(T))
-                TomateEMPepino.VerificaSSCCInicioEstampagemPorMovimento(X_Sscc(T), X_IdMovimentoMaq(T), paradoB02)
+                objMovProducao.VerificaIdMovimentoMaq(X_Maquina(T), X_IdMovimentoMaq(T))
+                objMovProducao.VerificaSSCCInicioEstampagemPorMovimento(X_Sscc(T), X_IdMovimentoMaq(T), paradoB02)
                 If paradoCA = False Then
                     AskScreen(TerminalId, "Prod01Erro04")
                     Exit Sub
@@ -225,13 +225,13 @@ Partial Public Class FormRst1X64Comunications
                 End If
 
 
-                Dim pc99 As New Obj_RstPausas
+                Dim objPausas As New Obj_RstPausas
                 Dim idMovPaus As Integer = 0
-                If pc99.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
-                    pc99.finalizaPausa(idMovPaus, x_login(T), "")
+                If objPausas.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
+                    objPausas.finalizaPausa(idMovPaus, x_login(T), "")
                 End If
 
-                TomateEMPepino.InicioProducaoSSCC(X_Maquina(T), X_CodDesenho(T), X_Sscc(T), x_login(T), "x64 - Prod01", X_IdMovimentoMaq(T), TP)
+                objMovProducao.InicioProducaoSSCC(X_Maquina(T), X_CodDesenho(T), X_Sscc(T), x_login(T), "x64 - Prod01", X_IdMovimentoMaq(T), TP)
                 If TP = "" Then
                     AskScreen(TerminalId, "Prod06") 'confirmacao SSCC 
                 Else
@@ -242,7 +242,7 @@ Partial Public Class FormRst1X64Comunications
                 CARRO = Trim(CARRO)
                 qtd = Trim(qtd)
                 Dim ExisteSSCC As Integer = 0
-                Dim caneta As New Obj_RstMovProducao
+                Dim objMovProducao As New Obj_RstMovProducao
                 Dim TP As String = ""
                 Try
                     X_Sscc(T) = Strings.Right(Strings.Trim(SSCC.Replace(Chr(0), "")), 18)
@@ -253,8 +253,8 @@ Partial Public Class FormRst1X64Comunications
                     AskScreen(TerminalId, "Prod02Erro03")
                     Exit Sub
                 End Try
-                caneta.VerificaSSCCInicioEstampagem(X_Sscc(T), paradoCA)
-                caneta.VerificaSSCCEliminado(X_Sscc(T), paradoancora)
+                objMovProducao.VerificaSSCCInicioEstampagem(X_Sscc(T), paradoCA)
+                objMovProducao.VerificaSSCCEliminado(X_Sscc(T), paradoancora)
                 If paradoCA = False Then
                     ExisteSSCC = 2
                 End If
@@ -269,13 +269,13 @@ Partial Public Class FormRst1X64Comunications
                     AskScreen(TerminalId, "Prod02Erro02")
                     Exit Sub
                 End If
-                Dim pc99 As New Obj_RstPausas
+                Dim objPausas As New Obj_RstPausas
                 Dim idMovPaus As Integer = 0
-                If pc99.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
-                    pc99.finalizaPausa(idMovPaus, x_login(T), "")
+                If objPausas.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
+                    objPausas.finalizaPausa(idMovPaus, x_login(T), "")
                 End If
 
-                caneta.FimProducaoSSCC(X_Sscc(T), X_Qtd(T), X_CARRO(T), x_login(T), "x64 - Prod02", TP)
+                objMovProducao.FimProducaoSSCC(X_Sscc(T), X_Qtd(T), X_CARRO(T), x_login(T), "x64 - Prod02", TP)
                 If TP = "" Then
                     AskScreen(TerminalId, "Prod02") 'confirmacao SSCC 
                 Else
@@ -285,7 +285,7 @@ Partial Public Class FormRst1X64Comunications
             Case "Prod03"
                 'verifica qual o o desenho a decorrer...Obter a lista de carros com lotes para vasilhar, 
                 Maquina = Trim(Maquina)
-                Dim tomate As New Obj_RstMovProducao
+                Dim objMovProducao As New Obj_RstMovProducao
                 Dim sucesso As Boolean = False
                 Dim TP As String = ""
                 Dim codArtigo As String = String.Empty
@@ -293,21 +293,21 @@ Partial Public Class FormRst1X64Comunications
                 Dim lotes As Integer
                 X_Maquina(T) = Trim(Maquina.Replace(Chr(0), ""))
 
-                tomate.ConsultaDesenhoEmProducao(X_Maquina(T), X_CodDesenho(T), sucesso, TP)
-                tomate.VerificaExisteLotesPorEstampar(X_CodDesenho(T), codArtigo, carros, lotes, sucesso)
+                objMovProducao.ConsultaDesenhoEmProducao(X_Maquina(T), X_CodDesenho(T), sucesso, TP)
+                objMovProducao.VerificaExisteLotesPorEstampar(X_CodDesenho(T), codArtigo, carros, lotes, sucesso)
                 X_CARROs(T) = carros
                 X_LOTEs(T) = lotes
                 X_ArtigoCod(T) = codArtigo
 
-                Dim pc99 As New Obj_RstPausas
+                Dim objPausas As New Obj_RstPausas
                 Dim idMovPaus As Integer = 0
-                If pc99.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
-                    pc99.finalizaPausa(idMovPaus, x_login(T), "")
+                If objPausas.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
+                    objPausas.finalizaPausa(idMovPaus, x_login(T), "")
                 End If
 
-                tomate.LibertaMaquina(X_Maquina(T), x_login(T), TP)
+                objMovProducao.LibertaMaquina(X_Maquina(T), x_login(T), TP)
 
-                tomate.FimProducao(X_Maquina(T), X_CodDesenho(T), x_login(T), TP)
+                objMovProducao.FimProducao(X_Maquina(T), X_CodDesenho(T), x_login(T), TP)
                 AskScreen(TerminalId, "Prod03") ' Menu Estampagem
 
             Case "Prod04"
@@ -320,39 +320,39 @@ Partial Public Class FormRst1X64Comunications
                 Dim codArtigo As String = String.Empty
                 Dim tc As String = ""
 
-                Dim tomate02 As New Obj_RstMovProducao
-                tomate02.VerificaMaquina(X_Maquina(T), ExisteBalde, ExisteD) ' valida se maquina existe
+                Dim objMovProducao As New Obj_RstMovProducao
+                objMovProducao.VerificaMaquina(X_Maquina(T), ExisteBalde, ExisteD) ' valida se maquina existe
                 If ExisteD = False Then
                     AskScreen(TerminalId, "Prod04Erro01")
                     Exit Sub
                 End If
-                tomate02.VerificaDesenho(X_CodDesenho(T), codArtigo, ExisteD) 'valida se o desenho existe
+                objMovProducao.VerificaDesenho(X_CodDesenho(T), codArtigo, ExisteD) 'valida se o desenho existe
                 If ExisteD = False Then
                     AskScreen(TerminalId, "Prod04Erro02")
                     Exit Sub
                 End If
-                tomate02.VerificaBaldesNaMaquina(X_Maquina(T), ExisteD)
+                objMovProducao.VerificaBaldesNaMaquina(X_Maquina(T), ExisteD)
                 If ExisteD = True Then
                     AskScreen(TerminalId, "Prod04Erro04")
                     Exit Sub
                 End If
 
                 Dim ExisteDesenho As String = String.Empty
-                tomate02.VerificaDesenhoMaquina(X_Maquina(T), ExisteDesenho)
+                objMovProducao.VerificaDesenhoMaquina(X_Maquina(T), ExisteDesenho)
                 If ExisteDesenho = X_CodDesenho(T) Then
                     AskScreen(TerminalId, "Prod04Erro06")
                     Exit Sub
                 End If
 
                 'se a máquina estier em pausa, finaliza a pausa...chama Obj RST pausa e fecha pausa
-                Dim pc01 As New Obj_RstPausas
+                Dim objPausas As New Obj_RstPausas
                 Dim idMovPaus As Integer = 0
-                If pc01.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
-                    pc01.finalizaPausa(idMovPaus, x_login(T), "")
+                If objPausas.verificaPausaAberta(X_Maquina(T), idMovPaus) = True Then
+                    objPausas.finalizaPausa(idMovPaus, x_login(T), "")
                 End If
 
-                tomate02.LibertaMaquina(X_Maquina(T), x_login(T), tc)
-                tomate02.InicioPreparacao(X_Maquina(T), X_CodDesenho(T), x_login(T), tc)
+                objMovProducao.LibertaMaquina(X_Maquina(T), x_login(T), tc)
+                objMovProducao.InicioPreparacao(X_Maquina(T), X_CodDesenho(T), x_login(T), tc)
 
                 If tc = "" Then
                     AskScreen(TerminalId, "Prod00")
@@ -367,8 +367,8 @@ Partial Public Class FormRst1X64Comunications
 
                 Dim ExisteSSCC As Integer = 0
                 Dim ExisteD1 As Boolean
-                Dim tomate021 As New Obj_RstMovProducao
-                Dim tomatechar As String = ""
+                Dim objMovProducao As New Obj_RstMovProducao
+                Dim msgErro As String = ""
                 Try
                     X_Sscc(T) = Strings.Right(Strings.Trim(SSCC.Replace(Chr(0), "")), 18)
                     X_CARRO(T) = Strings.Trim(CARRO.Replace(Chr(0), ""))
@@ -378,8 +378,8 @@ Partial Public Class FormRst1X64Comunications
                     AskScreen(TerminalId, "Prod05Erro03")
                     Exit Sub
                 End Try
-                tomate021.VerificaSSCCInicioEstampagem(X_Sscc(T), ExisteD1)
-                tomate021.VerificaSSCCEliminado(X_Sscc(T), SSCCExisteNaoPRod)
+                objMovProducao.VerificaSSCCInicioEstampagem(X_Sscc(T), ExisteD1)
+                objMovProducao.VerificaSSCCEliminado(X_Sscc(T), SSCCExisteNaoPRod)
                 If ExisteD1 = False Then
                     ExisteSSCC = 2
                 End If
@@ -394,8 +394,8 @@ Partial Public Class FormRst1X64Comunications
                     AskScreen(TerminalId, "Prod05Erro02")
                     Exit Sub
                 End If
-                tomate021.ActualizaQtdNaoConforme(X_Sscc(T), X_Qtd(T), X_CARRO(T), x_login(T), False, "x64 - Prod05", tomatechar)
-                If tomatechar = "" Then
+                objMovProducao.ActualizaQtdNaoConforme(X_Sscc(T), X_Qtd(T), X_CARRO(T), x_login(T), False, "x64 - Prod05", msgErro)
+                If msgErro = "" Then
                     AskScreen(TerminalId, "Prod05")  'Menu Estampagem
                 Else
                     AskScreen(TerminalId, "Prod05Erro03")
