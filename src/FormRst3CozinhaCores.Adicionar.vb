@@ -194,7 +194,7 @@ Partial Public Class FormRst3CozinhaCores
             Dim strSSCC As String = TextBoxCodArtigo.Text
             Dim strSSCCId As String = ""
             Dim SqlCmd As New SqlClient.SqlCommand
-            Dim destrarreader As SqlDataReader
+            Dim readerSSCC As SqlDataReader
 
             Try
 
@@ -204,17 +204,17 @@ Partial Public Class FormRst3CozinhaCores
                 SqlCmd.CommandText = "SELECT [strIA_00_SSCC] FROM [View_ListaSSCCEmStockTMP_VA] WHERE [intIdCabSSCC] = @IdCabSSCC"
                 SqlCmd.Parameters.AddWithValue("@IdCabSSCC", strSSCC)
 
-                destrarreader = SqlCmd.ExecuteReader
+                readerSSCC = SqlCmd.ExecuteReader
 
-                destrarreader.Read()
-                If destrarreader.HasRows Then
-                    strSSCCId = destrarreader.Item("strIA_00_SSCC")
+                readerSSCC.Read()
+                If readerSSCC.HasRows Then
+                    strSSCCId = readerSSCC.Item("strIA_00_SSCC")
                 Else
                     MsgBox("Erro ao ler ID do SSCC!" & vbNewLine & "Por favor verifique se está a ler corretamente o SSCC!", MsgBoxStyle.OkOnly, "Be-Trace")
                     ' Leaving inside the Try still runs Finally, so the connection is closed.
                     Exit Sub
                 End If
-                destrarreader.Close()
+                readerSSCC.Close()
             Catch ex As Exception
                 ' On a database error strSSCCId stays empty and is still passed to the add below.
                 Exit Try

@@ -44,17 +44,17 @@ Partial Public Class FormRst3CozinhaCores
                         StrNomeCliente = reader("strNome")
 
                         ' Cria butttons no Painel
-                        Dim knapp As New Button
+                        Dim btnCliente As New Button
                         ' The client code travels in Tag; RespondeBotoesClientes reads it back to
                         ' query that client.
-                        knapp.Tag = StrCodCliente
-                        knapp.Width = 200
-                        knapp.Text = StrCodCliente & vbCrLf & StrNomeCliente
-                        knapp.BackColor = Color.LightCyan
-                        knapp.Height = 60
+                        btnCliente.Tag = StrCodCliente
+                        btnCliente.Width = 200
+                        btnCliente.Text = StrCodCliente & vbCrLf & StrNomeCliente
+                        btnCliente.BackColor = Color.LightCyan
+                        btnCliente.Height = 60
                         ' Qund adiciono esta liniha no componente pai a posisao JÁ é definida.
-                        FlowLayoutPanelClientes.Controls.Add(knapp)
-                        AddHandler knapp.Click, AddressOf RespondeBotoesClientes
+                        FlowLayoutPanelClientes.Controls.Add(btnCliente)
+                        AddHandler btnCliente.Click, AddressOf RespondeBotoesClientes
                     Catch ex As Exception
                     End Try
 
@@ -76,12 +76,12 @@ Partial Public Class FormRst3CozinhaCores
 #Region "Responde aos botões dos clientes"
 
     Private Sub RespondeBotoesClientes(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim knapp As Button
-        knapp = CType(sender, Button)
+        Dim btnCliente As Button
+        btnCliente = CType(sender, Button)
 
         ' Samples and designs are filtered by this label's text, so it must be set before they
         ' load.
-        LabelCodCliente.Text = knapp.Tag
+        LabelCodCliente.Text = btnCliente.Tag
 
 
         Dim con As New SqlConnection(conexao)
@@ -89,7 +89,7 @@ Partial Public Class FormRst3CozinhaCores
         Try
             con.Open()
             Dim cmd As New SqlCommand("SELECT [strNome] FROM [View_ListaClientes] WHERE [intCodigo] = @intCodigo", con)
-            cmd.Parameters.AddWithValue("@intCodigo", knapp.Tag)
+            cmd.Parameters.AddWithValue("@intCodigo", btnCliente.Tag)
             Dim read As SqlDataReader = cmd.ExecuteReader
             read.Read()
             Try
@@ -161,12 +161,12 @@ Partial Public Class FormRst3CozinhaCores
         Dim Contador As Integer = 0
 
         '-------------------------
-        Dim AnoTurb As Integer = 0
+        Dim AnoAbreviado As Integer = 0
         Try
             ' Only the last two characters of the year are used, converted to Integer. Text that
             ' is not numeric throws, and the load stops before any query runs. Example: "2024"
             ' gives 24, so codes must match ScrCharEmp & "24%".
-            AnoTurb = Strings.Right(ComboBoxAno.Text, 2)
+            AnoAbreviado = Strings.Right(ComboBoxAno.Text, 2)
         Catch ex As Exception
             MsgBox("Selecione o ano!", MsgBoxStyle.Critical, "Be-Trace")
             Return
@@ -193,7 +193,7 @@ Partial Public Class FormRst3CozinhaCores
 
             End If
             cmd.Parameters.AddWithValue("@StrCodCliente", LabelCodCliente.Text)
-            cmd.Parameters.AddWithValue("@CodDesenhoAno", Class_RstGlobais.ScrCharEmp & AnoTurb & "%")
+            cmd.Parameters.AddWithValue("@CodDesenhoAno", Class_RstGlobais.ScrCharEmp & AnoAbreviado & "%")
 
             Dim reader As SqlDataReader = cmd.ExecuteReader()
 
@@ -220,15 +220,15 @@ Partial Public Class FormRst3CozinhaCores
 
                         Contador += 1
 
-                        Dim knapp As New PictureBox
+                        Dim picDesenho As New PictureBox
                         Dim Label As New Label
 
-                        knapp.Tag = res
-                        knapp.Width = 75
-                        knapp.Height = 75
+                        picDesenho.Tag = res
+                        picDesenho.Width = 75
+                        picDesenho.Height = 75
 
-                        knapp.ImageLocation = getImageLocation(res)
-                        knapp.SizeMode = PictureBoxSizeMode.Zoom
+                        picDesenho.ImageLocation = getImageLocation(res)
+                        picDesenho.SizeMode = PictureBoxSizeMode.Zoom
 
                         Label.Height = 15
                         Label.Width = 75
@@ -241,10 +241,10 @@ Partial Public Class FormRst3CozinhaCores
                         ' The caption sits inside the picture: its top at 60 plus its height of 15
                         ' ends at 75, the tile's bottom edge. Clicks on the caption reach the
                         ' Label, not the PictureBox, so only the image area opens the design.
-                        knapp.Controls.Add(Label)
-                        FlowLayoutPanelAmostras.Controls.Add(knapp)
+                        picDesenho.Controls.Add(Label)
+                        FlowLayoutPanelAmostras.Controls.Add(picDesenho)
 
-                        AddHandler knapp.Click, AddressOf RespondeBotoesAmostra
+                        AddHandler picDesenho.Click, AddressOf RespondeBotoesAmostra
 
                     End While
                 Loop While reader.NextResult()
@@ -283,11 +283,11 @@ Partial Public Class FormRst3CozinhaCores
         Dim con As New SqlConnection(conexao)
 
         '-------------------------
-        Dim AnoTurb As Integer = 0
+        Dim AnoAbreviado As Integer = 0
         Dim desenhoAmostra As Boolean = False
         Try
             ' A year is required here even though the query below filters only by parent design.
-            AnoTurb = Strings.Right(ComboBoxAno.Text, 2)
+            AnoAbreviado = Strings.Right(ComboBoxAno.Text, 2)
         Catch ex As Exception
             MsgBox("Selecione o ano!", MsgBoxStyle.Critical, "Be-Trace")
             Return
@@ -334,16 +334,16 @@ Partial Public Class FormRst3CozinhaCores
                         Catch ex As Exception
                         End Try
 
-                        Dim knapp As New PictureBox
+                        Dim picDesenho As New PictureBox
                         Dim Label As New Label
 
-                        knapp.Tag = res
-                        knapp.Width = 75
+                        picDesenho.Tag = res
+                        picDesenho.Width = 75
                         ' The tile is 90 high so the 30-high two-line caption (code, then
                         ' percentage) fits from 60 to 90.
-                        knapp.Height = 90
-                        knapp.ImageLocation = getImageLocation(res)
-                        knapp.SizeMode = PictureBoxSizeMode.Zoom
+                        picDesenho.Height = 90
+                        picDesenho.ImageLocation = getImageLocation(res)
+                        picDesenho.SizeMode = PictureBoxSizeMode.Zoom
                         Label.Height = 30
                         Label.Width = 75
                         Label.Location = New Point(0, 60)
@@ -358,10 +358,10 @@ Partial Public Class FormRst3CozinhaCores
                             Label.BackColor = Color.White
                         End If
 
-                        knapp.Controls.Add(Label)
-                        FlowLayoutDesenhosPercentagem.Controls.Add(knapp)
+                        picDesenho.Controls.Add(Label)
+                        FlowLayoutDesenhosPercentagem.Controls.Add(picDesenho)
 
-                        AddHandler knapp.Click, AddressOf RespondeBotoesAmostraPercentagem
+                        AddHandler picDesenho.Click, AddressOf RespondeBotoesAmostraPercentagem
 
                     End While
                 Loop While reader.NextResult()
@@ -390,9 +390,9 @@ Partial Public Class FormRst3CozinhaCores
         Dim Contador As Integer = 0
 
         '-------------------------
-        Dim AnoTurb As Integer = 0
+        Dim AnoAbreviado As Integer = 0
         Try
-            AnoTurb = Strings.Right(ComboBoxAno.Text, 2)
+            AnoAbreviado = Strings.Right(ComboBoxAno.Text, 2)
         Catch ex As Exception
             MsgBox("Selecione o ano!", MsgBoxStyle.Critical, "Be-Trace")
             Return
@@ -412,7 +412,7 @@ Partial Public Class FormRst3CozinhaCores
                 cmd.CommandText = "SELECT TOP " & QtdACarregarAmost & " [StrCodDesenho] FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] = @StrCodCliente AND RIGHT([StrCodDesenho],5) < " & QtdCarregadaAmost & " AND [StrCodDesenho] Like @CodDesenhoAno AND [IntDesenhoOrigem] = 0 and [bitAmostra]=1 ORDER BY [StrCodDesenho] DESC"
             End If
             cmd.Parameters.AddWithValue("@StrCodCliente", LabelCodCliente.Text)
-            cmd.Parameters.AddWithValue("@CodDesenhoAno", Class_RstGlobais.ScrCharEmp & AnoTurb & "%")
+            cmd.Parameters.AddWithValue("@CodDesenhoAno", Class_RstGlobais.ScrCharEmp & AnoAbreviado & "%")
 
             Dim reader As SqlDataReader = cmd.ExecuteReader()
 
@@ -434,15 +434,15 @@ Partial Public Class FormRst3CozinhaCores
 
                         Contador += 1
 
-                        Dim knapp As New PictureBox
+                        Dim picDesenho As New PictureBox
                         Dim Label As New Label
 
-                        knapp.Tag = res
-                        knapp.Width = 75
-                        knapp.Height = 75
+                        picDesenho.Tag = res
+                        picDesenho.Width = 75
+                        picDesenho.Height = 75
 
-                        knapp.ImageLocation = getImageLocation(res)
-                        knapp.SizeMode = PictureBoxSizeMode.Zoom
+                        picDesenho.ImageLocation = getImageLocation(res)
+                        picDesenho.SizeMode = PictureBoxSizeMode.Zoom
 
                         Label.Height = 15
                         Label.Width = 75
@@ -452,12 +452,12 @@ Partial Public Class FormRst3CozinhaCores
                         Label.BorderStyle = BorderStyle.FixedSingle
                         Label.Font = New Font("Arial", 6.5, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                         Label.BackColor = Color.White
-                        knapp.Controls.Add(Label)
+                        picDesenho.Controls.Add(Label)
                         ' New tiles are added after the existing ones. The panel is not cleared
                         ' here, so each page follows the previous one.
-                        FlowLayoutPanelAmostras.Controls.Add(knapp)
+                        FlowLayoutPanelAmostras.Controls.Add(picDesenho)
 
-                        AddHandler knapp.Click, AddressOf RespondeBotoesAmostra
+                        AddHandler picDesenho.Click, AddressOf RespondeBotoesAmostra
 
                     End While
                 Loop While reader.NextResult()
@@ -497,21 +497,21 @@ Partial Public Class FormRst3CozinhaCores
         ' Each click resets the planned quantity to "0".
         LabelQtdPlaneada.Text = "0"
         ' mostrando a imagem colocando-a no PictureBox
-        Dim knapp As PictureBox
-        knapp = CType(sender, PictureBox)
+        Dim picDesenho As PictureBox
+        picDesenho = CType(sender, PictureBox)
 
-        LabelCodDesenho.Text = knapp.Tag
+        LabelCodDesenho.Text = picDesenho.Tag
         BitAmostra = True
 
         PictureBoxDesenho.SizeMode = PictureBoxSizeMode.Zoom
-        PictureBoxDesenho.ImageLocation = getImageLocation(knapp.Tag)
+        PictureBoxDesenho.ImageLocation = getImageLocation(picDesenho.Tag)
         '-------------------------------------------------------------------
         'Buscar a descrição do desenho na T030_D
         Dim con As New SqlConnection(conexao)
         Try
             con.Open()
             Dim cmd As New SqlCommand("SELECT [IntIdDesenho],[StrDescricaoDesenho] FROM [T030_DesenhosCab] WHERE [StrCodDesenho] = @StrCodDesenho AND [BitEliminado] = 0", con)
-            cmd.Parameters.AddWithValue("@StrCodDesenho", knapp.Tag)
+            cmd.Parameters.AddWithValue("@StrCodDesenho", picDesenho.Tag)
             Dim reader As SqlDataReader = cmd.ExecuteReader()
             reader.Read()
             ' o try faz com que o pgm nao caia sem nenhuma argumentação
@@ -538,10 +538,10 @@ Partial Public Class FormRst3CozinhaCores
         End Try
 
         '---------------------------------------------------------------------------------------------
-        LabelCodDesenhoPai.Text = knapp.Tag
+        LabelCodDesenhoPai.Text = picDesenho.Tag
         ' LabelCodDesenhoPai.Text is set just before this, so the parent shown matches the derived
         ' list loaded here.
-        CarregaAmostrasPercentagem(knapp.Tag)
+        CarregaAmostrasPercentagem(picDesenho.Tag)
 
     End Sub
 
@@ -550,21 +550,21 @@ Partial Public Class FormRst3CozinhaCores
         LimpaVersao()
         LabelQtdPlaneada.Text = "0"
         ' mostrando a imagem colocando-a no PictureBox
-        Dim knapp As PictureBox
-        knapp = CType(sender, PictureBox)
+        Dim picDesenho As PictureBox
+        picDesenho = CType(sender, PictureBox)
 
-        LabelCodDesenho.Text = knapp.Tag
+        LabelCodDesenho.Text = picDesenho.Tag
         BitAmostra = True
 
         PictureBoxDesenho.SizeMode = PictureBoxSizeMode.Zoom
-        PictureBoxDesenho.ImageLocation = getImageLocation(knapp.Tag)
+        PictureBoxDesenho.ImageLocation = getImageLocation(picDesenho.Tag)
         '-------------------------------------------------------------------
         'Buscar a descrição do desenho na T030_D
         Dim con As New SqlConnection(conexao)
         Try
             con.Open()
             Dim cmd As New SqlCommand("SELECT [IntIdDesenho],[StrDescricaoDesenho], [StrCodCaderno] FROM [T030_DesenhosCab] WHERE [StrCodDesenho] = @StrCodDesenho AND [BitEliminado] = 0", con)
-            cmd.Parameters.AddWithValue("@StrCodDesenho", knapp.Tag)
+            cmd.Parameters.AddWithValue("@StrCodDesenho", picDesenho.Tag)
             Dim reader As SqlDataReader = cmd.ExecuteReader()
             reader.Read()
             ' o try faz com que o pgm nao caia sem nenhuma argumentação

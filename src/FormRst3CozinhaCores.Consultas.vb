@@ -438,15 +438,15 @@ Partial Public Class FormRst3CozinhaCores
         ComboBoxAnoAprov.Items.Clear()
 
         'Colocar os anos disponiveis nas combos dos anos
-        Dim lc_all As List(Of String) = CarregaAnosTrabalho()
+        Dim ListaAnos As List(Of String) = CarregaAnosTrabalho()
         Dim i As Integer
-        For i = 0 To lc_all.Count - 1
-            ComboBoxAno.Items.Add(lc_all.Item(i))
-            ComboBoxAnoAprov.Items.Add(lc_all.Item(i))
+        For i = 0 To ListaAnos.Count - 1
+            ComboBoxAno.Items.Add(ListaAnos.Item(i))
+            ComboBoxAnoAprov.Items.Add(ListaAnos.Item(i))
 
             ' Only a year equal to the current one is preselected. If it is missing, the combos
             ' keep no selection.
-            If CDbl(lc_all.Item(i).ToString()) = Date.Now.Year Then
+            If CDbl(ListaAnos.Item(i).ToString()) = Date.Now.Year Then
                 ComboBoxAno.SelectedIndex = i
                 ComboBoxAnoAprov.SelectedIndex = i
             End If
@@ -666,9 +666,9 @@ Partial Public Class FormRst3CozinhaCores
             ' The bucket weight cancels out, so this is qtdAtual minus the scale reading. For
             ' example, qtdAtual 5, qtdBalde 1 and a reading of 3.5 give 4 - 2.5 = 1.5 still to
             ' remove.
-            Dim localVar As Decimal = qtdAtual - qtdBalde
-            Dim localVar2 As Decimal = pesoLido - qtdBalde
-            Dim valorARetirar As Decimal = localVar - localVar2
+            Dim qtdAtualSemBalde As Decimal = qtdAtual - qtdBalde
+            Dim pesoLidoSemBalde As Decimal = pesoLido - qtdBalde
+            Dim valorARetirar As Decimal = qtdAtualSemBalde - pesoLidoSemBalde
 
             LabelQtdARetirar.Text = FormatNumber(valorARetirar, 4)
 

@@ -442,17 +442,17 @@ Partial Public Class FormRst3CozinhaCores
     ''' <param name="e"></param>
     Private Sub ButtonGravaProd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonGravaProd.Click
 
-        Dim Codigo5 As Double = 0
+        Dim QtdProduzida As Double = 0
 
         For Rows1 As Integer = 0 To DataGridViewProdInterna.Rows.Count - 1
 
             ' This is the produced quantity passed to GravaPasta. For example, rows of 1.5 and
             ' 2.25 give 3.75. CDbl throws on an empty or non-numeric cell.
-            Codigo5 = Codigo5 + CDbl(DataGridViewProdInterna.Rows(Rows1).Cells("QtdProd").Value)
+            QtdProduzida = QtdProduzida + CDbl(DataGridViewProdInterna.Rows(Rows1).Cells("QtdProd").Value)
 
         Next
 
-        Call GravaPasta(Codigo5)
+        Call GravaPasta(QtdProduzida)
 
     End Sub
 

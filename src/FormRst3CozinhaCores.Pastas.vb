@@ -32,27 +32,27 @@ Partial Public Class FormRst3CozinhaCores
             ' total across all of them.
             If Artigo = Me.DataGridViewConsumos.Rows(i).Cells("Artigo").Value Then
                 Produzido += CDbl(Me.DataGridViewConsumos.Rows(i).Cells("Qtd").Value)
-                Dim i_2 As Integer
-                i_2 = 0
+                Dim linhaFormula As Integer
+                linhaFormula = 0
                 Dim j As Integer
                 ' Finds the formula line for the same article, so its planned quantity can be
                 ' compared with the consumed total.
                 For j = 0 To num2
                     If Me.DataGridViewFormula.Rows(j).Cells("Art").Value = Artigo Then
-                        i_2 = j
+                        linhaFormula = j
                         Exit For
                     End If
                 Next
                 ' The 1/1000 margin means consumption must exceed the formula quantity by more
                 ' than 0.001 before anything is rescaled. For example, 10.0005 consumed against 10
                 ' planned does not rescale.
-                If Produzido > CDbl(Me.DataGridViewFormula.Rows(i_2).Cells("Quantidade").Value) + 1 / 1000 Then
-                    Dim constante_3 As Double
-                    constante_3 = 0
+                If Produzido > CDbl(Me.DataGridViewFormula.Rows(linhaFormula).Cells("Quantidade").Value) + 1 / 1000 Then
+                    Dim NovaQtdPlaneada As Double
+                    NovaQtdPlaneada = 0
                     ' The plan grows in proportion to the overconsumption: 12 consumed * 100
                     ' planned / 10 formula = 120.
-                    constante_3 = Produzido * QtdPlaneadaInicial / CDbl(Me.DataGridViewFormula.Rows(i_2).Cells("Quantidade").Value)
-                    Me.LabelQtdPlaneada.Text = FormatNumber(constante_3, 4)
+                    NovaQtdPlaneada = Produzido * QtdPlaneadaInicial / CDbl(Me.DataGridViewFormula.Rows(linhaFormula).Cells("Quantidade").Value)
+                    Me.LabelQtdPlaneada.Text = FormatNumber(NovaQtdPlaneada, 4)
                     ' The database pass below runs only when the plan changed, so an on-target or
                     ' underconsumed article leaves the formula quantities untouched.
                     flag = True

@@ -185,15 +185,15 @@ Partial Public Class FormRst3CozinhaCores
                "Arigo: " & Artigo & vbNewLine &
                "O componente irá retornar ao recipiente de origem.", MsgBoxStyle.YesNo, "Be-Trace") = MsgBoxResult.Yes Then
 
-            Dim errva As String = ""
-            Dim srrs As New obj_RstMovSSCC
+            Dim strErro As String = ""
+            Dim objMovSSCC As New obj_RstMovSSCC
 
             ' The quantity is passed so it can be returned to the source container. Any error text
-            ' comes back through errva instead of an exception.
-            srrs.EliminaSSCCLin(SSCC, LabelSSCCTeste.Text, Lote, GlobalUtilizador, Qtd, errva)
+            ' comes back through strErro instead of an exception.
+            objMovSSCC.EliminaSSCCLin(SSCC, LabelSSCCTeste.Text, Lote, GlobalUtilizador, Qtd, strErro)
 
-            If errva <> "" Then
-                MsgBox(errva, MsgBoxStyle.Critical, "Erro ao eliminar SSCC!")
+            If strErro <> "" Then
+                MsgBox(strErro, MsgBoxStyle.Critical, "Erro ao eliminar SSCC!")
             End If
 
             ' The totals and the grid are refreshed even when the removal reported an error, so
