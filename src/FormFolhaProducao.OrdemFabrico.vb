@@ -73,10 +73,10 @@ Partial Public Class FormFolhaProducao
 
         Dim codSeccao As String = glueSeccao.EditValue
         Dim codExericio As String = glueExercicio.EditValue
-        Dim ercTpDoc As String = glueTipoDoc.EditValue
+        Dim tipoDoc As String = glueTipoDoc.EditValue
         Dim selOF As String = glueOF.EditValue
 
-        glueOF.Properties.DataSource = Class_RstFolhaProducao.getview(codSeccao, codExericio, ercTpDoc, selOF)
+        glueOF.Properties.DataSource = Class_RstFolhaProducao.getview(codSeccao, codExericio, tipoDoc, selOF)
         glueOF.Properties.DisplayMember = "col_numero"
         glueOF.Properties.ValueMember = "col_numero"
         glueOF.Properties.PopulateViewColumns()
@@ -227,7 +227,7 @@ Partial Public Class FormFolhaProducao
 
     Private Sub btnGravar_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnGravar.ItemClick
 
-        Dim ercNumEnc As String = txtNumEnc.EditValue
+        Dim numEnc As String = txtNumEnc.EditValue
         Dim numOF As String = String.Empty
         ' criarNumeroProducao is called only when an OF is selected, and before the section check,
         ' so it also runs when the save stops below.
@@ -269,7 +269,7 @@ Partial Public Class FormFolhaProducao
 
             ' After saving, the OF list is rebuilt from getFicitonalData with the order number, OF
             ' number and client name read before the save.
-            glueOF.Properties.DataSource = Class_RstFolhaProducao.getFicitonalData(ercNumEnc, numOF, nomeCliente)
+            glueOF.Properties.DataSource = Class_RstFolhaProducao.getFicitonalData(numEnc, numOF, nomeCliente)
             glueOF.Properties.ValueMember = "col_numero"
             glueOF.Properties.DisplayMember = "col_numero"
             glueOF.Properties.PopulateViewColumns()

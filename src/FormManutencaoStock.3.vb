@@ -216,8 +216,8 @@ Partial Public Class FormManutencaoStock
         ElseIf e.Column Is GridView1.Columns("col_lote") Then
             Dim Lote = e.Value.ToString().ToUpper()
             ' This flag is True when the lot is absent from the list.
-            Dim lotFinded As Boolean = Not obj_RstMovLotes.GetListaSimples.Exists(Function(x) x = Lote)
-            If lotFinded Then
+            Dim loteNaoExistente As Boolean = Not obj_RstMovLotes.GetListaSimples.Exists(Function(x) x = Lote)
+            If loteNaoExistente Then
                 GridView1.GetDataRow(e.RowHandle).SetColumnError("col_lote", "Lote inexistente.")
             Else
                 GridView1.GetDataRow(e.RowHandle).SetColumnError("col_lote", Nothing)
@@ -399,12 +399,12 @@ Partial Public Class FormManutencaoStock
             'Passar para a TAB das etiquetas
             If tnpEtiqueta.PageVisible Then tabPane.SelectedTabPage = tnpEtiqueta
 
-            Dim peiteAll As Boolean = chkEtiquetasUnitarias.Checked
+            Dim etiqsUnitarias As Boolean = chkEtiquetasUnitarias.Checked
             ' The label creation is committed before printing, so no transaction stays open
             ' while the labels are printed.
             trn.Commit()
             btnConfirmarNovoSSCC.Enabled = False
-            Await ImprimirEtiqueta(peiteAll, "", Nothing, Nothing)
+            Await ImprimirEtiqueta(etiqsUnitarias, "", Nothing, Nothing)
 
         Catch ex As Exception
             ' A failure before the commit undoes both the label creation and the

@@ -27,10 +27,10 @@ Partial Public Class FormMapas
             NomeMapa = tlMapas.FocusedNode.Item("col_familia")
         End If
 
-        Dim xii As New XtraInputBoxArgs()
-        xii.Caption = "Guardar Vista"
-        xii.Prompt = "Vista a guardar"
-        xii.DefaultButtonIndex = 0
+        Dim inputArgs As New XtraInputBoxArgs()
+        inputArgs.Caption = "Guardar Vista"
+        inputArgs.Prompt = "Vista a guardar"
+        inputArgs.DefaultButtonIndex = 0
 
         Dim glue As New GridLookUpEdit
         glue.Properties.BestFitMode = DevExpress.XtraEditors.Controls.BestFitMode.BestFitResizePopup
@@ -55,11 +55,11 @@ Partial Public Class FormMapas
         glue.Properties.ValueMember = "col_nome_vista"
         glue.CausesValidation = False
 
-        xii.Editor = glue
-        xii.DefaultResponse = glue.EditValue
+        inputArgs.Editor = glue
+        inputArgs.DefaultResponse = glue.EditValue
         glue.Properties.View.BestFitColumns()
 
-        Dim Vista = XtraInputBox.Show(xii)
+        Dim Vista = XtraInputBox.Show(inputArgs)
 
         ' A blank answer stops the save before anything is written.
         If String.IsNullOrWhiteSpace(Vista) Then
@@ -430,12 +430,12 @@ Partial Public Class FormMapas
 
     Private Sub GLUES_Popup(sender As Object, e As EventArgs)
         Dim glue As GridLookUpEdit = CType(sender, GridLookUpEdit)
-        Dim poppi As GridView = CType(glue.Properties.PopupView, GridView)
+        Dim popupView As GridView = CType(glue.Properties.PopupView, GridView)
         ' The auto-filter row in the display column is focused and its editor opened, so typing
         ' filters the popup at once.
-        poppi.FocusedRowHandle = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle
-        poppi.FocusedColumn = poppi.Columns(glue.Properties.DisplayMember)
-        poppi.ShowEditor()
+        popupView.FocusedRowHandle = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle
+        popupView.FocusedColumn = popupView.Columns(glue.Properties.DisplayMember)
+        popupView.ShowEditor()
     End Sub
 
     Private Sub bwGridMapa_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwGridMapa.DoWork

@@ -196,19 +196,19 @@ Partial Public Class FormMapas
                     filtrosAplicados = filtrosAplicados.Substring(firstSpace)
 
                     ' Valor a filtrar
-                    Dim firstApospohe As Integer = filtrosAplicados.IndexOf("'")
-                    filtrosAplicados = filtrosAplicados.Substring(firstApospohe + 1)
+                    Dim firstApostrophe As Integer = filtrosAplicados.IndexOf("'")
+                    filtrosAplicados = filtrosAplicados.Substring(firstApostrophe + 1)
 
-                    firstApospohe = filtrosAplicados.IndexOf("'")
+                    firstApostrophe = filtrosAplicados.IndexOf("'")
 
-                    Dim valor As String = filtrosAplicados.Substring(0, firstApospohe)
-                    Dim lastApospohe As Integer = filtrosAplicados.LastIndexOf("'")
+                    Dim valor As String = filtrosAplicados.Substring(0, firstApostrophe)
+                    Dim lastApostrophe As Integer = filtrosAplicados.LastIndexOf("'")
 
                     ' Resumes two past the value's closing quote, skipping the quote and the space
                     ' after it. On the last pair that would pass the final quote, so it resumes
                     ' just after it instead. For "x' txtB = 'y'" the value is "x" and the rest
                     ' becomes "txtB = 'y'"; for "y'" the rest becomes "" and the loop ends.
-                    filtrosAplicados = filtrosAplicados.Substring(If(firstApospohe + 2 > lastApospohe, lastApospohe + 1, firstApospohe + 2))
+                    filtrosAplicados = filtrosAplicados.Substring(If(firstApostrophe + 2 > lastApostrophe, lastApostrophe + 1, firstApostrophe + 2))
 
                     ' Adicionar ao Dicionário
                     filtrosAdicioais.Add(nomeControlo, valor)
@@ -359,15 +359,15 @@ Partial Public Class FormMapas
                         filtrosAplicados = filtrosAplicados.Substring(firstSpace)
 
                         ' Valor a filtrar
-                        Dim firstApospohe As Integer = filtrosAplicados.IndexOf("'")
-                        filtrosAplicados = filtrosAplicados.Substring(firstApospohe + 1)
+                        Dim firstApostrophe As Integer = filtrosAplicados.IndexOf("'")
+                        filtrosAplicados = filtrosAplicados.Substring(firstApostrophe + 1)
 
-                        firstApospohe = filtrosAplicados.IndexOf("'")
+                        firstApostrophe = filtrosAplicados.IndexOf("'")
 
-                        Dim valor As String = filtrosAplicados.Substring(0, firstApospohe)
-                        Dim lastApospohe As Integer = filtrosAplicados.LastIndexOf("'")
+                        Dim valor As String = filtrosAplicados.Substring(0, firstApostrophe)
+                        Dim lastApostrophe As Integer = filtrosAplicados.LastIndexOf("'")
 
-                        filtrosAplicados = filtrosAplicados.Substring(If(firstApospohe + 2 > lastApospohe, lastApospohe + 1, firstApospohe + 2))
+                        filtrosAplicados = filtrosAplicados.Substring(If(firstApostrophe + 2 > lastApostrophe, lastApostrophe + 1, firstApostrophe + 2))
 
                         ' Adicionar ao Dicionário
                         filtrosAdicioais.Add(nomeControlo, valor)

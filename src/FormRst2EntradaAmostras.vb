@@ -49,11 +49,11 @@ Public Class FormRst2EntradaAmostras
     ''' </summary>
     Private Sub CarregaTpRececao()
         ComboBoxRstViaRececao.Items.Clear()
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim cmd As New SqlCommand
         Try
-            z1scCONN1.Open()
-            cmd.Connection = z1scCONN1
+            conn.Open()
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [StrNomeTipo] FROM [T12_TiposRecepcao]"
             Dim rs1 As SqlDataReader = cmd.ExecuteReader()
             If rs1.HasRows Then
@@ -83,7 +83,7 @@ Public Class FormRst2EntradaAmostras
             MsgBox(objException.Message)
             GoTo Sair
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
 Sair:
     End Sub
@@ -433,7 +433,7 @@ Sair:
     Private Function GetLastDesenhoCliente() As String
         Dim CodNovoDesenho As String = String.Empty
         Dim auxCodCli As String = ComboBoxRstCodCli.Text
-        Dim z1scCONN1 As SqlConnection
+        Dim conn As SqlConnection
         Dim cmd As SqlCommand
         'Completa o código do cliente com zeros à esquerda
         Select Case auxCodCli.Length
@@ -444,14 +444,14 @@ Sair:
             Case 2
                 auxCodCli = "0" & auxCodCli
         End Select
-        z1scCONN1 = New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        conn = New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         cmd = New SqlCommand
         Try
             ' New codes always take the global company letter ScrCharEmp, not the letter chosen in
             ' ComboBoxEmp. Example: ScrCharEmp "E", year 2024, client "7" gives "E24.007.".
             Dim PrefixoDesenho As String = BETRACEDLL.Class_RstGlobais.ScrCharEmp & Microsoft.VisualBasic.Right(CStr(Date.Now.Year), 2) & "." & auxCodCli & "."
-            z1scCONN1.Open()
-            cmd.Connection = z1scCONN1
+            conn.Open()
+            cmd.Connection = conn
             ' The newest row by IntIdDesenho decides the next number, not the highest code. The
             ' client is matched on the unpadded code, while the Like pattern only checks company
             ' and year.
@@ -486,7 +486,7 @@ Sair:
             ' An empty code is the failure signal. Button2_Click stops the save when it gets one.
             CodNovoDesenho = ""
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
         Return CodNovoDesenho
     End Function
@@ -497,10 +497,10 @@ Sair:
     ''' </summary>
     Private Function ProcuraCodCliente(ByVal NomeCliente As String) As String
         Dim CodCliente As String
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Try
-            z1scCONN1.Open()
-            Dim cmd As New SqlCommand("SELECT [intCodigo] FROM [View_ListaClientes] WHERE [strNome] = @Nome", z1scCONN1)
+            conn.Open()
+            Dim cmd As New SqlCommand("SELECT [intCodigo] FROM [View_ListaClientes] WHERE [strNome] = @Nome", conn)
             cmd.Parameters.AddWithValue("@Nome", If(NomeCliente, String.Empty))
             Dim rs1 As SqlDataReader = cmd.ExecuteReader()
             rs1.Read()
@@ -515,7 +515,7 @@ Sair:
         Catch objException As Exception
             CodCliente = "0"
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
         Return CodCliente
     End Function
@@ -526,10 +526,10 @@ Sair:
     ''' </summary>
     Private Function ProcuraNomeCliente(ByVal CodCliente As String) As String
         Dim NomeCliente As String
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Try
-            z1scCONN1.Open()
-            Dim cmd As New SqlCommand("SELECT [strNome] FROM [View_ListaClientes] WHERE [intCodigo] = @Codigo", z1scCONN1)
+            conn.Open()
+            Dim cmd As New SqlCommand("SELECT [strNome] FROM [View_ListaClientes] WHERE [intCodigo] = @Codigo", conn)
             cmd.Parameters.AddWithValue("@Codigo", If(CodCliente, String.Empty))
             Dim rs1 As SqlDataReader = cmd.ExecuteReader()
             rs1.Read()
@@ -544,7 +544,7 @@ Sair:
         Catch objException As Exception
             NomeCliente = "0"
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
         Return NomeCliente
     End Function
@@ -602,11 +602,11 @@ Sair:
     ''' </summary>
     Private Sub CarregaCodCliente()
         ComboBoxRstCodCli.Items.Clear()
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim cmd As New SqlCommand
         Try
-            z1scCONN1.Open()
-            cmd.Connection = z1scCONN1
+            conn.Open()
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [intCodigo] FROM [View_ListaClientes] ORDER BY [intCodigo]"
             Dim rs1 As SqlDataReader = cmd.ExecuteReader()
             If rs1.HasRows Then
@@ -628,18 +628,18 @@ Sair:
             MsgBox(objException.Message)
         Finally
             cmd.Dispose()
-            z1scCONN1.Close()
+            conn.Close()
         End Try
         CarregaNomeCliente()
     End Sub
 
     Private Sub CarregaNomeCliente()
         ComboBoxRstNomeCli.Items.Clear()
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [strNome] FROM [View_ListaClientes] ORDER BY [strNome]"
             Dim rs1 As SqlDataReader = cmd.ExecuteReader()
             If rs1.HasRows Then
@@ -660,7 +660,7 @@ Sair:
         Catch objException As Exception
             MsgBox(objException.Message)
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
     End Sub
 
@@ -670,11 +670,11 @@ Sair:
     ''' </summary>
     Private Sub CarregaListaCadernoEncargos()
         ComboBoxRstCadernoEncargos.Items.Clear()
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim cmd As New SqlCommand
         Try
-            z1scCONN1.Open()
-            cmd.Connection = z1scCONN1
+            conn.Open()
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [StrCodCadernoEncargos] as StrCodigo FROM [T18_Marcas_CadernosEncargos] WHERE StrCodMarca=@Marca"
             cmd.Parameters.AddWithValue("@Marca", ComboBoxRstMarca.Text)
             Dim Encontrou As Integer = 0
@@ -707,18 +707,18 @@ Sair:
             MsgBox(objException.Message)
         Finally
             cmd.Dispose()
-            z1scCONN1.Close()
+            conn.Close()
         End Try
     End Sub
 
     Private Sub CarregaListaRegras()
         ComboBoxRstGrupoRegras.Items.Clear()
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
 
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [intId],[strRegra] FROM [T039_TiposRegrasControloQualidade]"
             Dim rs1 As SqlDataReader = cmd.ExecuteReader()
             If rs1.HasRows Then
@@ -747,7 +747,7 @@ Sair:
             MsgBox(objException.Message)
             GoTo Sair
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
 Sair:
 
@@ -755,12 +755,12 @@ Sair:
 
     Private Sub CarregaListaMarcas()
         ComboBoxRstMarca.Items.Clear()
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
 
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [StrCodigo] FROM [T17_Marcas]"
             Dim rs1 As SqlDataReader = cmd.ExecuteReader()
             If rs1.HasRows Then
@@ -786,7 +786,7 @@ Sair:
             MsgBox(objException.Message)
             GoTo Sair
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
 Sair:
 
@@ -798,12 +798,12 @@ Sair:
     Private Sub CarregaListaDesenhosPrincipal()
         ComboBoxDesenhoPrincipal.Items.Clear()
 
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
 
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [StrCodDesenho] " & _
                 " FROM [T030_DesenhosCab]  where BitEliminado = 0 AND bitamostra =1 and strcodcliente = @CodCli"
             cmd.Parameters.AddWithValue("@CodCli", ComboBoxRstCodCli.Text)
@@ -831,7 +831,7 @@ Sair:
             MsgBox(objException.Message)
             GoTo Sair
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
 Sair:
 
@@ -848,7 +848,7 @@ Sair:
         FlowLayoutPanelRstDesenhosCliente.Controls.Clear()
         FlowLayoutPanelRstDesenhosPercentagens.Controls.Clear()
 
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim ValorCount As Integer = 0
         FormRst0Principal.ToolStripProgressBar1.Increment(10)
         Dim paraPorValor As Boolean = False
@@ -863,9 +863,9 @@ Sair:
         End Try
 
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
 
             ' Rows come in descending code order, newest first, so "Mostrar mais" can continue
             ' below the last one shown.
@@ -995,7 +995,7 @@ Sair:
             GoTo Sair
         Finally
             Me.Refresh()
-            z1scCONN1.Close()
+            conn.Close()
             ' The bar is always reset to 0 here, so the 100 set above only shows until Finally
             ' runs.
             FormRst0Principal.ToolStripProgressBar1.Value = 0
@@ -1011,7 +1011,7 @@ Sair:
 
         FlowLayoutPanelRstDesenhosPercentagens.Controls.Clear()
 
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim ValorCount As Integer = 0
         FormRst0Principal.ToolStripProgressBar1.Increment(10)
         Dim paraPorValor As Boolean = False
@@ -1025,9 +1025,9 @@ Sair:
         End Try
 
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
 
             ' Lists every non-deleted design whose parent is the given code, ordered by
             ' percentage. There is no year or company filter.
@@ -1150,7 +1150,7 @@ Sair:
             GoTo Sair
         Finally
             Me.Refresh()
-            z1scCONN1.Close()
+            conn.Close()
             FormRst0Principal.ToolStripProgressBar1.Value = 0
         End Try
 Sair:
@@ -1397,7 +1397,7 @@ Sair:
     'Carrega todos os desenhos ativos
     Private Sub CarregaDesenhosSemProdCliente(ByVal CodCli As String)
         FlowLayoutPanelRstDesenhosCliente.Controls.Clear()
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim ValorCount As Integer = 0
         FormRst0Principal.ToolStripProgressBar1.Increment(10)
         Dim paraPorValor As Boolean = False
@@ -1426,9 +1426,9 @@ Sair:
         End Try
 
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
             ' Only open designs (BitFechado = 0) from the active view, newest first by
             ' IntIdDesenho. They are shown as 75x75 tiles.
             cmd.CommandText = "SELECT TOP " & QtdACarregar & " [StrCodDesenho]" & _
@@ -1506,7 +1506,7 @@ Sair:
             GoTo Sair
         Finally
             Me.Refresh()
-            z1scCONN1.Close()
+            conn.Close()
             FormRst0Principal.ToolStripProgressBar1.Value = 0
         End Try
 
@@ -1519,7 +1519,7 @@ Sair:
     ''' </summary>
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
 
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         FormRst0Principal.ToolStripProgressBar1.Increment(10)
         Dim ValorCount As Integer = 0
         Dim paraPorValor As Boolean = False
@@ -1534,9 +1534,9 @@ Sair:
 
         If BitTotal = True Then
             Try
-                z1scCONN1.Open()
+                conn.Open()
                 Dim cmd As New SqlCommand
-                cmd.Connection = z1scCONN1
+                cmd.Connection = conn
                 ' This branch keeps the year filter and only lists samples.
                 cmd.CommandText = "SELECT TOP " & QtdACarregar & " [StrCodDesenho],[BitFechado], bitAmostra, FltPercentagem " & _
                  " FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] = @CodCli AND RIGHT([StrCodDesenho],5) < " & QtdCarregada & _
@@ -1620,14 +1620,14 @@ Sair:
                 GoTo Sair
             Finally
                 Me.Refresh()
-                z1scCONN1.Close()
+                conn.Close()
                 FormRst0Principal.ToolStripProgressBar1.Value = 0
             End Try
         Else
             Try
-                z1scCONN1.Open()
+                conn.Open()
                 Dim cmd As New SqlCommand
-                cmd.Connection = z1scCONN1
+                cmd.Connection = conn
                 cmd.CommandText = "SELECT TOP " & QtdACarregar & " [StrCodDesenho]" & _
                   " FROM [View_ListaDesenhosAtivos] WHERE [StrCodCliente] =@CodCli AND RIGHT([StrCodDesenho],5) < " & QtdCarregada & _
                     " AND [BitFechado] = 0 AND [StrCodDesenho] Like @Prefixo" & _
@@ -1695,7 +1695,7 @@ Sair:
                 GoTo Sair
             Finally
                 Me.Refresh()
-                z1scCONN1.Close()
+                conn.Close()
                 FormRst0Principal.ToolStripProgressBar1.Value = 0
             End Try
         End If
@@ -1752,12 +1752,12 @@ Sair:
     ''' Returns the years that appear in design codes, newest first.
     ''' </summary>
     Private Function CarregaAnosTrabalho() As List(Of String)
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim Anos As New List(Of String)
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
             ' Characters 2 and 3 of the code are the year. "E24.007.00042" gives "E24", then "24",
             ' then "2024".
             cmd.CommandText = "SELECT DISTINCT '20' + RIGHT(LEFT(RTRIM([StrCodDesenho]), 3), 2) AS 'YEARS'" & _
@@ -1788,7 +1788,7 @@ Sair:
             MsgBox(objException.Message)
             GoTo Sair
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
 Sair:
         Return Anos 'Return do List(Of String)
@@ -1873,12 +1873,12 @@ Sair:
     ''' </summary>
     Private Sub CarregaDadosDesenhoPrincipal(ByVal CodDesenhoPrincipal As String)
 
-        Dim z1scCONN1 As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
+        Dim conn As New SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
 
         Try
-            z1scCONN1.Open()
+            conn.Open()
             Dim cmd As New SqlCommand
-            cmd.Connection = z1scCONN1
+            cmd.Connection = conn
             cmd.CommandText = "SELECT [StrCodDesenhoCliente], [StrDescricaoDesenho],[FltPercentagem], [StrObs], [StrModoRececao] ,[StrLocalizacaoEstampado] ,[StrTargetIdades] ,[StrResponsavelCli] ,[IntIdRegraQualidade], StrCodCaderno, StrCodMarca  " & _
                 " FROM [T030_DesenhosCab] where StrCodDesenho=@CodDesenho"
             cmd.Parameters.AddWithValue("@CodDesenho", CodDesenhoPrincipal)
@@ -1948,7 +1948,7 @@ Sair:
             MsgBox(objException.Message)
             GoTo Sair
         Finally
-            z1scCONN1.Close()
+            conn.Close()
         End Try
 Sair:
 

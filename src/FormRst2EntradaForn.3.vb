@@ -221,13 +221,13 @@ Partial Public Class FormRst2EntradaForn
 
     Private Sub ListaSsccRecepcionados()
 
-        Dim Yconexao As SqlClient.SqlConnection = Nothing
+        Dim conn As SqlClient.SqlConnection = Nothing
         Dim leitor As SqlClient.SqlDataReader = Nothing
 
         Try
 
             Dim YconString As String = conexao 'Definido no codigo Modulo Class_RstGlobais
-            Yconexao = New SqlClient.SqlConnection(YconString)
+            conn = New SqlClient.SqlConnection(YconString)
 
             ' The panel and the counter are cleared first, so each call rebuilds the whole list
             ' from the database.
@@ -237,7 +237,7 @@ Partial Public Class FormRst2EntradaForn
             FlowLayoutPanelRstSSCCRececionados.Controls.Clear()
             SSCC_por_Integrar = 0
 
-            Yconexao.Open()
+            conn.Open()
 
 
             FormRst0Principal.ToolStripProgressBar1.Value = 20
@@ -245,7 +245,7 @@ Partial Public Class FormRst2EntradaForn
             Dim myComando As SqlClient.SqlCommand
             myComando = New SqlClient.SqlCommand("SELECT [bitIntegrado],[strSSCC] FROM [M07_MovimentosEntrada_Lin] " _
                                                  & "WHERE [intIdMovimentoCab] = @IdCab" & _
-                                                 " and  [bitEliminado] is null  ORDER BY [strSSCC] DESC", Yconexao)
+                                                 " and  [bitEliminado] is null  ORDER BY [strSSCC] DESC", conn)
             myComando.Parameters.AddWithValue("@IdCab", LabelRstIdCab.Text)
             leitor = myComando.ExecuteReader()
 
@@ -317,13 +317,13 @@ Partial Public Class FormRst2EntradaForn
 
             leitor.Close()
 
-            Yconexao.Close()
+            conn.Close()
 
             FlowLayoutPanelRstSSCCRececionados.Enabled = True
 
         Catch ex As Exception
             If leitor IsNot Nothing Then leitor.Close()
-            If Yconexao IsNot Nothing Then Yconexao.Close()
+            If conn IsNot Nothing Then conn.Close()
             FlowLayoutPanelRstSSCCRececionados.Enabled = True
             MsgBox("Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace)
         End Try

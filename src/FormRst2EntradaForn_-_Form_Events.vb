@@ -308,15 +308,15 @@ Partial Public Class FormRst2EntradaForn
             FormRst0Principal.ToolStripProgressBar1.Value = 10
             Dim Adaptador1 As New SqlDataAdapter
             Dim myDataSet1 As New DataSet
-            Dim cmdComandq As System.Data.SqlClient.SqlCommand
-            cmdComandq = New System.Data.SqlClient.SqlCommand("SELECT [intNumero],[strNumero],[dtmDataVencimento],[dtmDataRequisicao] FROM [Mov_Encomenda_Cab] WHERE [strAbrevTpDoc] = 'ENCFO' AND [intCodEntidade] = @CodEntidade AND [bitAnulado] = 'False' AND [strCodExercicio] = @Exercicio AND [strCodSeccao] = @Seccao ORDER BY [intNumero] ASC", NEntidade.Connection)
-            cmdComandq.Parameters.AddWithValue("@CodEntidade", CInt(LabelRstNumFornecedor.Text))
+            Dim cmdEncomendas As System.Data.SqlClient.SqlCommand
+            cmdEncomendas = New System.Data.SqlClient.SqlCommand("SELECT [intNumero],[strNumero],[dtmDataVencimento],[dtmDataRequisicao] FROM [Mov_Encomenda_Cab] WHERE [strAbrevTpDoc] = 'ENCFO' AND [intCodEntidade] = @CodEntidade AND [bitAnulado] = 'False' AND [strCodExercicio] = @Exercicio AND [strCodSeccao] = @Seccao ORDER BY [intNumero] ASC", NEntidade.Connection)
+            cmdEncomendas.Parameters.AddWithValue("@CodEntidade", CInt(LabelRstNumFornecedor.Text))
             ' Nothing becomes "" so the parameter always carries a value. A Nothing value would
             ' not be sent, and the query would fail.
-            cmdComandq.Parameters.AddWithValue("@Exercicio", If(BETRACEDLL.Class_RstGlobais.Exercicio, ""))
-            cmdComandq.Parameters.AddWithValue("@Seccao", If(BETRACEDLL.Class_RstGlobais.secçao, ""))
+            cmdEncomendas.Parameters.AddWithValue("@Exercicio", If(BETRACEDLL.Class_RstGlobais.Exercicio, ""))
+            cmdEncomendas.Parameters.AddWithValue("@Seccao", If(BETRACEDLL.Class_RstGlobais.secçao, ""))
             Dim myData1 As SqlDataReader
-            myData1 = cmdComandq.ExecuteReader
+            myData1 = cmdEncomendas.ExecuteReader
             Selected_Encomenda_ID = ""
             Selected_Encomenda_Num = ""
             Selected_Encomenda_DataEnt = ""

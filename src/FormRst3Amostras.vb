@@ -851,7 +851,7 @@ Public Class FormRst3Amostras
         ' a text that converts to an integer marks a dryer or glue layer. Example: "4" converts,
         ' "4-CYAN" does not.
         Try
-            Dim xis As Integer = CInt(BtCamada.Text)
+            Dim ordemCamada As Integer = CInt(BtCamada.Text)
         Catch ex2 As Exception
             bitcamadasim = False
         End Try
@@ -1370,14 +1370,14 @@ Public Class FormRst3Amostras
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-        Dim FormVisualDezenho As New FormRst3VisualizaDesenho
+        Dim FormVisualDesenho As New FormRst3VisualizaDesenho
         ' The viewer only opens when the preview has an image. It is disposed after ShowDialog
         ' because a modal form is not disposed when it closes.
         If Not PictureBox1.Image Is Nothing Then
-            FormVisualDezenho.PictureBox1.ImageLocation = Class_RstGlobais.getImageLocation(ComboBoxRstCodDesenho.Text)
-            FormVisualDezenho.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
-            FormVisualDezenho.ShowDialog()
-            FormVisualDezenho.Dispose()
+            FormVisualDesenho.PictureBox1.ImageLocation = Class_RstGlobais.getImageLocation(ComboBoxRstCodDesenho.Text)
+            FormVisualDesenho.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
+            FormVisualDesenho.ShowDialog()
+            FormVisualDesenho.Dispose()
         End If
     End Sub
 End Class
