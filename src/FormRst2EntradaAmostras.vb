@@ -1273,7 +1273,7 @@ Sair:
         If ComboBoxRstNomeCli.Focused Then
             If Not ComboBoxRstNomeCli.Text = "" Then
                 Try
-                    ComboBoxRstNomeCli.SelectedItem = CType(ComboBoxRstNomeCli.Text, String)
+                    ComboBoxRstNomeCli.SelectedItem = ComboBoxRstNomeCli.Text
                     ' The code is cleared before the lookup, for the same reason as the name in
                     ' the code handler.
                     ComboBoxRstCodCli.SelectedItem = Nothing
@@ -1349,7 +1349,7 @@ Sair:
     ''' </summary>
     Private Sub ComboBoxRstNomeCli_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ComboBoxRstNomeCli.Validating
         'Verifica se o item no Combobox que se refere ao nome do cliente esta diferente do cliente no Combobox do codigo
-        If ComboBoxRstCodCli.SelectedItem <> ProcuraCodCliente(CType(ComboBoxRstNomeCli.Text, String)) Or _
+        If ComboBoxRstCodCli.SelectedItem <> ProcuraCodCliente(ComboBoxRstNomeCli.Text) Or _
             ComboBoxRstCodCli.SelectedItem <> ProcuraCodCliente(CType(ComboBoxRstNomeCli.SelectedItem, String)) Then
             'verifica se o item selecionado é "Nothing" 
             If ComboBoxRstNomeCli.SelectedItem = Nothing Then

@@ -104,7 +104,7 @@ Public Class FormRst3Amostras
                 While Linha.Read
                     ' Example: with 200 clients, the 50th row sets the bar to 25 and the last sets
                     ' it to 100.
-                    Dim percentual As Double = CInt(Counter * 100) / regists
+                    Dim percentual As Double = Counter * 100 / regists
                     FormRst0Principal.ToolStripProgressBar1.Value = percentual
                     ' The two combo lists are filled in parallel with one item per row. A null
                     ' field still adds an empty string, so index i refers to the same client in
@@ -213,7 +213,7 @@ Public Class FormRst3Amostras
             Linha = meucomando.ExecuteReader()
             If Linha.HasRows Then
                 While Linha.Read
-                    Dim percentual As Double = CInt(Counter * 100) / regists
+                    Dim percentual As Double = Counter * 100 / regists
                     FormRst0Principal.ToolStripProgressBar1.Value = percentual
                     Dim CodDesenho As String = ""
                     Try
