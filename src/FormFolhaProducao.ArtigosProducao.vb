@@ -329,8 +329,7 @@ Partial Public Class FormFolhaProducao
                 linha.NumCab = numOf
                 ' The line hash is read from the header only after OrdemProducao.gravar has run,
                 ' so the header must stay saved before the lines.
-                Dim hashCab = OrdemProducao.Hash
-                linha.HashCab = hashCab
+                linha.HashCab = OrdemProducao.Hash
                 ' Removed lines are still written, with Eliminado set, so the database keeps the
                 ' soft delete instead of losing the row.
                 linha.Eliminado = CBool(gc_gvArtigosProducao.GetRowCellValue(i, "bitEliminado"))

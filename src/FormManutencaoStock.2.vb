@@ -128,8 +128,7 @@ Partial Public Class FormManutencaoStock
     End Sub
 
     Private Sub CarregarArtigos()
-        Dim lista = Class_RstArtigo.GetLista(False)
-        glueArtigos.Properties.DataSource = lista
+        glueArtigos.Properties.DataSource = Class_RstArtigo.GetLista(False)
         glueArtigos.Properties.DisplayMember = "Codigo"
         glueArtigos.Properties.ValueMember = "Codigo"
         glueArtigos.Properties.PopulateViewColumns()

@@ -226,8 +226,7 @@ Partial Public Class FormRst2EntradaForn
 
         Try
 
-            Dim YconString As String = conexao 'Definido no codigo Modulo Class_RstGlobais
-            conn = New SqlClient.SqlConnection(YconString)
+            conn = New SqlClient.SqlConnection(conexao) 'Definido no codigo Modulo Class_RstGlobais
 
             ' The panel and the counter are cleared first, so each call rebuilds the whole list
             ' from the database.
