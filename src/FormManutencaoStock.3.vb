@@ -393,7 +393,7 @@ Partial Public Class FormManutencaoStock
             ' contains at that point.
             Dim _sscc = txtSSCC.Text
             'Alterar estado 3
-            Class_RstSSCC.AtualizarEstado(_sscc, 3, GlobalUtilizador, _msgErro, cn, trn)
+            Class_RstSSCC.AtualizarEstado(_sscc, Class_RstSSCC.ESTADOS.CONFORME, GlobalUtilizador, _msgErro, cn, trn)
             If Not String.IsNullOrWhiteSpace(_msgErro) Then Throw New Exception(_msgErro)
 
             'Passar para a TAB das etiquetas
