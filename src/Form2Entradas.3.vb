@@ -699,7 +699,7 @@ Saida:
         End Try
     End Sub
 
-    Private Sub TextBox2_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxCarro.MouseClick
+    Private Sub TextBoxCarro_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxCarro.MouseClick
         ' The on-screen keyboard opens only when the global Teclado flag is set. ShowDialog is
         ' modal, so the form waits until it closes.
         If Class_RstGlobais.Teclado Then
@@ -710,14 +710,14 @@ Saida:
 
     End Sub
 
-    Private Sub TextBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxLote.MouseClick
+    Private Sub TextBoxLote_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxLote.MouseClick
         If Class_RstGlobais.Teclado Then
             Dim tecladodigital = New FormRst2Keyboard
             tecladodigital.ShowDialog()
         End If
     End Sub
 
-    Private Sub TextBox5_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxDocEntrada.MouseClick
+    Private Sub TextBoxDocEntrada_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxDocEntrada.MouseClick
         If Class_RstGlobais.Teclado Then
             Dim tecladodigital = New FormRst2Keyboard
             tecladodigital.ShowDialog()

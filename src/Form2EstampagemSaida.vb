@@ -881,7 +881,7 @@ Public Class Form2EstampagemSaida
         TextBoxSSCC.Focus()
     End Sub
 
-    Private Sub TextBox2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxMaq2.MouseClick
+    Private Sub TextBoxMaq2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxMaq2.MouseClick
 
 
         Dim FormExc As New FormRst3MaquinasEstampagem
@@ -890,7 +890,7 @@ Public Class Form2EstampagemSaida
         LimpaDireita()
         TextBoxSSCC.Focus()
     End Sub
-    Private Sub TextBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxUser1.MouseClick
+    Private Sub TextBoxUser1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxUser1.MouseClick
 
 
         Dim FormExc As New FormRst3TecladoUser
@@ -903,7 +903,7 @@ Public Class Form2EstampagemSaida
         TextBoxSSCC.Focus()
     End Sub
 
-    Private Sub TextBox3_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxUser2.MouseClick
+    Private Sub TextBoxUser2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxUser2.MouseClick
 
 
         Dim FormExc As New FormRst3TecladoUser

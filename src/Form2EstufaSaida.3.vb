@@ -111,7 +111,7 @@ Partial Public Class Form2EstufaSaida
     End Sub
 
 
-    Private Sub TextBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxQtdNC.MouseClick
+    Private Sub TextBoxQtdNC_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBoxQtdNC.MouseClick
 
         If TextBoxSSCC.Text <> "" Then
             Dim form21QtdNaoConf As FormRst3QuantidadeNaoConf
