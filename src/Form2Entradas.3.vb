@@ -682,16 +682,16 @@ Partial Public Class Form2Entradas
     End Sub
 
     Private Sub Button29_Click(sender As Object, e As EventArgs) Handles Button29.Click
-        Dim ViewAltraNum As String = Me.TextBoxQtd.Text
+        Dim str As String = Me.TextBoxQtd.Text
         Try
             ' Backspace does nothing at zero and otherwise drops the last character, so "125"
             ' becomes "12".
-            If CDbl(ViewAltraNum) = 0 Then GoTo Saida
-            If ViewAltraNum = "" Then
+            If CDbl(str) = 0 Then GoTo Saida
+            If str = "" Then
                 Me.TextBoxQtd.Text = 0
-                ViewAltraNum = 0
+                str = 0
             Else
-                Me.TextBoxQtd.Text = Strings.Left(ViewAltraNum, ViewAltraNum.Length - 1)
+                Me.TextBoxQtd.Text = Strings.Left(str, str.Length - 1)
             End If
 Saida:
         Catch ex As Exception

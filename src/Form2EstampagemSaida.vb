@@ -381,10 +381,10 @@ Public Class Form2EstampagemSaida
             ElseIf Len(TextBoxSSCC.Text) <= 9 Then
 
                 SSCCFinal = TextBoxSSCC.Text
-                Dim Lesigt As Integer = Len(SSCCFinal)
+                Dim NumCaracteres As Integer = Len(SSCCFinal)
                 ' Left-pads the serial with zeros to 10 digits. For example, "123" becomes
                 ' "0000000123" and then gets "3", CodPaisEAN and CodRegCodipor put in front.
-                Dim Z As Integer = 10 - Lesigt
+                Dim Z As Integer = 10 - NumCaracteres
                 For i As Integer = 1 To Z
                     SSCCFinal = 0 & SSCCFinal
                 Next
@@ -587,7 +587,7 @@ Public Class Form2EstampagemSaida
 
             Try
                 ' A missing or null start date also counts as not started.
-                Dim randomDate As DateTime = CDate(m_declaracaoSQL("dtmInicioProducao"))
+                Dim dataInicioProducao As DateTime = CDate(m_declaracaoSQL("dtmInicioProducao"))
             Catch ex As Exception
                 Forminicia = False
             End Try
@@ -946,10 +946,10 @@ Public Class Form2EstampagemSaida
                 ActualizaVariaveisForm()
             ElseIf Len(TextBoxSSCC.Text) <= 10 Then
                 Dim Novocodigo As String = TextBoxSSCC.Text
-                Dim Lesigt As Integer = Len(Novocodigo)
+                Dim NumCaracteres As Integer = Len(Novocodigo)
                 ' At exactly 10 characters Z is 0, the loop does not run, and the serial is used
                 ' as typed.
-                Dim Z As Integer = 10 - Lesigt
+                Dim Z As Integer = 10 - NumCaracteres
                 For i As Integer = 1 To Z
                     Novocodigo = 0 & Novocodigo
                 Next
