@@ -155,7 +155,6 @@ Public Class Class_RstControloTintas
     End Function
 
     Public Shared Function GetQtdPorProduzir(ByVal desenho As String) As String
-        Dim res As String
         Dim qtd As String = String.Empty
         Dim sqlConnection1 As New SqlClient.SqlConnection(BETRACEDLL.Class_RstGlobais.conexao)
         Dim cmd As New SqlClient.SqlCommand
@@ -189,8 +188,7 @@ Public Class Class_RstControloTintas
         Finally
             sqlConnection1.Close()
         End Try
-        res = qtd
-        Return res
+        Return qtd
     End Function
 
     Public Shared Sub GetDadosOrdem(ByVal ordem As String, ByRef idMovimento As Integer, ByRef maquina As String)

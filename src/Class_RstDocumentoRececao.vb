@@ -141,8 +141,7 @@ Public Class Class_RstDocumentoRececao
 
             sqlComm.CommandText = "SELECT TOP 1 strNumDocumento FROM Mov_Recessao_Confecao_Cab ORDER BY intIdDocumento DESC"
 
-            Dim strCod As String = CStr(sqlComm.ExecuteScalar())
-            Return strCod
+            Return CStr(sqlComm.ExecuteScalar())
         Catch ex As Exception
             Return Nothing
         Finally
@@ -161,8 +160,7 @@ Public Class Class_RstDocumentoRececao
 
         ' A blank number returns the latest document number instead of a previous one.
         If String.IsNullOrWhiteSpace(numOf) Then
-            numOf = getUltimo()
-            Return numOf
+            Return getUltimo()
         End If
 
         Try
@@ -266,8 +264,7 @@ Public Class Class_RstDocumentoRececao
 
             sqlComm.CommandText = "SELECT TOP 1 intIdDocumento FROM Mov_Recessao_Confecao_Cab ORDER BY intIdDocumento DESC"
 
-            Dim strCod As String = CStr(sqlComm.ExecuteScalar())
-            Return strCod
+            Return CStr(sqlComm.ExecuteScalar())
         Catch ex As Exception
             Return Nothing
         Finally
