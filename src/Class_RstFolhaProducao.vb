@@ -139,9 +139,9 @@ Public Class Class_RstFolhaProducao
 
             ' If the existence check itself throws, isNew returns False, so gravar takes the
             ' update path rather than the insert path.
-            Dim _RST_EXISTS As Boolean? = isNew(conn, trans)
+            Dim bNovo As Boolean? = isNew(conn, trans)
 
-            If _RST_EXISTS = True Then
+            If bNovo = True Then
                 gravar = insert(conn, trans)
             Else
                 gravar = update(conn, trans)
@@ -546,9 +546,9 @@ Public Class Class_RstFolhaProducao
 
             ' isNew matches on all four key fields, so a change to any one of them makes gravar
             ' insert a new row.
-            Dim _RST_EXISTS As Boolean? = isNew(conn, trans)
+            Dim bNovo As Boolean? = isNew(conn, trans)
 
-            If _RST_EXISTS = True Then
+            If bNovo = True Then
                 gravar = insert(conn, trans)
             Else
                 gravar = update(conn, trans)
@@ -1269,9 +1269,9 @@ Public Class Class_RstFolhaProducao
 
         ' True from isNew means no header has this number yet. A failed check returns False and
         ' sends gravar to update.
-        Dim _RST_EXISTS As Boolean? = isNew(conn, trans)
+        Dim bNovo As Boolean? = isNew(conn, trans)
 
-        If _RST_EXISTS = True Then
+        If bNovo = True Then
             gravar = insert(conn, trans)
         Else
             gravar = update(conn, trans)
