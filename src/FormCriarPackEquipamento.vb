@@ -323,11 +323,11 @@ Public Class FormCriarPackEquipamento
                 End If
             End If
         Next
-        ' restante counts the units given so far to the family being filled and is shared across
+        ' qtdAtribuida counts the units given so far to the family being filled and is shared across
         ' families, so rows of one family must follow each other in the grid for the count to stay
         ' per family.
-        Dim restante As Integer = 0
-        Dim compareTo As New List(Of String)
+        Dim qtdAtribuida As Integer = 0
+        Dim familiasCompletas As New List(Of String)
 
         If valorMinimo >= qtdPack Then
 
@@ -335,9 +335,9 @@ Public Class FormCriarPackEquipamento
                 Dim idEquipamento As String = gc_gvArtigos.GetRowCellValue(i, "col_id_equipamento")
                 Dim codFamilia As String = gc_gvArtigos.GetRowCellValue(i, "col_cod_familia")
 
-                ' A family in compareTo has already reached qtdPack; its later rows keep 0
+                ' A family in familiasCompletas has already reached qtdPack; its later rows keep 0
                 ' allocated and 0 packs.
-                If (rowIdEquipamento = idEquipamento) And (Not compareTo.Contains(codFamilia)) Then
+                If (rowIdEquipamento = idEquipamento) And (Not familiasCompletas.Contains(codFamilia)) Then
                     Dim qtdRececionadaArtigo As Integer = gc_gvArtigos.GetRowCellValue(i, "col_qtd_rececionada")
                     Dim qtdUtilizando As Integer = gc_gvArtigos.GetRowCellValue(i, "col_qtd_utilizando")
                     ' col_qtd_utilizando was zeroed above, so this is the row's whole received
@@ -346,26 +346,26 @@ Public Class FormCriarPackEquipamento
                     If qtdRececionadaArtigo = qtdUtilizando Then
                         Continue For
                     End If
-                    ' With qtdPack 3, a row of 2 takes 2 (restante 2), the next row of 4 takes
-                    ' only max = 1, restante reaches 3 and the family is closed.
-                    Dim max As Integer = qtdPack - restante
+                    ' With qtdPack 3, a row of 2 takes 2 (qtdAtribuida 2), the next row of 4 takes
+                    ' only max = 1, qtdAtribuida reaches 3 and the family is closed.
+                    Dim max As Integer = qtdPack - qtdAtribuida
 
                     If qtdAdicionar <= max Then
                         gc_gvArtigos.SetRowCellValue(i, "col_qtd_utilizando", qtdAdicionar)
                         gc_gvArtigos.SetRowCellValue(i, "col_qtd_packs", qtdPack)
                         gc_gvArtigos.SetRowCellValue(i, "col_localizacao", localDestino)
-                        restante = restante + qtdAdicionar
+                        qtdAtribuida = qtdAtribuida + qtdAdicionar
                     Else
                         gc_gvArtigos.SetRowCellValue(i, "col_qtd_utilizando", max)
                         gc_gvArtigos.SetRowCellValue(i, "col_qtd_packs", qtdPack)
                         gc_gvArtigos.SetRowCellValue(i, "col_localizacao", localDestino)
 
-                        restante = restante + max
+                        qtdAtribuida = qtdAtribuida + max
                     End If
 
-                    If restante = qtdPack Then
-                        compareTo.Add(codFamilia)
-                        restante = 0
+                    If qtdAtribuida = qtdPack Then
+                        familiasCompletas.Add(codFamilia)
+                        qtdAtribuida = 0
                     End If
                 End If
 
@@ -540,18 +540,18 @@ Public Class FormCriarPackEquipamento
         sqlTrans = conn.BeginTransaction
         Try
             If pack Then
-                Dim art As Integer = 0
-                Dim lote As String = String.Empty
+                Dim idNovoSSCC As Integer = 0
+                Dim novoSSCC As String = String.Empty
                 Dim local As String = lblArmazem.Text
                 Dim nEnc As String = gc_tvEncomendas.GetFocusedRowCellValue("col_numero")
                 Dim pal As String = ""
-                Dim unLog As String = String.Empty
+                Dim erro As String = String.Empty
 
-                mSSCC.NovoSSCC(art, lote, "", "", "", "", "", "", "", artigo.QtdRececionada, artigo.QtdRececionada, artigo.QtdRececionada, 0, Class_RstGlobais.GlobalUtilizador, "RECEÇÃO", True, local, "", "", "", unLog, "", nEnc, "")
-                artigo.updateLocalizacaoSSCC(conn, sqlTrans, lote)
+                mSSCC.NovoSSCC(idNovoSSCC, novoSSCC, "", "", "", "", "", "", "", artigo.QtdRececionada, artigo.QtdRececionada, artigo.QtdRececionada, 0, Class_RstGlobais.GlobalUtilizador, "RECEÇÃO", True, local, "", "", "", erro, "", nEnc, "")
+                artigo.updateLocalizacaoSSCC(conn, sqlTrans, novoSSCC)
                 sqlTrans.Commit()
                 ' The Finally block still runs after this Return and closes the connection.
-                Return lote
+                Return novoSSCC
             Else
                 Dim mSSCCLin As New obj_RstMovSSCC
                 Dim idArtigo As Integer = 0
@@ -721,8 +721,8 @@ Public Class FormCriarPackEquipamento
                                 ' allocated, the source code is used as it is.
                                 If idEquipamento = idEquipamentoLoop AndAlso qtdArtigoUtilizando > 0 AndAlso qtdArtigoUtilizando < qtdMaximaArtigo Then
                                     Dim pSSCC As String = String.Empty
-                                    Dim pId_Lote As String = String.Empty
-                                    Class_RstSSCC.DivideSSCC(ssccPrevisto, artigo.QtdRececionada, pSSCC, Class_RstGlobais.GlobalUtilizador, lblArmazem.Text, artigo.Localizacao, 0, 0, 0, pId_Lote, Nothing, Nothing)
+                                    Dim msgErro As String = String.Empty
+                                    Class_RstSSCC.DivideSSCC(ssccPrevisto, artigo.QtdRececionada, pSSCC, Class_RstGlobais.GlobalUtilizador, lblArmazem.Text, artigo.Localizacao, 0, 0, 0, msgErro, Nothing, Nothing)
                                     artigo.SSCC = pSSCC
                                 ElseIf qtdArtigoUtilizando = qtdMaximaArtigo Then
                                     artigo.SSCC = ssccPrevisto
@@ -767,8 +767,8 @@ Public Class FormCriarPackEquipamento
                             If idEquipamento = idEquipamentoLoop AndAlso qtdArtigoUtilizando > 0 AndAlso qtdArtigoUtilizando < qtdMaximaArtigo Then
                                 Dim ssccMovSSCC As New obj_RstMovSSCC
                                 Dim pSSCC As String = String.Empty
-                                Dim pId_Lote As String = String.Empty
-                                Class_RstSSCC.DivideSSCC(ssccPrevisto, qtdArtigoUtilizando, pSSCC, Class_RstGlobais.GlobalUtilizador, "", "", 0, 0, "", pId_Lote, Nothing, Nothing)
+                                Dim msgErro As String = String.Empty
+                                Class_RstSSCC.DivideSSCC(ssccPrevisto, qtdArtigoUtilizando, pSSCC, Class_RstGlobais.GlobalUtilizador, "", "", 0, 0, "", msgErro, Nothing, Nothing)
                                 artigo.SSCC = pSSCC
                             ElseIf qtdArtigoUtilizando = qtdMaximaArtigo Then
                                 artigo.SSCC = ssccPrevisto

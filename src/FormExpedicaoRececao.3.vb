@@ -205,11 +205,11 @@ Partial Public Class FormExpedicaoRececao
                     Throw New Exception
                 End If
             Else
-                Dim snr As String = String.Empty
+                Dim msgErro As String = String.Empty
                 Dim strNewSSCC As String = String.Empty
                 ' DivideSSCC is given neither cn nor transaction, so the Rollback below cannot
                 ' undo the split.
-                BETRACEDLL.Class_RstSSCC.DivideSSCC(artigo.SSCC, artigo.QtdRececionada, strNewSSCC, BETRACEDLL.Class_RstGlobais.GlobalUtilizador, "", "", 0, 0, "", snr, Nothing, Nothing)
+                BETRACEDLL.Class_RstSSCC.DivideSSCC(artigo.SSCC, artigo.QtdRececionada, strNewSSCC, BETRACEDLL.Class_RstGlobais.GlobalUtilizador, "", "", 0, 0, "", msgErro, Nothing, Nothing)
                 sscc = strNewSSCC
 
             End If
