@@ -632,7 +632,7 @@ Partial Public Class FormEncomendas
     End Sub
 
     Private Sub btnPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPreview.ItemClick
-        setupReport(1)
+        setupReport(FormCrystal.TIPOS.PREVIEW)
     End Sub
 
     ''' <summary>
@@ -681,7 +681,7 @@ Partial Public Class FormEncomendas
         Try
             Select Case type
                 Case 0
-                Case 1
+                Case FormCrystal.TIPOS.PREVIEW
                     cForm.CrystalReportViewer1.ReportSource = report
                     cForm.CrystalReportViewer1.Refresh()
 

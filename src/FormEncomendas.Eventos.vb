@@ -387,7 +387,7 @@ Partial Public Class FormEncomendas
             Next
             If Not found Then
                 ' The article editor is set before the row is added so the new row uses it.
-                gc_gvLinhas.Columns("col_artigo_codigo").ColumnEdit = repositoryArtigo(1)
+                gc_gvLinhas.Columns("col_artigo_codigo").ColumnEdit = repositoryArtigo(repositoryTipe.CODIGO)
                 gc_gvLinhas.AddNewRow()
                 Dim rowHandle As Integer = gc_gvLinhas.GetRowHandle(gc_gvLinhas.DataRowCount)
                 gc_gvLinhas.SetRowCellValue(rowHandle, "col_artigo_codigo", tmp1.Codigo)

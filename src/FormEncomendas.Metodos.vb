@@ -186,10 +186,10 @@ Partial Public Class FormEncomendas
                 ' the editor is returned with its columns but no data.
                 rp.DataSource = New BindingSource(dtLista, Nothing)
                 Select Case type
-                    Case 1
+                    Case repositoryTipe.CODIGO
                         rp.DisplayMember = "col_codigo"
                         rp.ValueMember = "col_codigo"
-                    Case 2
+                    Case repositoryTipe.DESCRICAO
                         rp.DisplayMember = "col_descricao"
                         rp.ValueMember = "col_descricao"
                 End Select
@@ -269,7 +269,7 @@ Partial Public Class FormEncomendas
         colArtigoCodigo.VisibleIndex = 1
         ' Binds the article code to the code, so CellValueChanged receives the article code as
         ' e.Value.
-        colArtigoCodigo.ColumnEdit = repositoryArtigo(1)
+        colArtigoCodigo.ColumnEdit = repositoryArtigo(repositoryTipe.CODIGO)
         colArtigoCodigo.MinWidth = 100
         'col_artigo_descricao - SHOW min width 300
         Dim colArtigoDesc As DevExpress.XtraGrid.Columns.GridColumn = gc_gvLinhas.Columns("col_artigo_descricao")
@@ -360,7 +360,7 @@ Partial Public Class FormEncomendas
         'CUSTOMIZAÇÂO DA COLUNA ARTIGO
         If e.Column Is gc_gvLinhas.Columns("col_artigo_codigo") Then
             Dim edit As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit = CType(e.Column.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit)
-            edit = repositoryArtigo(1)
+            edit = repositoryArtigo(repositoryTipe.CODIGO)
         End If
     End Sub
 
