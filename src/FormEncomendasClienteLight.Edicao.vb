@@ -94,7 +94,7 @@ Partial Public Class FormEncomendasClienteLight
         glueExercicio.Properties.DisplayMember = "col_codigo"
         glueExercicio.Properties.ValueMember = "col_codigo"
 
-        CType(glueExercicio.Properties, RepositoryItemGridLookUpEdit).View.OptionsView.ColumnAutoWidth = False
+        glueExercicio.Properties.View.OptionsView.ColumnAutoWidth = False
 
 
         glueExercicio.Refresh()
