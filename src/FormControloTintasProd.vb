@@ -456,13 +456,13 @@ Public Class FormControloTintasProd
 
         Dim [of] As String = tvDesenhosEmProducao.GetFocusedRowCellValue("Ordem")
 
-        Dim s As Integer = 0
-        Dim obs As String = String.Empty
+        Dim idMovimento As Integer = 0
+        Dim maquina As String = String.Empty
 
-        ' s = 0 means the order has not started production, and sending is refused.
-        Class_RstControloTintas.GetDadosOrdem([of], s, obs)
+        ' idMovimento = 0 means the order has not started production, and sending is refused.
+        Class_RstControloTintas.GetDadosOrdem([of], idMovimento, maquina)
 
-        If s = 0 Then
+        If idMovimento = 0 Then
             XtraMessageBox.Show("Apenas pode enviar tintas para a máquina, caso o desenho tenha iniciado produção.", "Erro",
                                MessageBoxButtons.OK)
             Exit Sub
@@ -474,7 +474,7 @@ Public Class FormControloTintasProd
                                "Aviso", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
             'actualiza dados, o peso actual será o inicial, ou seja lançamento de saída de tinta
-            Class_RstControloTintas.EnviarParaMaquina(lblSSCC.Text, s, LabelPesoInicial.Text, obs)
+            Class_RstControloTintas.EnviarParaMaquina(lblSSCC.Text, idMovimento, LabelPesoInicial.Text, maquina)
 
             'limpar SSCC
             LimparSSCC()
@@ -589,16 +589,16 @@ Public Class FormControloTintasProd
         Dim sscc As String = sSCCReceptor
         ' Both strings start as "0", because pesoInicial and pesoNovo are still 0 here. The CDbl
         ' calls below therefore have a number to parse even before res is checked.
-        Dim sscc_Trans As String = "" & pesoInicial
+        Dim pesoInicial_Trans As String = "" & pesoInicial
         Dim pesoNovo_Trans As String = "" & pesoNovo
-        Dim sscc_cod As String = ""
+        Dim cod_artigo As String = ""
         Dim mov_doc As String = ""
         Dim mov_num As String = ""
         Dim mov_linha As String = ""
 
-        Dim res As Boolean = obj_RstMovSSCC.GetDetalheSSCC(sscc, sscc_Trans, pesoNovo_Trans, sscc_cod, mov_doc, mov_num, mov_linha)
+        Dim res As Boolean = obj_RstMovSSCC.GetDetalheSSCC(sscc, pesoInicial_Trans, pesoNovo_Trans, cod_artigo, mov_doc, mov_num, mov_linha)
         pesoNovo = CDbl(pesoNovo_Trans)
-        pesoInicial = CDbl(sscc_Trans)
+        pesoInicial = CDbl(pesoInicial_Trans)
         If Not res Then
             XtraMessageBox.Show("O SSCC não foi encontrado.", "Erro",
                                MessageBoxButtons.OK)
@@ -646,7 +646,7 @@ Public Class FormControloTintasProd
         End If
 
         ' ver se existe uid 
-        Dim sscc_cod As String = ""
+        Dim cod_artigo As String = ""
         Dim mov_doc As String = ""
         Dim mov_num As String = ""
         Dim mov_linha As String = ""
@@ -655,7 +655,7 @@ Public Class FormControloTintasProd
 
         ' The labels are passed in as starting values and replaced with what the lookup returns.
         ' If the SSCC is not found, LimparSSCC resets them to "0".
-        Dim res As Boolean = obj_RstMovSSCC.GetDetalheSSCC(sSCC, PesoInicial, PesoNovo, sscc_cod, mov_doc, mov_num, mov_linha)
+        Dim res As Boolean = obj_RstMovSSCC.GetDetalheSSCC(sSCC, PesoInicial, PesoNovo, cod_artigo, mov_doc, mov_num, mov_linha)
 
         LabelPesoBalde.Text = PesoNovo
         LabelPesoInicial.Text = PesoInicial

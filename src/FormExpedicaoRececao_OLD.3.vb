@@ -225,18 +225,18 @@ Partial Public Class FormExpedicaoRececao_OLD
     Private Sub carregarInfoSSCC()
         txtSSCC.EditValue = gc_tvSSCC.GetRowCellValue(gc_tvSSCC.FocusedRowHandle, "col_sscc")
         Dim stSSCC As String = txtSSCC.EditValue
-        Dim stCodArt, stDescArt, stNumExp As String
+        Dim stCodArmazem, stCodArt, stDescArt As String
+        stCodArmazem = ""
         stCodArt = ""
         stDescArt = ""
+        Dim stNumExp As String
         stNumExp = ""
-        Dim stDescArmOr As String
-        stDescArmOr = ""
         Dim dcqtd As Double
         dcqtd = 0
-        Dim dcqtdRec As Double
-        dcqtdRec = 0
-        Class_RstExpedicao.getInfoExpedicao(stSSCC, stCodArt, stDescArt, stNumExp, dcqtd, stDescArmOr, dcqtdRec)
-        atualizarInfo(stCodArt, stDescArt, stNumExp, stDescArmOr, dcqtd)
+        Dim dcqtdPendente As Double
+        dcqtdPendente = 0
+        Class_RstExpedicao.getInfoExpedicao(stSSCC, stCodArmazem, stCodArt, stDescArt, dcqtd, stNumExp, dcqtdPendente)
+        atualizarInfo(stCodArmazem, stCodArt, stDescArt, stNumExp, dcqtd)
     End Sub
 
     Private Sub btnNovo_Click(sender As Object, e As EventArgs) Handles btnNovo.Click
