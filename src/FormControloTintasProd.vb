@@ -488,8 +488,8 @@ Public Class FormControloTintasProd
 
 
     Private Sub BtnConsumoProducao_Click(sender As Object, e As EventArgs) Handles BtnConsumoProducao.Click
-        Dim pesoAnterior As Double
-        Dim pesoConsumidoProducao As Double
+        Dim pesoConsumido As Double
+        Dim pesoAtual As Double
 
         If lblSSCC.Text = String.Empty Then
             Exit Sub
@@ -497,47 +497,47 @@ Public Class FormControloTintasProd
 
         ' With initial 10, current 7,5 and bucket 1,5, the net paint on the scale is 6. That net
         ' goes as the second argument and 10 - 6 = 4 goes as the third.
-        pesoAnterior = CDbl(LabelPesoInicial.Text) - (CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text))
-        pesoConsumidoProducao = CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text)
+        pesoConsumido = CDbl(LabelPesoInicial.Text) - (CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text))
+        pesoAtual = CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text)
 
         ' actualiza ultimo peso e baixa total de producao
-        Class_RstControloTintas.ConsumoProducao(lblSSCC.Text, pesoConsumidoProducao, pesoAnterior)
+        Class_RstControloTintas.ConsumoProducao(lblSSCC.Text, pesoAtual, pesoConsumido)
         LimparSSCC()
 
     End Sub
 
     Private Sub BtnDerrame_Click(sender As Object, e As EventArgs) Handles BtnDerrame.Click
-        Dim pesoAnterior As Double
-        Dim pesoConsumidoProducao As Double
+        Dim pesoConsumido As Double
+        Dim pesoAtual As Double
 
         If lblSSCC.Text = String.Empty Then
             Exit Sub
         End If
 
         ' The split of the reading is the same as in BtnConsumoProducao_Click.
-        pesoAnterior = CDbl(LabelPesoInicial.Text) - (CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text))
-        pesoConsumidoProducao = CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text)
+        pesoConsumido = CDbl(LabelPesoInicial.Text) - (CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text))
+        pesoAtual = CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text)
 
         ' actualiza ultimo peso e registo de derrame 
-        Class_RstControloTintas.Desperdicio_Derrame(lblSSCC.Text, pesoConsumidoProducao, pesoAnterior)
+        Class_RstControloTintas.Desperdicio_Derrame(lblSSCC.Text, pesoAtual, pesoConsumido)
         LimparSSCC()
     End Sub
 
     Private Sub BtnSecagem_Click(sender As Object, e As EventArgs) Handles BtnSecagem.Click
-        Dim pesoAnterior As Double
+        Dim pesoConsumido As Double
 
         If lblSSCC.Text = String.Empty Then
             Exit Sub
         End If
 
         ' Drying writes off the whole initial weight, and the scale reading is not used.
-        pesoAnterior = CDbl(LabelPesoInicial.Text)
-        Class_RstControloTintas.Desperdicio_Secagem(lblSSCC.Text, pesoAnterior)
+        pesoConsumido = CDbl(LabelPesoInicial.Text)
+        Class_RstControloTintas.Desperdicio_Secagem(lblSSCC.Text, pesoConsumido)
         LimparSSCC()
     End Sub
 
     Private Sub BtnLavagemBalde_Click(sender As Object, e As EventArgs) Handles BtnLavagemBalde.Click
-        Dim pesoInicial As Double
+        Dim pesoConsumido As Double
 
 
         If lblSSCC.Text = String.Empty Then
@@ -545,8 +545,8 @@ Public Class FormControloTintasProd
         End If
 
         ' The split of the reading is the same as in BtnConsumoProducao_Click.
-        pesoInicial = CDbl(LabelPesoInicial.Text) - (CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text))
-        Class_RstControloTintas.Desperdicio_LavagemBalde(lblSSCC.Text, CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text), pesoInicial)
+        pesoConsumido = CDbl(LabelPesoInicial.Text) - (CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text))
+        Class_RstControloTintas.Desperdicio_LavagemBalde(lblSSCC.Text, CDbl(LabelPesoAtual.Text) - CDbl(LabelPesoBalde.Text), pesoConsumido)
         LimparSSCC()
 
     End Sub
