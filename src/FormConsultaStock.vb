@@ -193,8 +193,8 @@ Public Class FormConsultaStock
         gc_tvSSCC.FocusInvalidRow()
 
         ' Focuses the scanned pallet's tile when it sits in this location.
-        Dim ssscc = CStr(txtSSCC.EditValue)
-        Dim ssccrowhandle = gc_tvSSCC.LocateByValue("SSCC", ssscc)
+        Dim sscc = CStr(txtSSCC.EditValue)
+        Dim ssccrowhandle = gc_tvSSCC.LocateByValue("SSCC", sscc)
 
         If gc_tvSSCC.IsValidRowHandle(ssccrowhandle) Then
             gc_tvSSCC.FocusedRowHandle = ssccrowhandle

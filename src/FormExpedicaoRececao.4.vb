@@ -336,11 +336,11 @@ Partial Public Class FormExpedicaoRececao
         ' These are positions in the popup window's Controls collection, not button captions.
         ' Every child is cast to SimpleButton, and any change in the popup's layout changes which
         ' buttons are hidden.
-        Dim controlesParaEscodnder As New List(Of Integer)
-        controlesParaEscodnder.AddRange({2, 3, 4, 5, 13, 17, 18, 19, 20, 21, 22, 23, 24, 25})
+        Dim controlesParaEsconder As New List(Of Integer)
+        controlesParaEsconder.AddRange({2, 3, 4, 5, 13, 17, 18, 19, 20, 21, 22, 23, 24, 25})
         For i As Integer = 0 To f.Count - 1
             Dim curControl As DevExpress.XtraEditors.SimpleButton = f(i)
-            If controlesParaEscodnder.Contains(i) Then
+            If controlesParaEsconder.Contains(i) Then
                 curControl.Hide()
             End If
         Next
