@@ -103,7 +103,7 @@ Partial Public Class FormArtigos
     ''' <summary>
     ''' The tab is found by this form's hash code, so the caption follows every text change.
     ''' </summary>
-    Private Sub FormModelos_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
+    Private Sub FormArtigos_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
         'RENOMEAR SEPARADOR
         FormRst0Principal.RenomearSeparador(Me.GetHashCode, Me.Text)
     End Sub
@@ -114,7 +114,7 @@ Partial Public Class FormArtigos
     ''' On the OK path no prompt is shown. Otherwise a closing MDI parent cannot close this window,
     ''' and the user must confirm discarding.
     ''' </summary>
-    Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormArtigos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Estado = System.Windows.Forms.DialogResult.OK Then
 
         Else

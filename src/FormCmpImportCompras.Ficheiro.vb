@@ -7,7 +7,7 @@ Partial Public Class FormCmpImportCompras
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub FormRst3ImportCompras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormCmpImportCompras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         selected_fornecedor = Nothing
         selected_documento = Nothing

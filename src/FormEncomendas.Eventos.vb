@@ -213,12 +213,12 @@ Partial Public Class FormEncomendas
         CarregarGlues()
     End Sub
 
-    Private Shadows Sub FormModelos_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
+    Private Shadows Sub FormEncomendas_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
         ' The hash code of the form is the key that identifies this form's tab in the main window.
         FormRst0Principal.RenomearSeparador(Me.GetHashCode(), Me.Text)
     End Sub
 
-    Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormEncomendas_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Any close, including one started by the MDI parent, goes ahead only if nothing is
         ' pending or the user agrees to discard.
         If Not validaDadosPorGravar() Then

@@ -52,13 +52,13 @@ Partial Public Class FormEquipamentos
         carregarLista()
     End Sub
 
-    Private Sub FormModelos_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
+    Private Sub FormEquipamentos_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
         ' The main window finds this form's tab by the form's hash code.
         FormRst0Principal.RenomearSeparador(Me.GetHashCode, Me.Text)
 
     End Sub
 
-    Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormEquipamentos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing, also when the MDI parent is closing, is cancelled only when the user refuses to
         ' lose unsaved data.
         If Not validaDadosPorGravar() Then
@@ -184,7 +184,7 @@ Partial Public Class FormEquipamentos
             Me.Text = "EQUIPAMENTO"
         Else
             ' The code goes on a second line of the title. Changing Me.Text also renames the main
-            ' window's tab through FormModelos_TextChanged.
+            ' window's tab through FormEquipamentos_TextChanged.
             Me.Text = "EQUIPAMENTO " & vbNewLine & "(" & item.Codigo & ")"
         End If
 

@@ -326,7 +326,7 @@ Public Class FormEquipas
   ''' <summary>
   ''' The parent's tab for this form is found by GetHashCode, so every change to Text renames it.
   ''' </summary>
-  Private Sub FormModelos_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
+  Private Sub FormEquipas_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
     FormRst0Principal.RenomearSeparador(Me.GetHashCode, Me.Text)
   End Sub
 
@@ -334,7 +334,7 @@ Public Class FormEquipas
   ''' The form refuses to close, also when its MDI parent is closing, only when the user declines to
   ''' lose unsaved data.
   ''' </summary>
-  Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+  Private Sub FormEquipas_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
     If Not validaDadosPorGravar() Then
       e.Cancel = True
     Else

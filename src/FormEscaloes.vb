@@ -118,14 +118,14 @@ Public Class FormEscaloes
         CarregarLista()
     End Sub
 
-    Private Sub FormModelos_TextChanged(sender As Object, e As EventArgs) Handles MyBase.TextChanged
+    Private Sub FormEscaloes_TextChanged(sender As Object, e As EventArgs) Handles MyBase.TextChanged
         ' The form's hash code is passed with the new title so that the main form can rename the
         ' matching separator.
         FormRst0Principal.RenomearSeparador(Me.GetHashCode, Me.Text)
 
     End Sub
 
-    Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FormEscaloes_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Any close, including one started by the MDI parent, goes ahead only when
         ' validaDadosPorGravar allows it.
         If Not validaDadosPorGravar() Then
@@ -138,7 +138,7 @@ Public Class FormEscaloes
     ''' Released only once the close has gone ahead, so a close cancelled by another screen of the
     ''' MDI parent leaves this one usable.
     ''' </summary>
-    Private Sub FormModelos_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub FormEscaloes_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         item = Nothing
         lst_navigation = Nothing
         ' Errors while detaching the grid are ignored.

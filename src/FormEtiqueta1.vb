@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports Neodynamic.WinControls.BarcodeProfessional
 Public Class FormEtiqueta1
 
-    Private Sub FormRst9Etiqueta1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormEtiqueta1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BarcodeProfessional.LicenseOwner = "YOUR-LICENSE-OWNER"
         BarcodeProfessional.LicenseKey = "YOUR-LICENSE-KEY"
 
@@ -17,11 +17,11 @@ Public Class FormEtiqueta1
         Me.Focus()
     End Sub
 
-    Private Sub FormRst9Etiqueta1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub FormEtiqueta1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         LabelRstNomeLicença.Text = BETRACEDLL.Class_RstGlobais.NomeEmpresa
     End Sub
 
-    Private Sub FormRst9Etiqueta1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub FormEtiqueta1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.BringToFront()
         ' Repaint now so the company name set in Paint and every label are drawn before PrintForm
         ' captures the form's image.

@@ -121,12 +121,12 @@ Public Class FormFamilias
         CarregarLista()
     End Sub
 
-    Private Sub FormModelos_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
+    Private Sub FormFamilias_TextChanged(sender As Object, e As EventArgs) Handles Me.TextChanged
         ' The tab in the main form is found by this form's hash code and given the new title.
         FormRst0Principal.RenomearSeparador(GetHashCode, Me.Text)
     End Sub
 
-    Private Sub FormModelos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormFamilias_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Any close, including one started by the MDI parent, goes ahead only if nothing is
         ' pending or the user agrees to discard.
         If Not validaDadosPorGravar() Then
