@@ -1,4 +1,0 @@
-Partial Class FormRst3Pecas
-    Inherits System.Windows.Forms.Form
-
-End Class
