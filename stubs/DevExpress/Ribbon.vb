@@ -216,7 +216,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Friend Sub Rebuild()
             If _init > 0 Then Return
             SuspendLayout()
-            Dim old = Items0().ToList()
+            Dim old = StripItems().ToList()
             MyBase.Items.Clear()
             For Each ti In old : ti.Dispose() : Next
             Dim shownPages = Pages.Where(Function(p) p.Visible).ToList()
@@ -239,7 +239,7 @@ Namespace DevExpress.XtraBars.Ribbon
             ResumeLayout()
         End Sub
 
-        Private Function Items0() As IEnumerable(Of ToolStripItem)
+        Private Function StripItems() As IEnumerable(Of ToolStripItem)
             Return MyBase.Items.Cast(Of ToolStripItem)()
         End Function
 
