@@ -264,21 +264,21 @@ Public Class MainWindowTests
         Try
             Clica(f, "Adm_Gestao_de_Utilizadores")
             Dim ecra = f.MdiChildren.OfType(Of FormRst1Utilizadores).Single
-            Dim texto = Function(nome As String) Controlo(Of Control)(ecra, nome)
+            Dim campo = Function(nome As String) Controlo(Of Control)(ecra, nome)
             Dim carrega = Sub(nome As String) SemErros(Corre(Sub() Controlo(Of Button)(ecra, nome).PerformClick()))
 
             carrega("ButtonNovo")
-            texto("TextBoxRstLogin").Text = "mwt_ecra"
-            texto("TextBoxRstPassword").Text = "pw1"
-            texto("TextBoxRstNomeUtilizador").Text = "Utilizador MWT"
-            texto("ComboBoxRstIDPerfil").Text = "1"
+            campo("TextBoxRstLogin").Text = "mwt_ecra"
+            campo("TextBoxRstPassword").Text = "pw1"
+            campo("TextBoxRstNomeUtilizador").Text = "Utilizador MWT"
+            campo("ComboBoxRstIDPerfil").Text = "1"
             carrega("ButtonGravar")
             Dim row = Ultimo("SELECT * FROM USR_RST2_T1001Utilizadores WHERE StrT1001Login = @l", "@l", "mwt_ecra")
             Assert.NotNull(row)
             Assert.Equal("Utilizador MWT", row("StrT1001Utilizador"))
-            Assert.Equal(CStr(row("IntT1001IdUtilizador")), texto("TextBoxRstIDUtilizador").Text)
+            Assert.Equal(CStr(row("IntT1001IdUtilizador")), campo("TextBoxRstIDUtilizador").Text)
 
-            texto("TextBoxRstNomeUtilizador").Text = "Utilizador MWT 2"
+            campo("TextBoxRstNomeUtilizador").Text = "Utilizador MWT 2"
             carrega("ButtonGravar")
             row = Ultimo("SELECT * FROM USR_RST2_T1001Utilizadores WHERE StrT1001Login = @l", "@l", "mwt_ecra")
             Assert.Equal("Utilizador MWT 2", row("StrT1001Utilizador"))
