@@ -1,9 +1,8 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The touch screens whose layouts and missing handlers were written anew (goods in, ink kitchen, stock
-''' maintenance, planning, picking, samples) and the keypads and pickers they open, run as the main window
-''' opens them. Codes start with "EC" (numeric codes with 93).
+''' The touch screens (goods in, ink kitchen, stock maintenance, planning, picking, samples) and the keypads
+''' and pickers they open, run as the main window opens them. Codes start with "EC" (numeric codes with 93).
 ''' </summary>
 Public Class EcrasTests
 
