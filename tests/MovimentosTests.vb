@@ -615,7 +615,7 @@ Public Class MovimentosTests
         Loop
         Assert.Equal(etiquetas + 1, IO.Directory.GetFiles(pasta).Length)
         Assert.Equal(7.0, Qtd(sscc))
-        Assert.Equal(3, Class_RstSSCC.GetEstado(sscc))
+        Assert.Equal(Class_RstSSCC.ESTADOS.CONFORME, Class_RstSSCC.GetEstado(sscc))
         Assert.Equal("M70321", Class_RstSSCC.GetLocalizacao(sscc))
         ' Every field of the stock label form that the job fills is on the printed label, where the form has it.
         Dim png = IO.Directory.GetFiles(pasta).OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
@@ -647,7 +647,7 @@ Public Class MovimentosTests
         Dim sscc As String = String.Empty
         Dim erro As String = String.Empty
         Call New Class_RstSSCC().NovoSSCC(id, sscc, artigo, "Artigo MV", "", "", Date.Now, "", "", lote, qtd, qtd, qtd, 0, Date.Now, "Inventário", False,
-                                          armazem, "", "", local, 3, False, False, erro, Nothing, Nothing, Nothing)
+                                          armazem, "", "", local, Class_RstSSCC.ESTADOS.CONFORME, False, False, erro, Nothing, Nothing, Nothing)
         Assert.Equal("", erro)
         Return sscc
     End Function
