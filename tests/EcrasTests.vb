@@ -340,7 +340,7 @@ Public Class EcrasTests
         app.Tabelas.Artigos.Update(New Eticadata.ERP.Artigo With {.Codigo = "ECMP1", .Descricao = "Tinta EC"})
         app.Tabelas.Fornecedores.Update(New Eticadata.ERP.Fornecedor With {.Codigo = "93106", .Nome = "Fornecedor EC"})
         Dim enc = app.Movimentos.MovEncomendasFor.GetNew("ENCFO", Class_RstGlobais.secçao)
-        enc.AlteraEntidade(2, 93106)
+        enc.AlteraEntidade(Eticadata.ERP.EnumTpEntidade.teEntidadeCredora, 93106)
         enc.AlteraArtigo(1, "ECMP1")
         enc.AlteraQuantidade(1, 100)
         enc.AlteraArmazem(1, "A1")
@@ -386,7 +386,7 @@ Public Class EcrasTests
         Dim app = Class_RstGlobais.myEtiApp
         app.Tabelas.Fornecedores.Update(New Eticadata.ERP.Fornecedor With {.Codigo = CStr(fornecedor), .Nome = "Fornecedor " & fornecedor})
         Dim enc = app.Movimentos.MovEncomendasFor.GetNew("ENCFO", Class_RstGlobais.secçao)
-        enc.AlteraEntidade(2, fornecedor)
+        enc.AlteraEntidade(Eticadata.ERP.EnumTpEntidade.teEntidadeCredora, fornecedor)
         enc.AlteraArtigo(1, "ECMP7")
         enc.AlteraQuantidade(1, 100)
         enc.AlteraArmazem(1, "A1")

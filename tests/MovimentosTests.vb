@@ -475,7 +475,7 @@ Public Class MovimentosTests
         app.Tabelas.Artigos.Update(New Eticadata.ERP.Artigo With {.Codigo = "MVMP1", .Descricao = "Tinta MV"})
         app.Tabelas.Fornecedores.Update(New Eticadata.ERP.Fornecedor With {.Codigo = "9101", .Nome = "Fornecedor MV"})
         Dim enc = app.Movimentos.MovEncomendasFor.GetNew("ENCFO", Class_RstGlobais.secçao)
-        enc.AlteraEntidade(2, 9101)
+        enc.AlteraEntidade(Eticadata.ERP.EnumTpEntidade.teEntidadeCredora, 9101)
         enc.AlteraArtigo(1, "MVMP1")
         enc.AlteraQuantidade(1, 100)
         enc.AlteraArmazem(1, "A1")

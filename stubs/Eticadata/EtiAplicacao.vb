@@ -218,9 +218,9 @@ Namespace Eticadata.ERP
 
         Friend Sub New(app As EtiAplicacao)
             ' Entity kind of each collection's documents (2 supplier, 0 customer, -1 none) and its tables.
-            MovCompras = New DocumentosBD(Of MovCompra)(app, 2, "Mov_Compra")
+            MovCompras = New DocumentosBD(Of MovCompra)(app, EnumTpEntidade.teEntidadeCredora, "Mov_Compra")
             MovEncomendasCli = New DocumentosBD(Of MovEncomenda)(app, 0, "Mov_Encomenda")
-            MovEncomendasFor = New DocumentosBD(Of MovEncomenda)(app, 2, "Mov_Encomenda")
+            MovEncomendasFor = New DocumentosBD(Of MovEncomenda)(app, EnumTpEntidade.teEntidadeCredora, "Mov_Encomenda")
             MovProducoes = New DocumentosBD(Of MovProducao)(app, -1, "Mov_Producao")
             MovStocks = New DocumentosBD(Of MovStock)(app, -1, "Mov_Stock")
         End Sub

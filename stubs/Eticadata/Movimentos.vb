@@ -425,7 +425,7 @@ Namespace Eticadata.ERP
         Public Function Validate(Optional completo As Boolean = False) As Boolean
             LimpaErros()
             If CountLin = 0 Then Return Falha("SEM_LINHAS", "O documento não tem linhas.")
-            If TipoEntidade = 2 AndAlso App.Tabelas.Fornecedores.Find(Cabecalho.CodEntidade).IsNew Then
+            If TipoEntidade = EnumTpEntidade.teEntidadeCredora AndAlso App.Tabelas.Fornecedores.Find(Cabecalho.CodEntidade).IsNew Then
                 Return Falha("ENTIDADE", "O fornecedor " & Cabecalho.CodEntidade & " não existe.")
             End If
             If TipoEntidade = 0 AndAlso App.Tabelas.Clientes.Find(Cabecalho.CodEntidade).IsNew Then
