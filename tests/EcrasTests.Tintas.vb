@@ -385,8 +385,7 @@ Partial Public Class EcrasTests
             grelha.CurrentCell = grelha.Rows(1).Cells("SSCC")
             Ctl(f, "LabelTotalBalancaTeste").Text = "2"
             Assert.Empty(Clica(f, "BtnUpTeste_Click"))
-            Dim textos = Clica(f, "BtnEliminaSSCCTeste_Click", Function(d) DialogResult.No)
-            Assert.Contains("TKC0032", Assert.Single(textos))
+            Assert.Contains("TKC0032", Assert.Single(Clica(f, "BtnEliminaSSCCTeste_Click", Function(d) DialogResult.No)))
         Finally
             f.Close()
         End Try
