@@ -255,8 +255,7 @@ Namespace DevExpress.XtraBars
         Public Property AutoSize As Integer
         Public Property Width As Integer
         Friend Overrides Function CreateToolStripItem(ByVal link As BarItemLink, ByVal large As Boolean, ByVal inMenu As Boolean) As ToolStripItem
-            Dim lbl = MyBase.CreateToolStripItem(link, False, inMenu)
-            Return lbl
+            Return MyBase.CreateToolStripItem(link, False, inMenu)
         End Function
     End Class
 

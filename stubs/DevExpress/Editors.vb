@@ -627,8 +627,7 @@ Namespace DevExpress.XtraEditors
                 Dim value As Object = Nothing
                 If result = DialogResult.OK Then
                     If TypeOf editor Is TextEdit AndAlso Not TypeOf editor Is LookUpEditBase Then
-                        Dim te = DirectCast(editor, TextEdit)
-                        value = If(te.EditValue, "")
+                        value = If(DirectCast(editor, TextEdit).EditValue, "")
                     Else
                         value = editor.EditValue
                     End If

@@ -389,8 +389,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Try
                 _columns.Clear()
                 For Each f In GetFieldNames()
-                    Dim c = _columns.AddField(f)
-                    c.Visible = True
+                    _columns.AddField(f).Visible = True
                 Next
             Finally
                 EndUpdate()

@@ -314,8 +314,7 @@ Namespace DevExpress.XtraGrid.Columns
             Dim ri As Object = _columnEdit
             If ri Is Nothing Then Return Nothing
             Try
-                Dim tn = ri.GetType().Name
-                If Not tn.Contains("LookUp") Then Return Nothing
+                If Not ri.GetType().Name.Contains("LookUp") Then Return Nothing
                 Dim ds As Object = ri.DataSource
                 Dim vm As String = CStr(ri.ValueMember), dm As String = CStr(ri.DisplayMember)
                 If ds Is Nothing OrElse String.IsNullOrEmpty(dm) Then Return Nothing

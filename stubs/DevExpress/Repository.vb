@@ -790,8 +790,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         ''' <summary>The ValueMember value of the first row whose display text is the text, or Nothing.</summary>
         Public Function FindValueByDisplayText(ByVal text As String) As Object
-            Dim rows = GetRows()
-            For Each r In rows
+            For Each r In GetRows()
                 If String.Equals(Convert.ToString(GetFieldValue(r, If(_displayMember = "", _valueMember, _displayMember))), text, StringComparison.OrdinalIgnoreCase) Then
                     Return GetFieldValue(r, _valueMember)
                 End If

@@ -55,8 +55,7 @@ Public Class DbSession
     End Sub
 
     Public Function SchemaAlias(name As String) As String
-        Dim n = Catalogs.KnownNames().FirstOrDefault(Function(x) x.Equals(name, StringComparison.OrdinalIgnoreCase))
-        Return If(n, name)
+        Return If(Catalogs.KnownNames().FirstOrDefault(Function(x) x.Equals(name, StringComparison.OrdinalIgnoreCase)), name)
     End Function
 
     Public Sub Exec(sql As String)
@@ -468,8 +467,7 @@ Public Class Runner
     End Sub
 
     Public Sub RunText(sql As String)
-        Dim toks = Lex(sql)
-        Dim stmts = New BatchParser(toks).ParseAll()
+        Dim stmts = New BatchParser(Lex(sql)).ParseAll()
         Dim d As New Ddl(S, Me, sql)
         For Each st In stmts : Run(st, d) : Next
     End Sub
@@ -691,8 +689,7 @@ Public Class Runner
             ElseIf idx < positional.Count Then
                 v = positional(idx)
             ElseIf eq >= 0 Then
-                Dim dt = p.GetRange(eq + 1, p.Count - eq - 1).Where(Function(x) Not x.IsWord("OUTPUT", "OUT", "READONLY")).ToList()
-                v = Scalar(dt)
+                v = Scalar(p.GetRange(eq + 1, p.Count - eq - 1).Where(Function(x) Not x.IsWord("OUTPUT", "OUT", "READONLY")).ToList())
             Else
                 Throw New SqlServerError(201, 16, $"Procedure or function '{name}' expects parameter '{pname}', which was not supplied.")
             End If

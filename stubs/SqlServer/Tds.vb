@@ -258,8 +258,7 @@ Public Class TdsSession
     End Sub
 
     Private Sub TransactionRequest(m As Byte())
-        Dim pos = SkipHeaders(m)
-        Dim request = BitConverter.ToUInt16(m, pos)
+        Dim request = BitConverter.ToUInt16(m, SkipHeaders(m))
         Dim w As New TdsWriter
         Try
             Select Case request
@@ -387,8 +386,7 @@ Public Class TdsSession
                 Dim t = CDate(v).TimeOfDay.Ticks
                 w.B(5) : w.Buf.Write(BitConverter.GetBytes(t), 0, 5)
             Case "varbinary"
-                Dim b = If(isNull, Nothing, DirectCast(v, Byte()))
-                WriteVar(w, b, isLong)
+                WriteVar(w, If(isNull, Nothing, DirectCast(v, Byte())), isLong)
             Case Else
                 WriteVar(w, If(isNull, Nothing, Encoding.Unicode.GetBytes(CStr(v))), isLong)
         End Select

@@ -709,8 +709,7 @@ Public Class Translator
                 Dim k = i + 1
                 If k < t.Count AndAlso t(k).IsWord("ALL") Then k += 1
                 If k + 1 < t.Count AndAlso t(k).IsOp("(") AndAlso t(k + 1).IsWord("SELECT") Then
-                    Dim e = MatchClose(t, k)
-                    t.RemoveAt(e) : t.RemoveAt(k)
+                    t.RemoveAt(MatchClose(t, k)) : t.RemoveAt(k)
                 End If
             ElseIf x.Kind = TokKind.Ident AndAlso isCall Then
                 Dim close = MatchClose(t, i + 1)
