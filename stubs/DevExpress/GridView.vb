@@ -1188,15 +1188,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub Dgv_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
             If e.RowIndex < 0 Then Return
             Dim h = IndexToHandle(e.RowIndex)
-            Dim me2 = MouseArgs(e)
+            Dim mouse = MouseArgs(e)
             If e.ColumnIndex >= 0 AndAlso _dgv.Columns(e.ColumnIndex).Name = CheckColumnName Then
                 SetRowSelected(h, Not _selected.Contains(RowKey(GetRow(h))))
                 Return
             End If
             Dim col = GridColumnOf(e.ColumnIndex)
-            Dim hi = CalcHitInfo(me2.Location)
-            RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(me2, h, col, If(col Is Nothing, Nothing, GetRowCellValue(h, col.FieldName)), hi))
-            RaiseEvent RowClick(Me, New RowClickEventArgs(me2, h, hi))
+            Dim hi = CalcHitInfo(mouse.Location)
+            RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(mouse, h, col, If(col Is Nothing, Nothing, GetRowCellValue(h, col.FieldName)), hi))
+            RaiseEvent RowClick(Me, New RowClickEventArgs(mouse, h, hi))
             If e.Button = MouseButtons.Left AndAlso e.ColumnIndex >= 0 AndAlso IsEditable AndAlso Not _dgv.Columns(e.ColumnIndex).ReadOnly _
                 AndAlso OptionsBehavior.EditingMode <> GridEditingMode.EditForm AndAlso OptionsBehavior.EditingMode < GridEditingMode.EditFormInplace _
                 AndAlso Not TypeOf _dgv.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn AndAlso Not _dgv.IsCurrentCellInEditMode Then
