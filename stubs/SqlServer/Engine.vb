@@ -645,9 +645,9 @@ Public Class Runner
         Next
         If name.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) Then
             If positional.Count = 0 Then Return
-            Dim sub1 As New Runner(S, named, Emit)
+            Dim inner As New Runner(S, named, Emit)
             Try
-                sub1.RunText(CStr(positional(0)))
+                inner.RunText(CStr(positional(0)))
             Catch ex As ReturnSignal
             End Try
             Return
@@ -696,11 +696,11 @@ Public Class Runner
             pv(pname) = SqlFunctions.CastTo(v, typ)
             idx += 1
         Next
-        Dim r2 As New Runner(S, pv, Emit)
+        Dim procRunner As New Runner(S, pv, Emit)
         Try
-            r2.RunText(body)
+            procRunner.RunText(body)
         Catch ex As ReturnSignal
         End Try
-        Return r2.ReturnValue
+        Return procRunner.ReturnValue
     End Function
 End Class
