@@ -436,7 +436,6 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As New AppearanceObject()
         Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel()
         Public Property ShowCaption As Boolean
-        Public Property IsSplitterFixed2 As Boolean
 
         Public Property Horizontal As Boolean
             Get
