@@ -198,7 +198,7 @@ Partial Public Class FormRst3QuadroCamada
             End If
 
         Catch EX As Exception
-            MsgBox(EX.Message, 0 + 16, "Be-Trace")
+            MsgBox(EX.Message, MsgBoxStyle.Critical, "Be-Trace")
         Finally
             TMPcon11.Close()
             ' Resets the shared progress bar on the main form even when loading fails.
@@ -212,16 +212,16 @@ Partial Public Class FormRst3QuadroCamada
         ' A version and a layer must both be selected before duplicating. Tag holds the version id
         ' and LabelRstCamadaInfo.Tag holds the source layer's process id.
         If GroupBoxVersoes.Tag = Nothing Then
-            MsgBox("Selecione uma Versão!", 0 + 0, "Be-Trace")
+            MsgBox("Selecione uma Versão!", MsgBoxStyle.OkOnly, "Be-Trace")
             Exit Sub
         End If
 
         If LabelRstCamadaInfo.Text = "" Then
-            MsgBox("Selecione uma Camada!", 0 + 0, "Be-Trace")
+            MsgBox("Selecione uma Camada!", MsgBoxStyle.OkOnly, "Be-Trace")
             Exit Sub
         End If
 
-        Dim DuplicaCamadas As MsgBoxResult = (MsgBox("Deseja Duplicar a Camada " & LabelRstCamadaInfo.Text, 4, ))
+        Dim DuplicaCamadas As MsgBoxResult = (MsgBox("Deseja Duplicar a Camada " & LabelRstCamadaInfo.Text, MsgBoxStyle.YesNo, ))
         If DuplicaCamadas = MsgBoxResult.Yes Then
 
             Dim TextoDuplicarCamada As String = InputBox("Nome da Camada Duplicada?", , "")
@@ -273,7 +273,7 @@ Partial Public Class FormRst3QuadroCamada
                                   "", "", "", "", "", "", IntOrdem, "", "", "", "", _
                                   "", "", "", "", "True", RETURNCam)
             If RETURNCam <> "" Then
-                MsgBox("Erro ao Duplicar Camada!" & vbNewLine & RETURNCam, 0 + 16, "Be-Trace")
+                MsgBox("Erro ao Duplicar Camada!" & vbNewLine & RETURNCam, MsgBoxStyle.Critical, "Be-Trace")
             Else
                 'ACRESCENTAR NUM REGISTO OS QUADROS******************************************************************************************************************************
                 Dim IdCamada As Integer = GetIdCamadaDuplicada(IdVersao)
@@ -281,7 +281,7 @@ Partial Public Class FormRst3QuadroCamada
                 ' only when the duplication reported no error.
                 TMPObjCamada.EditaQuadroCamada(IdCamada, "[IntIdTpQuadro]", GlobalUtilizador, "[FltAlturaQuadro]", "[FltLarguraQuadro]", "Camada Duplicada na Gravura!", RETURNCam)
                 If RETURNCam <> "" Then
-                    MsgBox(RETURNCam, 0 + 16, "Erro ao Acrescentar Observação do Quadro Camada!")
+                    MsgBox(RETURNCam, MsgBoxStyle.Critical, "Erro ao Acrescentar Observação do Quadro Camada!")
                 End If
             End If
 
@@ -318,7 +318,7 @@ Partial Public Class FormRst3QuadroCamada
             Try
                 IdDesenho = TMPdataread("IntIdDesenho")
             Catch ex As Exception
-                MsgBox("Erro ao carregar ID do Desenho!", 0 + 16, "Be-Trace")
+                MsgBox("Erro ao carregar ID do Desenho!", MsgBoxStyle.Critical, "Be-Trace")
                 ' Leaves without loading versions when the code typed in the combo matches no
                 ' active drawing.
                 TMPdataread.Close()
@@ -392,7 +392,7 @@ Partial Public Class FormRst3QuadroCamada
             Else
                 TMPdataread.Close()
                 TMPcon3.Close()
-                MsgBox("Nenhuma Versão Criada!", 0 + 0, "Be-Trace")
+                MsgBox("Nenhuma Versão Criada!", MsgBoxStyle.OkOnly, "Be-Trace")
             End If
         Catch ex As Exception
         End Try
