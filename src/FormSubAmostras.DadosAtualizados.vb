@@ -125,7 +125,7 @@ Partial Public Class FormSubAmostras
 
         If TbMateriaArtigoCliente.Text <> "" Then
             Try
-                GetDadosUpdatedGlobal.AddField("strArtigoCliente", Convert.ToString(TbMateriaArtigoCliente.Text))
+                GetDadosUpdatedGlobal.AddField("strArtigoCliente", TbMateriaArtigoCliente.Text)
             Catch ex As Exception
                 MessageBox.Show(ErrorVal & " | Campo: Artigo Cliente", "Aviso", System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 flag = False
@@ -169,13 +169,13 @@ Partial Public Class FormSubAmostras
             GetDadosUpdatedGlobal.AddField("intPercOutro3", Convert.ToInt32(TbComposicaoOutro3.Text))
         End If
         If TbComposicaoTipoOutro1.Text <> "" Then
-            GetDadosUpdatedGlobal.AddField("strDescOutro1", Convert.ToString(TbComposicaoTipoOutro1.Text))
+            GetDadosUpdatedGlobal.AddField("strDescOutro1", TbComposicaoTipoOutro1.Text)
         End If
         If TbComposicaoTipoOutro2.Text <> "" Then
-            GetDadosUpdatedGlobal.AddField("strDescOutro2", Convert.ToString(TbComposicaoTipoOutro2.Text))
+            GetDadosUpdatedGlobal.AddField("strDescOutro2", TbComposicaoTipoOutro2.Text)
         End If
         If TbComposicaoTipoOutro3.Text <> "" Then
-            GetDadosUpdatedGlobal.AddField("strDescOutro3", Convert.ToString(TbComposicaoTipoOutro3.Text))
+            GetDadosUpdatedGlobal.AddField("strDescOutro3", TbComposicaoTipoOutro3.Text)
         End If
 
         ' Each percentage is checked on its own. Nothing here checks that elastane, cotton,

@@ -158,7 +158,7 @@ Partial Public Class FormSubAmostras
                         While rs1.Read
                             Try
                                 TbInfoTipoVersao.Text = "A"
-                                TbInfoVersaoNum.Text = Convert.ToInt32(Convert.ToInt32((rs1("intNumVersao") + 1)))
+                                TbInfoVersaoNum.Text = Convert.ToInt32((rs1("intNumVersao") + 1))
                             Catch ex As Exception
                             End Try
                         End While
@@ -206,7 +206,7 @@ Partial Public Class FormSubAmostras
                     While rs1.Read
                         Try
                             TbInfoTipoVersao.Text = "P"
-                            TbInfoVersaoNum.Text = Convert.ToInt32(Convert.ToInt32((rs1("intNumVersao") + 1)))
+                            TbInfoVersaoNum.Text = Convert.ToInt32((rs1("intNumVersao") + 1))
                         Catch ex As Exception
                         End Try
                     End While
