@@ -89,28 +89,28 @@ Partial Public Class FormRst3Pecas
             ' Lançar a mensagem a preguntar se quer continuar.
             Dim referencia As String = ComboBoxRefCli.Text
             Dim referenciaCorresponde As Boolean = False
-            Dim msgReferenciaNaoim As String = ""
+            Dim msgReferenciaNaoCorresponde As String = ""
             If listaReferenciasExistentes.Count > 0 Then
                 If listaReferenciasExistentes.Count = 1 Then
-                    msgReferenciaNaoim = "A referência " & referencia & " não corresponde a nenhuma das referências existentes." & vbNewLine & "A referência existente para este artigo é:" & vbNewLine
+                    msgReferenciaNaoCorresponde = "A referência " & referencia & " não corresponde a nenhuma das referências existentes." & vbNewLine & "A referência existente para este artigo é:" & vbNewLine
                 Else
-                    msgReferenciaNaoim = "A referência " & referencia & " não corresponde a nenhuma das referências existentes." & vbNewLine & "As referências existentes para este artigo são:" & vbNewLine
+                    msgReferenciaNaoCorresponde = "A referência " & referencia & " não corresponde a nenhuma das referências existentes." & vbNewLine & "As referências existentes para este artigo são:" & vbNewLine
                 End If
 
                 ' The loop stops at the first match. References listed before the match are
                 ' already in the message, but it is not shown once a match is found.
-                For Each referenciaCorrespondente As String In listaReferenciasExistentes
-                    If referencia = referenciaCorrespondente Then
+                For Each referenciaExistente As String In listaReferenciasExistentes
+                    If referencia = referenciaExistente Then
                         referenciaCorresponde = True
                         Exit For
                     End If
-                    msgReferenciaNaoim &= "- " & referenciaCorrespondente & vbNewLine
+                    msgReferenciaNaoCorresponde &= "- " & referenciaExistente & vbNewLine
                 Next
             End If
 
             ' The question is asked only when no existing reference matches. Answering No abandons
             ' the whole save.
-            If Not referenciaCorresponde AndAlso MsgBox(msgReferenciaNaoim & vbNewLine & "Deseja continuar?", vbYesNo, "Be Trace") <> MsgBoxResult.Yes Then
+            If Not referenciaCorresponde AndAlso MsgBox(msgReferenciaNaoCorresponde & vbNewLine & "Deseja continuar?", vbYesNo, "Be Trace") <> MsgBoxResult.Yes Then
                 Exit Sub
             End If
         End If
