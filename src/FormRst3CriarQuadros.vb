@@ -7,12 +7,12 @@ Public Class FormRst3CriarQuadros
         GC.Collect()
     End Sub
 
-    Private Sub FormRstDesign_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormRst3CriarQuadros_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Normal
         CarregaQuadros()
     End Sub
 
-    Private Sub FormRstDesign_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
+    Private Sub FormRst3CriarQuadros_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
         Me.WindowState = FormWindowState.Normal
     End Sub
 

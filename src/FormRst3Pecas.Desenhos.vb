@@ -180,7 +180,7 @@ Partial Public Class FormRst3Pecas
 
     End Sub
 
-    Private Sub FormRst3TesteRef_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub FormRst3Pecas_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         ' Repaints the whole form on each resize so the layout is redrawn at the new size.
         Refresh()
     End Sub

@@ -78,7 +78,7 @@ Partial Public Class FormRst3Pecas
         CarregaListagemVariantes()
     End Sub
 
-    Private Sub FormRstDesign_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FormRst3Pecas_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' The constructor forces Normal first, and the form is maximized only once shown.
         Me.WindowState = FormWindowState.Maximized
     End Sub

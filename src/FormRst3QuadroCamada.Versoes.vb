@@ -139,12 +139,12 @@ Partial Public Class FormRst3QuadroCamada
         LimpaQuadrosPorProcesso()
     End Sub
 
-    Private Sub FormRstDesign_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormRst3QuadroCamada_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Normal
         CarregaCodCliente()
         LoadQuadrosMotivos()
     End Sub
-    Private Sub FormRstDesign_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub FormRst3QuadroCamada_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.WindowState = FormWindowState.Maximized
     End Sub
 

@@ -12,7 +12,7 @@ Public Class FormRstLinguas
         col_lingua = "Lingua"
     End Sub
 
-    Private Sub FormRst3Linguas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormRstLinguas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AtualizaFormTexts()
         ' Columns must exist before carregaLinguas adds rows; calling carregaGrelhaLinguas again
         ' would add them a second time.
