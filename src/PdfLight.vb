@@ -7,7 +7,7 @@ Public Class PdfLight
     Private doc As New Class_RstEncomendasLight
 
     Public Property NumeroEncomenda As Integer = 0
-    Public Property pastaNova As String = String.Empty
+    Public Property ficheiroNovo As String = String.Empty
     Public Property pathFolder As String = String.Empty
 
     Public Shared ReadOnly path_encomenda As String = BETRACEDLL.Class_RstGlobais.PathAnexosRoot
@@ -39,7 +39,7 @@ Public Class PdfLight
         ' this gives folder "ENC - 12 - Ana" holding "ENC - 12 - Ana.pdf".
         pathFolder = path_encomenda + doc.TipoDoc + " - " + CStr(doc.Numero) + " - " + doc.Cliente_Nome
         pathExistente = pathFolder + ext
-        pastaNova = pathFolder + "\" + doc.TipoDoc + " - " + CStr(doc.Numero) + " - " + doc.Cliente_Nome + ext
+        ficheiroNovo = pathFolder + "\" + doc.TipoDoc + " - " + CStr(doc.Numero) + " - " + doc.Cliente_Nome + ext
 
         doc.NomePDF = doc.TipoDoc + " - " + CStr(doc.Numero) + " - " + doc.Cliente_Nome + ext
 
@@ -51,7 +51,7 @@ Public Class PdfLight
 
         If Not String.IsNullOrWhiteSpace(pathFolder) Then
             ' Overwrite is on, so attaching again replaces the earlier file of the same name.
-            File.Copy(fullFilePath, pastaNova, True)
+            File.Copy(fullFilePath, ficheiroNovo, True)
 
             Class_RstEncomendasLight.updatePath(doc.NomePDF, doc.Exercicio, doc.Seccao, doc.TipoDoc, doc.Numero)
 
