@@ -140,12 +140,12 @@ Partial Public Class FormRst3Planeamento
             reader = cmd.ExecuteReader()
             Do
                 Do While reader.Read()
-                    Dim track As String = String.Empty
+                    Dim codTamanho As String = String.Empty
                     Try
                         ' A NULL size cannot become a String, so that row is skipped. Any failure
                         ' returns the sizes read so far, possibly none.
-                        track = reader("StrCodTamanho")
-                        lista.Add(track)
+                        codTamanho = reader("StrCodTamanho")
+                        lista.Add(codTamanho)
                     Catch ex As Exception
                         'muito pouco provavel que nao funcione
                     End Try
