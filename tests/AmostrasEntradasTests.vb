@@ -17,7 +17,8 @@ Public Class AmostrasEntradasTests
 
     ''' <summary>Opens the screen as a child of the main window, as its menu does.</summary>
     Private Shared Function Abre(Of T As Form)(ecra As T) As T
-        Dim forms = GetType(FormRst0Principal).Assembly.GetType("BeTrace.My.MyProject").GetProperty("Forms", Membros).GetValue(Nothing)
+        Dim projeto = GetType(FormRst0Principal).Assembly.GetType("BeTrace.My.MyProject")
+        Dim forms = projeto.GetProperty("Forms", Membros).GetValue(Nothing)
         Dim principal = CType(forms.GetType.GetProperty("FormRst0Principal", Membros).GetValue(forms), Form)
         If Not principal.Visible Then Dialogos.Corre(Sub() principal.Show())
         ecra.MdiParent = principal
@@ -65,7 +66,8 @@ Public Class AmostrasEntradasTests
 
     ''' <summary>Clicks the button of the panel whose tag (or its text, for tags that are objects) is given, as its AddHandler does.</summary>
     Private Shared Function Escolhe(ecra As Object, painel As String, chave As String, handler As String) As List(Of String)
-        Return Chama(ecra, handler, Campo(Of Control)(ecra, painel).Controls.OfType(Of Button).Single(Function(x) If(TypeOf x.Tag Is String, CStr(x.Tag), x.Text) = chave))
+        Dim b = Campo(Of Control)(ecra, painel).Controls.OfType(Of Button).Single(Function(x) If(TypeOf x.Tag Is String, CStr(x.Tag), x.Text) = chave)
+        Return Chama(ecra, handler, b)
     End Function
 
     Private Shared Function Sql(bd As String, comando As String, ParamArray p() As Object) As DataTable
@@ -157,7 +159,8 @@ Public Class AmostrasEntradasTests
             Threading.Thread.Sleep(20)
         Next
 
-        Dim sscc = CStr(Campo(Of DataGridView)(f, "DataGridView2").Rows(0).Cells("SSCC").Value)
+        Dim grelha = Campo(Of DataGridView)(f, "DataGridView2")
+        Dim sscc = CStr(grelha.Rows(0).Cells("SSCC").Value)
         Dim r = Linha("SELECT strDocEntradaERP, strArtigoCodigo, StrPeça, StrTamanho, fltQuantidadeInicial, fltQtdActual, strIA_10_Lote, StrCarro, strPartidaCliente " &
                       "FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)
         Assert.Equal("AE1", r("strDocEntradaERP"))
@@ -182,7 +185,8 @@ Public Class AmostrasEntradasTests
         Sessao.Inicia()
         SeedEncomenda(2)
         Dim f = AbreRececao(2)
-        Assert.Contains(Chama(f, "Button12_Click", Nothing), Function(t) t.Contains("Preencha o Tamanho"))
+        Dim textos = Chama(f, "Button12_Click", Nothing)
+        Assert.Contains(textos, Function(t) t.Contains("Preencha o Tamanho"))
         Assert.Equal(0, Rst("SELECT * FROM M01_SSCC_Cab WHERE strIA_10_Lote = 'LAE2'").Rows.Count)
         f.Close()
     End Sub
@@ -257,7 +261,8 @@ Public Class AmostrasEntradasTests
         Dim f = Abre(New FormRst3AvaliaAmostras)
         Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", CStr(cliente)))
         Assert.Empty(Seleciona(f, "ComboBoxRstCodDesenho", desenho))
-        Assert.Empty(Chama(f, "RespondeBotoesVersoes", Campo(Of Control)(f, "FlowLayoutPanelVersoes").Controls.OfType(Of Button).Single()))
+        Dim versao = Campo(Of Control)(f, "FlowLayoutPanelVersoes").Controls.OfType(Of Button).Single()
+        Assert.Empty(Chama(f, "RespondeBotoesVersoes", versao))
         Return f
     End Function
 
@@ -302,7 +307,8 @@ Public Class AmostrasEntradasTests
         Escreve(f, "TextBoxRstLocal", "Peito")
         Escreve(f, "TextBoxRstRespCliente", "Ana")
         Campo(Of ComboBox)(f, "ComboBoxRstIdade").SelectedIndex = 1
-        Assert.StartsWith("Guardar Imagem do Desenho", Assert.Single(Chama(f, "Button2_Click", Nothing, EscolheFicheiro(imagem))))
+        Dim textos = Chama(f, "Button2_Click", Nothing, EscolheFicheiro(imagem))
+        Assert.StartsWith("Guardar Imagem do Desenho", Assert.Single(textos))
         Dim cab = Linha("SELECT IntIdDesenho, StrCodCliente, StrCodDesenhoCliente, StrDescricaoDesenho, bitAmostra FROM T030_DesenhosCab WHERE StrCodDesenho = @c", "@c", codigo)
         Assert.Equal("9211", cab("StrCodCliente"))
         Assert.Equal("REFAE11", cab("StrCodDesenhoCliente"))

@@ -151,7 +151,8 @@ Public Class DevExpressEcrasTests
             Assert.Equal("Armazém DEW", Controlo(f, "txtDescricao").Text)
             Assert.NotEqual("0", Controlo(f, "txtId").Text)
 
-            Assert.Contains("DEW1", Assert.Single(Dialogos.Corre(Sub() clica("sbEliminar"), Function(d) DialogResult.Yes)))
+            Dim textos = Dialogos.Corre(Sub() clica("sbEliminar"), Function(d) DialogResult.Yes)
+            Assert.Contains("DEW1", Assert.Single(textos))
             Assert.DoesNotContain("DEW1", Coluna(grelha, "col_codigo"))
             Assert.True(CBool(Valor("SELECT bitEliminado FROM Tbl_Armazens WHERE StrCodigo = 'DEW1'")))
         Finally
@@ -167,7 +168,8 @@ Public Class DevExpressEcrasTests
             CType(Controlo(f, "sbNovaLinha"), Button).PerformClick()
             Controlo(f, "txtCodigo").Text = "DEW9"
             Controlo(f, "txtDescricao").Text = "Sem ERP"
-            Assert.Contains("Código ERP não válido.", Assert.Single(Dialogos.Corre(Sub() CType(Controlo(f, "sbGravar"), Button).PerformClick())))
+            Dim textos = Dialogos.Corre(Sub() CType(Controlo(f, "sbGravar"), Button).PerformClick())
+            Assert.Contains("Código ERP não válido.", Assert.Single(textos))
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Tbl_Armazens WHERE StrCodigo = 'DEW9'")))
         Finally
             f.Close()
@@ -237,7 +239,8 @@ Public Class DevExpressEcrasTests
         Sessao.Inicia()
         Dim f = AbreMapa()
         Try
-            Assert.Contains("DEM0001", Coluna(Vista(f, "gcMapa"), "strIA_00_SSCC"))
+            Dim mapa = Vista(f, "gcMapa")
+            Assert.Contains("DEM0001", Coluna(mapa, "strIA_00_SSCC"))
             Assert.Equal("DEM Família > DEM Stock", CType(Controlo(f, "gbCaminhoMapa"), Control).Text)
         Finally
             f.Close()

@@ -385,7 +385,8 @@ Partial Public Class EcrasTests
             grelha.CurrentCell = grelha.Rows(1).Cells("SSCC")
             Ctl(f, "LabelTotalBalancaTeste").Text = "2"
             Assert.Empty(Clica(f, "BtnUpTeste_Click"))
-            Assert.Contains("TKC0032", Assert.Single(Clica(f, "BtnEliminaSSCCTeste_Click", Function(d) DialogResult.No)))
+            Dim textos = Clica(f, "BtnEliminaSSCCTeste_Click", Function(d) DialogResult.No)
+            Assert.Contains("TKC0032", Assert.Single(textos))
         Finally
             f.Close()
         End Try

@@ -320,7 +320,8 @@ Public Class EcrasTests
             Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesDesenhosPercentagem", pic, EventArgs.Empty)))
             versoes = Principal.MdiChildren.First(Function(x) TypeOf x Is FormRst3DesenhoVersoes)
             Assert.Contains(desenho, Ctl(versoes, "LabelDesenho").Text)
-            Assert.Equal({"V1", "V2"}, Campo(Of DataGridView)(versoes, "DataGridViewVersoes").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Versao").Value)).ToList)
+            Dim linhas = Campo(Of DataGridView)(versoes, "DataGridViewVersoes").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Versao").Value)).ToList
+            Assert.Equal({"V1", "V2"}, linhas)
         Finally
             versoes?.Close()
             f.Close()
@@ -637,7 +638,8 @@ Public Class EcrasTests
             Assert.Equal(5.0, CDbl(resumo.Rows(0).Cells("Qtd").Value))
 
             Ctl(f, "TextBoxMatricula").Text = "EC-01-EC"
-            Assert.Equal(2, Clica(f, "Button11_Click", Function(d) DialogResult.Yes).Count)
+            Dim textos = Clica(f, "Button11_Click", Function(d) DialogResult.Yes)
+            Assert.Equal(2, textos.Count)
             Dim cab = Rst("SELECT bitCompleto, strMatricula FROM Mov_Expedicao_Cab WHERE strNumero = @n", "@n", numero).Rows(0)
             Assert.True(CBool(cab("bitCompleto")))
             Assert.Equal("EC-01-EC", cab("strMatricula"))

@@ -113,7 +113,8 @@ Public Class ErpTests
             Sub()
                 Ctl(f, "TextBoxRstFornecedor").Text = "9151"
                 Chama(f, "TextBoxRstFornecedor_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
-                Chama(f, "respondebotoesEncomenda", CType(Ctl(f, "FlowLayoutPanelEncomendas"), Control).Controls.Cast(Of Control).Single(Function(b) CStr(b.Tag) = CStr(numero)), EventArgs.Empty)
+                Dim ordem As Control = CType(Ctl(f, "FlowLayoutPanelEncomendas"), Control).Controls.Cast(Of Control).Single(Function(b) CStr(b.Tag) = CStr(numero))
+                Chama(f, "respondebotoesEncomenda", ordem, EventArgs.Empty)
                 Dim botao As Control = CType(Ctl(f, "FlowLayoutPanelRstLinhasEncomenda"), Control).Controls(0)
                 Assert.Contains("100 de 100", botao.Text)
                 Chama(f, "respondebotoes", botao, EventArgs.Empty)

@@ -25,7 +25,8 @@ Public Class MainWindowTests
         Dim h As Threading.ThreadExceptionEventHandler = Sub(s, e) excecoes.Add(e.Exception.ToString)
         AddHandler Application.ThreadException, h
         Try
-            Return Dialogos.Corre(acao, If(resposta, Function(d) DialogResult.Yes)).Concat(excecoes).ToList
+            Dim textos = Dialogos.Corre(acao, If(resposta, Function(d) DialogResult.Yes))
+            Return textos.Concat(excecoes).ToList
         Finally
             RemoveHandler Application.ThreadException, h
         End Try

@@ -26,7 +26,8 @@ Public Class MovimentosTests
 
     ''' <summary>The main window: the program's default instance of FormRst0Principal, which the screens also use.</summary>
     Private Shared Function Principal() As FormRst0Principal
-        Dim forms = GetType(FormRst0Principal).Assembly.GetType("BeTrace.My.MyProject").GetProperty("Forms", Membros).GetValue(Nothing)
+        Dim projeto = GetType(FormRst0Principal).Assembly.GetType("BeTrace.My.MyProject")
+        Dim forms = projeto.GetProperty("Forms", Membros).GetValue(Nothing)
         Return CType(forms.GetType.GetProperty("FormRst0Principal", Membros).GetValue(forms), FormRst0Principal)
     End Function
 
@@ -221,7 +222,8 @@ Public Class MovimentosTests
         ' A touch on the non-conform quantity opens the reasons dialog; two reasons get 3 and 2 pieces, as
         ' the keypad of each reason leaves them.
         Dim motivos = Function(d As Form) As DialogResult
-                          For Each r As DataGridViewRow In Campo(Of DataGridView)(d, "DataGridViewMotivos").Rows
+                          Dim grelha = Campo(Of DataGridView)(d, "DataGridViewMotivos")
+                          For Each r As DataGridViewRow In grelha.Rows
                               If CStr(r.Cells("Motivo").Value) = "MV mancha" Then r.Cells("Qtd").Value = 3
                               If CStr(r.Cells("Motivo").Value) = "MV borrão" Then r.Cells("Qtd").Value = 2
                           Next
@@ -230,7 +232,8 @@ Public Class MovimentosTests
                           Return DialogResult.OK
                       End Function
         Dim caixa = Campo(Of Control)(f, "TextBoxQtdNC")
-        Assert.StartsWith("Quantidade Não Conforme", Assert.Single(Dialogos.Corre(Sub() GetType(Control).GetMethod("OnMouseClick", Membros).Invoke(caixa, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), motivos)))
+        Dim textos = Dialogos.Corre(Sub() GetType(Control).GetMethod("OnMouseClick", Membros).Invoke(caixa, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)}), motivos)
+        Assert.StartsWith("Quantidade Não Conforme", Assert.Single(textos))
         Assert.Equal("5", caixa.Text)
         Assert.Equal("35", Campo(Of Control)(f, "TextBoxQtd").Text)
         Assert.Equal(5.0, CDbl(Linha("SELECT fltQtdNaoConforme FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc)(0)))
@@ -239,7 +242,8 @@ Public Class MovimentosTests
         Dim controlo = Abre(New FormRst3QuantidadeRecuperada)
         Escreve(controlo, "TextBoxSSCC", sscc)
         Assert.Empty(Tecla(controlo, "TextBoxSSCC_KeyDown"))
-        Assert.Equal({"MV mancha=3", "MV borrão=2"}, Campo(Of DataGridView)(controlo, "DataGridViewMotivos").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Motivo").Value & "=" & r.Cells("QtdNaoConf").Value).OrderByDescending(Function(x) x).ToArray)
+        Dim linhas = Campo(Of DataGridView)(controlo, "DataGridViewMotivos").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Motivo").Value & "=" & r.Cells("QtdNaoConf").Value)
+        Assert.Equal({"MV mancha=3", "MV borrão=2"}, linhas.OrderByDescending(Function(x) x).ToArray)
         Assert.Equal("5", Campo(Of Control)(controlo, "TextBoxQtdNConf").Text)
         controlo.Close()
     End Sub
@@ -424,7 +428,8 @@ Public Class MovimentosTests
         Assert.Equal("30", Campo(Of Control)(f, "LabelRstQtd").Text)
         Clica(f, "btnDividirSSCC_Click")
         Campo(Of Object)(f, "txtQtdDividir").EditValue = 30
-        Assert.Contains(Clica(f, "btnConfirmarDivisao_Click"), Function(t) t.Contains("menor que a quantidade atual"))
+        Dim textos = Clica(f, "btnConfirmarDivisao_Click")
+        Assert.Contains(textos, Function(t) t.Contains("menor que a quantidade atual"))
         Assert.Equal(sscc, Campo(Of Control)(f, "txtSSCC").Text)
         Assert.Equal(30.0, Qtd(sscc))
         Assert.Equal(1, Rst("SELECT * FROM M01_SSCC_Cab WHERE strIA_10_Lote = 'MVL51'").Rows.Count)
@@ -444,7 +449,8 @@ Public Class MovimentosTests
         Campo(Of DateTimePicker)(f, "DateTimePickerRstDataValidade").Value = ontem
         Escreve(f, "TextBoxRstQtdSSCC", "5")
         Escreve(f, "TextBoxRstLoteForn", "MVL61")
-        Assert.Contains(Clica(f, "Button3_Click"), Function(t) t.Contains("validade igual ou inferior"))
+        Dim textos = Clica(f, "Button3_Click")
+        Assert.Contains(textos, Function(t) t.Contains("validade igual ou inferior"))
         Assert.False(Campo(Of Timer)(f, "TimerEtiquetasMultiplas").Enabled)
         f.Close()
     End Sub
@@ -533,7 +539,8 @@ Public Class MovimentosTests
         Dim linha = grelha.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("codigo").Value) = "MVQ1").Index
         Dialogos.Corre(Sub() Chama(f, "DataGridViewRstQuadros_CellClick", grelha, New DataGridViewCellEventArgs(0, linha)))
         Assert.Equal("22", Campo(Of Control)(f, "txtAngulo").Text)
-        Assert.Single(Clica(f, "Button1_Click", Function(d) DialogResult.Yes))
+        Dim textos = Clica(f, "Button1_Click", Function(d) DialogResult.Yes)
+        Assert.Single(textos)
         Assert.True(CBool(Rst("SELECT BitEliminado FROM T033_TiposQuadros WHERE StrCodTpQuadro = 'MVQ1'").Rows(0)(0)))
         Assert.DoesNotContain(grelha.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("codigo").Value) = "MVQ1")
         f.Close()
@@ -647,7 +654,8 @@ Public Class MovimentosTests
 
     ''' <summary>The first three columns of each row of a grid of the screen, as "a|b|c".</summary>
     Private Shared Function Tiles(ecra As Object, grelha As String) As List(Of String)
-        Return CType(Campo(Of Object)(ecra, grelha).DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Take(3).Select(Function(v) CStr(v)))).ToList()
+        Dim dt = CType(Campo(Of Object)(ecra, grelha).DataSource, DataTable)
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Take(3).Select(Function(v) CStr(v)))).ToList()
     End Function
 
     <Fact>

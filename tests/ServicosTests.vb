@@ -45,7 +45,8 @@ Public Class ServicosTests
 
     ' A screen's control as its designer declares it.
     Private Shared Function Campo(Of T)(f As Object, nome As String) As T
-        Return CType(f.GetType.GetProperty(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f), T)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Return CType(f.GetType.GetProperty(nome, flags).GetValue(f), T)
     End Function
 
     ' The program's default instance of a screen (My.Forms, internal to the program).
@@ -201,7 +202,8 @@ Public Class ServicosTests
         Dialogos.Corre(Sub() Campo(Of Button)(f, "Button2").PerformClick())
         Assert.Equal(CStr(idCab), Campo(Of Label)(f, "LabelRstIdCab").Text)
         Campo(Of FlowLayoutPanel)(f, "FlowLayoutPanelRstSSCCRececionados").Controls.OfType(Of Button).Single(Function(b) b.Text = sscc).PerformClick()
-        Assert.Single(Dialogos.Corre(Sub() Campo(Of Button)(f, "Button6").PerformClick(), Function(d) DialogResult.Yes))
+        Dim textos = Dialogos.Corre(Sub() Campo(Of Button)(f, "Button6").PerformClick(), Function(d) DialogResult.Yes)
+        Assert.Single(textos)
 
         Assert.True(CBool(Tabela("SELECT bitEliminado FROM M01_SSCC_Cab WHERE strIA_00_SSCC = @s", "@s", sscc).Rows(0)(0)))
         Assert.Empty(Campo(Of FlowLayoutPanel)(f, "FlowLayoutPanelRstSSCCRececionados").Controls.OfType(Of Button).Where(Function(b) b.Text = sscc))
@@ -351,7 +353,8 @@ Public Class ServicosTests
         f.Show()
         Campo(Of DevExpress.XtraEditors.TextEdit)(f, "txtFicheiro").Text = livro
         Dialogos.Corre(Sub() Campo(Of Button)(f, "btnAbrirExcel").PerformClick())
-        Assert.Contains(Dialogos.Corre(Sub() Campo(Of Button)(f, "btnImportarExcel").PerformClick(), Function(d) DialogResult.No), Function(t) t.Contains("Corrija os erros"))
+        Dim textos = Dialogos.Corre(Sub() Campo(Of Button)(f, "btnImportarExcel").PerformClick(), Function(d) DialogResult.No)
+        Assert.Contains(textos, Function(t) t.Contains("Corrija os erros"))
         Assert.Equal(0, Tabela("SELECT * FROM Mov_SSCC_Cab WHERE strArtigoCodigo = 'STX-NAO'").Rows.Count)
         f.Close()
         File.Delete(livro)

@@ -285,7 +285,8 @@ Namespace DevExpress.Pdf
 
         Friend Shared Function CountPages(ByVal path As String) As Integer
             Try
-                Return Math.Max(1, Regex.Matches(System.Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(path)), "/Type\s*/Page(?!s)").Count)
+                Dim raw = System.Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(path))
+                Return Math.Max(1, Regex.Matches(raw, "/Type\s*/Page(?!s)").Count)
             Catch ex As Exception
                 Return 1
             End Try

@@ -689,7 +689,8 @@ Public Class Runner
             ElseIf idx < positional.Count Then
                 v = positional(idx)
             ElseIf eq >= 0 Then
-                v = Scalar(p.GetRange(eq + 1, p.Count - eq - 1).Where(Function(x) Not x.IsWord("OUTPUT", "OUT", "READONLY")).ToList())
+                Dim dt = p.GetRange(eq + 1, p.Count - eq - 1).Where(Function(x) Not x.IsWord("OUTPUT", "OUT", "READONLY")).ToList()
+                v = Scalar(dt)
             Else
                 Throw New SqlServerError(201, 16, $"Procedure or function '{name}' expects parameter '{pname}', which was not supplied.")
             End If
