@@ -96,7 +96,12 @@ Partial Public Class FormRst3Planeamento
                         ' Removes any existing h: mapping first, because net use fails on a drive
                         ' letter that is already in use.
                         RunCommandCom("net use h: /delete", "", False)
-                        RunCommandCom("net use h: \\" & ip & "\c$ /user:POS YOUR_PASSWORD", "", False)
+                        ' The terminals' share account is read from the settings (PocketUser, PocketPass).
+                        Dim utilizador As String = "", password As String = ""
+                        Dim myreg As New Obj_RstRegistry
+                        myreg.Consulta("PocketUser", utilizador)
+                        myreg.Consulta("PocketPass", password)
+                        RunCommandCom("net use h: \\" & ip & "\c$ /user:" & utilizador & " " & password, "", False)
                         ' Exactly one of -s (shut down) or -r (restart) is added, depending on the
                         ' option picked. -f forces applications closed, and -t 10 waits ten
                         ' seconds first.
