@@ -363,7 +363,7 @@ Public Class Class_RstArmazem
     End Function
 
     ''' <summary>
-    ''' Validates, then inserts or updates depending on whether the code exists, then reloads.
+    ''' Validates, then updates a loaded warehouse or inserts a new code, then reloads.
     ''' Returns False with message set on any refusal or failure.
     ''' </summary>
     Public Function grava() As Boolean
@@ -378,10 +378,9 @@ Public Class Class_RstArmazem
             Return res
         End If
 
-        ' The branch is chosen only by whether the code exists. A loaded warehouse whose code was
-        ' changed to an unused one goes to insert, which adds a new row instead of renaming the
-        ' loaded one.
-        If isNew() = True Then '' New
+        ' A loaded warehouse (id set by Find or getdata) always goes to update, so a code changed to
+        ' an unused one renames it. Otherwise the branch is chosen by whether the code exists.
+        If _id = 0 AndAlso isNew() = True Then '' New
             res = insert()
         ElseIf message <> String.Empty Then
             Return res

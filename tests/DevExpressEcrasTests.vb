@@ -176,6 +176,19 @@ Public Class DevExpressEcrasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LoadedWarehouseSavedWithANewCodeIsRenamedNotCopied()
+        Sessao.Inicia()
+        Sql("INSERT INTO Tbl_Armazens (StrCodigo, StrDescricao, strCodigoERP, bitEliminado) VALUES ('DEW5', 'Armazém DEW5', 'A1', 0)")
+        Dim armazem As New Class_RstArmazem
+        armazem.Find("DEW5")
+        Dim id = armazem.id
+        armazem.codigo = "DEW6"
+        Assert.True(armazem.grava(), armazem.message)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Tbl_Armazens WHERE StrCodigo = 'DEW5'")))
+        Assert.Equal(id, CInt(Valor("SELECT intId FROM Tbl_Armazens WHERE StrCodigo = 'DEW6'")))
+    End Sub
+
     ''' <summary>Géneros: a new gender takes a free code, also when the saved codes have a gap, and the gender holding the code the count gives is kept.</summary>
     <Fact>
     Public Sub GenderScreenGivesANewGenderACodeNoOtherGenderHolds()
