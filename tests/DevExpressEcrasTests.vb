@@ -189,6 +189,22 @@ Public Class DevExpressEcrasTests
         Assert.Equal(id, CInt(Valor("SELECT intId FROM Tbl_Armazens WHERE StrCodigo = 'DEW6'")))
     End Sub
 
+    <Fact>
+    Public Sub RollPickerClosesOnCancelarWithNoRoll()
+        Sessao.Inicia()
+        Using f As New FormAssociarRolo
+            Dim resultado As DialogResult
+            ' The picker is answered by its own Cancelar button; a form left open is closed with Abort.
+            Dialogos.Corre(Sub() resultado = f.ShowDialog(),
+                           Function(d)
+                               CType(Controlo(d, "btnCancelar"), Button).PerformClick()
+                               Return If(d.DialogResult = DialogResult.None, DialogResult.Abort, d.DialogResult)
+                           End Function)
+            Assert.Equal(DialogResult.Cancel, resultado)
+            Assert.Equal(0, f.IDRolo)
+        End Using
+    End Sub
+
     ''' <summary>Géneros: a new gender takes a free code, also when the saved codes have a gap, and the gender holding the code the count gives is kept.</summary>
     <Fact>
     Public Sub GenderScreenGivesANewGenderACodeNoOtherGenderHolds()
