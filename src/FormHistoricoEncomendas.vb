@@ -59,7 +59,7 @@ Public Class FormHistoricoEncomendas
 
             e.Appearance.ForeColor = Color.Red
 
-        ElseIf (gvHistorico.GetRowCellValue(e.RowHandle, "Anulada") = True) Then
+        ElseIf (gvHistorico.GetRowCellValue(e.RowHandle, "Anulada") = "Sim") Then
 
             e.Appearance.ForeColor = Color.Gray
             e.Appearance.FontStyleDelta = FontStyle.Strikeout
@@ -76,8 +76,9 @@ Public Class FormHistoricoEncomendas
         'Comando SQL Responsável pela Populção do GridControl
         Dim cmd As New SqlClient.SqlCommand
         cmd.Connection = con
-        ' Only cancelled or completed orders are returned, in insertion order of intId.
-        cmd.CommandText = ("SELECT intNumero AS [Numero Encomenda], strNomeCliente AS [Nome Cliente], dtmDataRegisto AS [Data Registo], dtmDataInicioProd AS [DataInicioProd], dtmDataConclusao AS [DataConclusao], dtmDataPrevistaEntrega AS [DataPrevista], dtmDataEntrega AS [DataEntrega], bitAnulado AS [Anulada], bitConcluida AS [Concluída], strNomePDF AS [PDF] FROM Tbl_EncomendasLight WHERE bitAnulado = 1 OR bitConcluida = 1 ORDER BY intId ASC")
+        ' Only cancelled or completed orders are returned, in insertion order of intId. The flags come
+        ' as text, so Load can replace them with Sim/Não.
+        cmd.CommandText = ("SELECT intNumero AS [Numero Encomenda], strNomeCliente AS [Nome Cliente], dtmDataRegisto AS [Data Registo], dtmDataInicioProd AS [DataInicioProd], dtmDataConclusao AS [DataConclusao], dtmDataPrevistaEntrega AS [DataPrevista], dtmDataEntrega AS [DataEntrega], CAST(bitAnulado AS NVARCHAR(3)) AS [Anulada], CAST(bitConcluida AS NVARCHAR(3)) AS [Concluída], strNomePDF AS [PDF] FROM Tbl_EncomendasLight WHERE bitAnulado = 1 OR bitConcluida = 1 ORDER BY intId ASC")
 
         Try
 

@@ -39,4 +39,18 @@ Partial Public Class DevExpressEcrasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub OrderHistoryShowsTheCancelledAndCompletedFlagsAsSimOrNao()
+        Sessao.Inicia()
+        Sql("INSERT INTO Tbl_EncomendasLight (intNumero, strNomeCliente, dtmDataRegisto, bitAnulado, bitConcluida) VALUES (98101, 'DEH Cliente', GETDATE(), 1, 0), (98102, 'DEH Cliente', GETDATE(), 0, 1)")
+        Dim f = Abre(New FormHistoricoEncomendas)
+        Try
+            Dim v = Vista(f, "gcHistorico")
+            Dim flags = {98101, 98102}.Select(Function(n) v.LocateByValue("Numero Encomenda", n)).Select(Function(h) CStr(v.GetRowCellValue(h, "Anulada")) & "/" & CStr(v.GetRowCellValue(h, "Concluída"))).ToArray()
+            Assert.Equal({"Sim/Não", "Não/Sim"}, flags)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class
