@@ -216,6 +216,7 @@ Partial Public Class FormExpedicaoRececao_OLD
 
         Dim intNumDocERP As Integer = 0
         Dim strDocumento As String = String.Empty
+        Dim linhas As New List(Of Class_RstDocumentoRececao.linha)
 
         FormRst0Principal.ToolStripProgressBar1.Value = 10
 
@@ -281,6 +282,7 @@ Partial Public Class FormExpedicaoRececao_OLD
 
                 Dim linha As New Class_RstDocumentoRececao.linha(strDocumento)
                 linha.ERP_Numero = intNumDocERP
+                linhas.Add(linha)
 
             Loop
         Loop While reader.NextResult()
@@ -300,6 +302,12 @@ Partial Public Class FormExpedicaoRececao_OLD
                     Class_RstGlobais.myEtiApp.Movimentos.MovStocks.Update(MovStock, False, True)
                     If Not String.IsNullOrEmpty(MovStock.EtiErrorCode) Then
                         Erro = True
+                    Else
+                        ' Only once the ERP took the movement are its lines saved with its number,
+                        ' so they are not sent again.
+                        For Each l In linhas
+                            If Not l.gravar() Then Erro = True
+                        Next
                     End If
                     '//Alterar Progressbar
                     FormRst0Principal.ToolStripProgressBar1.Value = 40
