@@ -940,6 +940,8 @@ Public Class Class_RstEncomenda
                 ' A missing state date is shown as the current time, not left empty.
                 _Estado_Data = If(IsDBNull(dr("dtmEstado")) = True, Date.Now, dr("dtmEstado"))
                 _Estado_Observacao = If(IsDBNull(dr("strEstadoObs")) = True, String.Empty, dr("strEstadoObs"))
+                _Total_Desconto = If(IsDBNull(dr("fltTotalDesconto")) = True, 0, dr("fltTotalDesconto"))
+                _Total_Documento = If(IsDBNull(dr("fltTotal")) = True, 0, dr("fltTotal"))
 
                 'lista de docs
                 Dim dt As DataTable

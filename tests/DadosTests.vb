@@ -262,4 +262,21 @@ Public Class DadosTests
         Assert.Equal(registo, Valor("SELECT dtmDataRegisto FROM Mov_Recessao_Confecao_Cab WHERE intIdDocumento = 9301"))
     End Sub
 
+    ''' <summary>
+    ''' An order loaded by its key and saved again keeps the discount and document totals it has stored.
+    ''' </summary>
+    <Fact>
+    Public Sub OrderLoadedAndSavedAgainKeepsItsStoredTotals()
+        Sessao.Inicia()
+        Dim nova As New Class_RstEncomenda("TES", "2026", "TET")
+        nova.Total_Desconto = 5D
+        nova.Total_Documento = 120.5D
+        Assert.True(nova.gravar(False), nova.message)
+
+        Dim enc As New Class_RstEncomenda("TES", "2026", "TET", nova.Numero)
+        Assert.True(enc.gravar(False), enc.message)
+        Assert.Equal(5D, CDec(Valor("SELECT fltTotalDesconto FROM Mov_Encomenda_Cab WHERE strHash = @h", "@h", nova.Hash)))
+        Assert.Equal(120.5D, CDec(Valor("SELECT fltTotal FROM Mov_Encomenda_Cab WHERE strHash = @h", "@h", nova.Hash)))
+    End Sub
+
 End Class
