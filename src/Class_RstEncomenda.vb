@@ -951,6 +951,8 @@ Public Class Class_RstEncomenda
                 Try
                     ' Each helper opens its own connection. This reader is still open on cn, and a
                     ' second command cannot run on a connection with an open reader, without MARS.
+                    ' Refilled, not appended to, so the reload at the end of gravar repeats no line.
+                    _Linhas.Clear()
                     dt = linha.getLista(_Hash)
                     For Each row As Object In dt.Rows
                         Try

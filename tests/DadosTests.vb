@@ -279,4 +279,16 @@ Public Class DadosTests
         Assert.Equal(120.5D, CDec(Valor("SELECT fltTotal FROM Mov_Encomenda_Cab WHERE strHash = @h", "@h", nova.Hash)))
     End Sub
 
+    ''' <summary>
+    ''' An order with one line holds that line once after it is saved.
+    ''' </summary>
+    <Fact>
+    Public Sub OrderWithOneLineHoldsItOnceAfterSaving()
+        Sessao.Inicia()
+        Dim enc As New Class_RstEncomenda("TES", "2026", "TEL")
+        enc.Linhas.Add(New Class_RstEncomenda.linha With {.Linha = 1, .Posicao = 1, .Artigo_Codigo = "TE-A1", .Quantidade = 2D})
+        Assert.True(enc.gravar(False), enc.message)
+        Assert.Equal({"TE-A1"}, enc.Linhas.Select(Function(l) l.Artigo_Codigo))
+    End Sub
+
 End Class
