@@ -270,10 +270,11 @@ Public Class Class_RstEncomenda
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub New()
-        ' This constructor never loads from the table and leaves Hash empty, so gravar will insert
-        ' it with a freshly computed number.
+        ' This constructor never loads from the table and gives a new Hash of its own, so gravar
+        ' will insert it with a freshly computed number.
         _Seccao = Class_RstGlobais.myEtiApp.ActiveSeccao.Codigo
         _Exercicio = Class_RstGlobais.myEtiApp.ActiveExercicio.Codigo
+        _Hash = Guid.NewGuid.ToString()
     End Sub
 
     ''' <summary>

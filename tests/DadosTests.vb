@@ -291,4 +291,18 @@ Public Class DadosTests
         Assert.Equal({"TE-A1"}, enc.Linhas.Select(Function(l) l.Artigo_Codigo))
     End Sub
 
+    ''' <summary>
+    ''' Two orders begun as blank ones are both saved, and each holds only its own line.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoBlankOrdersAreSavedEachWithItsOwnLine()
+        Sessao.Inicia()
+        For Each artigo In {"TE-B1", "TE-B2"}
+            Dim enc As New Class_RstEncomenda With {.TipoDoc = "TEH"}
+            enc.Linhas.Add(New Class_RstEncomenda.linha With {.Linha = 1, .Posicao = 1, .Artigo_Codigo = artigo, .Quantidade = 1D})
+            Assert.True(enc.gravar(False), enc.message)
+            Assert.Equal({artigo}, enc.Linhas.Select(Function(l) l.Artigo_Codigo))
+        Next
+    End Sub
+
 End Class
