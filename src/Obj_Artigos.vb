@@ -23,9 +23,9 @@ Public Class Obj_Artigos
         ErroStr = ""
         Dim comand As String = String.Empty
         Dim Concluido As Boolean = False
+        Dim OpenSqlconn As SqlConnection
+        OpenSqlconn = New SqlConnection(Class_RstGlobais.conexao)
         Try
-            Dim OpenSqlconn As SqlConnection
-            OpenSqlconn = New SqlConnection(Class_RstGlobais.conexao)
             OpenSqlconn.Open()
             Dim comando As SqlCommand = New SqlCommand
             comando.Connection = OpenSqlconn
@@ -52,10 +52,10 @@ Public Class Obj_Artigos
             ' The log receives the command text with its @ placeholders, not the parameter values.
             Class_RstGlobais.InsereNoLog(True, comando.CommandText, False)
 
-            OpenSqlconn.Close()
-
         Catch ex As Exception
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
+        Finally
+            OpenSqlconn.Close()
         End Try
     End Sub
 
@@ -68,9 +68,9 @@ Public Class Obj_Artigos
     Public Sub Actualiza(ByVal StrCodigo As String, ByVal StrDescricao As String, ByVal StrObs As String, ByVal StrCodCliente As String, ByVal StrNomeCliente As String, ByVal FltQtdPrevista As Double, ByVal Activa As Boolean, ByVal Concluido As Boolean, ByVal StrEstado As String, ByVal StrTipo As String, ByVal Modulo As String, ByRef ErroStr As String)
         ErroStr = ""
         Dim comand As String = String.Empty
+        Dim OpenSqlconn As SqlConnection
+        OpenSqlconn = New SqlConnection(Class_RstGlobais.conexao)
         Try
-            Dim OpenSqlconn As SqlConnection
-            OpenSqlconn = New SqlConnection(Class_RstGlobais.conexao)
             OpenSqlconn.Open()
             Dim comando As SqlCommand = New SqlCommand
             comando.Connection = OpenSqlconn
@@ -97,11 +97,11 @@ Public Class Obj_Artigos
             comando.ExecuteNonQuery()
             Class_RstGlobais.InsereNoLog(True, comando.CommandText, False)
 
-            OpenSqlconn.Close()
-
         Catch ex As Exception
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
 
+        Finally
+            OpenSqlconn.Close()
         End Try
     End Sub
 
@@ -112,9 +112,9 @@ Public Class Obj_Artigos
     Public Sub EliminaArtigo(ByVal StrCodigo As String, ByRef ErroStr As String)
         ErroStr = ""
         Dim comand As String = String.Empty
+        Dim OpenSqlconn As SqlConnection
+        OpenSqlconn = New SqlConnection(Class_RstGlobais.conexao)
         Try
-            Dim OpenSqlconn As SqlConnection
-            OpenSqlconn = New SqlConnection(Class_RstGlobais.conexao)
             OpenSqlconn.Open()
             Dim comando As SqlCommand = New SqlCommand
             comando.Connection = OpenSqlconn
@@ -128,10 +128,11 @@ Public Class Obj_Artigos
             comand = comando.CommandText
             comando.ExecuteNonQuery()
             Class_RstGlobais.InsereNoLog(True, comando.CommandText, False)
-            OpenSqlconn.Close()
 
         Catch ex As Exception
             ErroStr = "Erro: " & ex.Message & vbLf & "Fonte:" & ex.Source & vbLf & "Detalhe:" & ex.StackTrace
+        Finally
+            OpenSqlconn.Close()
         End Try
 
     End Sub
