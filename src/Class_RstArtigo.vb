@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class Class_RstArtigo
     Public DiasValidade As Integer
-    Public GTIN As Integer
+    Public GTIN As String
     Public idArtigo As Integer
     Public codigo As String
     Public Descrição As String
