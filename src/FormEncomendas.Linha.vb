@@ -62,10 +62,14 @@ Partial Public Class FormEncomendas
                     ' Saving it back would turn it into a real date.
                     _Estado_Data = If(IsDBNull(_SqlDataReader.Item("dtmEstado")), Date.Now, _SqlDataReader.Item("dtmEstado"))
                     _Estado_Observacao = If(IsDBNull(_SqlDataReader.Item("strEstadoObs")), String.Empty, _SqlDataReader.Item("strEstadoObs"))
+                    _Total_Desconto = If(IsDBNull(_SqlDataReader.Item("fltTotalDesconto")), 0, _SqlDataReader.Item("fltTotalDesconto"))
+                    _Total_Documento = If(IsDBNull(_SqlDataReader.Item("fltTotal")), 0, _SqlDataReader.Item("fltTotal"))
                     Try
                         ' Lines are found by the header hash, not by section, year, type and
                         ' number. The table arrives ordered by intPosicao, so _Linhas keeps that
-                        ' order.
+                        ' order. Refilled, not appended to, so the reload at the end of gravar
+                        ' repeats no line.
+                        _Linhas.Clear()
                         Dim table As DataTable = linha.getLista(_Hash)
                         For Each row As Object In table.Rows
                             Try

@@ -162,8 +162,8 @@ Public Class DadosTests
     End Sub
 
     ''' <summary>
-    ''' An order saved again keeps the completion date it already has, and records the user who
-    ''' saved it, not the one who created it.
+    ''' An order saved again keeps the completion date and the total it already has, holds each of
+    ''' its lines once, and records the user who saved it, not the one who created it.
     ''' </summary>
     <Fact>
     Public Sub OrderSavedAgainKeepsItsCompletionDateAndRecordsWhoChangedIt()
@@ -172,7 +172,10 @@ Public Class DadosTests
         nova.Condicao_Pagamento = "1"
         nova.Concluida = True
         nova.UserRegisto = "dtoutro"
+        nova.Total_Documento = 120.5D
+        nova.Linhas.Add(New FormEncomendas.encomenda.linha With {.Linha = 1, .Posicao = 1, .Artigo_Codigo = "DT-A1", .Quantidade = 2D})
         Assert.True(nova.gravar(False), nova.message)
+        Assert.Equal({"DT-A1"}, nova.Linhas.Select(Function(l) l.Artigo_Codigo))
         Dim hash = nova.Hash
         Valor("UPDATE Mov_Encomenda_Cab SET dtmDataConcluida = @d WHERE strHash = @h", "@d", New Date(2020, 1, 2, 10, 0, 0), "@h", hash)
 
@@ -180,6 +183,7 @@ Public Class DadosTests
         Assert.True(enc.gravar(False), enc.message)
         Assert.Equal(New Date(2020, 1, 2, 10, 0, 0), CDate(Valor("SELECT dtmDataConcluida FROM Mov_Encomenda_Cab WHERE strHash = @h", "@h", hash)))
         Assert.Equal(Class_RstGlobais.GlobalUtilizador, Valor("SELECT strUserAlteracao FROM Mov_Encomenda_Cab WHERE strHash = @h", "@h", hash))
+        Assert.Equal(120.5D, CDec(Valor("SELECT fltTotal FROM Mov_Encomenda_Cab WHERE strHash = @h", "@h", hash)))
     End Sub
 
     ''' <summary>
