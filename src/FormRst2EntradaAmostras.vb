@@ -257,15 +257,14 @@ Sair:
 
             Try
                 ' This reads back the 250x250 copy written above and attaches it to the article.
-                ' If it cannot be loaded, the save ends here with no message and nothing is sent
-                ' to the ERP.
+                ' If it cannot be loaded (the user chose above to go on without the image), the
+                ' article is created without one.
                 Dim varImage As Image = Image.FromFile(BETRACEDLL.Class_RstGlobais.getImageLocation(TxCodDes))
                 etiArt.ImagemNet = varImage
                 ' Disposing frees the lock on the copy. The delete before the final copy is
                 ' written needs that.
                 varImage.Dispose()
             Catch ex As Exception
-                Exit Sub
             End Try
 
 

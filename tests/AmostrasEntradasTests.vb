@@ -333,6 +333,30 @@ Public Class AmostrasEntradasTests
         a.Close()
     End Sub
 
+    ''' <summary>Amostras: the chosen file is no picture; the user goes on without it, and the article and the drawing are still made.</summary>
+    <Fact>
+    Public Sub SampleDrawingIsSavedWithoutAnImageWhenTheUserGoesOn()
+        Sessao.Inicia()
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9218, 'Cliente AE18', 0)")
+        Rst("INSERT INTO T039_TiposRegrasControloQualidade (strRegra) SELECT 'Regra AE' WHERE NOT EXISTS (SELECT 1 FROM T039_TiposRegrasControloQualidade)")
+        Dim ficheiro = IO.Path.Combine(IO.Path.GetTempPath(), "ae18.jpg")
+        IO.File.WriteAllText(ficheiro, "sem imagem")
+        Dim codigo = Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9218.00001"
+
+        Dim f = Abre(New FormRst2EntradaAmostras)
+        Seleciona(f, "ComboBoxRstCodCli", "9218")
+        Escreve(f, "TextBoxRstRefCli", "REFAE18")
+        Escreve(f, "TextBoxRstDescDesenho", "Folha AE")
+        Escreve(f, "TextBoxRstLocal", "Peito")
+        Escreve(f, "TextBoxRstRespCliente", "Ana")
+        Campo(Of ComboBox)(f, "ComboBoxRstIdade").SelectedIndex = 1
+        Dim textos = Chama(f, "Button2_Click", Nothing, EscolheFicheiro(ficheiro))
+        Assert.Contains(textos, Function(t) t.Contains("Não será gravada a imagem"))
+        Assert.Equal("FOLHA AE REF. CLI.: REFAE18", Linha("SELECT StrDescricaoDesenho FROM T030_DesenhosCab WHERE StrCodDesenho = @c", "@c", codigo)(0))
+        Assert.False(Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(codigo).IsNew)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub ApprovalNeedsAChosenFinishedVersion()
         Sessao.Inicia()
