@@ -384,11 +384,11 @@ Sair:
                             ' create it.
                             NvArtigo = Class_RstGlobais.myEtiApp.Tabelas.Artigos.Find(TxCodDes)
 
-                            If NvArtigo.IsNew = True Then
+                            If NvArtigo.IsNew = False Then
 
                                 Class_RstGlobais.myEtiApp.Tabelas.Artigos.Delete(NvArtigo)
 
-                                If etiArt.EtiErrorCode <> "" Then
+                                If NvArtigo.EtiErrorCode <> "" Then
                                     MsgBox("Erro ao eliminar artigo!" & vbNewLine & "Por favor, elimine diretamente no Eticadata!" & vbNewLine & "Código de Artigo: " & TxCodDes)
                                 End If
                             End If
