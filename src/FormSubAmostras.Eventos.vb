@@ -388,10 +388,10 @@ Partial Public Class FormSubAmostras
         Dim report As String = ""
 
 
-        ' With no version selected the message has only OK, so AtualizaDadosDetalhe always runs
-        ' next, and printing goes ahead only if it returns True. OrElse skips both when
-        ' clickedButtonId is already set.
-        If clickedButtonId > 0 OrElse (XtraMessageBox.Show("Deverá selecionar uma versão para imprimir", "BE TRACE", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK AndAlso AtualizaDadosDetalhe()) Then
+        ' With no version selected only the warning is shown and nothing is printed.
+        If clickedButtonId = 0 Then
+            XtraMessageBox.Show("Deverá selecionar uma versão para imprimir", "BE TRACE", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Else
 
             If TbInfoTipoVersao.Text = "A" Then
                 report = Class_RstBeReport.GetDefaultReport("SUBAMOSTRA", False, Nothing, Nothing)

@@ -115,6 +115,25 @@ Partial Public Class EcrasTests
         End Try
     End Sub
 
+    ''' <summary>A print with no version chosen only warns: the sample version begun is not printed.</summary>
+    <Fact>
+    Public Sub SublimationPrintWithoutAChosenVersionOnlyWarns()
+        Sessao.Inicia()
+        DesenhoSublimacao(94104, "S26-941-00004")
+        Dim f = NovaAmostra(94104, "S26-941-00004")
+        Try
+            Escolhe(f, "CbInfoEstado", "EM CURSO")
+            Dim textos = Clica(f, "BtnImprimir_Click")
+            Assert.Contains("Deverá selecionar uma versão para imprimir", Assert.Single(textos))
+            Assert.Empty(Application.OpenForms.OfType(Of PrintPreviewDialog))
+        Finally
+            For Each d In Application.OpenForms.OfType(Of PrintPreviewDialog).ToList
+                d.Close()
+            Next
+            f.Close()
+        End Try
+    End Sub
+
     ''' <summary>The text of the preview page of the report sheet titled so, then the preview closed.</summary>
     Private Shared Function Previsao(titulo As String) As String
         Dim dlg = Application.OpenForms.OfType(Of PrintPreviewDialog).Single(Function(d) d.Text = titulo)
