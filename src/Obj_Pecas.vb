@@ -604,8 +604,9 @@ Public Class Obj_Pecas
     End Sub
 
     ''' <summary>
-    ''' The row is found by client, design and variant number. Colour is not part of the key, so
-    ''' StrCodCor here overwrites it. Client and design are written back unchanged.
+    ''' The row is found by client, design and variant number, within the colour when the design
+    ''' has rows of that colour (variants are numbered per colour). Otherwise colour is not part of
+    ''' the key, so StrCodCor here overwrites it. Client and design are written back unchanged.
     ''' </summary>
     Public Sub ActualizaDesenho(CodCliente As String, CodDesenho As String, DescDesenho As String, Largura As String, Altura As String, QtdPecasHora As Integer, Obs As String, Concluido As Boolean, Activo As Boolean, TempEstufa As Double, VelocidadeEstufa As Integer, IntIdRef As Integer, StrRefCliente As String, StrCodCor As String, StrReferenciaERP As String, ByRef ErroStr As String)
 
@@ -643,7 +644,8 @@ Public Class Obj_Pecas
              & "StrReferenciaERP = " & "@StrReferenciaERP" _
              & " where StrCodCliente = " & "@CodCliente" _
              & " and StrCodDesenho = " & "@CodDesenho" _
-             & " and IntIdArtigoCliente = " & "@IntIdRef"
+             & " and IntIdArtigoCliente = " & "@IntIdRef" _
+             & " and (StrCodCor = @StrCodCor or not exists (select 1 from dbo.T03_Desenhos where StrCodCliente = @CodCliente and StrCodDesenho = @CodDesenho and StrCodCor = @StrCodCor))"
 
             MyComand.CommandText = StrSqlUpdate & StrSqlUSet
             MyComand.Parameters.AddWithValue("@CodCliente", If(CodCliente, ""))
