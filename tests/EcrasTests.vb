@@ -556,6 +556,20 @@ Public Class EcrasTests
         End Try
     End Sub
 
+    ''' <summary>Peças: variant 1 of a drawing's colour is updated; variant 1 of its other colour keeps its colour and fields.</summary>
+    <Fact>
+    Public Sub PiecesUpdateOfAVariantLeavesTheSameNumberOfAnotherColour()
+        Sessao.Inicia()
+        For Each cor In {"Z8", "Z9"}
+            Rst("INSERT INTO T03_Desenhos (StrCodCliente, StrCodDesenho, StrCodArtigoCliente, IntIdArtigoCliente, StrCodCor, StrDescricaoDesenho) VALUES ('93173', 'EC93173', 'ECREF3', 1, @c, @d)", "@c", cor, "@d", "EC cor " & cor)
+        Next
+        Dim erro As String = Nothing
+        Call New Obj_Pecas().ActualizaDesenho("93173", "EC93173", "EC cor Z8 nova", "10", "20", 5, "", False, True, 180, 3, 1, "ECREF3", "Z8", "EC93173.1.Z8", erro)
+        Assert.Equal("", erro)
+        Dim linhas = Rst("SELECT StrCodCor, StrDescricaoDesenho FROM T03_Desenhos WHERE StrCodDesenho = 'EC93173' ORDER BY StrCodCor").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))
+        Assert.Equal({"Z8:EC cor Z8 nova", "Z9:EC cor Z9"}, linhas)
+    End Sub
+
     ''' <summary>Peças: a save with an oven temperature that is not a number is refused before anything is written; a click on the delete column's header does nothing.</summary>
     <Fact>
     Public Sub PiecesRefusesANonNumericOvenTemperatureAndIgnoresTheDeleteHeader()
