@@ -207,7 +207,7 @@ Namespace DevExpress.XtraEditors
     Public Class LabelControl
         Inherits Label
 
-        Private _autoSizeMode As LabelAutoSizeMode, _toolTip As String = ""
+        Private _autoSizeMode As LabelAutoSizeMode, _toolTip As String = "", _border As BorderStyles
         Private Shared _toolTips As ToolTip
         Public ReadOnly Property Appearance As New AppearanceObject()
         Public ReadOnly Property AppearanceHovered As New AppearanceObject()
@@ -220,6 +220,16 @@ Namespace DevExpress.XtraEditors
             AutoSize = True
             AddHandler Appearance.Changed, Sub(s, e) ApplyAppearance()
         End Sub
+
+        Public Shadows Property BorderStyle As BorderStyles
+            Get
+                Return _border
+            End Get
+            Set(value As BorderStyles)
+                _border = value
+                MyBase.BorderStyle = If(value = BorderStyles.Default OrElse value = BorderStyles.NoBorder, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
+            End Set
+        End Property
 
         Public Property ToolTip As String
             Get
