@@ -341,21 +341,19 @@ Partial Public Class FormRst3CozinhaCores
             ' Per-article shortfalls are only checked when the total falls below the planned
             ' quantity.
             If TotalConsumo < CDbl(LabelQtdPlaneada.Text) Then
-                For i As Integer = 0 To GridViewConsumos
-                    Dim StrArtigo As String = CStr(DataGridViewConsumos.Rows(i).Cells("Artigo").Value)
+                For i As Integer = 0 To GridViewFormula
+                    Dim StrArtigo As String = CStr(DataGridViewFormula.Rows(i).Cells("Art").Value)
                     Dim Consumido As Double = 0
                     For n As Integer = 0 To GridViewConsumos
                         ' This sums every consumption row with the same article. An article split
-                        ' over rows 0 and 2 with 30 and 20 gives 50 for both rows, and is checked
-                        ' once per row.
+                        ' over rows 0 and 2 with 30 and 20 gives 50, checked once against its
+                        ' formula line.
                         If DataGridViewConsumos.Rows(n).Cells("Artigo").Value = StrArtigo Then
                             Consumido += CDbl(DataGridViewConsumos.Rows(n).Cells("Qtd").Value)
                         End If
                     Next
-                    ' Formula rows are paired with consumption rows by position, so the formula
-                    ' grid needs at least as many rows as the consumption grid. The 0.001 margin
-                    ' means planned 250 against consumed 249.9995 passes, while 249.998 prompts
-                    ' with 0.0020g.
+                    ' The 0.001 margin means planned 250 against consumed 249.9995 passes, while
+                    ' 249.998 prompts with 0.0020g.
                     If Consumido < CDbl(DataGridViewFormula.Rows(i).Cells("Quantidade").Value) - 0.001 Then
                         Dim FaltaConsumir As Double = CDbl(DataGridViewFormula.Rows(i).Cells("Quantidade").Value) - Consumido
                         If MsgBox("Falta inserir " + FormatNumber(FaltaConsumir, 4) + "g do Artigo '" + StrArtigo + "'" _

@@ -230,6 +230,10 @@ Partial Public Class FormRst3CozinhaCores
                             _FltQtd = CDbl(Replace(LabelTotalBalanca.Text, ".", ",")) * _Percentagem
                         End If
                     End If
+                    ' Less what the consumption rows of the same article already hold.
+                    For n As Integer = 0 To DataGridViewConsumos.Rows.Count - 1
+                        If DataGridViewConsumos.Rows(n).Cells("Artigo").Value = _Artigo Then _QtdaPesar -= CDbl(DataGridViewConsumos.Rows(n).Cells("Qtd").Value)
+                    Next
                     ' Validation stops at the first component outside tolerance. A process with no
                     ' components returns True.
                     If Not VerificaTolerancia(_Artigo, CDec(CDbl(Replace(LabelQtdPlaneada.Text, ".", ","))), CDec(_Percentagem), CDec(_QtdaPesar)) Then

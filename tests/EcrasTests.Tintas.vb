@@ -409,6 +409,71 @@ Partial Public Class EcrasTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' An ordered drawing of client n whose layer's formula is 3 kg of TK.01.00nn and 1 kg of TK.02.00nn (nn the last
+    ''' two digits of n), both components with a 2% tolerance, picked in a kitchen opened then with 8 kg planned (6 and 2 kg).
+    ''' </summary>
+    Private Shared Function CamadaPlaneada(n As Integer) As Form
+        Cliente(n, "TK Cliente " & n)
+        Dim desenho As String = Class_RstGlobais.ScrCharEmp & (Now.Year Mod 100).ToString("00") & n, balde As String = "35600000000" & n & "05"
+        For Each tipo In {"C", "P"}
+            Rst("INSERT INTO Tbl_TintasFormulas_Tolerancias (fltPesoMin, fltTolerancia, strTipo) SELECT 0, 0.02, @t WHERE NOT EXISTS (SELECT 1 FROM Tbl_TintasFormulas_Tolerancias WHERE strTipo = @t)", "@t", tipo)
+        Next
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, StrDescricaoDesenho, BitFechado, bitAmostra, BitEliminado, StrDesenhoPai) VALUES (@c, @d, 'TK desenho', 1, 0, 0, @d)", "@c", CStr(n), "@d", desenho)
+        Rst("INSERT INTO T031_DesenhosVersoes (IntIdDesenho, ChrTipo, IntNumVersao, StrDescritivoVersao, BitVersaoEncomendada) SELECT IntIdDesenho, 'A', 1, 'TK v1', 1 FROM T030_DesenhosCab WHERE StrCodDesenho = @d", "@d", desenho)
+        Rst("INSERT INTO T034_TintasFormulas (StrCodArtigo, StrSSCC, StrCamada, BitEliminado) VALUES (@a, @s, 'AZUL', 0)", "@a", "T26" & n & ".1", "@s", balde)
+        Rst("INSERT INTO T032_DesenhosProcesso (IntIdVersao, IntNumOrdem, StrCamada, IntIdFormula) SELECT v.IntIdVersao, 1, 'AZUL', f.IntIdFormula FROM T031_DesenhosVersoes v " &
+            "JOIN T030_DesenhosCab d ON d.IntIdDesenho = v.IntIdDesenho, T034_TintasFormulas f WHERE d.StrCodDesenho = @d AND f.StrSSCC = @s", "@d", desenho, "@s", balde)
+        Rst("INSERT INTO M02_SSCC_Lin (strM2003SSCCCab, strM2004SSCCOrigem, strM2004CodArtigo, strM2004Lote, fltM2004Quantidade) VALUES (@s, 'TKC1', @a1, 'TKL1', 3), (@s, 'TKC2', @a2, 'TKL2', 1)",
+            "@s", balde, "@a1", "TK.01.00" & n Mod 100, "@a2", "TK.02.00" & n Mod 100)
+        Dim f = Abre(New FormRst3CozinhaCores)
+        Assert.Single(Dialogos.Corre(Sub() CType(Botao(Ctl(f, "FlowLayoutPanelClientes"), CStr(n)), Button).PerformClick()))
+        Assert.Empty(Dialogos.Corre(Sub() Chama(f, "RespondeBotoesDesenhoProd", Botao(Ctl(f, "FlowLayoutPanelDesenhosAprv"), desenho), EventArgs.Empty)))
+        Assert.Empty(Dialogos.Corre(Sub() CType(Ctl(f, "FlowLayoutPanelCamadas").Controls(0), Button).PerformClick()))
+        Ctl(f, "TextBoxQtdPlaneada").Text = "8"
+        Assert.Empty(Clica(f, "ButtonValidaQtdPlaneada_Click"))
+        Return f
+    End Function
+
+    ''' <summary>A production bucket weighed to its plan, 6 kg and 2 kg of the two components, is within their tolerances.</summary>
+    <Fact>
+    Public Sub InkKitchenBucketWeighedToThePlanIsWithinTolerance()
+        Sessao.Inicia()
+        Dim f = CamadaPlaneada(94141)
+        Try
+            Dim grelha = CType(Ctl(f, "DataGridViewConsumos"), DataGridView)
+            grelha.Rows.Add("TK.01.0041", "TK", "TKC0041", 6, "TKL41")
+            grelha.Rows.Add("TK.02.0041", "TK", "TKC0042", 2, "TKL42")
+            Dim valida As Boolean = False
+            Assert.Empty(Dialogos.Corre(Sub() valida = CBool(Chama(f, "ValidaTolerancias"))))
+            Assert.True(valida)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A production bucket saved short of its plan, with one component weighed in two goes, tells what is still
+    ''' missing of that component, and a No stops the save.
+    ''' </summary>
+    <Fact>
+    Public Sub InkKitchenBucketShortOfThePlanTellsWhatIsMissingOfEachComponent()
+        Sessao.Inicia()
+        Dim f = CamadaPlaneada(94142)
+        Try
+            Dim grelha = CType(Ctl(f, "DataGridViewConsumos"), DataGridView)
+            grelha.Rows.Add("TK.01.0042", "TK", "TKC0043", 3, "TKL43")
+            grelha.Rows.Add("TK.01.0042", "TK", "TKC0044", 2, "TKL44")
+            grelha.Rows.Add("TK.02.0042", "TK", "TKC0045", 2, "TKL45")
+            Ctl(f, "LabelTotalBalanca").Text = "7,0000"
+            Dim textos = Clica(f, "ButtonGrava_Click", Function(d) If(d.Text = "Alerta", DialogResult.Yes, DialogResult.No))
+            Assert.Equal(2, textos.Count)
+            Assert.Contains("Falta inserir 1,0000g do Artigo 'TK.01.0042'", textos(1))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Ink control at the machines"
