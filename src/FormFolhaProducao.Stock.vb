@@ -155,8 +155,8 @@ Partial Public Class FormFolhaProducao
                     ElseIf descart = codcor And desctam = codtam Then
                         If MsgBox("O modelo que está a tentar introduzir já existe pretende alterar para a nova quantidade?", MsgBoxStyle.YesNo, "BE TRACE") = MsgBoxResult.Yes Then
                             gc_gvArtigosProducao.SetRowCellValue(i, "col_qtd", qtd)
-                            Exit Sub
                         End If
+                        Exit Sub
                     End If
                 Catch ex As Exception
                 End Try

@@ -748,4 +748,35 @@ Public Class EcrasTests
 
 #End Region
 
+#Region "Production sheet"
+
+    ''' <summary>
+    ''' A stock line added again for a colour and size the sheet already has, with the change of its quantity
+    ''' refused, leaves the sheet with its one line.
+    ''' </summary>
+    <Fact>
+    Public Sub ProductionSheetStockLineRefusedForAnExistingColourAndSizeIsNotAddedAgain()
+        Sessao.Inicia()
+        Sql(Erp, "INSERT INTO Tbl_Gce_Grelhas (strCodigo, strDescricao, intTipo) VALUES ('ECTAM', 'EC tamanhos', 1), ('ECCOR', 'EC cores', 2)")
+        Sql(Erp, "INSERT INTO Tbl_Gce_GrelhasLinhas (strCodGrelha, strCodigo, strDescricao, intOrdem) VALUES ('ECTAM', 'ECM', 'M', 1), ('ECCOR', 'ECAZ', 'Azul', 1)")
+        Rst("INSERT INTO Tbl_Modelo (strCodigo, strGrelhaCor) VALUES ('ECMOD', 'ECCOR')")
+        Dim f As FormFolhaProducao = Nothing
+        Assert.Empty(Dialogos.Corre(Sub() f = Abre(New FormFolhaProducao)))
+        Try
+            ' The model's colour by size grid, with 5 typed in for blue in size M.
+            Campo(Of DevExpress.XtraEditors.GridLookUpEdit)(f, "glueLinModelo").EditValue = "ECMOD"
+            Dim stock = Campo(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gc_gvArtigosStock")
+            stock.SetRowCellValue(0, "ECM", 5)
+            Dim tamanho = stock.Columns("ECM")
+            Dim artigo As New Class_ERP.Artigo With {.Codigo = "ECMOD.ECAZ.ECM", .Descricao = "EC modelo azul M"}
+            Assert.Empty(Dialogos.Corre(Sub() Chama(f, "addLinhaStock", artigo, 0, tamanho)))
+            Assert.Single(Dialogos.Corre(Sub() Chama(f, "addLinhaStock", artigo, 0, tamanho), Function(d) DialogResult.No))
+            Assert.Equal(1, CType(Campo(Of DevExpress.XtraGrid.GridControl)(f, "gcArtigosProducao").DataSource, DataTable).Rows.Count)
+        Finally
+            Dialogos.Corre(Sub() f.Close(), Function(d) DialogResult.Yes)
+        End Try
+    End Sub
+
+#End Region
+
 End Class
