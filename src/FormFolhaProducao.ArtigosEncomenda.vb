@@ -19,8 +19,8 @@ Partial Public Class FormFolhaProducao
         Dim num_encomenda As String = txtNumEnc.EditValue
         Dim tipo_doc As String = glueTipoDoc.EditValue
 
-        ' An exception here skips the remaining column setup; BestFitColumns and carregarCab still
-        ' run after the Try.
+        ' An exception here is shown and skips the remaining column setup; BestFitColumns and
+        ' carregarCab still run after the Try.
         Try
             Me.gcArtigosEncomenda.DataSource = Class_RstEncomenda.getArtigosEncomenda(seccao, exercicio, num_encomenda, tipo_doc)
 
@@ -72,7 +72,7 @@ Partial Public Class FormFolhaProducao
             Next
 
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar artigos da encomenda: " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
         Me.gc_gvArtigosEncomenda.BestFitColumns()
