@@ -2256,9 +2256,7 @@ Public Class Class_RstEncomenda
             Try
                 cn.Open()
                 cmd.Connection = cn
-                ' The row is rewritten only when the article or the quantity changed. A change to
-                ' other fields alone, such as the player name or size, is not stored.
-                cmd.CommandText = "UPDATE Mov_Encomenda_Modelos SET strSeccao = @Seccao, strExercicio = @Exercicio, strTipoDoc = @TipoDoc, intNumero = @Numero, intLinha = @Linha, strHashCab = @Hash, strCodArtigo = @CodArtigo, fltQtd = @Qtd, strCodEquipa = @CodEquipa, strCodEquipamento = @CodEquipamento, strCodJogador = @CodJogador, strNomeJogador = @NomeJogador, strNumJogador = @NumJogador, bitJogadorGR = @JogadorGR, strCodModelo = @CodModelo, strDescModelo = @DescModelo, strFamiliaModelo = @CodFamilia, strCodCor = @CodCor, strDescCor = @DescCor, strCodTamanho = @CodTamanho, strDescTamanho = @DescTamanho, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE intId = @Id AND NOT (strCodArtigo = @CodArtigo AND fltQtd = @Qtd) "
+                cmd.CommandText = "UPDATE Mov_Encomenda_Modelos SET strSeccao = @Seccao, strExercicio = @Exercicio, strTipoDoc = @TipoDoc, intNumero = @Numero, intLinha = @Linha, strHashCab = @Hash, strCodArtigo = @CodArtigo, fltQtd = @Qtd, strCodEquipa = @CodEquipa, strCodEquipamento = @CodEquipamento, strCodJogador = @CodJogador, strNomeJogador = @NomeJogador, strNumJogador = @NumJogador, bitJogadorGR = @JogadorGR, strCodModelo = @CodModelo, strDescModelo = @DescModelo, strFamiliaModelo = @CodFamilia, strCodCor = @CodCor, strDescCor = @DescCor, strCodTamanho = @CodTamanho, strDescTamanho = @DescTamanho, dtmDataAlteracao = GETDATE(), strUserAlteracao = @User WHERE intId = @Id "
 
                 cmd.Parameters.Add("@Id", SqlDbType.Int).Value = _Id
                 cmd.Parameters.Add("@Seccao", SqlDbType.VarChar).Value = _Seccao

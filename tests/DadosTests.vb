@@ -188,7 +188,7 @@ Public Class DadosTests
 
     ''' <summary>
     ''' A player line of an order with no shirt name loads whole, and a new player name on it is
-    ''' saved although article and quantity stay the same.
+    ''' saved although article and quantity stay the same, by the order screen and by the order class.
     ''' </summary>
     <Fact>
     Public Sub OrderPlayerLineWithoutShirtNameLoadsAndSavesAnEditedPlayerName()
@@ -205,6 +205,11 @@ Public Class DadosTests
         Assert.True(m.gravar())
         Assert.Equal("Bea", Valor("SELECT strNomeJogador FROM Mov_Encomenda_Modelos WHERE intId = @i", "@i", id))
         Assert.Equal("M", Valor("SELECT strCodTamanho FROM Mov_Encomenda_Modelos WHERE intId = @i", "@i", id))
+
+        Dim r As New Class_RstEncomenda.modelo(id)
+        r.Jogador_Nome = "Rui"
+        Assert.True(r.gravar())
+        Assert.Equal("Rui", Valor("SELECT strNomeJogador FROM Mov_Encomenda_Modelos WHERE intId = @i", "@i", id))
     End Sub
 
     ''' <summary>
