@@ -1320,7 +1320,7 @@ Sair:
                     ' clears both combos.
                     Try
                         'Procura cliente e escreve nos combobox
-                        ComboBoxRstCodCli.SelectedItem = CType(ComboBoxRstCodCli.Text, Integer)
+                        ComboBoxRstCodCli.SelectedItem = CType(CType(ComboBoxRstCodCli.Text, Integer), String)
                         ComboBoxRstNomeCli.SelectedItem = auxProcNome
                         ComboBoxRstNomeCli.Text = auxProcNome
 
@@ -1365,7 +1365,7 @@ Sair:
                 Else
                     'Procura cliente e escreve 
                     ComboBoxRstNomeCli.SelectedItem = ComboBoxRstNomeCli.Text
-                    ComboBoxRstCodCli.SelectedItem = auxProcCod
+                    ComboBoxRstCodCli.SelectedItem = CType(auxProcCod, String)
                     ComboBoxRstCodCli.Text = auxProcCod
 
                     'Carrega ultimo registo

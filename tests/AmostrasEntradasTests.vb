@@ -420,6 +420,26 @@ Public Class AmostrasEntradasTests
         f.Close()
     End Sub
 
+    ''' <summary>A client code typed and left is selected, so a change of company reloads its drawings.</summary>
+    <Fact>
+    Public Sub TypedClientCodeIsSelectedAndAChangeOfCompanyReloadsItsDrawings()
+        Sessao.Inicia()
+        Erp("INSERT INTO Tbl_Clientes (intCodigo, strNome, bitInactivo) VALUES (9219, 'Cliente AE19', 0)")
+        Dim erro As String = Nothing
+        Call New Obj_RstDesenho().NovoDesenhoCab("9219", Class_RstGlobais.ScrCharEmp & Right(CStr(Date.Now.Year), 2) & ".9219.00001", "REF19", "Desenho AE19", "", "admin", "", "Costas", "+ 3", "", 0, True, "", 100, "", "", erro)
+        Dim f = Abre(New FormRst2EntradaAmostras)
+        Dim codigo = Campo(Of ComboBox)(f, "ComboBoxRstCodCli")
+        ' Typed: the keys reach the combo's own edit box, which selects no item.
+        Campo(Of Control)(codigo, "textbox_ctrl").Text = "9219"
+        Dialogos.Corre(Sub() f.GetType.GetMethod("ComboBoxRstCodCli_Validating", Membros).Invoke(f, {codigo, New ComponentModel.CancelEventArgs}))
+        Assert.Equal("9219", codigo.SelectedItem)
+        Assert.Equal(1, Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosCliente").Controls.Count)
+        Dim empresa = Campo(Of ComboBox)(f, "ComboBoxEmp")
+        Assert.Empty(Dialogos.Corre(Sub() empresa.SelectedIndex = 1 - empresa.SelectedIndex))
+        Assert.Equal(0, Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosCliente").Controls.Count)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub NewVersionTakesTheLetterOfItsTypeOfChangeAndTheNextNumber()
         Sessao.Inicia()
