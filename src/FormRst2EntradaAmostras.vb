@@ -1073,9 +1073,6 @@ Sair:
                         If Microsoft.VisualBasic.Right(TxCodDesenho, 5) = "00001" Then
                             paraPorValor = True
                         End If
-                        ' With percentage ordering, this keeps the sequence of the last variant
-                        ' listed, not the lowest one.
-                        QtdCarregada = Microsoft.VisualBasic.Right(TxCodDesenho, 5)
 
                         'acrescenta as picture boxes
                         Dim picture As New PictureBox

@@ -395,7 +395,7 @@ Public Class AmostrasEntradasTests
         f.Close()
     End Sub
 
-    ''' <summary>51 drawings of a client: the first page shows 50 and "Mostrar mais" adds the last, among the samples and among the open drawings.</summary>
+    ''' <summary>51 drawings of a client: the first page shows 50 and "Mostrar mais" adds the last, also after a drawing's variants were shown, among the samples and among the open drawings.</summary>
     <Fact>
     Public Sub ShowMoreAddsTheDrawingsAfterTheFirstFifty()
         Sessao.Inicia()
@@ -410,7 +410,11 @@ Public Class AmostrasEntradasTests
         Dim tiles = Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosCliente")
         Assert.Empty(Seleciona(f, "ComboBoxRstCodCli", "9213"))
         Assert.Equal(50, tiles.Controls.Count)
+        Rst("INSERT INTO T030_DesenhosCab (StrCodCliente, StrCodDesenho, BitEliminado, bitAmostra, StrDesenhoPai, FltPercentagem) VALUES ('9299', @v, 0, 0, @p, 80)", "@v", ano & ".9299.00040", "@p", CStr(tiles.Controls(0).Tag))
+        Assert.Empty(Chama(f, "RespondeBotoesDesenhos", tiles.Controls(0)))
+        Assert.Contains(ano & ".9299.00040", Campo(Of Control)(f, "FlowLayoutPanelRstDesenhosPercentagens").Controls.Cast(Of Control).Select(Function(t) CStr(t.Tag)))
         Assert.Empty(Chama(f, "Button11_Click", Nothing))
+        Assert.Equal(51, tiles.Controls.Count)
         Assert.Equal(ano & ".9213.00001", CStr(tiles.Controls(50).Tag))
 
         Assert.Empty(Chama(f, "Button4_Click", Nothing))
